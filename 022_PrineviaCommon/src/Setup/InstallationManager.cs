@@ -1,0 +1,8 @@
+namespace Prinevia.Common.Setup
+{
+	public interface InstallationManager
+	{
+		void Register(InstallationInfo info);
+		InstallationInfo GetInstallationInfo(string company, string productName);
+	}
+}

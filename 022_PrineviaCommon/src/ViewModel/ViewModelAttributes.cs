@@ -1,0 +1,12 @@
+namespace Prinevia.Common.ViewModel
+{
+	/// <summary>
+	/// Member order fixes the values at 0, 1 and 2; reordering changes them.
+	/// </summary>
+	public enum ViewModelAttributes
+	{
+		AllowFocus,
+		AllowWrite,
+		MaxLength
+	}
+}

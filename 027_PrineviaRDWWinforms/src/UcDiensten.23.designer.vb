@@ -1,0 +1,66 @@
+Partial Class ucDiensten
+    Inherits Prinevia.EasyCore.WinForms.UcBaseFunctionkeysDevX
+
+    Friend WithEvents LabelControl15 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents APKMelden_Pincode As Prinevia.EasyCore.WinForms.EasyControls.TextEdit
+    Friend WithEvents LabelControl29 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl30 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents APKMelden_ErkenningKI As Prinevia.EasyCore.WinForms.EasyControls.LookUpEdit
+    Friend WithEvents APKMelden_MeldingKI As Prinevia.EasyCore.WinForms.EasyControls.LookUpEdit
+    Friend WithEvents APKMelding_gcAutotgegevens As Prinevia.EasyCore.WinForms.EasyControls.GroupControl
+    Friend WithEvents TableLayoutPanel8 As Prinevia.EasyCore.WinForms.EasyControls.TableLayoutPanel
+    Friend WithEvents LabelControl52 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl25 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl18 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl20 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents APKMelden_Kenteken As Prinevia.EasyCore.WinForms.EasyControls.TextEdit
+    Friend WithEvents LabelControl19 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl21 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents APKMelden_Meldcode As Prinevia.EasyCore.WinForms.EasyControls.TextEdit
+    Friend WithEvents APKMelden_Tellerstand_lbl As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl23 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl24 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl26 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents APKMelden_Tellerstand As Prinevia.EasyCore.WinForms.EasyControls.TextEdit
+    Friend WithEvents LabelControl27 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl51 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents APKMelding_Soortkeuring As Prinevia.EasyCore.WinForms.EasyControls.LookUpEdit
+    Friend WithEvents APKMelding_Tellersoort As Prinevia.EasyCore.WinForms.EasyControls.LookUpEdit
+    Friend WithEvents APKMelding_IndicatieLichtZwaar As Prinevia.EasyCore.WinForms.EasyControls.LookUpEdit
+    Friend WithEvents tpAPKFormulier As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents TableLayoutPanel10 As Prinevia.EasyCore.WinForms.EasyControls.TableLayoutPanel
+    Friend WithEvents GroupControl11 As Prinevia.EasyCore.WinForms.EasyControls.GroupControl
+    Public WithEvents gcAPKFormulieren As Prinevia.EasyCore.WinForms.EasyControls.GridControl
+    Protected WithEvents gvAPKFormulieren As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn6 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn7 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents gbAPKFormulier As Prinevia.EasyCore.WinForms.EasyControls.GroupControl
+    Friend WithEvents TableLayoutPanel12 As Prinevia.EasyCore.WinForms.EasyControls.TableLayoutPanel
+    Friend WithEvents APKFormulier_Verwijderen As Prinevia.EasyCore.WinForms.EasyControls.SimpleButton
+    Friend WithEvents tpAPKRaadplegen As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents TableLayoutPanel9 As Prinevia.EasyCore.WinForms.EasyControls.TableLayoutPanel
+    Friend WithEvents GroupControl10 As Prinevia.EasyCore.WinForms.EasyControls.GroupControl
+    Public WithEvents gcAPKRaadplegenResultaat As Prinevia.EasyCore.WinForms.EasyControls.GridControl
+    Protected WithEvents GridView6 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView7 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GroupControl12 As Prinevia.EasyCore.WinForms.EasyControls.GroupControl
+    Friend WithEvents TableLayoutPanel11 As Prinevia.EasyCore.WinForms.EasyControls.TableLayoutPanel
+    Friend WithEvents LabelControl82 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents APKRaadplegen_Kenteken As Prinevia.EasyCore.WinForms.EasyControls.TextEdit
+    Friend WithEvents LabelControl84 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl83 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl80 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl85 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents APKRaadplegen_Soortkeuring As Prinevia.EasyCore.WinForms.EasyControls.LookUpEdit
+    Friend WithEvents APKRaadplegen_Meldcode As Prinevia.EasyCore.WinForms.EasyControls.TextEdit
+    Friend WithEvents LabelControl17 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl74 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents APKRaadplegen_ErkenningKI As Prinevia.EasyCore.WinForms.EasyControls.LookUpEdit
+    Friend WithEvents LabelControl72 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+
+End Class

@@ -1,0 +1,70 @@
+Imports Prinevia.EasyCore.WinForms
+
+Partial Class ucDiensten
+    Inherits Prinevia.EasyCore.WinForms.UcBaseFunctionkeysDevX
+
+    Friend WithEvents GroupControl31 As EasyControls.GroupControl
+    Friend WithEvents TableLayoutPanel32 As EasyControls.TableLayoutPanel
+    Friend WithEvents LabelControl104 As EasyControls.LabelControl
+    Friend WithEvents LabelControl107 As EasyControls.LabelControl
+    Friend WithEvents ORxExportKnt_Kenteken As EasyControls.TextEdit
+    Friend WithEvents LabelControl118 As EasyControls.LabelControl
+    Friend WithEvents ORxExportKnt_Meldcode As EasyControls.TextEdit
+    Friend WithEvents ORxExportKnt_Tellerstand_lbl As EasyControls.LabelControl
+    Friend WithEvents LabelControl124 As EasyControls.LabelControl
+    Friend WithEvents LabelControl125 As EasyControls.LabelControl
+    Friend WithEvents LabelControl126 As EasyControls.LabelControl
+    Friend WithEvents ORxExportKnt_Tellerstand As EasyControls.TextEdit
+    Friend WithEvents ORxExportKnt_Tellersoort As EasyControls.LookUpEdit
+    Friend WithEvents LabelControl129 As EasyControls.LabelControl
+    Friend WithEvents LabelControl128 As EasyControls.LabelControl
+    Friend WithEvents GroupControl32 As EasyControls.GroupControl
+    Public WithEvents gcORxEKenteken As EasyControls.GridControl
+    Protected WithEvents GridView27 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView28 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents tpORxEVerklaring As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents TableLayoutPanel36 As EasyControls.TableLayoutPanel
+    Friend WithEvents GroupControl36 As EasyControls.GroupControl
+    Friend WithEvents TableLayoutPanel37 As EasyControls.TableLayoutPanel
+    Friend WithEvents ORxEVerklaring_LegitimatieDatum As EasyControls.DateEdit
+    Friend WithEvents ORxEVerklaring_Legitimatienr As EasyControls.TextEdit
+    Friend WithEvents ORxEVerklaring_VoornaamExporteur As EasyControls.TextEdit
+    Friend WithEvents LabelControl144 As EasyControls.LabelControl
+    Friend WithEvents LabelControl145 As EasyControls.LabelControl
+    Friend WithEvents LabelControl146 As EasyControls.LabelControl
+    Friend WithEvents LabelControl147 As EasyControls.LabelControl
+    Friend WithEvents ORxEVerklaring_Huisnummer As EasyControls.TextEdit
+    Friend WithEvents ORxEVerklaring_HuisnummerToevoeging As EasyControls.TextEdit
+    Friend WithEvents ORxEVerklaring_Verwerk As EasyControls.SimpleButton
+    Friend WithEvents ORxEVerklaring_Straat As EasyControls.TextEdit
+    Friend WithEvents ORxEVerklaring_Postcode As EasyControls.TextEdit
+    Friend WithEvents ORxEVerklaring_Plaats As EasyControls.TextEdit
+    Friend WithEvents LabelControl152 As EasyControls.LabelControl
+    Friend WithEvents LabelControl153 As EasyControls.LabelControl
+    Friend WithEvents LabelControl154 As EasyControls.LabelControl
+    Friend WithEvents LabelControl155 As EasyControls.LabelControl
+    Friend WithEvents ORxEVerklaring_Legitimatiesoort As EasyControls.LookUpEdit
+    Friend WithEvents ORxEVerklaring_Landcode As EasyControls.LookUpEdit
+    Friend WithEvents LabelControl198 As EasyControls.LabelControl
+    Friend WithEvents LabelControl199 As EasyControls.LabelControl
+    Friend WithEvents ORxEVerklaring_TussenvoegselsExporteur As EasyControls.TextEdit
+    Friend WithEvents ORxEVerklaring_AchternaamExporteur As EasyControls.TextEdit
+    Friend WithEvents LabelControl200 As EasyControls.LabelControl
+    Friend WithEvents LabelControl201 As EasyControls.LabelControl
+    Friend WithEvents ORxEVerklaring_LegitimatieLand As EasyControls.LookUpEdit
+    Friend WithEvents ORxEVerklaring_LegitimatiePlaats As EasyControls.TextEdit
+    Friend WithEvents LabelControl202 As EasyControls.LabelControl
+    Friend WithEvents LabelControl203 As EasyControls.LabelControl
+    Friend WithEvents ORxEVerklaring_GeboorteDatum As EasyControls.DateEdit
+    Friend WithEvents LabelControl204 As EasyControls.LabelControl
+    Friend WithEvents LabelControl205 As EasyControls.LabelControl
+    Friend WithEvents GroupControl37 As EasyControls.GroupControl
+    Friend WithEvents TableLayoutPanel38 As EasyControls.TableLayoutPanel
+    Friend WithEvents LabelControl156 As EasyControls.LabelControl
+    Friend WithEvents LabelControl157 As EasyControls.LabelControl
+    Friend WithEvents ORxEVerklaring_Kenteken As EasyControls.TextEdit
+    Friend WithEvents LabelControl158 As EasyControls.LabelControl
+    Friend WithEvents LabelControl159 As EasyControls.LabelControl
+    Friend WithEvents ORxEVerklaring_Meldcode As EasyControls.TextEdit
+    Friend WithEvents ORxEVerklaring_Tellerstand_lbl As EasyControls.LabelControl
+End Class

@@ -1,0 +1,69 @@
+Imports Prinevia.EasyCore.WinForms
+
+Partial Class ucDiensten
+    Inherits Prinevia.EasyCore.WinForms.UcBaseFunctionkeysDevX
+
+    Friend WithEvents APKOpvKeurmeester_Pasnummer As EasyControls.TextEdit
+    Friend WithEvents LabelControl77 As EasyControls.LabelControl
+    Friend WithEvents LabelControl78 As EasyControls.LabelControl
+    Friend WithEvents APKOpvKeurmeester_Pincode As EasyControls.TextEdit
+    Friend WithEvents APKOpvKeurmeester_Verwerk As EasyControls.SimpleButton
+    Friend WithEvents tpWijzKeurmeester As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents TableLayoutPanel23 As EasyControls.TableLayoutPanel
+    Friend WithEvents GroupControl23 As EasyControls.GroupControl
+    Public WithEvents gcAPKWijzigKM As EasyControls.GridControl
+    Protected WithEvents GridView19 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView20 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GroupControl24 As EasyControls.GroupControl
+    Friend WithEvents TableLayoutPanel24 As EasyControls.TableLayoutPanel
+    Friend WithEvents LabelControl69 As EasyControls.LabelControl
+    Friend WithEvents APKWijzigKM_Pasnummer As EasyControls.TextEdit
+    Friend WithEvents LabelControl76 As EasyControls.LabelControl
+    Friend WithEvents LabelControl75 As EasyControls.LabelControl
+    Friend WithEvents APKWijzigKM_Pincode As EasyControls.TextEdit
+    Friend WithEvents LabelControl88 As EasyControls.LabelControl
+    Friend WithEvents APKWijzigKM_Huisnummer As EasyControls.TextEdit
+    Friend WithEvents APKWijzigKM_HuisnummerToevoeging As EasyControls.TextEdit
+    Friend WithEvents APKWijzigKM_Verwerk As EasyControls.SimpleButton
+    Friend WithEvents APKWijzigKM_Straat As EasyControls.TextEdit
+    Friend WithEvents APKWijzigKM_Postcode As EasyControls.TextEdit
+    Friend WithEvents APKWijzigKM_Plaats As EasyControls.TextEdit
+    Friend WithEvents APKWijzigKM_Landcode As EasyControls.LookUpEdit
+    Friend WithEvents tpNAPOpvoer As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents TableLayoutPanel16 As EasyControls.TableLayoutPanel
+    Friend WithEvents GroupControl16 As EasyControls.GroupControl
+    Public WithEvents gcNAPOpvoer As EasyControls.GridControl
+    Protected WithEvents GridView12 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView13 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GroupControl17 As EasyControls.GroupControl
+    Friend WithEvents TableLayoutPanel17 As EasyControls.TableLayoutPanel
+    Friend WithEvents LabelControl53 As EasyControls.LabelControl
+    Friend WithEvents NAPOpvoer_Kenteken As EasyControls.TextEdit
+    Friend WithEvents LabelControl56 As EasyControls.LabelControl
+    Friend WithEvents LabelControl59 As EasyControls.LabelControl
+    Friend WithEvents LabelControl60 As EasyControls.LabelControl
+    Friend WithEvents LabelControl61 As EasyControls.LabelControl
+    Friend WithEvents LabelControl62 As EasyControls.LabelControl
+    Friend WithEvents LabelControl63 As EasyControls.LabelControl
+    Friend WithEvents LabelControl64 As EasyControls.LabelControl
+    Friend WithEvents NAPOpvoer_Verwerk As EasyControls.SimpleButton
+    Friend WithEvents NAPOpvoer_Kilometerstand As EasyControls.TextEdit
+    Friend WithEvents NAPOpvoer_EMail As EasyControls.TextEdit
+    Friend WithEvents NAPOpvoer_PasAanvragen As EasyControls.CheckEdit
+    Friend WithEvents tpNAPCorrectie As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents TableLayoutPanel25 As EasyControls.TableLayoutPanel
+    Friend WithEvents GroupControl25 As EasyControls.GroupControl
+    Public WithEvents gcNAPCorrectie As EasyControls.GridControl
+    Protected WithEvents GridView21 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView22 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GroupControl26 As EasyControls.GroupControl
+    Friend WithEvents TableLayoutPanel26 As EasyControls.TableLayoutPanel
+    Friend WithEvents LabelControl101 As EasyControls.LabelControl
+    Friend WithEvents NAPCorrectie_Kenteken As EasyControls.TextEdit
+    Friend WithEvents LabelControl93 As EasyControls.LabelControl
+    Friend WithEvents LabelControl94 As EasyControls.LabelControl
+    Friend WithEvents LabelControl95 As EasyControls.LabelControl
+    Friend WithEvents LabelControl97 As EasyControls.LabelControl
+    Friend WithEvents LabelControl98 As EasyControls.LabelControl
+    Friend WithEvents NAPCorrectie_Meldcode As EasyControls.TextEdit
+End Class

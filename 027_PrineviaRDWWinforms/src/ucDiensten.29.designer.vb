@@ -1,0 +1,57 @@
+Partial Class ucDiensten
+    Inherits Prinevia.EasyCore.WinForms.UcBaseFunctionkeysDevX
+
+    Friend WithEvents APKWijzigKM_CorLandcode As Prinevia.EasyCore.WinForms.EasyControls.LookUpEdit
+    Friend WithEvents ORxDemontage_Documenttype As Prinevia.EasyCore.WinForms.EasyControls.LookUpEdit
+    Friend WithEvents LabelControl79 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl70 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents ORxDemontage_CGCKenteken As Prinevia.EasyCore.WinForms.ucControlGroupController
+    Friend WithEvents ORxDemontage_CGCKentekenCard As Prinevia.EasyCore.WinForms.ucControlGroupController
+    Friend WithEvents ORxExportKnt_CGCKentekenCard As Prinevia.EasyCore.WinForms.ucControlGroupController
+    Friend WithEvents LabelControl81 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl86 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents ORxExportKnt_Documenttype As Prinevia.EasyCore.WinForms.EasyControls.LookUpEdit
+    Friend WithEvents ORxEVerklaring_CGCKenteken As Prinevia.EasyCore.WinForms.ucControlGroupController
+    Friend WithEvents ORxEVerklaring_CGCKentekenCard As Prinevia.EasyCore.WinForms.ucControlGroupController
+    Friend WithEvents LabelControl87 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl89 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents ORxEVerklaring_Documenttype As Prinevia.EasyCore.WinForms.EasyControls.LookUpEdit
+    Friend WithEvents ORxInBedrijfsVrrd_CGCKenteken As Prinevia.EasyCore.WinForms.ucControlGroupController
+    Friend WithEvents ORxInBedrijfsVrrd_CGCKentekenCard As Prinevia.EasyCore.WinForms.ucControlGroupController
+    Friend WithEvents LabelControl90 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl91 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents ORxInBedrijfsVrrd_Documenttype As Prinevia.EasyCore.WinForms.EasyControls.LookUpEdit
+    Friend WithEvents UcAPKMeldpunten1 As ucAPKMeldpunten
+    Friend WithEvents LabelControl32 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl33 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl34 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl35 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents ORxExportKnt_Lamineercode1 As Prinevia.EasyCore.WinForms.EasyControls.TextEdit
+    Friend WithEvents ORxExportKnt_Lamineercode2 As Prinevia.EasyCore.WinForms.EasyControls.TextEdit
+    Friend WithEvents APKFormulier_PdfViewer As Prinevia.EasyCore.WinForms.EasyControls.PDFViewer
+    Friend WithEvents LabelControl36 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl37 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents APKMelding_Soortvoertuig As Prinevia.EasyCore.WinForms.EasyControls.LookUpEdit
+    Friend WithEvents gcKeuringsinstantie As Prinevia.EasyCore.WinForms.EasyControls.GroupControl
+    Friend WithEvents tlpMain As Prinevia.EasyCore.WinForms.EasyControls.TableLayoutPanel
+    Friend WithEvents TableLayoutPanel1 As Prinevia.EasyCore.WinForms.EasyControls.TableLayoutPanel
+    Friend WithEvents LabelControl38 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl40 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl41 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl42 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents lblKINummer As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents lblCusumStand As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl22 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl39 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents lblBedrijfsnummer As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents ORxInBedrijfsVrrd_NieuweKentekencardAanvragen As Prinevia.EasyCore.WinForms.EasyControls.CheckEdit
+    Friend WithEvents LabelControl43 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl44 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl45 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl46 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents APKMelding_RedenNietUitlezenVerbruik As Prinevia.EasyCore.WinForms.EasyControls.LookUpEdit
+    Friend WithEvents tpOrxInvoerenVerkoop As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tpORxOpvragenOpenstaandeVerkopen As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents nbiORXInvoerenVerkoop As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiORXOpvragenOpenstaandeVerkopen As DevExpress.XtraNavBar.NavBarItem
+End Class

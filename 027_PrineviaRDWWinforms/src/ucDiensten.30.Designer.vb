@@ -1,0 +1,51 @@
+Partial Class ucDiensten
+    Inherits Prinevia.EasyCore.WinForms.UcBaseFunctionkeysDevX
+
+    Friend WithEvents nbiORXIntrekkenOpenstaandeVerkoop As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiORXOpvragenOpenstaandeAankopen As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiORXAanvragenTenaamstellingscodes As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiORXOpvragenOpenstaandeDocumentnummers As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents nbiORXOpvragenVoorraadstatus As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents TableLayoutPanel51 As Prinevia.EasyCore.WinForms.EasyControls.TableLayoutPanel
+    Friend WithEvents GroupControl46 As Prinevia.EasyCore.WinForms.EasyControls.GroupControl
+    Friend WithEvents GroupControl47 As Prinevia.EasyCore.WinForms.EasyControls.GroupControl
+    Friend WithEvents TableLayoutPanel53 As Prinevia.EasyCore.WinForms.EasyControls.TableLayoutPanel
+    Friend WithEvents LabelControl241 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl242 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents ORxInvoerenVerkoop_Kenteken As Prinevia.EasyCore.WinForms.EasyControls.TextEdit
+    Friend WithEvents LabelControl256 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl266 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl271 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents ORxInvoerenVerkoop_Tellerstand As Prinevia.EasyCore.WinForms.EasyControls.TextEdit
+    Friend WithEvents ORxInvoerenVerkoop_TellerSoort As Prinevia.EasyCore.WinForms.EasyControls.LookUpEdit
+    Friend WithEvents LabelControl277 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl282 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents ORxInvoerenVerkoop_WOKToestaan As Prinevia.EasyCore.WinForms.EasyControls.CheckEdit
+    Friend WithEvents LabelControl284 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents ORxInvoerenVerkoop_Meldcode As Prinevia.EasyCore.WinForms.EasyControls.TextEdit
+    Friend WithEvents LabelControl287 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl290 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents GroupControl48 As Prinevia.EasyCore.WinForms.EasyControls.GroupControl
+    Public WithEvents gcORxInvoerenVerkoop As Prinevia.EasyCore.WinForms.EasyControls.GridControl
+    Protected WithEvents GridView41 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView42 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents TableLayoutPanel52 As Prinevia.EasyCore.WinForms.EasyControls.TableLayoutPanel
+    Friend WithEvents LabelControl160 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl170 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents ORxInvoerenVerkoop_BedrijfsnrKoper As Prinevia.EasyCore.WinForms.EasyControls.TextEdit
+    Friend WithEvents ORxInvoerenVerkoop_Verwerk As Prinevia.EasyCore.WinForms.EasyControls.SimpleButton
+    Friend WithEvents TableLayoutPanel54 As Prinevia.EasyCore.WinForms.EasyControls.TableLayoutPanel
+    Friend WithEvents GroupControl49 As Prinevia.EasyCore.WinForms.EasyControls.GroupControl
+    Public WithEvents gcORxOpvragenOpenstaandeVerkopen As Prinevia.EasyCore.WinForms.EasyControls.GridControl
+    Protected WithEvents GridView43 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView44 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GroupControl50 As Prinevia.EasyCore.WinForms.EasyControls.GroupControl
+    Friend WithEvents TableLayoutPanel55 As Prinevia.EasyCore.WinForms.EasyControls.TableLayoutPanel
+    Friend WithEvents ORxOpvragenOpenstaandeVerkopen_Kenteken As Prinevia.EasyCore.WinForms.EasyControls.TextEdit
+    Friend WithEvents LabelControl47 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl48 As Prinevia.EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents ORxOpvragenOpenstaandeVerkopen_Verwerk As Prinevia.EasyCore.WinForms.EasyControls.SimpleButton
+    Public WithEvents gcORxIntrekkenVerkoop As Prinevia.EasyCore.WinForms.EasyControls.GridControl
+    Protected WithEvents GridView45 As DevExpress.XtraGrid.Views.Grid.GridView
+    Public WithEvents gcORxOpvragenVoorraadstatus As Prinevia.EasyCore.WinForms.EasyControls.GridControl
+End Class

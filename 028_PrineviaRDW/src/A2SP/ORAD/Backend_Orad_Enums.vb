@@ -1,0 +1,4 @@
+Imports System.Xml.Serialization
+
+Namespace A2SP.ORAD
+End Namespace

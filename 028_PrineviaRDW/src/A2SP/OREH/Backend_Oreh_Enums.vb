@@ -1,0 +1,5 @@
+Imports System.Xml.Serialization
+
+Namespace A2SP.OREH
+
+End Namespace

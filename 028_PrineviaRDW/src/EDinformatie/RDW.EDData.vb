@@ -1,0 +1,7 @@
+Option Explicit On
+Option Strict On
+
+Imports Prinevia.RDW.WebserviceBase
+
+Namespace EDinformatie
+End Namespace

@@ -1,0 +1,44 @@
+#Disable Warning BC42105, BC42505 ' Functie verlaat de sub zonder waarde te retourneren., Functie verlaat met een waarde, maar alle code-paden retourneren niet een waarde
+Imports System.Web.Services.Protocols
+Imports System.Diagnostics.CodeAnalysis
+Imports System.Web.Services
+Imports System.Data.SqlClient
+Imports System.Xml
+Imports System.Net.Mail
+Imports System.ComponentModel
+Imports System.Xml.Serialization
+Imports Microsoft.Web.Services3
+Imports Prinevia.QuickORM
+
+Namespace RDC.EKIAPK
+#Disable Warning IDE1006 ' Benamingstijlen
+
+    ''' <summary>
+    ''' Wraps a single body type code, so a parent property of this type appears as an element with
+    ''' one EegCarrosserieType child.
+    ''' </summary>
+    <System.SerializableAttribute(),
+     System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0"),
+     System.Diagnostics.DebuggerStepThroughAttribute(),
+     System.ComponentModel.DesignerCategoryAttribute("code"),
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://nsp.rdc.nl/RDC")>
+    Public Class CarrosserieRDW
+
+        Private eegCarrosserieTypeField As String
+
+        ''' <summary>
+        ''' Free string; this class enforces no length or value list.
+        ''' </summary>
+        Public Property EegCarrosserieType() As String
+            Get
+                Return Me.eegCarrosserieTypeField
+            End Get
+            Set(ByVal value As String)
+                Me.eegCarrosserieTypeField = value
+            End Set
+        End Property
+    End Class
+
+#Enable Warning IDE1006 ' Benamingstijlen
+
+End Namespace

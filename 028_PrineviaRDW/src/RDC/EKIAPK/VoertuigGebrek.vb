@@ -1,0 +1,31 @@
+#Disable Warning BC42105, BC42505 ' Functie verlaat de sub zonder waarde te retourneren., Functie verlaat met een waarde, maar alle code-paden retourneren niet een waarde
+Imports System.Web.Services.Protocols
+Imports System.Diagnostics.CodeAnalysis
+Imports System.Web.Services
+Imports System.Data.SqlClient
+Imports System.Xml
+Imports System.Net.Mail
+Imports System.ComponentModel
+Imports System.Xml.Serialization
+Imports Microsoft.Web.Services3
+Imports Prinevia.QuickORM
+
+Namespace RDC.EKIAPK
+#Disable Warning IDE1006 ' Benamingstijlen
+
+    ''' <summary>
+    ''' Adds no members; it exists only as a separate XML type name. An instance serialized through
+    ''' a VoertuigGebrekRaadplegen reference gets an xsi:type attribute.
+    ''' </summary>
+    <System.SerializableAttribute(),
+     System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0"),
+     System.Diagnostics.DebuggerStepThroughAttribute(),
+     System.ComponentModel.DesignerCategoryAttribute("code"),
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://nsp.rdc.nl/RDC")>
+    Public Class VoertuigGebrek
+        Inherits VoertuigGebrekRaadplegen
+    End Class
+
+#Enable Warning IDE1006 ' Benamingstijlen
+
+End Namespace
