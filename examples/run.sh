@@ -4,7 +4,7 @@ cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
 dotnet build Prinevia.sln -nologo -v q -clp:ErrorsOnly >/dev/null || { echo "build failed"; exit 1; }
 DATA=$(mktemp -d); pids=()
-trap 'kill ${pids[@]} 2>/dev/null; rm -rf "$DATA"' EXIT
+trap 'kill ${pids[@]} 2>/dev/null; wait 2>/dev/null; rm -rf "$DATA"' EXIT
 if [ -f stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll ]; then
   dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll --port 14330 --data "$DATA" --schema database >"$DATA/sql.log" 2>&1 & pids+=($!)
 fi
@@ -12,7 +12,9 @@ if [ -f stubs/Services/bin/Debug/net10.0/Services.dll ]; then
   dotnet stubs/Services/bin/Debug/net10.0/Services.dll --urls http://127.0.0.1:15080 >"$DATA/services.log" 2>&1 & pids+=($!)
 fi
 /usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:2525 -c aiosmtpd.handlers.Debugging stdout >"$DATA/smtp.log" 2>&1 & pids+=($!)
-for i in $(seq 1 50); do (echo >/dev/tcp/127.0.0.1/14330) 2>/dev/null && break; [ -f stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll ] || break; sleep 0.2; done
+for port in 14330 15080 2525; do
+  for i in $(seq 1 50); do (echo >/dev/tcp/127.0.0.1/$port) 2>/dev/null && break; sleep 0.2; done
+done
 cd examples/EasyWorkHost/bin/Debug/net48
 xvfb-run -a -s "-screen 0 1280x1024x24" mono EasyWorkHost.exe "$@"; rc=$?
 [ -s "$DATA/smtp.log" ] && { echo "--- SMTP server received:"; cat "$DATA/smtp.log"; }

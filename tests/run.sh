@@ -12,7 +12,7 @@ for dll in tests/VbTests/bin/Debug/net48/VbTests.dll tests/CsTests/bin/Debug/net
   if [ -z "$line" ]; then fail=$((fail+1)); continue; fi
   t=$(echo "$line" | sed -E 's/.*Total: ([0-9]+).*/\1/'); e=$(echo "$line" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
   f=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/'); s=$(echo "$line" | sed -E 's/.*Skipped: ([0-9]+).*/\1/')
-  pass=$((pass+t-f-s)); fail=$((fail+f+e))
+  pass=$((pass+${t:-0}-${f:-0}-${s:-0})); fail=$((fail+${f:-0}+${e:-0}))
 done
 echo "$pass passed, $fail failed"
 [ "$fail" -eq 0 ]

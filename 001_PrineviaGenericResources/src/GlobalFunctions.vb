@@ -99,6 +99,7 @@ Public Class GlobalFunctions
         Volkswagen
         Volvo
         Yugo
+        NvtNone = _Unknown
 
     End Enum
 

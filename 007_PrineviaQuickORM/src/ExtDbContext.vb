@@ -22,7 +22,7 @@ Public Class ExtDbContext
     End Get
   End Property
 
-  Public ReadOnly Property ConnectionString As String
+  Public ReadOnly Property ConnectionString As String Implements IDbContext.ConnectionString
     Get
       ' In connected mode the string comes from the connection and the stored field stays Nothing.
       If m_connection IsNot Nothing Then

@@ -267,6 +267,10 @@ Public Class ExtSqlCommand
 		Return comm
 	End Function
 
+	Public Function ExecuteDataTable() As System.Data.DataTable
+		Return GetDataTable()
+	End Function
+
 	Public Function GetDataTable() As System.Data.DataTable
 		' This sub will determine how we are going to create the datatable.
 		' If a connection is set, then we are executing with the connection so

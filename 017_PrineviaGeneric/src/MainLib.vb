@@ -138,7 +138,7 @@ Public Class MainLib
 
     Public Shared Sub MailLog(toAddress As String, log As String, ParamArray args() As Object)
         Dim message As New MailMessage()
-        Dim smtpServer As New SmtpClient("smtp.mailhost.example")
+        Dim smtpServer As New SmtpClient()
 
         message.From = New MailAddress("debug@mailhost.example")
         message.To.Add(New MailAddress(toAddress))

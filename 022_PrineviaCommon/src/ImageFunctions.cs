@@ -39,6 +39,8 @@ namespace Prinevia.Common
 			return ResizeImageEx(bm, breedte, hoogte, bKeepAspect, c, cropImage);
 		}
 
+		public static Bitmap ResizeImage(Bitmap bm, int breedte) => ResizeImage(bm, breedte, 0);
+
 		public static bool IsUrlReachable(string url)
 		{
 			//create a request for the url.       

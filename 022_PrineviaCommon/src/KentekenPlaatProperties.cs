@@ -148,6 +148,7 @@ namespace Prinevia.Common {
 
         public enum KentekenSoort {
             Euro_Lang = 1,
+            Auto = Euro_Lang,
             Euro_Lang_Luxe = 55,
             Euro_Rechthoekig = 2,
             Euro_Rechthoekig_Luxe = 56,

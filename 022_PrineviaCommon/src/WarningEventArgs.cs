@@ -1,4 +1,5 @@
 using System;
+using Prinevia.Common.ViewModel;
 
 namespace Prinevia.Common
 {

@@ -126,6 +126,8 @@ Public Enum RDW_KentekenType
     Vrijeingave = 2
     Overdracht = 3
     Eigen_Voertuig = 4
+    Kenteken = Kentekenbewijs
+    NummerKentekenCard = Kentekencard
 End Enum
 
 Public Enum RDW_Kwaliteitsklasse

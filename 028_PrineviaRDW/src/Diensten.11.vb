@@ -38,7 +38,7 @@ Partial Public Class Diensten
                         AdresKeurmeester.Postcode = .AdresKeurmeester.Postcode
                         ' Street names pass through MaxLength(24) for both addresses here and for
                         ' VWE.
-                        AdresKeurmeester.Straat = .AdresKeurmeester.Straat.MaxLength(24)
+                        AdresKeurmeester.Straat = MaxLength(.AdresKeurmeester.Straat, 24)
                         AdresKeurmeester.Woonplaats = .AdresKeurmeester.Woonplaats
                         ' The Specified flag tells the XML serializer whether to write the
                         ' optional element. NVT means the element is left out entirely.
@@ -58,7 +58,7 @@ Partial Public Class Diensten
                         AdresKeurmeester.Landcode = .CorrespondentieAdresKeurmeester.Landcode.ToString
                         AdresKeurmeester.LocatieAdresKeurmeester = .CorrespondentieAdresKeurmeester.LocatieAdresKeurmeester
                         AdresKeurmeester.Postcode = .CorrespondentieAdresKeurmeester.Postcode
-                        AdresKeurmeester.Straat = .CorrespondentieAdresKeurmeester.Straat.MaxLength(24)
+                        AdresKeurmeester.Straat = MaxLength(.CorrespondentieAdresKeurmeester.Straat, 24)
                         AdresKeurmeester.Woonplaats = .CorrespondentieAdresKeurmeester.Woonplaats
                         If .CorrespondentieAdresKeurmeester.WoonwagenAanBoordVerwijzing <> RDW_WoonwagenAanBoordVerwijzing.NVT Then
                             AdresKeurmeester.WoonwagenAanBoordVerwijzingSpecified = True
@@ -166,7 +166,7 @@ Partial Public Class Diensten
                         keurmeestergegevens.huisnummertoevoeging = .AdresKeurmeester.HuisnummerToevoeging
                         keurmeestergegevens.loc_regel = .AdresKeurmeester.LocatieAdresKeurmeester
                         keurmeestergegevens.postcode = .AdresKeurmeester.Postcode
-                        keurmeestergegevens.straat = .AdresKeurmeester.Straat.MaxLength(24)
+                        keurmeestergegevens.straat = MaxLength(.AdresKeurmeester.Straat, 24)
                         keurmeestergegevens.woonplaats = .AdresKeurmeester.Woonplaats
                         ' Only the presence of a caravan or houseboat reference reaches this
                         ' provider, as the string "True". The specific reference value is not

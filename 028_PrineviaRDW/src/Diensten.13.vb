@@ -7,13 +7,6 @@ Partial Public Class Diensten
 
 #Region "Declarations"
 
-    ''' <summary>
-    ''' Reseller credentials used in every VWE client, and also as the end-user credentials when
-    ''' TestModus is on.
-    ''' </summary>
-    Private Const VWEResellerNr As String = "<vwe-reseller-nr>"
-    Private Const VWEResellerUser As String = "<vwe-reseller-user>"
-    Private Const VWEResellerPassword As String = "<vwe-reseller-password>"
 
 #End Region
 
@@ -148,7 +141,7 @@ Partial Public Class Diensten
                             Dim rdwAnt As VWE.OKR.VersturenTellerstandResponseV2
                             Dim t As New Threader
                             rdwAnt = CType(t.ThreadedFunctionBlocking(Function(d)
-                                                                          Return dienst.VersturenTellerstand(CType(d, VWE.OKR.VersturenTellerstandRequestV2))
+                                                                          Return dienst.VersturenTellerstandRDWv2(CType(d, VWE.OKR.VersturenTellerstandRequestV2))
                                                                       End Function, rdw), VWE.OKR.VersturenTellerstandResponseV2)
                             ' A null response, or a check that returns False, is reported as no
                             ' answer with the SOAP error code.

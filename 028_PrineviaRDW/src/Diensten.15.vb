@@ -34,7 +34,7 @@ Partial Public Class Diensten
                         Dim rdcAdresExporteur As New Prinevia.RDW.RDC.ORX.Adres
                         rdcAdresExporteur.landcode = .Exporteur.AdresExporteur.Landcode.ToString
                         ' The street is cut to at most 24 characters before it is sent.
-                        rdcAdresExporteur.straat = StringFunctions.MaxLength(.Exporteur.AdresExporteur.Straat, 24)
+                        rdcAdresExporteur.straat = Common.StringFunctions.MaxLength(.Exporteur.AdresExporteur.Straat, 24)
                         rdcAdresExporteur.woonplaats = .Exporteur.AdresExporteur.Woonplaats
 
                         Dim rdcExporteur As New Prinevia.RDW.RDC.ORX.Exporteur
@@ -160,7 +160,7 @@ Partial Public Class Diensten
                         vweKoper.legitimatieplaats = .Exporteur.PlaatsVanHerkomstLegitimatie
                         vweKoper.postcode = .Exporteur.AdresExporteur.Postcode
                         ' The same 24-character limit on the street applies as in the RDC branch.
-                        vweKoper.straat = StringFunctions.MaxLength(.Exporteur.AdresExporteur.Straat, 24)
+                        vweKoper.straat = Common.StringFunctions.MaxLength(.Exporteur.AdresExporteur.Straat, 24)
                         vweKoper.tussenvoegsels = .Exporteur.TussenvoegselsExporteur
                         vweKoper.voornaam = .Exporteur.VoornaamExporteur
                         vweKoper.woonplaats = .Exporteur.AdresExporteur.Woonplaats

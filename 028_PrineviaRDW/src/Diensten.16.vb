@@ -100,7 +100,7 @@ Partial Public Class Diensten
                             Dim t As New Threader
                             ' Threader blocks until the call returns, and its untyped result is
                             ' cast back to the answer type.
-                            Dim antwoord As RDC.ORX.aanvragenExportKentekenbewijsHandelaarAntwoord = CType(t.ThreadedFunctionBlocking(AddressOf orxService.aanvragenExportKenteken, New Object() {vraag}), RDC.ORX.aanvragenExportKentekenbewijsHandelaarAntwoord)
+                            Dim antwoord As RDC.ORX.aanvragenExportKentekenbewijsHandelaarAntwoord = CType(t.ThreadedFunctionBlocking(AddressOf orxService.aanvragenExportKentekenbewijsHandelaar, New Object() {vraag}), RDC.ORX.aanvragenExportKentekenbewijsHandelaarAntwoord)
 
                             If antwoord IsNot Nothing Then
                                 With data.Antwoord
@@ -220,7 +220,7 @@ Partial Public Class Diensten
                     If result.ToBoolean Then
                         Try
                             Dim t As New Threader
-                            Dim v3Antwoord As VWE.OREH.VersturenOutputV3 = CType(t.ThreadedFunctionBlocking(AddressOf orehService.VerstuurOREHV3, New Object() {v3Verstuur}), VWE.OREH.VersturenOutputV3)
+                            Dim v3Antwoord As VWE.OREH.VersturenOutputV3 = CType(t.ThreadedFunctionBlocking(AddressOf orehService.VersturenV3, New Object() {v3Verstuur}), VWE.OREH.VersturenOutputV3)
 
                             ' A response rejected by CheckVWEAntwoordOREH gets the same message as
                             ' no response at all.

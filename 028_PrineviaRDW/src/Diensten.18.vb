@@ -52,7 +52,7 @@ Partial Public Class Diensten
                             ' lambda as Object, so it is cast to DocumentVraag again. The Object
                             ' result is cast to DocumentAntwoord. A type mismatch throws and ends
                             ' in the Catch below.
-                            wsResponse = DirectCast(threadRunner.ThreadedFunctionBlocking(Function(x) wsService.opvragenBedrijfsvoorraadbewijs(DirectCast(x, Prinevia.RDW.RDC.ORX.DocumentVraag)), New Object() {wsQuery}), Prinevia.RDW.RDC.ORX.DocumentAntwoord)
+                            wsResponse = DirectCast(threadRunner.ThreadedFunctionBlocking(Function(x) wsService.opvragenVoorraadbewijs(DirectCast(x, Prinevia.RDW.RDC.ORX.DocumentVraag)), New Object() {wsQuery}), Prinevia.RDW.RDC.ORX.DocumentAntwoord)
                             If Not (wsResponse Is Nothing) Then
                                 With data.Antwoord
                                     ' Kenteken is taken from the request, because only document
@@ -108,7 +108,7 @@ Partial Public Class Diensten
                             Dim threadRunner As New Threader
                             ' Same pattern as the RDC call: the request goes in as Object and the
                             ' result is cast back to OpvragenDocumentDataOutput.
-                            vweOutput = DirectCast(threadRunner.ThreadedFunctionBlocking(Function(x) vweService.OpvragenBedrijfsvoorraadbewijspdf(DirectCast(x, Prinevia.RDW.VWE.ORV.OpvragenInput)), New Object() {vweQuery}), Prinevia.RDW.VWE.ORV.OpvragenDocumentDataOutput)
+                            vweOutput = DirectCast(threadRunner.ThreadedFunctionBlocking(Function(x) vweService.OpvragenVerslagOpnameVoorraad(DirectCast(x, Prinevia.RDW.VWE.ORV.OpvragenInput)), New Object() {vweQuery}), Prinevia.RDW.VWE.ORV.OpvragenDocumentDataOutput)
                             If Not (vweOutput Is Nothing) Then
                                 If CheckVWEAntwoordORB(vweOutput.loginresult, vweOutput.transactie) Then
                                     With data.Antwoord
@@ -362,7 +362,7 @@ Partial Public Class Diensten
                                     ' ThreaderV2 is typed on the output, so the lambda uses the
                                     ' header and parameters directly, without the Object array and
                                     ' casts the Threader calls need.
-                                    b2bOutput = threadRunner.ThreadedFunctionBlocking(Function() b2bService.opvragenVrijwaringsbewijs(transactionHeader, tranParams))
+                                    b2bOutput = threadRunner.ThreadedFunctionBlocking(Function() b2bService.vrijwaringsbewijsOpvragen(transactionHeader, tranParams))
                                     If Not (b2bOutput Is Nothing) Then
                                         ' The answer fields are filled before meldingSoort is
                                         ' checked, so data.Antwoord also holds the PDF and the
@@ -460,7 +460,7 @@ Partial Public Class Diensten
                             Dim threadRunner As New Threader
                             ' The request goes in as Object and the result is cast back to
                             ' StatusVrwAntwoord.
-                            wsResponse = DirectCast(threadRunner.ThreadedFunctionBlocking(Function(x) wsService.statusVrwOpvragen(DirectCast(x, Prinevia.RDW.RDC.ORX.StatusVrwVraag)), New Object() {wsQuery}), Prinevia.RDW.RDC.ORX.StatusVrwAntwoord)
+                            wsResponse = DirectCast(threadRunner.ThreadedFunctionBlocking(Function(x) wsService.opvragenStatusVrw(DirectCast(x, Prinevia.RDW.RDC.ORX.StatusVrwVraag)), New Object() {wsQuery}), Prinevia.RDW.RDC.ORX.StatusVrwAntwoord)
                             If Not (wsResponse Is Nothing) Then
                                 With data.Antwoord
                                     ' statusVrw goes through Integer into RDW_Wokstatus, so the

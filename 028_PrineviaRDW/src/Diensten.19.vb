@@ -109,7 +109,7 @@ Partial Public Class Diensten
 					If r.ToBoolean = True Then
 						Try
 							Dim t As New Threader
-							Dim antwoordVWE As VWE.ORV_B2B.OverdrachtgegevensOutput = t.ThreadedFunctionBlocking(AddressOf s.vastleggenOverdracht, {vraagVWE})
+							Dim antwoordVWE As VWE.ORV_B2B.OverdrachtgegevensOutput = t.ThreadedFunctionBlocking(AddressOf s.VastleggenOverdrachtDoorErkendBedrijf, {vraagVWE})
 							' A missing answer and an answer rejected by CheckVWEAntwoordORV_B2B
 							' both end up in the same "Geen antwoord ontvangen." failure.
 							If antwoordVWE IsNot Nothing AndAlso CheckVWEAntwoordORV_B2B(antwoordVWE.loginresult, antwoordVWE.transactieresultaat) = True Then
@@ -166,7 +166,7 @@ Partial Public Class Diensten
 								' Using disposes the threader once the blocking call has returned
 								' or thrown.
 								Using T2 As New ThreaderV2(Of A2SP.B2B.Backend_Overdracht_Datatype_Output_VastleggenOverdracht)
-									Dim antwoord As A2SP.B2B.Backend_Overdracht_Datatype_Output_VastleggenOverdracht = T2.ThreadedFunctionBlocking(Function() s.VastleggenOverdracht(requestSoapHeader, vraag))
+									Dim antwoord As A2SP.B2B.Backend_Overdracht_Datatype_Output_VastleggenOverdracht = T2.ThreadedFunctionBlocking(Function() s.vastleggen(requestSoapHeader, vraag))
 									If antwoord IsNot Nothing Then
 										With data.Antwoord
 											.BedrijfsnummerAankoper = antwoord.bedrijfsnrAankoper
@@ -290,7 +290,7 @@ Partial Public Class Diensten
 					If r.ToBoolean = True Then
 						Try
 							Dim t As New Threader
-							Dim antwoordVWE As VWE.ORV_B2B.OverdrachtgegevensOutput = t.ThreadedFunctionBlocking(AddressOf s.intrekkenOverdracht, {vraagVWE})
+							Dim antwoordVWE As VWE.ORV_B2B.OverdrachtgegevensOutput = t.ThreadedFunctionBlocking(AddressOf s.IntrekkenOverdrachtDoorErkendBedrijf, {vraagVWE})
 							If antwoordVWE IsNot Nothing AndAlso CheckVWEAntwoordORV_B2B(antwoordVWE.loginresult, antwoordVWE.transactieresultaat) = True Then
 								With data.Antwoord
 									.Kenteken = antwoordVWE.voertuig.kenteken
@@ -330,7 +330,7 @@ Partial Public Class Diensten
 								' It comes from the caller's request, not from a new identifier.
 								vraag.referentie = .Referentie
 								Using T2 As New ThreaderV2(Of A2SP.B2B.Backend_Overdracht_Datatype_Output_IntrekkenOverdracht)
-									Dim antwoord As A2SP.B2B.Backend_Overdracht_Datatype_Output_IntrekkenOverdracht = T2.ThreadedFunctionBlocking(Function() s.IntrekkenOverdracht(requestSoapHeader, vraag))
+									Dim antwoord As A2SP.B2B.Backend_Overdracht_Datatype_Output_IntrekkenOverdracht = T2.ThreadedFunctionBlocking(Function() s.intrekken(requestSoapHeader, vraag))
 									If antwoord IsNot Nothing Then
 										With data.Antwoord
 											.BedrijfsnummerVerkoper = antwoord.bedrijfsnummerVerkoper

@@ -6,12 +6,6 @@ Imports Prinevia.Generic
 
 Partial Public Class Diensten
     ''' <summary>
-    ''' These reseller values are sent as the reseller login. In test mode they are also sent as the
-    ''' end-user login.
-    ''' </summary>
-    Private Const VWEResellerNr As String = "RESELLER_NUMBER" 'klantnummer koppeling
-    Private Const VWEResellerUser As String = "RESELLER_USER" 'inlognaam koppeling
-    Private Const VWEResellerPassword As String = "RESELLER_PASSWORD" 'wachtwoord koppeling
 #Region "Member variables"
     Private m_CertificateName As String = ""
     Private m_testModus As Boolean = True
@@ -378,7 +372,7 @@ Partial Public Class Diensten
 
                     If dienstResult.ToBoolean Then
                         Try
-                            Dim antw As VWE.BPM.cBPMDoorverkoopComplete_XMLOut = (New Threader).ThreadedFunctionBlocking(Function(param) proxy.doorverkoopComplete(param), {opdracht})
+                            Dim antw As VWE.BPM.cBPMDoorverkoopComplete_XMLOut = (New Threader).ThreadedFunctionBlocking(Function(param) proxy.getBPMDoorverkoopComplete(param), {opdracht})
                             If antw IsNot Nothing Then
                                 ' A Nothing doorverkoop_complete_output throws here and ends up in
                                 ' the catch below.

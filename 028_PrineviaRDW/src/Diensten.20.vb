@@ -10,9 +10,6 @@ Imports Newtonsoft.Json
 
 Partial Public Class Diensten
 
-    Private Const VWEResellerNr As String = "<reseller-nummer>"
-    Private Const VWEResellerUser As String = "<reseller-gebruiker>"
-    Private Const VWEResellerPassword As String = "<reseller-wachtwoord>"
 
     ''' <summary>
     ''' The timeout is in milliseconds: 30 * 1000 = 30,000 ms, or 30 s. It is set on each ROB
@@ -92,7 +89,7 @@ Partial Public Class Diensten
                     If resultaat.ToBoolean Then
                         Try
                             Dim request_XML As String = ToXML(RaadplegingVoorraadInput)
-                            Dim raadplegenVoorraadStatusAntwoord As VWE.ORV.RaadplegingVoorraadOutput = New Threader().ThreadedFunctionBlocking(AddressOf web_wsOrvOnderwijl.raadplegen_voorraad_registraties, RaadplegingVoorraadInput)
+                            Dim raadplegenVoorraadStatusAntwoord As VWE.ORV.RaadplegingVoorraadOutput = New Threader().ThreadedFunctionBlocking(AddressOf web_wsOrvOnderwijl.RaadplegenInVoorraadOpTeNemenVoertuig, RaadplegingVoorraadInput)
                             If raadplegenVoorraadStatusAntwoord IsNot Nothing Then
                                 With data.Antwoord
                                     ' The VWE output does not echo the plate or company
@@ -146,7 +143,7 @@ Partial Public Class Diensten
                                     ' A lambda is needed because Backend_RaadplegenOverdracht
                                     ' takes two arguments. The Using block disposes the
                                     ' ThreaderV2 on every path.
-                                    raadplegenVoorraadStatusAntwoord = oThreader.ThreadedFunctionBlocking(Function() web_Backend_OverdrachtService.Backend_RaadplegenOverdracht(requestHeader, requestRaadplegen))
+                                    raadplegenVoorraadStatusAntwoord = oThreader.ThreadedFunctionBlocking(Function() web_Backend_OverdrachtService.raadplegen(requestHeader, requestRaadplegen))
                                     If raadplegenVoorraadStatusAntwoord IsNot Nothing Then
                                         With data.Antwoord
                                             .Kenteken = raadplegenVoorraadStatusAntwoord.kenteken
@@ -393,7 +390,7 @@ Partial Public Class Diensten
             resultaat = AddSecurityHeaders(web_wsOrvOnderwijl, username, password, RDW_Provider.VWE, "RDW Diensten", Nothing)
             If resultaat.ToBoolean Then
                 Try
-                    Dim response_wsOrvOnderwijl As VWE.ORV.OpvragenDocumentDataOutput = New Threader().ThreadedFunctionBlocking(AddressOf web_wsOrvOnderwijl.Opvragen_Document_data, request_OpvragenInput)
+                    Dim response_wsOrvOnderwijl As VWE.ORV.OpvragenDocumentDataOutput = New Threader().ThreadedFunctionBlocking(AddressOf web_wsOrvOnderwijl.OpvragenVrijwaringsbewijsV2, request_OpvragenInput)
                     ' A Nothing response and a response rejected by CheckVWEAntwoordORB both
                     ' yield the same "Geen antwoord ontvangen." message.
                     If response_wsOrvOnderwijl IsNot Nothing AndAlso CheckVWEAntwoordORB(response_wsOrvOnderwijl.loginresult, response_wsOrvOnderwijl.transactie) Then

@@ -8,11 +8,6 @@ Imports RestSharp
 Imports Prinevia.GenericFunctions
 
 Partial Public Class Diensten
-    Private Const VWEResellerNr As String = "00000000"
-    ''' <summary>
-    ''' Milliseconds, so 30 seconds per REST call.
-    ''' </summary>
-    Private Const c_TimeOut As Integer = 30000
 
 #Region "Factuur"
     Public Function dienstROB_EF_CreateInvoiceServiceRequest_V2(data As ROB_ServiceCreateInvoiceData) As ROB_Result(Of ROB_ServiceCreateInvoiceRequest_Result)

@@ -41,7 +41,7 @@ Partial Public Class Diensten
                     If result.ToBoolean Then
                         Try
                             Dim mThreader As New Threader
-                            Dim loRes As Object = mThreader.ThreadedFunctionBlocking(AddressOf service.EKIAPK_opvragenMeldingGoedkeuring, dataIn)
+                            Dim loRes As Object = mThreader.ThreadedFunctionBlocking(AddressOf service.opvragenMeldingGoedkeuring, dataIn)
                             Dim dataOut = CType(loRes, RDC.EKIAPK.opvragenMeldingGoedkeuringAntw)
 
                             If dataOut IsNot Nothing Then

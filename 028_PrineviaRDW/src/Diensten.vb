@@ -20,7 +20,6 @@ Partial Public Class Diensten
     Private Const KVK_Prinevia As String = "000000000000"
 
     Private m_pathLogFile As String
-    Private Const c_TimeOut = 30000
 
     ''' <summary>
     ''' Shared, so one value holds for all instances and threads.

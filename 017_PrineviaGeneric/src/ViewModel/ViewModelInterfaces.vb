@@ -6,28 +6,6 @@ Imports System.ComponentModel
 
 Namespace ViewModel
     ''' <summary>
-    ''' Geef de verschillende mogelijke states van het viewmodel aan
-    ''' </summary>
-    Public Enum ViewModelState
-        ''' <summary>
-        ''' New and never accepted.
-        ''' </summary>
-        Created
-        ''' <summary>
-        ''' Accepted, with no change since.
-        ''' </summary>
-        Unchanged
-        ''' <summary>
-        ''' A value changed after the last accept.
-        ''' </summary>
-        Modified
-        ''' <summary>
-        ''' Taken out of a collection and awaiting accept.
-        ''' </summary>
-        Removed
-    End Enum
-
-    ''' <summary>
     ''' Algemene handelingen voor viewmodel models
     ''' </summary>
     Public Interface IViewModel

@@ -60,7 +60,7 @@ Public Class ALDETOR_Constanten
         AddStr(Ss, "Select cs_Tabelnaam from Cconstanten")
         AddStr(Ss, "Where cs_Veldnaam = '" + pVeldnaam.Trim().Replace("'", "''") + "'")
 
-        Dim Dr As DataRow = BuildDataRow(Ss, Nothing)
+        Dim Dr As DataRow = BuildDataRow(Ss, m_Connection)
         If Not Dr Is Nothing Then
             GetTablename = Dr("cs_Tabelnaam").ToString()
         Else
@@ -417,7 +417,7 @@ Public Class ALDETOR_Constanten
                 ' betm_Volgnr is never listed.
                 AddStr(Ss, "Where cs_Tabelnaam = '" + CStr(TableRow("Table_Name")).Replace("'", "''") + "' and cs_Veldnaam not in " + LijstConstanten)
                 AddStr(Ss, "and cs_ConstanteType = 0")
-                LocalTmpConstantData = BuildDataTable(Ss, Nothing, False)
+                LocalTmpConstantData = BuildDataTable(Ss, m_Connection, False)
                 If Not LocalTmpConstantData Is Nothing Then
                     For Each TestRow In LocalTmpConstantData.Rows
                         'Toevoegen uitgezonderde veldnamen
@@ -448,7 +448,7 @@ Public Class ALDETOR_Constanten
 
 
 
-        LocalTmpConstantData = BuildDataTable(Ss, Nothing, False)
+        LocalTmpConstantData = BuildDataTable(Ss, m_Connection, False)
         If Not LocalTmpConstantData Is Nothing Then
             For Each TestRow In LocalTmpConstantData.Rows
                 LijstFouten = LijstFouten + TestRow("cs_Tabelnaam").ToString + vbCrLf

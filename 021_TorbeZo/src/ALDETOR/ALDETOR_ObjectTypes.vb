@@ -299,6 +299,9 @@ Public Class ALDETOR_ConstantRow
         End Set
     End Property
 
+    ''' <summary>Entry style of the field: 0 text, 1 number, 2 date, 3 check box.</summary>
+    Public Property A_TextStyle As Integer
+
     Public Property AtlSearchWindow As String
         Get
             Return m_AtlSearchWindow

@@ -1,3 +1,4 @@
+using System;
 using System.Data.SqlClient;
 
 namespace Prinevia.Common.Data
@@ -6,7 +7,7 @@ namespace Prinevia.Common.Data
   /// Each OpenSession creates and opens a new connection. The returned session closes it on
   /// Dispose.
   /// </summary>
-  public class SqlSessionFactory : IDbSessionFactory
+  public class SqlSessionFactory : IDbSessionFactory, IDisposable
   {
     public string ConnectionString { get; protected set; }
     
@@ -22,5 +23,7 @@ namespace Prinevia.Common.Data
       connection.Open();
       return new SqlSession(connection, SqlSessionBehavior.CloseConnection);
     }
+
+    public void Dispose() { }
   }
 }

@@ -16,6 +16,9 @@ namespace Prinevia.Common.Diagnostics
         {
         }
 
+        /// <summary>SMTP host the log lines go to; the port comes from system.net/mailSettings.</summary>
+        public string Host { get; set; } = "smtp.mailhost.example";
+
         /// <summary>
         /// Singleton's accessor
         /// </summary>
@@ -46,7 +49,7 @@ namespace Prinevia.Common.Diagnostics
         {
             // The MailMessage and SmtpClient are not disposed.
             MailMessage message = new MailMessage();
-            SmtpClient client = new SmtpClient("smtp.mailhost.example");
+            SmtpClient client = new SmtpClient(Host);
             
             message.From = new MailAddress("debuglog@mailhost.example");
             message.To.Add(new MailAddress("debuglog@mailhost.example"));

@@ -7,6 +7,7 @@ namespace Prinevia.Common.Imaging
     {
         Clip,
         Stretch,
-        Zoom
+        Zoom,
+        Fixed = Zoom
     }
 }

@@ -1,12 +1,13 @@
 namespace Prinevia.Common.ViewModel
 {
 	/// <summary>
-	/// Member order fixes the values at 0, 1 and 2; reordering changes them.
+	/// Member order fixes the values at 0, 1, 2 and 3; reordering changes them.
 	/// </summary>
 	public enum ViewModelAttributes
 	{
 		AllowFocus,
 		AllowWrite,
-		MaxLength
+		MaxLength,
+		IsEnabled
 	}
 }

@@ -20,9 +20,9 @@ namespace Prinevia.Common.ViewModel
         protected override void RemoveItem(int index)
         {
             T item = this.Items[index];
-            // Items still in the New state are dropped outright, since they were never saved and
+            // Items still in the Created state are dropped outright, since they were never saved and
             // have nothing to delete.
-            if (item.State != ViewModelState.New)
+            if (item.State != ViewModelState.Created)
             {
                 item.MarkAsRemoved();
                 m_removedItems.Add(item);
@@ -36,7 +36,7 @@ namespace Prinevia.Common.ViewModel
             // can no longer be reached.
             foreach (T item in this.Items)
             {
-                if (item.State != ViewModelState.New)
+                if (item.State != ViewModelState.Created)
                 {
                     item.MarkAsRemoved();
                     m_removedItems.Add(item);

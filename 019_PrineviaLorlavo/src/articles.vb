@@ -1,0 +1,3 @@
+' One cart line of a Lorlavo result; ResultCart carries an array of them.
+<Runtime.InteropServices.ComVisible(True)> Public Class articles
+End Class

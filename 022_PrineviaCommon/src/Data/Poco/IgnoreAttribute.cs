@@ -1,0 +1,9 @@
+using System;
+
+namespace Prinevia.Common.Data.Poco
+{
+  [AttributeUsage(AttributeTargets.Property)]
+  public class IgnoreAttribute : Attribute
+  {
+  }
+}
