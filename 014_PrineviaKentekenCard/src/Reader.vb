@@ -10,7 +10,7 @@ Public Class Reader
     Public Event CardError(msg As String)
     Public Event CardReading()
 
-    Dim m_csca As X509Certificate2
+    Dim m_csca As X509Certificate2()
     Dim m_CardReader As eVRCardReader = Nothing
     Dim m_CardReadDelayMs As Integer = 900
 
@@ -50,7 +50,8 @@ Public Class Reader
                 certificateList.Add(New X509Certificate2(certificatePath))
             Next
             If certificateList IsNot Nothing Then
-                m_CardReader = New eVRCardReader(certificateList.ToArray(), New pcscc.CardRemovedEvent(AddressOf Monitor_CardRemoved), New pcscc.CardInsertedEvent(AddressOf Monitor_CardInserted))
+                m_csca = certificateList.ToArray()
+                m_CardReader = New eVRCardReader(m_csca, New pcscc.CardRemovedEvent(AddressOf Monitor_CardRemoved), New pcscc.CardInsertedEvent(AddressOf Monitor_CardInserted))
             End If
 
 

@@ -325,7 +325,7 @@ Partial Public Class Diensten
                             ' Using disposes the thread helper also on Exit Select or on an
                             ' exception.
                             Using t As New ThreaderV2(Of A2SP.OREH.Backend_Oreh_Result_Opvoeren)
-                                antwoord = t.ThreadedFunctionBlocking(Function() a2spService.Incoming_OREH_Opvoeren(Authenticatie, Authorisatie, opdracht.Exporteur.AchternaamExporteur, opdracht.Exporteur.VoornaamExporteur,
+                                antwoord = t.ThreadedFunctionBlocking(Function() a2spService.Incoming_OREH_Opvoeren(username, password, opdracht.Exporteur.AchternaamExporteur, opdracht.Exporteur.VoornaamExporteur,
                                                           opdracht.Exporteur.TussenvoegselsExporteur, opdracht.Exporteur.AdresExporteur.Straat, opdracht.Exporteur.AdresExporteur.Huisnummer, opdracht.Exporteur.AdresExporteur.HuisnummerToevoeging,
                                                           opdracht.Exporteur.AdresExporteur.Postcode, opdracht.Exporteur.AdresExporteur.Woonplaats, opdracht.Exporteur.AdresExporteur.Landcode.ToString(), opdracht.Exporteur.GeboorteDatum,
                                                           opdracht.Exporteur.LandVanHerkomstLegitimatie.ToString(), opdracht.Exporteur.SoortLegitimatie.ToString(), opdracht.Exporteur.NummerLegitimatie, opdracht.Exporteur.PlaatsVanHerkomstLegitimatie,

@@ -465,8 +465,8 @@ Partial Public Class Diensten
                         .WACHTWOORD1 = "",
                         .WACHTWOORD2 = ""
                     },
-                        .GEBOORTEDATUM = .Geboortedatum.ToString("yyyyMMdd"),
-                        .RIJBEWIJSNUMMER = .Rijbewijsnummer
+                        .GEBOORTEDATUM = data.Aanvraag.Geboortedatum.ToString("yyyyMMdd"),
+                        .RIJBEWIJSNUMMER = data.Aanvraag.Rijbewijsnummer
                     }
                     End With
 

@@ -189,7 +189,7 @@ Partial Public Class Diensten
                                     If vweOut.voertuig.statuscodetellerstand.ToUpper <> "X" Then
                                         .Tellerstand = vweOut.voertuig.tellerstand
 
-                                        .TellerEenheid = Generic.ConversieFuncties.StringToTellerstandEenheid(vweOut.voertuig.afstandseenheidtellerstand)
+                                        .TellerEenheid = ConversieFuncties.StringToTellerstandEenheid(vweOut.voertuig.afstandseenheidtellerstand)
                                     End If
                                     .PasnummerKeurmeester = vweOut.apk.keurmeesterpasnummer
                                     ' VWE returns no inspection-body numbers, so they are cleared
@@ -297,7 +297,7 @@ Partial Public Class Diensten
                                                 .TellerEenheid = RDW_TellerstandEenheid.Geen_Teller
                                                 .Tellerstand = 0
                                             Else
-                                                .TellerEenheid = Generic.ConversieFuncties.StringToTellerstandEenheid(loRes.teller.eenheid)
+                                                .TellerEenheid = ConversieFuncties.StringToTellerstandEenheid(loRes.teller.eenheid)
                                                 .Tellerstand = MainLib.FixDBNullInt(loRes.teller.stand, 0)
                                             End If
                                             .PasnummerKeurmeester = ""

@@ -105,7 +105,7 @@ Partial Public Class Diensten
                                 VWEout = t.ThreadedFunctionBlocking(AddressOf wsRDW.opvragenGebreken, New Object() {VWEin})
 
                                 If (Not (VWEout Is Nothing)) Then
-                                    If CheckVWEAntwoordEKIAPK(VWEout.loginresult) Then
+                                    If CheckVWEAntwoordEKIAPK(VWEout.loginresult, Nothing) Then
 
                                         With data.Antwoord
                                             If Not VWEout.gebrekenlijst Is Nothing Then
@@ -222,13 +222,13 @@ fail:
             End Try
 
             ' Runs after every branch and overrides its result: an empty or missing defect list
-            ' turns even a successful call, a provider error or a handled exception into NoData
+            ' turns even a successful call, a provider error or a handled exception into GeenGegevens
             ' with this message, unless data already held defects. A Nothing data is caught here
             ' by the null-conditional operators.
             If data?.Antwoord?.APKGebreken Is Nothing OrElse data.Antwoord.APKGebreken.Count = 0 Then
                 res.OK = False
                 res.Message = "Geen gegevens ontvangen."
-                res.Code = Result.ErrorCodes.NoData
+                res.Code = Result.ErrorCodes.GeenGegevens
             End If
 
             Return res

@@ -51,6 +51,7 @@ Public Class dataOKR_opvoerenTellerstandOnderhoud
 #End Region
 
 #Region " Properties "
+        Public Property KentekenFormaat As String
         Property Broncode() As RDW_OKRBroncode
             Get
                 Return m_broncode

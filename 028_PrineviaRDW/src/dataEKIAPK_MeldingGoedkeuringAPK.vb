@@ -196,6 +196,18 @@ Public Class dataEKIAPK_MeldingGoedkeuringAPK
                 m_adresSteekproef = value
             End Set
         End Property
+        Public Property Klantreferentie As String
+        Public Property Cusumstand As String
+        Public Property SteekproefKIIndicator As Boolean
+        Public Property SteekproefGegevens As New SteekproefGegevensClass
+    End Class
+
+    Public Class SteekproefGegevensClass
+        Public Property SteekproefKeuzeOmschrijving As String
+        Public Property GeringdAantal As Integer
+        Public Property OnderzochtAantal As Integer
+        Public Property Letter As String
+        Public Property Protocol As String
     End Class
 
     ''' <summary>

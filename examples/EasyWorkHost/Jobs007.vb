@@ -11,6 +11,7 @@ Partial Public Class HostJobs
     ''' <summary>J007-1 [min amount]: rows in a transaction (one kept, one rolled back), a parameterised query, a stored procedure and a wrong statement.</summary>
     Public Shared Sub J007_1(args As String())
         Dim cs = Setting("EasyWork")
+        Call New ExtDbContext(cs).ExecuteNonQuery("DELETE FROM QuickOrmItems WHERE qi_ID BETWEEN @p0 AND @p1", 101, 104)
         Using con As New ExtSqlConnection(cs)
             con.BeginTransaction()
             For Each item In {(101, "Bout M8", 12), (102, "Moer M8", 3), (103, "Ring M8", 40)}
@@ -42,7 +43,7 @@ Partial Public Class HostJobs
         Try
             Call New ExtSqlCommand("SELECT qi_Onbekend FROM QuickOrmItems", False, cs).GetDataTable()
         Catch ex As SqlException
-            Console.WriteLine("SQL error {0}: {1} (statement: {2})", ex.Number, ex.Message, ExtSqlShared.PendingSql)
+            Console.WriteLine("SQL error {0}: {1} (statement: {2})", ex.Number, ex.Errors(0).Message, ExtSqlShared.PendingSql)
         End Try
     End Sub
 
@@ -50,6 +51,7 @@ Partial Public Class HostJobs
     Public Shared Sub J007_2(args As String())
         Dim cs = Setting("EasyWork")
         Using db As New ExtDbContext(cs)
+            db.ExecuteNonQuery("DELETE FROM QuickOrmItems WHERE qi_ID IN (@p0, @p1)", 201, 202)
             db.ExecuteNonQuery("INSERT INTO QuickOrmItems (qi_ID, qi_Naam, qi_Aantal) VALUES (@p0, @p1, @p2)", 201, "Kabel", 2)
             db.ExecuteNonQuery("INSERT INTO QuickOrmItems (qi_ID, qi_Naam, qi_Aantal) VALUES (@p0, @p1, @p2)", 202, "Stekker", 5)
         End Using
@@ -64,6 +66,7 @@ Partial Public Class HostJobs
             End While
             ds.MoveLast()
             ds.CurrentRow("qi_Aantal") = 50
+            ExtSqlGlobalFunctions.FillDefaultSQLValues(ds.FirstTable, "QuickOrmItems", cs)
             Dim row = ds.NewRow()
             row("qi_ID") = newId
             row("qi_Naam") = "Zekering"
@@ -105,7 +108,7 @@ Partial Public Class HostJobs
         For Each c As DataColumn In table.Columns
             Console.WriteLine("  {0} ({1}): {2}", c.ColumnName, c.DataType.Name, If(DBNull.Value.Equals(c.DefaultValue), "-", c.DefaultValue))
         Next
-        Call New ExtSqlCommand("INSERT INTO QuickOrmItems (qi_ID, qi_Naam) VALUES (401, 'Sleutel')", False, cs).ExecuteNonQuery()
+        Call New ExtSqlCommand("DELETE FROM QuickOrmItems WHERE qi_ID = 401; INSERT INTO QuickOrmItems (qi_ID, qi_Naam) VALUES (401, 'Sleutel')", False, cs).ExecuteNonQuery()
         Console.WriteLine("highest qi_ID: {0}", ExtTableFunctions.GetMaximumKeyValue(cs, "QuickOrmItems", "qi_ID"))
         Dim manager As New BriroZoManager(cs)
         For Each t In {"QuickOrmItems", "GeenTabel"}

@@ -36,7 +36,7 @@ public static class Soap
             }
             var env = new XElement(Env + "Envelope", new XAttribute(XNamespace.Xmlns + "soap", Env), new XElement(Env + "Body", resp));
             ctx.Response.ContentType = "text/xml; charset=utf-8";
-            await ctx.Response.WriteAsync(env.ToString(SaveOptions.DisableFormatting));
+            await ctx.Response.WriteAsync("<?xml version=\"1.0\" encoding=\"utf-8\"?>" + env.ToString(SaveOptions.DisableFormatting));
         });
     }
 

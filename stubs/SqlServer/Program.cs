@@ -48,7 +48,7 @@ partial class Session
             w = new TdsWriter();
             if ((status & 0x18) != 0 && Conn != null)
             {
-                fmtOnly = browse = false;
+                fmtOnly = browse = nocount = false;
                 if (trancount > 0 && (status & 0x10) == 0) Rollback();
             }
             bool close = false;
@@ -62,7 +62,6 @@ partial class Session
                 case 0x06: w.Done(0xFD, 0x20, 0, 0); break;
                 default: w.Message(true, 4002, 16, "The incoming tabular data stream (TDS) protocol stream is incorrect."); w.Done(0xFD, 2, 0, 0); break;
             }
-            if (Environment.GetEnvironmentVariable("TDSTRACE") != null) Console.Error.WriteLine($"in {type:X2}: {Encoding.Unicode.GetString(data).Replace("\0", "")}");
             Tds.Write(net, 0x04, w.Ms.ToArray(), packetSize);
             if (close) return;
         }
@@ -137,7 +136,7 @@ partial class Session
             var ps = new List<Param>();
             while (!r.End && r.Buf[r.Pos] is not (0x80 or 0xFF or 0xFE)) { var name = r.BStr(); byte st = r.U8(); var t = r.TypeInfo(); ps.Add(new Param(name, st, t, r.Value(t))); }
             bool more = !r.End; if (more) r.U8();
-            rpc = true; long ret = 0; Dictionary<string, object> outs = null;
+            rpc = true; long ret = 0; Dictionary<string, object> outs = null; bool fmt = fmtOnly, brw = browse, nc = nocount;
             int status = Guard(() =>
             {
                 if (!proc.Equals("sp_executesql", StringComparison.OrdinalIgnoreCase)) { (ret, outs) = Call(proc, ps); return; }
@@ -150,6 +149,7 @@ partial class Session
                 ret = sc.Ret == null ? 0 : Tds.ToLong(sc.Ret);
                 outs = ps.Skip(2).Where(p => (p.Status & 1) != 0).ToDictionary(p => p.Name, p => sc.Vars[p.Name].v, StringComparer.OrdinalIgnoreCase);
             });
+            fmtOnly = fmt; browse = brw; nocount = nc;
             w.U8(0x79); w.I32((int)ret);
             if (status == 0 && outs != null)
                 for (int i = 0; i < ps.Count; i++)

@@ -64,7 +64,7 @@ partial class Session : ITypes, IDisposable
     class Scope { public Dictionary<string, (SqlType t, object v)> Vars = new(StringComparer.OrdinalIgnoreCase); public object Ident, Ret; public bool Returned; }
 
     public Db Db; public SqliteConnection Conn; public string LastError;
-    TdsWriter w = new(); bool rpc, fmtOnly, browse; int trancount; long tranId, rowcount; object identity; string user = "sa";
+    TdsWriter w = new(); bool rpc, fmtOnly, browse, nocount; int trancount; long tranId, rowcount; object identity; string user = "sa";
     Scope sc = new();
 
     public Session(Db db = null) { if (db != null) Open(db); }
@@ -146,8 +146,7 @@ partial class Session : ITypes, IDisposable
         try { a(); return 0; }
         catch (SqlError e) { Error(e); }
         catch (SqliteException e) { Error(Map(e)); }
-        catch (Exception e) when (e is FormatException or InvalidCastException or OverflowException or ArgumentException)
-        { Error(new SqlError(245, "Conversion failed: " + e.Message)); }
+        catch (Exception e) when (e is not IOException) { Error(new SqlError(50000, e.Message)); }
         return 2;
     }
     void Error(SqlError e) { LastError = e.Message; w.Message(true, e.Number, e.Class, e.Message); }
@@ -191,7 +190,7 @@ partial class Session : ITypes, IDisposable
         switch (u)
         {
             case "SELECT" when t.Count > 2 && t[1].Kind == K.Var && t[2].Text == "=": SelectAssign(t); break;
-            case "SELECT" or "INSERT" or "UPDATE" or "DELETE": Query(t); break;
+            case "SELECT" or "INSERT" or "UPDATE" or "DELETE" or "WITH": Query(t); break;
             case "TRUNCATE": Query([new Tok(K.Word, "DELETE"), new Tok(K.Word, "FROM"), .. t.Skip(2)]); break;
             case "SET" when t.Count > 1 && t[1].Kind == K.Var:
                 int eq = t.FindIndex(z => z.Text == "=");
@@ -201,6 +200,7 @@ partial class Session : ITypes, IDisposable
             case "SET":
                 if (u1 == "FMTONLY") fmtOnly = t[2].Is("ON");
                 else if (u1 == "NO_BROWSETABLE") browse = t[2].Is("ON");
+                else if (u1 == "NOCOUNT") nocount = t[2].Is("ON");
                 break;
             case "DECLARE": Declare(t); break;
             case "BEGIN": if (!fmtOnly) Begin(); break;
@@ -280,12 +280,11 @@ partial class Session : ITypes, IDisposable
     }
     void SelectAssign(List<Tok> t)
     {
-        var (sql, items, _) = Translator.Dml(t, this);
         int from = t.FindIndex(z => z.Is("FROM")); var list = Translator.Split(t.GetRange(1, (from < 0 ? t.Count : from) - 1));
         var q = new List<Tok> { t[0] };
         foreach (var it in list) { if (q.Count > 1) q.Add(new Tok(K.Op, ",")); q.AddRange(it.Skip(2)); }
         if (from >= 0) q.AddRange(t.Skip(from));
-        (sql, _, _) = Translator.Dml(q, this);
+        var (sql, _, _) = Translator.Dml(q, this);
         using var c = Cmd(sql, t); using var r = c.ExecuteReader(); long n = 0;
         while (r.Read()) { n++; for (int i = 0; i < list.Count; i++) Assign(list[i][0].Text, r.GetValue(i)); }
         rowcount = n;
@@ -297,7 +296,7 @@ partial class Session : ITypes, IDisposable
 
     void Query(List<Tok> t)
     {
-        bool select = t[0].Is("SELECT");
+        bool select = t[0].Is("SELECT", "WITH");
         if (fmtOnly && !select) return;
         var (sql, items, ins) = Translator.Dml(t, this);
         using var c = Cmd(sql, t);
@@ -309,7 +308,7 @@ partial class Session : ITypes, IDisposable
             var idc = Meta().GetValueOrDefault(ins)?.FirstOrDefault(x => x.Value.Ident).Key;
             if (idc != null) sc.Ident = identity = Scalar($"SELECT \"{idc}\" FROM \"{ins}\" WHERE rowid = last_insert_rowid()");
         }
-        w.Done(rpc ? 0xFF : 0xFD, 0x11, cmd, rowcount);
+        w.Done(rpc ? 0xFF : 0xFD, nocount ? 0x01 : 0x11, cmd, rowcount);
     }
 
     /// <summary>Writes one result set (COLMETADATA, browse info, rows); returns the row count.</summary>
@@ -384,6 +383,7 @@ partial class Session : ITypes, IDisposable
         if (trancount == 0) throw new SqlError(3902, "The COMMIT TRANSACTION request has no corresponding BEGIN TRANSACTION.");
         if (--trancount > 0) return;
         Sql("COMMIT"); w.EnvChange(9, [], Desc());
+        lock (Db) Db.Version++;
     }
     void Rollback()
     {
@@ -519,7 +519,7 @@ partial class Session
     /// <summary>Runs a procedure in its own scope; returns the return status and the final values of its output parameters.</summary>
     (long status, Dictionary<string, object> outs) Call(string name, List<Param> args)
     {
-        var p = Proc(name); var outer = sc; sc = new Scope();
+        var p = Proc(name); var outer = sc; sc = new Scope(); bool nc = nocount;
         try
         {
             int pos = 0;
@@ -536,7 +536,7 @@ partial class Session
             var outs = p.Params.Where(x => x.output).ToDictionary(x => x.name, x => sc.Vars[x.name].v, StringComparer.OrdinalIgnoreCase);
             return (sc.Ret == null ? 0 : Tds.ToLong(sc.Ret), outs);
         }
-        finally { sc = outer; }
+        finally { sc = outer; nocount = nc; }
     }
 
     /// <summary>EXEC [@rc =] name [@p =] value [OUTPUT], ...</summary>

@@ -170,14 +170,14 @@ static class Translator
                 {
                     bool go = u switch
                     {
-                        "SELECT" => !(p != null && (p.Is("UNION", "ALL", "EXCEPT", "INTERSECT", "AS") || f == "INSERT" && !ins)),
+                        "SELECT" => !(p != null && (p.Is("UNION", "ALL", "EXCEPT", "INTERSECT", "AS") || f == "INSERT" && !ins || f == "WITH" && !ins)),
                         "SET" => !(f == "UPDATE" && !set),
                         "INSERT" or "UPDATE" or "DELETE" => !(p != null && (p.Is("ON", "FOR", "AFTER", "OF") || Op(p, ","))),
                         "DROP" => f != "ALTER",
                         _ => true,
                     };
                     if (u == "SET" && f == "UPDATE") set = true;
-                    if (u == "SELECT" && f == "INSERT") ins = true;
+                    if (u == "SELECT" && f is "INSERT" or "WITH") ins = true;
                     if (go) break;
                 }
                 if (u == "VALUES") ins = true;
@@ -218,7 +218,7 @@ static class Translator
     };
     static readonly HashSet<string> Hints = ["NOLOCK", "ROWLOCK", "UPDLOCK", "HOLDLOCK", "READPAST", "TABLOCK", "TABLOCKX", "PAGLOCK", "READUNCOMMITTED", "READCOMMITTED", "NOWAIT", "XLOCK", "SERIALIZABLE", "INDEX"];
     static readonly HashSet<string> NotCall = ["IN", "EXISTS", "VALUES", "AS", "ON", "AND", "OR", "NOT", "THEN", "ELSE", "WHEN", "WHERE", "FROM", "JOIN", "INTO",
-        "SET", "OVER", "TABLE", "KEY", "ALL", "ANY", "SOME", "IS", "LIKE", "BETWEEN", "UNION", "SELECT", "RETURNING", "CASE", "BY", "INDEX", "UNIQUE", "CHECK"];
+        "SET", "OVER", "TABLE", "KEY", "TOP", "ALL", "ANY", "SOME", "IS", "LIKE", "BETWEEN", "UNION", "SELECT", "RETURNING", "CASE", "BY", "INDEX", "UNIQUE", "CHECK"];
     static readonly Regex DateLit = new(@"^(\d{1,2}/\d{1,2}/\d{4}( \d{1,2}:\d\d(:\d\d)?)?|\d{4}-\d\d-\d\d([ T]\d\d:\d\d(:\d\d(\.\d+)?)?)?)$");
 
     /// <summary>Translates one level of an expression or statement; calls and parenthesised groups become single Raw tokens.</summary>
@@ -352,14 +352,14 @@ static class Translator
             }
             o.Add(new Tok(K.Raw, "RETURNING " + string.Join(", ", ret)));
         }
-        if (first == "SELECT") items = SelectList(o, ty);
+        if (first is "SELECT" or "WITH") items = SelectList(o, ty);
         return (Emit(o), items, ins);
     }
 
     /// <summary>Names and type hints of the top-level select list; rewrites "alias = expr" into "expr AS alias".</summary>
     static List<Item> SelectList(List<Tok> o, ITypes ty)
     {
-        int s = 1; if (s < o.Count && o[s].Is("DISTINCT", "ALL")) s++;
+        int s = o.FindIndex(z => z.Is("SELECT")) + 1; if (s < o.Count && o[s].Is("DISTINCT", "ALL")) s++;
         int e = o.FindIndex(s, z => z.Is("FROM", "WHERE", "GROUP", "ORDER", "HAVING", "UNION", "EXCEPT", "INTERSECT", "INTO") || z.Kind == K.Raw && z.Text.StartsWith("LIMIT "));
         if (e < 0) e = o.Count;
         var parts = Split(o.GetRange(s, e - s));
@@ -447,7 +447,12 @@ static class Translator
                 var d = c.GetRange(i + 1, j - i); dflt = SqlDefault(d);
                 dfltSql = "(" + Emit(Xlate(d, ty)) + ")"; i = j;
             }
-            else if (x.Is("REFERENCES")) { int j = i + 2; if (j < c.Count && Op(c[j], "(")) j = Match(c, j); extra.Add(Emit(c.GetRange(i, j - i + 1))); i = j; }
+            else if (x.Is("REFERENCES"))
+            {
+                int j = i + 1; var rt = Name(c, ref j);
+                extra.Add($"REFERENCES \"{rt}\"" + (j < c.Count && Op(c[j], "(") ? Emit(c.GetRange(j, Match(c, j) - j + 1)) : ""));
+                i = j < c.Count && Op(c[j], "(") ? Match(c, j) : j - 1;
+            }
             else if (x.Is("CHECK") && i + 1 < c.Count) i = Match(c, i + 1);
             else if (x.Is("COLLATE")) i++;
         }
@@ -456,7 +461,7 @@ static class Translator
         bool rowid = ident && pk && seed == 1 && incr == 1 && st.Tds == 0x26;
         var sql = $"\"{name}\" {(rowid ? "INTEGER" : decl)}" + (nn && !ident ? " NOT NULL" : "") + (pk ? " PRIMARY KEY" + (rowid ? " AUTOINCREMENT" : "") : "") + (uniq ? " UNIQUE" : "")
             + (dfltSql != null ? " DEFAULT " + dfltSql : "") + (st.IsString || st.Tds == 0x24 ? " COLLATE NOCASE" : "") + (extra.Count > 0 ? " " + string.Join(" ", extra) : "");
-        return new ColDef(name, st.ToString(), ident, seed, incr, nn, dflt, pk, sql);
+        return new ColDef(name, st.ToString(), ident, seed, incr, nn || pk || ident, dflt, pk, sql);
     }
     /// <summary>A default as SQL Server's object_definition shows it: "((0))", "('')", "(getdate())".</summary>
     static string SqlDefault(List<Tok> d)
@@ -479,6 +484,7 @@ static class Translator
             int p = pk.FindIndex(z => Op(z, "(")); var pcols = Split(pk.GetRange(p + 1, Match(pk, p) - p - 1));
             var col = pcols.Count == 1 ? els.FirstOrDefault(e => e.Count > 1 && e != pk && e[0].Text.Equals(pcols[0][0].Text, StringComparison.OrdinalIgnoreCase)) : null;
             if (col != null) { els.Remove(pk); col.AddRange([new Tok(K.Word, "PRIMARY"), new Tok(K.Word, "KEY")]); }
+            else foreach (var pc in pcols) els.FirstOrDefault(e => e.Count > 1 && e != pk && e[0].Text.Equals(pc[0].Text, StringComparison.OrdinalIgnoreCase))?.AddRange([new Tok(K.Word, "NOT"), new Tok(K.Word, "NULL")]);
         }
         foreach (var e in els)
         {

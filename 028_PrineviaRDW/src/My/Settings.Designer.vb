@@ -338,6 +338,16 @@ Namespace My
                 Return CType(Me("Prinevia_RDW_VWE_ORV_B2B_wsORV_B2B"),String)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://apiacceptatie.cartalk.nl/7.4/Soap/Orb")>  _
+        Public ReadOnly Property Prinevia_RDW_A2SP_ORB_Backend_OrbService() As String
+            Get
+                Return CType(Me("Prinevia_RDW_A2SP_ORB_Backend_OrbService"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

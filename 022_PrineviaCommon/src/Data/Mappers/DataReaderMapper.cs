@@ -37,7 +37,7 @@ namespace Prinevia.Common.Data.Mappers
         public Dictionary<string, object> MapToDictionary()
         {
             var result = new Dictionary<string, object>();
-            for (int i = 0; i < reader.FieldCount; i++) result[reader.GetName(i)] = reader.GetValue(i);
+            for (int i = 0; i < reader.FieldCount; i++) result[reader.GetName(i)] = reader.IsDBNull(i) ? null : reader.GetValue(i);
             return result;
         }
     }
