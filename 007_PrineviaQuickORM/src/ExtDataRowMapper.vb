@@ -111,8 +111,8 @@ Public Class ExtDataRowMapper(Of T)
     Public Function GetBitmapValue(columnName As String) As Bitmap
         Dim bytes As Byte() = GetByteArrayValue(columnName)
         If bytes Is Nothing OrElse bytes.Length = 0 Then Return Nothing
-        Using ms As New MemoryStream(bytes)
-            Return New Bitmap(New Bitmap(ms))
+        Using ms As New MemoryStream(bytes), decoded As New Bitmap(ms)
+            Return New Bitmap(decoded)
         End Using
     End Function
     Public Function GetNDateTimeValue(columnName As String) As Date?

@@ -6,12 +6,12 @@ Imports Prinevia.KentekenCard
 
 Partial Public Class HostJobs
 
-    ''' <summary>J014-1 [card file] [out dir]: inserts the card (a signed test card by default), prints what was read and writes its front and back;
+    ''' <summary>J014-1 [out dir] [card file]: inserts the card (a signed test card by default), prints what was read and writes its front and back;
     ''' removes it; then inserts a copy with a changed plate and a broken file.</summary>
     Public Shared Sub J014_1(args As String())
         Dim testData = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TestData")
-        Dim lines = File.ReadAllLines(Arg(args, 0, Path.Combine(testData, "kentekencard.txt")))
-        Dim outDir = Arg(args, 1, Path.GetTempPath())
+        Dim lines = File.ReadAllLines(Arg(args, 1, Path.Combine(testData, "kentekencard.txt")))
+        Dim outDir = Arg(args, 0, Path.GetTempPath())
         Dim folder = Path.Combine(Path.GetTempPath(), "J014-1-reader")
         Directory.CreateDirectory(folder)
         Array.ForEach(Directory.GetFiles(folder), AddressOf File.Delete)
@@ -50,16 +50,20 @@ Partial Public Class HostJobs
         Return If(events.TryTake(ev, 15000), ev, "no event in 15 s")
     End Function
 
-    ''' <summary>J014-2 [plate] [out dir]: the sample card (SetTestData) drawn as front and back bitmaps and as the CardFront and CardBack controls (needs a display).</summary>
+    ''' <summary>J014-2 [out dir] [plate]: the sample card (SetTestData) drawn as front and back bitmaps and as the CardFront and CardBack controls (needs a display).</summary>
     Public Shared Sub J014_2(args As String())
-        Dim outDir = Arg(args, 1, Path.GetTempPath())
+        Dim outDir = Arg(args, 0, Path.GetTempPath())
         Dim ci As New CardInfo
-        ci.SetTestData(Arg(args, 0, Nothing))
+        ci.SetTestData(Arg(args, 1, Nothing))
         Console.WriteLine("{0}: meldcode {1}, {2} {3}, first admission {4}", ci.Kenteken_A, ci.Meldcode, ci.Merk_D1, ci.Handelsbenaming_D3, EVR.Utils.Helper.EEYYMMDDToNLDate(ci.EersteToelating_B1))
         Dim images As New List(Of (String, Bitmap)) From {("front", ci.GetCardFrontAsBitmap()), ("back", ci.GetCardBackAsBitmap())}
         For Each c As Control In {ci.GetCardFrontAsControl(), ci.GetCardBackAsControl()}
+            Dim form As New Form With {.ClientSize = c.Size}
+            form.Controls.Add(c)
+            form.Show()
+            Application.DoEvents()
             Dim bmp As New Bitmap(c.Width, c.Height)
-            c.DrawToBitmap(bmp, New Rectangle(Point.Empty, c.Size))
+            Graphics.FromImage(bmp).CopyFromScreen(c.PointToScreen(Point.Empty), Point.Empty, c.Size)
             images.Add((c.GetType().Name, bmp))
         Next
         For Each img In images
