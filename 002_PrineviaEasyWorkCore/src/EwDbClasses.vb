@@ -16,7 +16,7 @@ Public Class DboWebshopVastGegRow
 
         Dim oResult As New ComponentModel.BindingList(Of DboWebshopVastGegRow)
         '
-        Dim oWebshops As Data.DataTable
+        Dim oWebshops As System.Data.DataTable
         '
         If filiaalnr = -1 Then
             ' Rows whose wsv_Levnr equals the preferred supplier get Voorkeur 1 and sort first.
@@ -37,7 +37,7 @@ Public Class DboWebshopVastGegRow
         End If
         '
         If oWebshops IsNot Nothing Then
-            For Each dr As Data.DataRow In oWebshops.Rows
+            For Each dr As System.Data.DataRow In oWebshops.Rows
                 oResult.Add(New DboWebshopVastGegRow(dr))
             Next
         End If
@@ -55,7 +55,7 @@ Public Class DboWebshopVastGegRow
 
         Dim oResult As New ComponentModel.BindingList(Of DboWebshopVastGegRow)
         '
-        Dim oWebshops As Data.DataTable
+        Dim oWebshops As System.Data.DataTable
         '
         If filiaalnr = -1 Then
             Dim oCmd As New ExtSqlCommand("SELECT *, CASE WHEN wsv_Levnr = @voorkeur THEN 1 ELSE 0 END AS Voorkeur " &
@@ -71,7 +71,7 @@ Public Class DboWebshopVastGegRow
         End If
         '
         If oWebshops IsNot Nothing Then
-            For Each dr As Data.DataRow In oWebshops.Rows
+            For Each dr As System.Data.DataRow In oWebshops.Rows
                 oResult.Add(New DboWebshopVastGegRow(dr))
             Next
         End If
@@ -88,7 +88,7 @@ Public Class DboWebshopVastGegRow
 
         Dim oResult As New ComponentModel.BindingList(Of DboWebshopVastGegRow)
         '
-        Dim oWebshops As Data.DataTable
+        Dim oWebshops As System.Data.DataTable
         '
         If filiaalnr = -1 Then
             Dim oCmd As New ExtSqlCommand("SELECT * FROM WebshopVastGeg " &
@@ -106,7 +106,7 @@ Public Class DboWebshopVastGegRow
         End If
         '
         If oWebshops IsNot Nothing Then
-            For Each dr As Data.DataRow In oWebshops.Rows
+            For Each dr As System.Data.DataRow In oWebshops.Rows
                 Dim objData = New DboWebshopVastGegRow(dr)
                 '
                 '   Als wsv_Type in WebshopBestelTypes bestaat, voeg toe aan resultaat
@@ -471,13 +471,13 @@ Public Class DboPLijstlayoutSoort
         ' is empty when no table comes back.
         Dim oResult As New List(Of DboPLijstlayoutSoort)
         '
-        Dim oLayoutSoorten As Data.DataTable
+        Dim oLayoutSoorten As System.Data.DataTable
         '
         Dim oCmd As New ExtSqlCommand("SELECT * FROM PLijstlayoutSoort ORDER BY plls_Omschrijving", False, connectionString)
         oLayoutSoorten = oCmd.GetDataTable()
         '
         If oLayoutSoorten IsNot Nothing Then
-            For Each dr As Data.DataRow In oLayoutSoorten.Rows
+            For Each dr As System.Data.DataRow In oLayoutSoorten.Rows
                 oResult.Add(New DboPLijstlayoutSoort(dr))
             Next
         End If

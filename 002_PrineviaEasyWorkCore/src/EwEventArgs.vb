@@ -72,7 +72,7 @@ Public Class VoertuigGegevensEventArgs
             ' from it. An empty or Nothing chassis number, or one that yields nothing, leaves
             ' Meldcode as it was. If Meldcode must keep its own value, set it after Chassisnr.
             If String.IsNullOrEmpty(value) = False Then
-                Dim oFirmamerk As String = Business.Functions.GenericFunctions.MeldcodeUitChassisnummer(fChassisnr)
+                Dim oFirmamerk As String = Prinevia.EasyWork.Business.Functions.GenericFunctions.MeldcodeUitChassisnummer(fChassisnr)
                 If String.IsNullOrEmpty(oFirmamerk) = False Then Me.Meldcode = oFirmamerk
             End If
         End Set

@@ -30,7 +30,7 @@ Public Class EwMailMessage
 #Region " Public Properties "
 
   <Xml.Serialization.XmlIgnore()> _
-  Public ReadOnly Property Attachments() As Generic.List(Of EwMailAttachment)
+  Public ReadOnly Property Attachments() As List(Of EwMailAttachment)
     Get
       Return m_attachments
     End Get

@@ -2,8 +2,7 @@
 ''' COM-visible result of EwMailMessage.Validate. ResultCode 0 with Message "OK" means valid; any
 ''' other code names the first failed check.
 ''' </summary>
-<System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None), _
- System.Runtime.InteropServices.ComVisibleAttribute(True), _
+<System.Runtime.InteropServices.ComVisibleAttribute(True), _
  ComClass()> _
 Public Class EwMailResult
 

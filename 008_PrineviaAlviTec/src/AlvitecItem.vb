@@ -8,7 +8,6 @@ Imports System.Runtime.InteropServices
 ''' client reading an unset property gets those values rather than Nothing.
 ''' </summary>
 <ComVisible(True)> _
-<ClassInterface(ClassInterfaceType.None)> _
 <ComClass()> _
 Public Class AlvitecItem
   Private m_aantal As Double = 0.0

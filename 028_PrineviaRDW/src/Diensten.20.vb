@@ -425,9 +425,9 @@ Partial Public Class Diensten
     Private ReadOnly Property BaseUrl As String
         Get
             If TestModus Then
-                Return "https://api.stg.rob-net.nl"
+                Return My.Settings.Prinevia_RDW_ROB_Api_Test
             Else
-                Return "https://api.rob-net.nl"
+                Return My.Settings.Prinevia_RDW_ROB_Api
             End If
         End Get
     End Property

@@ -30,13 +30,12 @@ Partial Public Class HostJobs
     ''' <summary>J006-4 [name] [plate]: stores a customer, a car and an SMS template, then renders the template for them.</summary>
     Public Shared Sub J006_4(args As String())
         Dim cs = Setting("EasyWork")
-        Dim klantnr = 4006
         Dim kenteken = Arg(args, 1, "12ABC3")
-        Dim cmd As New ExtSqlCommand("INSERT INTO Relaties (rel_InternRelatienr, rel_Naam) VALUES (@nr, @naam)", False, cs)
-        cmd.AddSqlParameter("@nr", klantnr)
+        Dim cmd As New ExtSqlCommand("INSERT INTO Relaties (rel_Naam) VALUES (@naam); SELECT CAST(SCOPE_IDENTITY() AS int)", False, cs)
         cmd.AddSqlParameter("@naam", Arg(args, 0, "J. de Vries"))
-        cmd.ExecuteNonQuery()
-        cmd = New ExtSqlCommand("INSERT INTO Kenteken (ken_Kenteken, ken_Eigenaar, ken_Automerk) VALUES (@kenteken, @nr, @merk)", False, cs)
+        Dim klantnr = CInt(cmd.GetDataTable.Rows(0)(0))
+        cmd = New ExtSqlCommand("INSERT INTO Kenteken (ken_GUID, ken_Kenteken, ken_Eigenaar, ken_Automerk) VALUES (@guid, @kenteken, @nr, @merk)", False, cs)
+        cmd.AddSqlParameter("@guid", Guid.NewGuid)
         cmd.AddSqlParameter("@kenteken", kenteken)
         cmd.AddSqlParameter("@nr", klantnr)
         cmd.AddSqlParameter("@merk", "Volvo")
@@ -71,13 +70,13 @@ Partial Public Class HostJobs
         Return CInt(cmd.GetDataTable.Rows(0)(0))
     End Function
 
-    ''' <summary>J006-5 [table]: stores field constants for a table (one field an alias of another) and reads them back.</summary>
+    ''' <summary>J006-5 [table]: stores field constants for a table (one field an alias of a field in another table) and reads them back.</summary>
     Public Shared Sub J006_5(args As String())
         Dim cs = Setting("EasyWork")
         Dim tabel = Arg(args, 0, "J006Artikel")
+        AddConstante(cs, "J006Bedrag", "Bedrag", "", "Bedrag", TypeCode.Decimal, 11, "N2", 1)
         AddConstante(cs, tabel, "art_Artikelnr", "", "Artikelnummer", TypeCode.String, 20, "", 0)
-        AddConstante(cs, tabel, "art_Prijs", "", "Verkoopprijs", TypeCode.Decimal, 11, "N2", 1)
-        AddConstante(cs, tabel, "art_Adviesprijs", tabel & ",art_Prijs", "Adviesprijs", TypeCode.String, 0, "", 0)
+        AddConstante(cs, tabel, "art_Prijs", "J006Bedrag,Bedrag", "Verkoopprijs", TypeCode.String, 0, "", 0)
         Dim reader As New Constanten.AtlConstantenReader(New ExtDbContext(cs), tabel)
         For Each r In reader.Rows
             Console.WriteLine("{0}: ""{1}"" {2} len {3} format '{4}' {5}", r.Veldnaam, r.Omschrijving, r.DataType, r.MaxLength, r.FormatString, r.Alignment)

@@ -1,5 +1,4 @@
-// Stands in for the eVR SDK's EVR.Reader: a card is the first file in the reader's folder (named by EVR_READER), lines Field=Value and a
-// closing Signature=base64 RSA-SHA256 signature over the lines before it, checked against the CSCA certificates.
+// Stands in for the eVR SDK's EVR.Reader: a card is a file in the folder EVR_READER names (Field=Value lines, then Signature=base64 RSA-SHA256 by a CSCA key).
 using System;
 using System.IO;
 using System.Linq;
@@ -59,7 +58,7 @@ namespace EVR.Reader
         private readonly string m_Folder = Environment.GetEnvironmentVariable("EVR_READER") ?? Path.Combine(Path.GetTempPath(), "evr-reader");
         private readonly Timer m_Timer;
         private bool m_Running;
-        private string m_Card; // the card last seen: file and write time
+        private string m_Card; // the card file last seen
 
         /// <summary>Starts watching the reader's folder; a card already there is reported as inserted.</summary>
         public eVRCardReader(X509Certificate2[] csca, CardRemovedEvent removed, CardInsertedEvent inserted)
@@ -95,8 +94,7 @@ namespace EVR.Reader
         {
             lock (m_Timer)
             {
-                var file = CardFile(m_Folder);
-                var card = file == null ? null : file + "|" + File.GetLastWriteTimeUtc(file).Ticks;
+                var card = CardFile(m_Folder);
                 if (!m_Running || card == m_Card) return;
                 var was = m_Card;
                 m_Card = card;

@@ -57,3 +57,96 @@ Public Class P006_EasyCore_Webshop
     End Sub
 
 End Class
+
+Public Class P006_EasyCore_Sql
+    Implements IClassFixture(Of SqlServerFixture)
+
+    Private ReadOnly m_cs As String
+
+    Public Sub New(sql As SqlServerFixture)
+        m_cs = sql.ConnectionString
+    End Sub
+
+    Private Function Run(sql As String, ParamArray values As Object()) As Object
+        Dim cmd As New Prinevia.QuickORM.ExtSqlCommand(sql, False, m_cs)
+        For i = 0 To values.Length - 1
+            cmd.Parameters.Add(New SqlClient.SqlParameter("@p" & i, values(i)))
+        Next
+        Dim dt = cmd.GetDataTable
+        Return If(dt.Rows.Count > 0, dt.Rows(0)(0), Nothing)
+    End Function
+
+    ''' <summary>A customer with a car, and an SMS template over them with the given placeholders ("[X] column format").</summary>
+    Private Function AddTemplate(naam As Object, kenteken As String, text As String, ParamArray fields As String()) As (id As Integer, klantnr As Integer)
+        Dim klantnr = CInt(Run("INSERT INTO Relaties (rel_Naam) VALUES (@p0); SELECT CAST(SCOPE_IDENTITY() AS int)", naam))
+        Run("INSERT INTO Kenteken (ken_GUID, ken_Kenteken, ken_Eigenaar) VALUES (@p0, @p1, @p2)", Guid.NewGuid, kenteken, klantnr)
+        Dim data = CInt(Run("INSERT INTO BerichtenTemplatesData (btd_SQL) VALUES (@p0); SELECT CAST(SCOPE_IDENTITY() AS int)",
+            "SELECT rel_Naam, ken_Kenteken FROM Relaties INNER JOIN Kenteken ON ken_Eigenaar = rel_InternRelatienr WHERE rel_InternRelatienr = @klantnr AND ken_Kenteken = @kenteken"))
+        For Each f In fields.Select(Function(x) x.Split(" "c))
+            Run("INSERT INTO BerichtenTemplatesDataFields (btf_TemplateData, btf_TemplateField, btf_DataField, btf_Omschrijving, btf_VerkorteNaam, btf_SpecialDisplayFormat) VALUES (@p0, @p1, @p2, '', '', @p3)", data, f(0), f(1), CInt(f(2)))
+        Next
+        Return (CInt(Run("INSERT INTO BerichtenTemplates (bt_Soort, bt_Naam, bt_Omschrijving, bt_Template, bt_TemplateData) VALUES (1, 'T', '', @p0, @p1); SELECT CAST(SCOPE_IDENTITY() AS int)", text, data)), klantnr)
+    End Function
+
+    <Fact>
+    Public Sub J006_4_RendersTemplateForCustomerAndPlate()
+        Dim t = AddTemplate("Jansen", "12ABC3", "[N]: [K] klaar", "[N] rel_Naam 0", "[K] ken_Kenteken 1")
+        Dim template As New EcBerichtenTemplate(m_cs, t.id)
+        Assert.Equal(EcBerichtenTemplate.BerichtenTemplateSoort.Email, template.Soort)
+        Assert.Equal("Jansen: 12-ABC-3 klaar", template.RenderTemplate(t.klantnr, "12ABC3"))
+    End Sub
+
+    <Fact>
+    Public Sub TemplateNullFieldBarePlateAndUnknownId()
+        Dim t = AddTemplate(DBNull.Value, "34-XY-56", "[N][K][K]", "[N] rel_Naam 0", "[K] ken_Kenteken 2")
+        Assert.Equal("34XY5634XY56", New EcBerichtenTemplate(m_cs, t.id).RenderTemplate(t.klantnr, "34-XY-56"))
+        Dim unknown As New EcBerichtenTemplate(m_cs, -5)
+        Assert.Equal(0, unknown.ID)
+        Assert.Null(unknown.TemplateDataFields)
+        Assert.Null(EcBerichtenTemplateManager.GetByID(New List(Of EcBerichtenTemplate) From {unknown, unknown}, 0))
+    End Sub
+
+    <Fact>
+    Public Sub J006_5_ConstantsWithAliasAndProcessCache()
+        Dim add = Sub(tabel As String, veld As String, als As String, oms As String, type As TypeCode, len As Integer, fmt As String, align As Integer) Run(
+            "INSERT INTO CConstanten (cs_TabelNaam, cs_VeldNaam, cs_AlsVeldNaam, cs_Omschrijving, cs_ConstanteType, cs_DataType, cs_MaxLength, cs_FormatString, cs_Alignment) VALUES (@p0, @p1, @p2, @p3, @p4, @p4, @p5, @p6, @p7)",
+            tabel, veld, als, oms, CInt(type), len, fmt, CShort(align))
+        add("T006Bedrag", "Bedrag", "", "Bedrag", TypeCode.Decimal, 11, "N2", 2)
+        add("T006Art", "Nr", "", "Artikel", TypeCode.String, 20, "", 0)
+        add("T006Art", "Prijs", "T006Bedrag,Bedrag", "Prijs", TypeCode.String, 0, "", 0)
+        add("T006Art", "Oud", "T006Bedrag,Bestaatniet", "Oud", TypeCode.Int32, 5, "", 1)
+        Dim reader As New Constanten.AtlConstantenReader(New Prinevia.QuickORM.ExtDbContext(m_cs), "t006art")
+        Assert.Equal({"Nr", "Oud", "Prijs"}, reader.Rows.Select(Function(r) r.Veldnaam))
+        Dim prijs = reader.GetRow("PRIJS")
+        Assert.Equal({"Prijs", "Decimal", "11", "N2", "Left"}, {prijs.Omschrijving, prijs.DataType.ToString, prijs.MaxLength.ToString, prijs.FormatString, prijs.Alignment.ToString})
+        Assert.Equal(TypeCode.Int32, reader.GetDataType("Oud"))
+        Assert.Equal(HorizontalAlignment.Right, reader.GetRow("oud").Alignment)
+        Assert.Equal(TypeCode.Empty, reader.GetDataType("Geen"))
+        add("T006Later", "X", "", "X", TypeCode.String, 1, "", 0)
+        Assert.Empty(New Constanten.AtlConstantenReader(New Prinevia.QuickORM.ExtDbContext(m_cs), "T006Later").Rows)
+    End Sub
+
+    <Fact>
+    Public Sub J006_6_LegacyConnectionWritesInTransactionAndReads()
+        Dim conn As New Database.ALDETOR_DBConnection
+        Assert.True(conn.OpenConnection(m_cs))
+        Database.gConnection = conn
+        For Each commit In {False, True}
+            conn.BeginTransaction()
+            Dim ds As New Database.ALDETOR_DataSet(conn)
+            ds.OpenTable("SELECT DatabaseName, TableName, FieldName FROM A_DD")
+            Dim row = ds.NewRow
+            row.ItemArray = {"EasyWork", "T006", If(commit, "Kept", "Dropped")}
+            ds.Tables(0).Rows.Add(row)
+            ds.Update()
+            If commit Then conn.Commit() Else conn.RollBack()
+            conn.Transaction = Nothing
+        Next
+        Dim dt = Database.BuildDataTable("SELECT FieldName FROM A_DD")
+        Assert.Equal({"Kept"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+        Assert.Null(Database.BuildDataTable("SELECT FieldName FROM A_DD WHERE FieldName = 'Geen'"))
+        Assert.Empty(Database.BuildDataTable("SELECT FieldName FROM A_DD WHERE FieldName = 'Geen'", conn, True).Rows)
+        conn.CloseConnection()
+    End Sub
+
+End Class

@@ -6,6 +6,7 @@ Imports Prinevia.KentekenCard
 Imports Xunit
 
 Public Class P014_KentekenCard
+    Implements IDisposable
 
     Private Shared ReadOnly TestData As String = Path.Combine(Path.GetDirectoryName(GetType(P014_KentekenCard).Assembly.Location), "TestData")
     Private ReadOnly m_Folder As String = Path.Combine(Path.GetTempPath(), "P014-" & Guid.NewGuid().ToString("N"))
@@ -21,6 +22,10 @@ Public Class P014_KentekenCard
         AddHandler r.CardError, Sub(msg) m_Events.Add(msg)
         Return r
     End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Directory.Exists(m_Folder) Then Directory.Delete(m_Folder, True)
+    End Sub
 
     Private Function NextEvent() As Object
         Dim ev As Object = Nothing

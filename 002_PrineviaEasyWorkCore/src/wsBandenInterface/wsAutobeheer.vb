@@ -3,6 +3,7 @@ Imports System.ComponentModel
 
 Namespace wsBandenInterface
 
+#If False Then ' the proxy built is BandenInterface.vb's; this file gives its Get*CompletedEventArgs
 <System.Web.Services.WebServiceBindingAttribute(Name:="BandenInterfaceSoap", [Namespace]:="http://prinevia.example/")>  _
 Public Class BandenInterface
     Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
@@ -418,6 +419,7 @@ Public Class BandenInterface
         Return false
     End Function
 End Class
+#End If
 
 ''' <summary>
 ''' DebuggerStepThrough makes the debugger step over these members, so breakpoints belong in the

@@ -55,9 +55,7 @@ namespace Prinevia.EasyWork.Business.Services
                 session = _sessionFactory.OpenSession();
                 trans = session.BeginTransaction();
 
-                // The new record gets no supplier number here; the method only returns the number
-                // it was given.
-                RaiVastGeg rvg = new RaiVastGeg();
+                RaiVastGeg rvg = new RaiVastGeg() { rai_Leveranciernr = leveranciernr };
                 session.Save(rvg);
                 trans.Commit();
 

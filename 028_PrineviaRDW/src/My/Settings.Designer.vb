@@ -348,6 +348,24 @@ Namespace My
                 Return CType(Me("Prinevia_RDW_A2SP_ORB_Backend_OrbService"),String)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://api.rob-net.nl")>  _
+        Public ReadOnly Property Prinevia_RDW_ROB_Api() As String
+            Get
+                Return CType(Me("Prinevia_RDW_ROB_Api"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://api.stg.rob-net.nl")>  _
+        Public ReadOnly Property Prinevia_RDW_ROB_Api_Test() As String
+            Get
+                Return CType(Me("Prinevia_RDW_ROB_Api_Test"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -1,0 +1,31 @@
+' The SOAP proxy's completion delegates, one per operation.
+Namespace wsUserInterface
+
+    Public Delegate Sub ClearBasketCompletedEventHandler(ByVal sender As Object, ByVal e As ClearBasketCompletedEventArgs)
+    Public Delegate Sub GetBasketCompleteCompletedEventHandler(ByVal sender As Object, ByVal e As GetBasketCompleteCompletedEventArgs)
+    Public Delegate Sub GetBasketCompletedEventHandler(ByVal sender As Object, ByVal e As GetBasketCompletedEventArgs)
+    Public Delegate Sub GetContactInfoCustomerCompletedEventHandler(ByVal sender As Object, ByVal e As GetContactInfoCustomerCompletedEventArgs)
+    Public Delegate Sub GetContactInfoSupplierCompletedEventHandler(ByVal sender As Object, ByVal e As GetContactInfoSupplierCompletedEventArgs)
+    Public Delegate Sub GetCreditsCompletedEventHandler(ByVal sender As Object, ByVal e As GetCreditsCompletedEventArgs)
+    Public Delegate Sub GetDeliveryDatesCompletedEventHandler(ByVal sender As Object, ByVal e As GetDeliveryDatesCompletedEventArgs)
+    Public Delegate Sub GetDeliveryTimesCompletedEventHandler(ByVal sender As Object, ByVal e As GetDeliveryTimesCompletedEventArgs)
+    Public Delegate Sub GetLCDBitmapCompletedEventHandler(ByVal sender As Object, ByVal e As GetLCDBitmapCompletedEventArgs)
+    Public Delegate Sub GetLogoCompletedEventHandler(ByVal sender As Object, ByVal e As GetLogoCompletedEventArgs)
+    Public Delegate Sub GetNearestSuppliersCompletedEventHandler(ByVal sender As Object, ByVal e As GetNearestSuppliersCompletedEventArgs)
+    Public Delegate Sub GetOfferCompletedEventHandler(ByVal sender As Object, ByVal e As GetOfferCompletedEventArgs)
+    Public Delegate Sub GetOrCreateUserIDCompletedEventHandler(ByVal sender As Object, ByVal e As GetOrCreateUserIDCompletedEventArgs)
+    Public Delegate Sub GetOrderCompletedEventHandler(ByVal sender As Object, ByVal e As GetOrderCompletedEventArgs)
+    Public Delegate Sub GetSupplierCompletedEventHandler(ByVal sender As Object, ByVal e As GetSupplierCompletedEventArgs)
+    Public Delegate Sub GetTakeawayDatesCompletedEventHandler(ByVal sender As Object, ByVal e As GetTakeawayDatesCompletedEventArgs)
+    Public Delegate Sub GetTakeawayTimesCompletedEventHandler(ByVal sender As Object, ByVal e As GetTakeawayTimesCompletedEventArgs)
+    Public Delegate Sub GetUserIDCompletedEventHandler(ByVal sender As Object, ByVal e As GetUserIDCompletedEventArgs)
+    Public Delegate Sub GetWholesalerCompletedEventHandler(ByVal sender As Object, ByVal e As GetWholesalerCompletedEventArgs)
+    Public Delegate Sub ImportItemCompletedEventHandler(ByVal sender As Object, ByVal e As ImportItemCompletedEventArgs)
+    Public Delegate Sub ImportItemExCompletedEventHandler(ByVal sender As Object, ByVal e As ImportItemExCompletedEventArgs)
+    Public Delegate Sub ImportItemExWithPriceCompletedEventHandler(ByVal sender As Object, ByVal e As ImportItemExWithPriceCompletedEventArgs)
+    Public Delegate Sub ImportItemObjectCompletedEventHandler(ByVal sender As Object, ByVal e As ImportItemObjectCompletedEventArgs)
+    Public Delegate Sub OrderBasketAtSupplierCompletedEventHandler(ByVal sender As Object, ByVal e As OrderBasketAtSupplierCompletedEventArgs)
+    Public Delegate Sub OrderBasketCompletedEventHandler(ByVal sender As Object, ByVal e As OrderBasketCompletedEventArgs)
+    Public Delegate Sub SetSupplierCompletedEventHandler(ByVal sender As Object, ByVal e As SetSupplierCompletedEventArgs)
+
+End Namespace

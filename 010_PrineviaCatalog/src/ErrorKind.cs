@@ -1,0 +1,11 @@
+namespace Prinevia.Catalog
+{
+	public enum ErrorKind
+	{
+		NoError = 0,
+		InCorrectLogindata,
+		CreateCartItemFailed,
+		OrderFailed,
+		None = NoError
+	}
+}

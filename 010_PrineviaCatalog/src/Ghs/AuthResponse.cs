@@ -1,0 +1,7 @@
+namespace Prinevia.Catalog.Ghs
+{
+    internal class AuthResponse
+    {
+        public string SessionId { get; set; }
+    }
+}
