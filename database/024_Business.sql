@@ -781,6 +781,17 @@ CREATE TABLE OrderHeader (
     oh_Chasisnr varchar(100) NULL,
     oh_Kilometerstand int NULL,
     oh_Passant bit NULL,
+    oh_AlvitecID int NULL,
+    oh_Naam varchar(100) NULL,
+    oh_Adres varchar(100) NULL,
+    oh_Nr varchar(20) NULL,
+    oh_Postcode varchar(20) NULL,
+    oh_Plaats varchar(100) NULL,
+    oh_Telefoonnr varchar(50) NULL,
+    oh_Orderdatum datetime NOT NULL DEFAULT GETDATE(),
+    oh_LaatsteMutatiedatum datetime NOT NULL DEFAULT GETDATE(),
+    oh_Notities varchar(max) NULL,
+    oh_ReferentieKlant varchar(100) NULL,
     PRIMARY KEY (oh_Filiaalnr, oh_Ordernr)
 )
 GO
@@ -793,6 +804,13 @@ CREATE TABLE OrderDetail (
     od_InternArtikelnr int NOT NULL DEFAULT 0,
     od_AutoverkoopDetailGuid uniqueidentifier NULL,
     od_LinkID uniqueidentifier NULL,
+    od_UniqueID uniqueidentifier NULL,
+    od_Regelsoort varchar(1) NOT NULL DEFAULT 'A',
+    od_Artikelnr varchar(100) NULL,
+    od_Omschrijving varchar(100) NULL,
+    od_Aantal decimal(18,4) NOT NULL DEFAULT 0,
+    od_Brutoprijs decimal(18,4) NOT NULL DEFAULT 0,
+    od_RegelTotaal decimal(18,4) NOT NULL DEFAULT 0,
     PRIMARY KEY (od_Filiaalnr, od_Ordernr, od_Regelnr)
 )
 GO

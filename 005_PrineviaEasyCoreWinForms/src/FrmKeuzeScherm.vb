@@ -305,6 +305,15 @@ Public Class FrmKeuzeScherm
             End Set
         End Property
 
+        Public Property [Object] As Object
+            Get
+                Return Item
+            End Get
+            Set(value As Object)
+                Item = value
+            End Set
+        End Property
+
     End Class
 
     Private Sub FrmKeuzeScherm_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

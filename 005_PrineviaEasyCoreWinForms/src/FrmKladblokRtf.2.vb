@@ -58,7 +58,7 @@ Partial Public Class FrmKladblokRtf
         ' A modal call returns the result after the dialog closes. A modeless call returns Nothing
         ' at once.
         If Modal Then
-            MyBase.ShowDialog(GetGlobalParentForm)
+            MyBase.ShowDialog(GlobalFunctions.GetGlobalParentForm)
             Return m_Result
         Else
             MyBase.Show()

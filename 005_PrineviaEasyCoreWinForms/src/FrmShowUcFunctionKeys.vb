@@ -161,7 +161,7 @@ Public Class FrmShowUcFunctionKeys
 
     End Sub
 
-    Public Shared Function ShowModuleDialog(control As UcBaseFunctionkeysDevX, formBorderStyle As FormBorderStyle, topMost As Boolean, startPosition As FormStartPosition, _
+    Public Shared Function ShowModuleDialog(control As UcBaseFunctionkeysDevX, Optional formBorderStyle As FormBorderStyle = FormBorderStyle.FixedDialog, Optional topMost As Boolean = False, Optional startPosition As FormStartPosition = FormStartPosition.CenterParent, _
                                             Optional maximized As Boolean = False, Optional parent As Control = Nothing, Optional showInTaskbar As Boolean = False) As DialogResult
 
         Return ShowModuleDialog(control, formBorderStyle, topMost, startPosition, IIf(maximized, Enums.WindowSizeMode.Maximized, Enums.WindowSizeMode.Normal), parent, showInTaskbar)

@@ -351,7 +351,7 @@ Public Class UcFunctieToetsen
   ''' </summary>
   Public Sub Parent_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
 
-    Dim printDiagnostics As Boolean = (LogActivity And LogLevel >= 2)
+    Dim printDiagnostics As Boolean = (FunctionKeysGlobals.LogActivity And FunctionKeysGlobals.LogLevel >= 2)
 
     Select Case e.KeyCode
       Case Keys.F1 To Keys.F12
@@ -371,7 +371,7 @@ Public Class UcFunctieToetsen
 
   Public Sub Parent_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
 
-    Dim printDiagnostics As Boolean = (LogActivity And LogLevel >= 2)
+    Dim printDiagnostics As Boolean = (FunctionKeysGlobals.LogActivity And FunctionKeysGlobals.LogLevel >= 2)
 
   End Sub
 
@@ -389,7 +389,7 @@ Public Class UcFunctieToetsen
       Else
         m_RedrawDelay.Stop()
         m_RedrawIsSuspended = True
-        SuspendRedraw(Me.TlpButtons)
+        GlobalFunctions.SuspendRedraw(Me.TlpButtons)
         m_RedrawDelay.Start()
       End If
 
@@ -404,7 +404,7 @@ Public Class UcFunctieToetsen
   Private Sub m_RedrawDelay_Tick(sender As Object, e As System.EventArgs) Handles m_RedrawDelay.Tick
 
     If m_RedrawIsSuspended Then
-      ResumeRedraw(Me.TlpButtons)
+      GlobalFunctions.ResumeRedraw(Me.TlpButtons)
       m_RedrawIsSuspended = False
     End If
 
@@ -460,6 +460,18 @@ Public Class UcFunctieToetsen
       F10 = Keys.F10
       F11 = Keys.F11
       F12_Verwerk = Keys.F12
+      F4 = Keys.F4
+      F5 = Keys.F5
+      F6 = Keys.F6
+      F7 = Keys.F7
+      F9 = Keys.F9
+      F12 = Keys.F12
+      _F4 = Keys.F4
+      _F10 = Keys.F10
+      Esc = Keys.Escape
+      Annuleer_Esc = Keys.Escape
+      AfBreken = Keys.Escape
+      Close = Keys.Escape
     End Enum
 
     ''' <summary>

@@ -237,7 +237,7 @@ Public Class ucImageSelector
             If showControl.ShowImage(showImage, image.Caption) Then
                 Dim showForm As New FrmShowUcFunctionKeys(showControl, FormBorderStyle.Sizable, False, FormStartPosition.CenterParent, False, Nothing)
                 showForm.DisposeControlOnFormClosed(True)
-                showForm.ShowDialog(GetGlobalParentForm)
+                showForm.ShowDialog(GlobalFunctions.GetGlobalParentForm)
             End If
             showImage = Nothing
         End If

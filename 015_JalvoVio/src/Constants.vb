@@ -193,6 +193,13 @@ Public Class Constants
         Dim ToolTip As String
         Dim MagTotaliseren As Boolean
 
+        ''' <summary>cs_Alignment, numbered as HorizontalAlignment.</summary>
+        Enum Alignments
+            Left = 0
+            Right = 1
+            Center = 2
+        End Enum
+
     End Structure
 
 

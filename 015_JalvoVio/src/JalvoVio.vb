@@ -117,7 +117,7 @@ Public Class JalvoVio
         "Initial Catalog=" & Database & ";User ID=" & UserID & ";" & _
         "Password=" & Password & ";Integrated Security=" & "False"
 
-        g_Filiaalnr = FiliaalNummer
+        g_Filiaalnr = FiliaalNr
 
         '2) Nagaan of de datacontext wel aan de juiste database verbonden is...
         If g_DataContext.Connection.ConnectionString <> g_ConnectionString Then

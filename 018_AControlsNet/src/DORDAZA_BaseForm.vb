@@ -74,6 +74,13 @@ Public Class DORDAZA_BaseForm
         Question = 20
         Warning = 30
         [Error] = 40
+        None = Clear
+        Normal = Clear
+        NormalLight = Clear
+        Info = Ok
+        Information = Ok
+        Bewerkingsmodus = Ok
+        ErrorMode = [Error]
     End Enum
 
 

@@ -1,4 +1,4 @@
-Module Enums
+Public Module Enums
 
     Public Enum ControlStyles As Integer
         Standard = 0
@@ -12,6 +12,9 @@ Module Enums
         Custom_FilterString = 6
         License_Plate = 7
         TimeField = 8
+        A_Text = Standard
+        Number = Numeric
+        Time = TimeField
     End Enum
 
     Public Enum FilterStringModes As Integer
@@ -22,6 +25,8 @@ Module Enums
         ''' </summary>
         Characters_Allowed = -1
         Characters_Forbidden = 0
+        Custom = Characters_Allowed
+        UserControl = No_Filtering
     End Enum
 
     Public Enum IconTypes As Integer
@@ -34,10 +39,14 @@ Module Enums
         ''' Brackets are needed because Error is a VB keyword.
         ''' </summary>
         [Error] = 5
+        Standard = Blank
+        OK_Required = Exclamation
     End Enum
     Public Enum InvalidDateActions As Integer
         Set_To_Zero = 0
         Set_Current_Date = 1
         [Raise_Event] = 2
+        UseMinimumDate = Set_To_Zero
+        ResetControl = Set_To_Zero
     End Enum
 End Module

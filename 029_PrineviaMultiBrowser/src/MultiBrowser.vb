@@ -12,6 +12,10 @@ Partial Public Class MultiBrowser
         UnSet
         DotNet
         WebView2
+        Chromium = WebView2
+        InternetExplorer = DotNet
+        CLR = DotNet
+        DotNetWebBrowser = DotNet
     End Enum
 
     ''' <summary>

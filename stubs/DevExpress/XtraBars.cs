@@ -18,6 +18,7 @@ namespace DevExpress.XtraTab
     public class TabPageChangingEventArgs : TabPageChangedEventArgs { public TabPageChangingEventArgs(XtraTabPage prev, XtraTabPage page) : base(prev, page) { } public bool Cancel { get; set; } }
     public delegate void TabPageChangingEventHandler(object sender, TabPageChangingEventArgs e);
     public class TabPageEventArgs : EventArgs { public TabPageEventArgs(XtraTabPage p) { Page = p; } public XtraTabPage Page { get; } }
+    public delegate void TabPageEventHandler(object sender, TabPageEventArgs e);
     public class XtraTabPage : Panel
     {
         bool pageVisible = true, pageEnabled = true;
@@ -68,6 +69,7 @@ namespace DevExpress.XtraTab
         public event TabPageChangedEventHandler SelectedPageChanged;
         public event TabPageChangingEventHandler SelectedPageChanging;
         public event EventHandler CloseButtonClick;
+        public event TabPageEventHandler Selected;
         public XtraTabPage SelectedTabPage { get => selected; set => Select(value); }
         public int SelectedTabPageIndex { get => selected == null ? -1 : TabPages.IndexOf(selected); set => Select(value >= 0 && value < TabPages.Count ? TabPages[value] : null); }
         void Select(XtraTabPage p)
@@ -78,6 +80,7 @@ namespace DevExpress.XtraTab
             foreach (var x in TabPages) x.Visible = x == p;
             Header();
             OnSelectedPageChanged(this, new ViewInfo.ViewInfoTabPageChangedEventArgs(prev, p));
+            if (p != null) Selected?.Invoke(this, new TabPageEventArgs(p));
         }
         protected virtual void OnSelectedPageChanged(object sender, ViewInfo.ViewInfoTabPageChangedEventArgs e) => SelectedPageChanged?.Invoke(this, new TabPageChangedEventArgs(e.PrevPage, e.Page));
         internal void Attach(XtraTabPage p) { p.Owner = this; p.Visible = false; body.Controls.Add(p); if (selected == null && p.PageVisible) Select(p); Header(); }

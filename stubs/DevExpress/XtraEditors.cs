@@ -363,7 +363,7 @@ namespace DevExpress.XtraEditors.Repository
         public LookUpColumnInfoCollection Columns { get; } = new LookUpColumnInfoCollection();
         public bool AutoSearchColumnIndex { get; set; }
         public void BestFit() { }
-        public void PopulateColumns() { Columns.Clear(); if (Rows != null && Rows.Count > 0) foreach (PropertyDescriptor p in TypeDescriptor.GetProperties(Rows[0])) Columns.Add(p.Name); else if (DataSource is DataTable t) foreach (DataColumn c in t.Columns) Columns.Add(c.ColumnName); }
+        public void PopulateColumns() { Columns.Clear(); if (Rows != null && Rows.Count > 0) foreach (PropertyDescriptor p in TypeDescriptor.GetProperties(Rows[0])) Columns.Add(p.Name); else if (DataSource is System.Data.DataTable t) foreach (System.Data.DataColumn c in t.Columns) Columns.Add(c.ColumnName); }
         public void ForceInitialize() { }
     }
     public class RepositoryItemTreeListLookUpEdit : RepositoryItemLookUpEditBase { public XtraTreeList.TreeList TreeList { get; } = new XtraTreeList.TreeList(); }
@@ -912,6 +912,12 @@ namespace DevExpress.XtraEditors
             return cal;
         }
         protected override object PopupValue() => cal?.SelectionStart.Date;
+        public event SpinEventHandler Spin;
+        protected override void OnKeyDown(KeyEventArgs e)
+        {
+            if ((e.KeyCode == Keys.Up || e.KeyCode == Keys.Down) && !e.Alt) { var a = new SpinEventArgs(e.KeyCode == Keys.Up); Spin?.Invoke(this, a); if (!a.Handled && EditValue is DateTime d && !Properties.ReadOnly) EditValue = d.AddDays(a.IsSpinUp ? 1 : -1); e.Handled = true; return; }
+            base.OnKeyDown(e);
+        }
     }
     public class TimeEdit : BaseSpinEdit
     {

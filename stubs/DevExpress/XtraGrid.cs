@@ -48,6 +48,8 @@ namespace DevExpress.XtraGrid
         public object DataSource { get => ds; set { ds = value; Rebind(); DataSourceChanged?.Invoke(this, EventArgs.Empty); } }
         public string DataMember { get => dm; set { dm = value ?? ""; Rebind(); } }
         public event EventHandler DataSourceChanged;
+        public event EventHandler Load;
+        protected override void OnCreateControl() { base.OnCreateControl(); Load?.Invoke(this, EventArgs.Empty); }
         public bool IsFocused => ContainsFocus;
         public BaseView GetViewAt(Point p) => main;
         public void RefreshDataSource() { (main as ColumnView)?.RefreshData(); }
@@ -121,12 +123,12 @@ namespace DevExpress.XtraGrid.Columns
     /// <summary>A column: a FieldName of the data, shown with Caption when Visible.</summary>
     public class GridColumn : Component
     {
-        int vis = -1; string caption, field = ""; RepositoryItem edit; int width = 75; ColumnSortOrder sort; ColumnFilterInfo filter = ColumnFilterInfo.Empty;
+        int vis = -1; string caption, fieldName = ""; RepositoryItem edit; int width = 75; ColumnSortOrder sort; ColumnFilterInfo filter = ColumnFilterInfo.Empty;
         internal ColumnView view;
         void Changed() => view?.LayoutChanged();
         public string Name { get; set; }
-        public string FieldName { get => field; set { field = value ?? ""; Changed(); } }
-        public string Caption { get => caption ?? field; set { caption = value; Changed(); } }
+        public string FieldName { get => fieldName; set { fieldName = value ?? ""; Changed(); } }
+        public string Caption { get => caption ?? fieldName; set { caption = value; Changed(); } }
         public string CustomizationCaption { get; set; }
         public bool Visible { get => vis >= 0; set { if (value == Visible) return; vis = value ? (view == null ? 0 : view.Columns.Max(c => c.vis) + 1) : -1; Changed(); } }
         public int VisibleIndex { get => vis; set { vis = value; Changed(); } }
@@ -147,7 +149,7 @@ namespace DevExpress.XtraGrid.Columns
         public int GroupIndex { get; set; } = -1;
         public UnboundColumnType UnboundType { get; set; }
         public string UnboundExpression { get; set; }
-        public Type ColumnType => view?.FieldType(field) ?? typeof(object);
+        public Type ColumnType => view?.FieldType(FieldName) ?? typeof(object);
         public FixedStyle Fixed { get; set; }
         public string ToolTip { get; set; }
         public object Tag { get; set; }
@@ -704,8 +706,6 @@ namespace DevExpress.XtraGrid.Views.Base
     public class RowStyleEventArgs : EventArgs { public RowStyleEventArgs(int h) { RowHandle = h; } public int RowHandle { get; } public AppearanceObject Appearance { get; } = new AppearanceObject(); }
     public delegate void RowStyleEventHandler(object sender, RowStyleEventArgs e);
     public delegate void RowObjectEventHandler(object sender, RowObjectEventArgs e);
-    public class InitNewRowEventArgs : EventArgs { public InitNewRowEventArgs(int h) { RowHandle = h; } public int RowHandle { get; } }
-    public delegate void InitNewRowEventHandler(object sender, InitNewRowEventArgs e);
 }
 
 namespace DevExpress.XtraGrid.Views.Grid
@@ -713,6 +713,8 @@ namespace DevExpress.XtraGrid.Views.Grid
     public enum DrawFocusRectStyle { None, CellFocus, RowFocus, RowFullFocus }
     public enum NewItemRowPosition { None, Top, Bottom }
     public enum GroupFooterShowMode { Hidden, VisibleIfExpanded, VisibleAlways }
+    public class InitNewRowEventArgs : EventArgs { public InitNewRowEventArgs(int h) { RowHandle = h; } public int RowHandle { get; } }
+    public delegate void InitNewRowEventHandler(object sender, InitNewRowEventArgs e);
     public enum GridEditingMode { Default, Inplace, EditForm, EditFormInplace, EditFormInplaceHideCurrentRow }
     public class GridOptionsView
     {

@@ -21,7 +21,9 @@ public static class Soap
             var doc = await XDocument.LoadAsync(ctx.Request.Body, LoadOptions.None, ctx.RequestAborted);
             var body = doc.Root.Elements().First(e => e.Name.LocalName == "Body");
             var req = body.Elements().First();
-            string op = req.Name.LocalName;
+            string op = req.Name.LocalName, action = ctx.Request.Headers["SOAPAction"].ToString().Trim('"');
+            action = action[(action.LastIndexOfAny(new[] { '#', '/' }) + 1)..];
+            if (ops.ContainsKey(action)) op = action;
             XElement resp;
             try
             {

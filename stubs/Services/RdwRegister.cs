@@ -84,7 +84,7 @@ public static class Rdw
         return v;
     }
 
-    public static Keurmeester Keurmeester(string pas, string pin)
+    public static Keurmeester Km(string pas, string pin)
     {
         var k = Keurmeesters.FirstOrDefault(x => x.Pas == pas) ?? throw new RdwFout(4, "Pasnummer keurmeester onbekend");
         if (!string.IsNullOrEmpty(pin) && pin != k.Pin) throw new RdwFout(5, "Pincode keurmeester onjuist");
@@ -111,7 +111,7 @@ public static class Rdw
         lock (Sync)
         {
             var v = Zoek(kenteken, meldcode);
-            if (!string.IsNullOrEmpty(pas)) Keurmeester(pas, pin);
+            if (!string.IsNullOrEmpty(pas)) Km(pas, pin);
             var lijst = gebreken.ToList();
             if (goed && lijst.Any(g => g.Actie == "AFK")) throw new RdwFout(7, "Goedkeuring met een afkeurpunt is niet toegestaan");
             if (!goed && !lijst.Any(g => g.Actie is "AFK" or "REP")) throw new RdwFout(8, "Afkeuring zonder afkeur- of reparatiepunt");
@@ -128,7 +128,7 @@ public static class Rdw
                 var vandaag = DateTime.Today;
                 v.ApkVervaldatum = (vandaag >= v.ApkVervaldatum.AddMonths(-2) && vandaag <= v.ApkVervaldatum ? v.ApkVervaldatum : vandaag).AddYears(1);
                 a.Vervaldatum = v.ApkVervaldatum;
-                a.Steekproef = Meldingen.Count(m => m.Goed) % 3 == 2;
+                a.Steekproef = Meldingen.Count(m => m.Goed) % 2 == 1;
             }
             Meldingen.Add(a);
             return a;
@@ -159,7 +159,7 @@ public static class Rdw
     public static IEnumerable<Controlepunt> Punten(DateTime? sinds) => Controlepunten.Where(c => !sinds.HasValue || c.Gewijzigd > sinds.Value);
 
     /// <summary>Rest-BPM: the gross BPM less the flat-rate depreciation for the vehicle's age in months.</summary>
-    public static (decimal Rest, decimal Percentage, int Maanden) RestBpm(Voertuig v, DateTime datum)
+    public static (decimal Bedrag, decimal Percentage, int Maanden) RestBpm(Voertuig v, DateTime datum)
     {
         int maanden = Math.Max(0, (datum.Year - v.Det.Year) * 12 + datum.Month - v.Det.Month - (datum.Day < v.Det.Day ? 1 : 0));
         decimal[] perMaand = { 12m, 4m, 4m, 3.5m, 3.5m, 1.5m, 1.5m, 1.5m, 1.5m };
@@ -313,6 +313,7 @@ public static class X
         ns ??= name.Namespace;
         var e = new XElement(name);
         if (o == null) return e;
+        if (o is XElement x) return x;
         if (Leaf(o)) { e.Value = Text(o); return e; }
         foreach (var p in o.GetType().GetProperties())
         {
@@ -327,7 +328,7 @@ public static class X
         return e;
     }
 
-    static bool Leaf(object o) => o is string || o is byte[] || o.GetType().IsPrimitive || o is decimal || o is DateTime || o is DateOnly || o is TimeOnly || o is XText;
+    static bool Leaf(object o) => o is string || o is XElement || o is byte[] || o.GetType().IsPrimitive || o is decimal || o is DateTime || o is DateOnly || o is TimeOnly || o is XText;
 
     public static string Text(object o) => o switch
     {

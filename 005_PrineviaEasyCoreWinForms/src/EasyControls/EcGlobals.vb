@@ -24,6 +24,35 @@ Namespace EasyControls
       Kenteken
       AanUit
       Postcode
+      EDFNone = Geen
+      EDFInteger = GeheelGetal
+      EDFAmount = DecimaalGetal
+      EDFPercent = DecimaalGetal
+      EDFAmountPA = DecimaalGetalPositief
+      Aantal = GeheelGetal
+      Bedrag = DecimaalGetal
+      Ratio = DecimaalGetal
+      Percentage = DecimaalGetal
+      Afstand = GeheelGetalPositief
+      Getal = GeheelGetal
+      Telefoon = Telefoonnummer
+      [Integer] = GeheelGetal
+      IntegerOnly = GeheelGetal
+      numeriekGeheel = GeheelGetal
+      Numeriek = DecimaalGetal
+      Tellerstand = GeheelGetalPositief
+      CijferNoPoints = GeheelGetalPositief
+      Kenteken2008 = Kenteken
+      Licenseplate = Kenteken
+      String_Postalcode = Postcode
+      Geldig = 13
+      Indien_Numeriek
+      alphanumeriek
+      Text_Uppercase_As_you_type
+      UpperCase
+      LeadingZeros
+      KentekenCardNr
+      MMKNumber
     End Enum
 
     Public Shared Sub SetRegularExpression(format As EcDisplayFormat, ByVal maxLength As Integer, ByVal maxDecimals As Integer, ByRef mask As MaskProperties, ByRef displayFormat As FormatInfo, Optional clearRegularExpression As Boolean = False)

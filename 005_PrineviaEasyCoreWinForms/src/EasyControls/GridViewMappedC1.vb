@@ -288,7 +288,7 @@ Public Class GridViewMappedC1
         ' raised, but True is still returned and the flag is cleared.
         If m_RaiseBeforeColChange Then
             e.ChangeType = C1_CancelEventArgs.C1_ColumnOrRowChange.ColumnChange
-            If Not Prinevia.EasyCore.GlobalFunctions.IsDesignMode() Then
+            If Not Prinevia.EasyCore.WinForms.GlobalFunctions.IsDesignMode() Then
                 RaiseEvent BeforeRowColChange(Me, e)
             End If
             If Not e.Cancel Then
@@ -303,7 +303,7 @@ Public Class GridViewMappedC1
         Dim [RaiseEvent] As Boolean = False
         If m_RaiseBeforeRowChange Then
             e.ChangeType = C1_CancelEventArgs.C1_ColumnOrRowChange.RowChange
-            If Not Prinevia.EasyCore.GlobalFunctions.IsDesignMode() Then
+            If Not Prinevia.EasyCore.WinForms.GlobalFunctions.IsDesignMode() Then
                 RaiseEvent BeforeRowColChange(Me, e)
             End If
             If Not e.Cancel Then
@@ -513,7 +513,7 @@ Public Class GridViewMappedC1
                 raiseArgs.LastCol = e.PrevFocusedColumn
                 raiseArgs.LastRow = -1
 
-                If Not Prinevia.EasyCore.GlobalFunctions.IsDesignMode() Then
+                If Not Prinevia.EasyCore.WinForms.GlobalFunctions.IsDesignMode() Then
                     RaiseEvent RowColChange(Me, raiseArgs)
                     RaiseEvent CheckColumnLock(Me, Me.LockColumns, Me.AddNewMode, m_EnterKeyColumnLock)
                 End If
@@ -554,7 +554,7 @@ Public Class GridViewMappedC1
             raiseArgs.ChangeType = C1_RowColChangeEventArgs.C1_ColumnOrRowChange.RowChange
             raiseArgs.LastCol = Nothing
             raiseArgs.LastRow = e.PrevFocusedRowHandle
-            If Not Prinevia.EasyCore.GlobalFunctions.IsDesignMode() Then
+            If Not Prinevia.EasyCore.WinForms.GlobalFunctions.IsDesignMode() Then
                 RaiseEvent RowColChange(Me, raiseArgs)
                 RaiseEvent CheckColumnLock(Me, Me.LockColumns, Me.AddNewMode, m_EnterKeyColumnLock)
             End If
@@ -597,7 +597,7 @@ Public Class GridViewMappedC1
         ' CheckColumnLock is raised only after a validated edit or an Enter press. The validated
         ' flag is then reset for the next editor session.
         If m_EditorValidated OrElse m_EnterKeyColumnLock Then
-            If Not Prinevia.EasyCore.GlobalFunctions.IsDesignMode() Then
+            If Not Prinevia.EasyCore.WinForms.GlobalFunctions.IsDesignMode() Then
                 RaiseEvent CheckColumnLock(Me, Me.LockColumns, Me.AddNewMode, m_EnterKeyColumnLock)
             End If
         End If

@@ -99,6 +99,10 @@ Public Class GroupControl
 
     End Sub
 
+    Public Sub SetDefaultsForChildControls()
+        GlobalFunctions.SetDefaultsForChildControls(Me)
+    End Sub
+
     Private Sub GroupControl_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Click
         RaiseEvent GroupControlClicked(Me, Nothing)
     End Sub

@@ -515,6 +515,8 @@ Public Class KeyValueSearchEdit
         End If
     End Sub
 
+    Private fOldEditValue As Object
+
     Public Sub KillOldEditValue()
         fOldEditValue = Nothing
     End Sub

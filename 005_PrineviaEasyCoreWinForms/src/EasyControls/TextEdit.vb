@@ -651,6 +651,12 @@ Public Class TextEdit
     End Function
 #End Region
 
+    Private lastChangedEditValue As Object
+
+    Private Sub TextEdit_Validated(sender As Object, e As EventArgs) Handles Me.Validated
+        lastChangedEditValue = EditValue
+    End Sub
+
     Private Sub TextEdit_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' When Enter validates but EditValue still equals lastChangedEditValue, Validated is
         ' raised directly for non-mandatory fields.

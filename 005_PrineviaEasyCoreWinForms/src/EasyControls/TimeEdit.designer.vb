@@ -20,7 +20,7 @@ Partial Class TimeEdit
         'fPropertiesTimeEdit
         '
         Me.fPropertiesTimeEdit.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(CType(-5, DevExpress.XtraEditors.Controls.ButtonPredefines))})
-        Me.fProperties.Name = "fProperties"
+        Me.fPropertiesTimeEdit.Name = "fProperties"
         '
         'LayoutControlTimeEdit
         '
@@ -43,7 +43,7 @@ Partial Class TimeEdit
         Me.LayoutControlGroupTimeEdit.Spacing = New DevExpress.XtraLayout.Utils.Padding(0, 0, 0, 0)
         Me.LayoutControlGroupTimeEdit.Text = "LayoutControlGroup1"
         Me.LayoutControlGroupTimeEdit.TextVisible = False
-        CType(Me.fProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.fPropertiesTimeEdit, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LayoutControlTimeEdit, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LayoutControlGroupTimeEdit, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)

@@ -21,5 +21,10 @@ namespace Prinevia.Common.Extensions
             return false;
         }
 
+        public static DataTable FirstTable(this DataSet ds)
+        {
+            return ds.Tables.Count > 0 ? ds.Tables[0] : null;
+        }
+
     }
 }

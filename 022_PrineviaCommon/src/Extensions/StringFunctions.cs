@@ -52,6 +52,11 @@ namespace Prinevia.Common.Extensions
             return String.IsNullOrEmpty(s);
         }
 
+        public static bool String2Boolean(this String s, bool defaultWaarde = false)
+        {
+            return Prinevia.Common.StringFunctions.String2Boolean(s, defaultWaarde);
+        }
+
         /// <summary>
         /// Check if the string is a valid email address or not
         /// </summary>

@@ -1,0 +1,4 @@
+' The argument of MultiBrowser's ConsoleMessage event.
+Public Class MultiBrowserMessageArgs
+    Inherits EventArgs
+End Class
