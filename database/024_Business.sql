@@ -469,6 +469,23 @@ CREATE TABLE AVastGeg (
     TmsUpdate datetime NULL,
     TmsCreate datetime NULL,
     Uid smallint NULL,
+    -- also mapped by 015's AVastGeg (LINQ to SQL): its key cfg_ID and the planning settings
+    cfg_ID int IDENTITY(1,1) NOT NULL,
+    cfg_FaktuurregelsNaarAutohistorie smallint NOT NULL DEFAULT 0, cfg_FaktuurAnnulerenToegestaan bit NOT NULL DEFAULT 0,
+    cfg_VoorraadHistorieBijhouden bit NOT NULL DEFAULT 0, cfg_FaktuurStatistiekBijhouden bit NOT NULL DEFAULT 0,
+    cfg_DagstatistiekBijhouden bit NOT NULL DEFAULT 0, cfg_ArbeidStatistiekBijhouden bit NOT NULL DEFAULT 0,
+    cfg_ArtGroepArbeid int NOT NULL DEFAULT 0, cfg_ArtArbeidGesplitst int NOT NULL DEFAULT 0, cfg_KlantDefaultFaktuurLayout int NOT NULL DEFAULT 0,
+    cfg_HbasePathConfigIni varchar(150) NOT NULL DEFAULT '', cfg_GoeOnt_Dagboek smallint NOT NULL DEFAULT 0,
+    cfg_GoeOnt_TeOntvInkoopFakturen int NOT NULL DEFAULT 0, cfg_GoeOnt_Herwaardering int NOT NULL DEFAULT 0,
+    cfg_VooKor_Dagboek smallint NOT NULL DEFAULT 0, cfg_VooKor_Verschillenrekening int NOT NULL DEFAULT 0,
+    cfg_AfmeldenVia smallint NOT NULL DEFAULT 0, cfg_ExactMod bit NOT NULL DEFAULT 0, cfg_ExportPath varchar(100) NOT NULL DEFAULT '',
+    cfg_KlantnrInterneFakturatie int NOT NULL DEFAULT 0, cfg_TijdInWoVerplicht bit NOT NULL DEFAULT 0,
+    cfg_SluitbPerMutDatum bit NOT NULL DEFAULT 0, cfg_ResumeBoekingsverslag bit NOT NULL DEFAULT 0,
+    cfg_BetaalBestandSelectieKnopPerLev bit NOT NULL DEFAULT 0, cfg_BetaalBestandVervallenSelecteren bit NOT NULL DEFAULT 0,
+    cfg_InkoopMargeSysteemVerplicht bit NOT NULL DEFAULT 0,
+    cfg_PlanningPeriode int NOT NULL DEFAULT 0, cfg_PlanningStartTijd datetime NOT NULL DEFAULT '1900-01-01',
+    cfg_PlanningEindTijd datetime NOT NULL DEFAULT '1900-01-01', cfg_PlanningDuur int NOT NULL DEFAULT 0,
+    cfg_PlanningOverboekControle bit NOT NULL DEFAULT 0, cfg_PlanningRefreshTime int NOT NULL DEFAULT 0,
     PRIMARY KEY (cfg_Key)
 )
 GO

@@ -164,7 +164,7 @@ namespace DevExpress.XtraPdfViewer
         public PdfNavigationPaneVisibility NavigationPaneInitialVisibility { get; set; }
         public PdfNavigationPaneVisibility NavigationPaneVisibility { get; set; }
         public PdfNavigationPanePageVisibility NavigationPanePageVisibility { get; set; }
-        public XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
+        public BorderStyle BorderStyle { get; set; }
         public bool IsDocumentOpened => doc != null;
         public event EventHandler DocumentChanged;
         public void LoadDocument(Stream s) { var ms = new MemoryStream(); s.CopyTo(ms); doc = ms.ToArray(); Invalidate(); DocumentChanged?.Invoke(this, EventArgs.Empty); }

@@ -68,8 +68,10 @@ namespace DevExpress.Utils
     }
     public class SerializableAppearanceObject : AppearanceObject { }
     /// <summary>Named appearances, made on first use.</summary>
-    public class Appearances
+    public class Appearances : IEnumerable<AppearanceObject>
     {
+        public IEnumerator<AppearanceObject> GetEnumerator() => d.Values.GetEnumerator();
+        System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() => GetEnumerator();
         readonly Dictionary<string, AppearanceObject> d = new Dictionary<string, AppearanceObject>();
         protected AppearanceObject G([CallerMemberName] string n = null) { if (!d.TryGetValue(n, out var a)) d[n] = a = new AppearanceObject(); return a; }
         public AppearanceObject Normal => G(); public AppearanceObject Hovered => G(); public AppearanceObject Pressed => G(); public AppearanceObject Disabled => G();
@@ -84,6 +86,7 @@ namespace DevExpress.Utils
         public AppearanceObject FocusedCardCaption => G(); public AppearanceObject CardCaption => G(); public AppearanceObject SelectedCardCaption => G(); public AppearanceObject FieldEditingValue => G();
         public AppearanceObject Button => G(); public AppearanceObject ButtonDisabled => G(); public AppearanceObject ButtonHover => G(); public AppearanceObject ButtonPressed => G();
         public AppearanceObject ItemNormal => G(); public AppearanceObject AppearanceCaption => G(); public AppearanceObject Preview => G(); public AppearanceObject TopNewRow => G();
+        public AppearanceObject ItemActive => G(); public AppearanceObject ColumnFilterButton => G();
     }
 
     public class KeyShortcut
@@ -108,7 +111,7 @@ namespace DevExpress.Utils
         }
     }
 
-    public abstract class BaseToolTipItem { public string Text { get; set; } public Image Image { get; set; } public int LeftIndent { get; set; } public AppearanceObject Appearance { get; } = new AppearanceObject(); public ToolTipIconType Icon { get; set; } public bool AllowHtmlText { get; set; } }
+    public abstract class BaseToolTipItem { public string Text { get; set; } public Image Image { get => ImageOptions.Image; set => ImageOptions.Image = value; } public DevExpress.XtraEditors.ImageOptions ImageOptions { get; } = new DevExpress.XtraEditors.ImageOptions(); public int LeftIndent { get; set; } public AppearanceObject Appearance { get; } = new AppearanceObject(); public ToolTipIconType Icon { get; set; } public bool AllowHtmlText { get; set; } }
     public class ToolTipItem : BaseToolTipItem { }
     public class ToolTipTitleItem : ToolTipItem { }
     public class ToolTipSeparatorItem : BaseToolTipItem { }
@@ -116,10 +119,13 @@ namespace DevExpress.Utils
     {
         public List<BaseToolTipItem> Items { get; } = new List<BaseToolTipItem>();
         public int MaxWidth { get; set; }
-        public bool AllowHtmlText { get; set; }
+        public bool FixedTooltipWidth { get; set; }
+        public DefaultBoolean AllowHtmlText { get; set; }
+        /// <summary>Fills the tip from a title, contents and footer.</summary>
+        public void Setup(SuperToolTipSetupArgs a) { Items.Clear(); if (!string.IsNullOrEmpty(a.Title.Text) || a.Title.Image != null) Items.Add(a.Title); Items.Add(a.Contents); if (a.ShowFooterSeparator) Items.Add(new ToolTipSeparatorItem()); if (!string.IsNullOrEmpty(a.Footer.Text)) Items.Add(a.Footer); AllowHtmlText = a.AllowHtmlText; }
         public override string ToString() => string.Join(Environment.NewLine, Items.ConvertAll(i => i.Text));
     }
-    public class SuperToolTipSetupArgs { public ToolTipTitleItem Title { get; } = new ToolTipTitleItem(); public ToolTipItem Contents { get; } = new ToolTipItem(); }
+    public class SuperToolTipSetupArgs { public ToolTipTitleItem Title { get; } = new ToolTipTitleItem(); public ToolTipItem Contents { get; } = new ToolTipItem(); public ToolTipTitleItem Footer { get; } = new ToolTipTitleItem(); public DefaultBoolean AllowHtmlText { get; set; } public bool ShowFooterSeparator { get; set; } }
     public class SuperToolTipWindow : Form { }
     public class ToolTipControlInfo
     {
@@ -200,6 +206,7 @@ namespace DevExpress.Utils
             var f = Form.ActiveForm; if (a.Show && f != null) tip.Show(a.ToolTip ?? a.SuperTip?.ToString() ?? "", f, f.PointToClient(p), AutoPopDelay > 0 ? AutoPopDelay : 5000);
         }
         public void ShowHint(ToolTipControllerShowEventArgs a) { BeforeShow?.Invoke(this, a); var f = Form.ActiveForm; if (a.Show && f != null) tip.Show(a.ToolTip ?? a.SuperTip?.ToString() ?? "", f, f.PointToClient(Cursor.Position), 5000); }
+        public void ShowHint(ToolTipControllerShowEventArgs a, Control c) { BeforeShow?.Invoke(this, a); if (a.Show && c != null) tip.Show(a.ToolTip ?? a.SuperTip?.ToString() ?? "", c, 0, c.Height, AutoPopDelay > 0 ? AutoPopDelay : 5000); }
         public ToolTipControllerShowEventArgs CreateShowArgs() => new ToolTipControllerShowEventArgs();
         public void HideHint() { foreach (Form f in Application.OpenForms) tip.Hide(f); }
         internal ToolTipControlInfo Ask(Control c, Point p) { var a = new ToolTipControllerGetActiveObjectInfoEventArgs(c, p); GetActiveObjectInfo?.Invoke(this, a); return a.Info; }
@@ -252,6 +259,7 @@ namespace DevExpress.LookAndFeel
     public enum SkinStyle { DevExpress, Office2019Colorful, Bezier, Basic }
     public class UserLookAndFeel
     {
+        public void SetStyle(LookAndFeelStyle style, bool xp, bool useDefault) { Style = style; UseWindowsXPTheme = xp; UseDefaultLookAndFeel = useDefault; }
         public static UserLookAndFeel Default { get; } = new UserLookAndFeel();
         public LookAndFeelStyle Style { get; set; } = LookAndFeelStyle.Skin;
         public string SkinName { get; set; } = "DevExpress Style";
@@ -303,4 +311,11 @@ namespace DevExpress.Portable
         public PortablePadding(int l, int t, int r, int b) { Left = l; Top = t; Right = r; Bottom = b; }
         public int Left { get; set; } public int Top { get; set; } public int Right { get; set; } public int Bottom { get; set; }
     }
+}
+namespace DevExpress.Utils.Win { public class ToolTipControllerVistaWindow : Form { } }
+namespace DevExpress.Utils.Menu
+{
+    public class DXPopupMenu : ContextMenuStrip { }
+    public interface IDXMenuManager { }
+    public static class MenuManagerHelper { public static void ShowMenu(DXPopupMenu menu, DevExpress.LookAndFeel.UserLookAndFeel lf, IDXMenuManager manager, Control c, Point p) => menu?.Show(c, p); }
 }

@@ -398,7 +398,7 @@ namespace DevExpress.XtraBars.Docking
 {
     public enum DockingStyle { Float, Top, Bottom, Left, Right, Fill }
     public class ControlContainer : Panel { }
-    public class DockPanelOptions { public bool ShowCloseButton { get; set; } = true; public bool ShowAutoHideButton { get; set; } = true; public bool ShowMaximizeButton { get; set; } = true; public bool AllowFloating { get; set; } = true; public bool AllowDockFill { get; set; } = true; public bool FloatOnDblClick { get; set; } = true; }
+    public class DockPanelOptions { public bool AllowDockBottom { get; set; } = true; public bool AllowDockTop { get; set; } = true; public bool AllowDockLeft { get; set; } = true; public bool AllowDockRight { get; set; } = true; public bool ShowCloseButton { get; set; } = true; public bool ShowAutoHideButton { get; set; } = true; public bool ShowMaximizeButton { get; set; } = true; public bool AllowFloating { get; set; } = true; public bool AllowDockFill { get; set; } = true; public bool FloatOnDblClick { get; set; } = true; }
     /// <summary>A docked panel with a caption; its ControlContainer holds the content.</summary>
     public class DockPanel : Panel, ISupportInitialize
     {
@@ -420,13 +420,14 @@ namespace DevExpress.XtraBars.Docking
         public void BeginInit() { }
         public void EndInit() { }
     }
+    public class DockPanelCollection : Collection<DockPanel> { public void AddRange(DockPanel[] p) { foreach (var x in p) Add(x); } }
     public enum DockVisibility { Visible, Hidden, AutoHide }
     public class DockManager : Component, ISupportInitialize
     {
         public DockManager() { }
         public DockManager(IContainer c) { c?.Add(this); }
         public ContainerControl Form { get; set; }
-        public Collection<DockPanel> RootPanels { get; } = new Collection<DockPanel>();
+        public DockPanelCollection RootPanels { get; } = new DockPanelCollection();
         public string[] TopZIndexControls { get; set; }
         public BarAndDockingController Controller { get; set; }
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
@@ -569,9 +570,9 @@ namespace DevExpress.XtraBars.Ribbon
         public void AddRange(GalleryItem[] items) { foreach (var i in items) Add(i); }
         protected override void InsertItem(int i, GalleryItem x) { x.GalleryGroup = g; base.InsertItem(i, x); }
     }
-    public class GalleryItemGroup { public GalleryItemGroup() { Items = new GalleryItemCollection(this); } public string Caption { get; set; } public bool Visible { get; set; } = true; public GalleryItemCollection Items { get; } public object Tag { get; set; } }
+    public class GalleryItemGroup { public GalleryItemGroup() { Items = new GalleryItemCollection(this); } public List<GalleryItem> GetCheckedItems() => Items.Where(i => i.Checked).ToList(); public string Caption { get; set; } public bool Visible { get; set; } = true; public GalleryItemCollection Items { get; } public object Tag { get; set; } }
     public class GalleryItemGroupCollection : Collection<GalleryItemGroup> { public void AddRange(GalleryItemGroup[] g) { foreach (var x in g) Add(x); } }
-    public class GalleryControlClient : Control { }
+    public class GalleryControlClient : Control { public GalleryControl GalleryControl { get; set; } }
     /// <summary>Items in rows of ImageSize cells, painted; a click checks the item and raises ItemClick.</summary>
     public class GalleryControl : Control, ISupportInitialize
     {
@@ -583,7 +584,8 @@ namespace DevExpress.XtraBars.Ribbon
         public GalleryControlClient Controls2 => GalleryControlClient;
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
-        public DefaultBoolean DesignGalleryGroupIndex2 { get; set; }
+        public int DesignGalleryGroupIndex { get; set; }
+        public int DesignGalleryItemIndex { get; set; }
         public void BeginInit() { }
         public void EndInit() => Invalidate();
         protected override void OnMouseClick(MouseEventArgs e)
@@ -611,6 +613,7 @@ namespace DevExpress.XtraBars.Ribbon
 namespace DevExpress.XtraBars.Ribbon.Gallery
 {
     using DevExpress.XtraBars.Ribbon.ViewInfo;
+    public enum CheckDrawMode { Default, ImageAndText, OnlyImage, OnlyText }
     public enum ItemCheckMode { None, SingleCheck, SingleRadio, Multiple, SingleRadioInGroup, SingleCheckInGroup }
     public class BaseGallery
     {
@@ -626,7 +629,11 @@ namespace DevExpress.XtraBars.Ribbon.Gallery
         public object Images { get; set; }
         public event GalleryItemClickEventHandler ItemClick;
         internal void RaiseItemClick(GalleryItem i) => ItemClick?.Invoke(this, new GalleryItemClickEventArgs(null, this, i));
-        public GalleryItem[] GetCheckedItems() => Groups.SelectMany(g => g.Items).Where(i => i.Checked).ToArray();
+        public List<GalleryItem> GetCheckedItems() => GetAllItems().Where(i => i.Checked).ToList();
+        public List<GalleryItem> GetAllItems() => Groups.SelectMany(g => g.Items).ToList();
+        public DevExpress.Utils.Drawing.ImageLayoutMode ItemImageLayout { get; set; }
+        public Size ItemSize { get; set; }
+        public CheckDrawMode CheckDrawMode { get; set; }
         public void SetItemCheck(GalleryItem i, bool v) => i.Checked = v;
     }
     public class GalleryControlGallery : BaseGallery

@@ -180,7 +180,6 @@ namespace DevExpress.XtraEditors.Mask
     }
     public enum AutoCompleteType { Default, None, Strong, Optimistic }
     public class MaskSettings { readonly Dictionary<string, object> d = new Dictionary<string, object>(); public void Set(string key, object value) => d[key] = value; public object Get(string key) => d.TryGetValue(key, out var v) ? v : null; }
-    public class TextBoxMaskBox : TextBox { }
 }
 
 namespace DevExpress.XtraEditors.Repository
@@ -252,6 +251,7 @@ namespace DevExpress.XtraEditors.Repository
     }
     public class RepositoryItemTextEdit : RepositoryItem
     {
+        public RepositoryItemTextEdit Properties => this;
         int maxLength; char pwd; bool sysPwd; CharacterCasing casing;
         public int MaxLength { get => maxLength; set { maxLength = value; Changed(); } }
         public char PasswordChar { get => pwd; set { pwd = value; Changed(); } }
@@ -384,7 +384,9 @@ namespace DevExpress.XtraEditors.Repository
         public object SmallImages { get; set; }
         public object LargeImages { get; set; }
         public int DropDownRows { get; set; } = 7;
-        public HorzAlignment GlyphAlignment2 { get; set; }
+        public bool CycleOnDblClick { get; set; } = true;
+        public bool HotTrackItems { get; set; }
+        public DefaultBoolean ShowToolTipForTrimmedText { get; set; }
         public override string GetDisplayText(object value) => Items.GetItem(value)?.Description ?? base.GetDisplayText(value);
     }
     public class RepositoryItemFontEdit : RepositoryItemComboBox { }
@@ -520,6 +522,7 @@ namespace DevExpress.XtraEditors.ViewInfo
         public virtual string DisplayText => Item?.GetDisplayText(EditValue) ?? Convert.ToString(EditValue);
         public Rectangle Bounds { get; set; }
         public AppearanceObject PaintAppearance { get; } = new AppearanceObject();
+        protected int CalcMinHeight(Graphics g) => (int)Math.Ceiling(PaintAppearance.Font.GetHeight(g)) + 4;
     }
 }
 namespace DevExpress.XtraEditors.Drawing
@@ -574,6 +577,8 @@ namespace DevExpress.XtraEditors
     }
 
     public interface IEditValue { object EditValue { get; set; } }
+    /// <summary>The text box inside a text editor.</summary>
+    public class TextBoxMaskBox : TextBox { }
 
     public class ImageOptions { public Image Image { get; set; } public ImageLocation Location { get; set; } public object ImageList { get; set; } public int ImageIndex { get; set; } = -1; public ImageAlignToText ImageToTextAlignment { get; set; } public int ImageToTextIndent { get; set; } public object SvgImage { get; set; } public Size SvgImageSize { get; set; } }
     public enum ImageAlignToText { None, LeftTop, LeftCenter, LeftBottom, RightTop, RightCenter, RightBottom, TopLeft, TopCenter, TopRight, BottomLeft, BottomCenter, BottomRight }
@@ -592,6 +597,9 @@ namespace DevExpress.XtraEditors
         public bool AllowHtmlTextInToolTip2 { get; set; }
         public DefaultBoolean AllowHtmlTextInToolTip { get; set; }
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
+        public IStyleController StyleController { get; set; }
+        public bool IsDesignMode => DesignMode;
+        public DevExpress.Utils.Menu.IDXMenuManager MenuManager { get; set; }
         public virtual void BeginInit() { }
         public virtual void EndInit() { }
         ToolTip tt;
@@ -604,7 +612,6 @@ namespace DevExpress.XtraEditors
         public BaseStyleControl() { Appearance.Changed += (s, e) => ApplyAppearance(); }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public virtual BorderStyles BorderStyle { get; set; }
-        public IStyleController StyleController { get; set; }
         protected virtual void ApplyAppearance()
         {
             if (Appearance.Options.UseFont || Appearance.FontSizeDelta != 0) Font = Appearance.FontSizeDelta != 0 ? new Font(Appearance.Font.FontFamily, Appearance.Font.Size + Appearance.FontSizeDelta, Appearance.Font.Style) : Appearance.Font;
@@ -720,6 +727,7 @@ namespace DevExpress.XtraEditors
             return t;
         }
         public virtual string DisplayText => FormatValue(editValue, false);
+        protected void UpdateDisplayText() => UpdateBox();
         protected virtual void WriteBox(string text) { if (Box != null && Box.Text != text) Box.Text = text; }
         protected void UpdateBox()
         {
@@ -773,7 +781,7 @@ namespace DevExpress.XtraEditors
         protected override RepositoryItem CreateRepositoryItem() => new RepositoryItemTextEdit();
         protected override Control CreateBox()
         {
-            var t = new TextBox { BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle };
+            var t = new TextBoxMaskBox { BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle };
             t.TextChanged += (s, e) => BoxChanged(Properties.ParseText(t.Text));
             return t;
         }
@@ -1183,6 +1191,7 @@ namespace DevExpress.XtraEditors
             var pb = (PictureBox)Box; pb.Image = Image;
             pb.SizeMode = Properties.SizeMode == PictureSizeMode.Stretch ? PictureBoxSizeMode.StretchImage : Properties.SizeMode == PictureSizeMode.Clip ? PictureBoxSizeMode.Normal : PictureBoxSizeMode.Zoom;
         }
+        protected DevExpress.Utils.Menu.DXPopupMenu Menu { get { var m = new DevExpress.Utils.Menu.DXPopupMenu(); m.Items.Add("Laden...", null, (s, e) => LoadImage()); m.Items.Add("Wissen", null, (s, e) => EditValue = null); return m; } }
         public void LoadImage() { using (var d = new OpenFileDialog()) if (d.ShowDialog() == DialogResult.OK) Image = Image.FromFile(d.FileName); }
     }
 
@@ -1215,6 +1224,7 @@ namespace DevExpress.XtraEditors
         public ImageAlignToText ImageAlignToText { get; set; }
         public ImageOptions ImageOptions { get; } = new ImageOptions();
         public LineLocation LineLocation { get; set; }
+        public bool AutoEllipsis { get; set; }
         public LineOrientation LineOrientation { get; set; }
         public bool LineVisible { get; set; }
         public LabelLineStyle LineStyle { get; set; }
@@ -1263,6 +1273,8 @@ namespace DevExpress.XtraEditors
         public bool AllowFocus { get => GetStyle(ControlStyles.Selectable); set => SetStyle(ControlStyles.Selectable, value); }
         public bool AllowGlyphSkinning { get; set; }
         public bool AutoWidthInLayoutControl { get; set; }
+        public DefaultBoolean ShowFocusRectangle { get; set; }
+        public void ResetSuperTip() => SuperTip = null;
         public bool AllowHtmlDraw { get; set; }
         public ImageLocation ImageLocation { get => ImageOptions.Location; set => ImageOptions.Location = value; }
         public SuperToolTip SuperTip { get => st; set { st = value; (tt = tt ?? new ToolTip()).SetToolTip(this, value?.ToString()); } }
@@ -1334,6 +1346,7 @@ namespace DevExpress.XtraEditors
         public ImageOptions CaptionImageOptions { get; } = new ImageOptions();
         public Image CaptionImage { get => CaptionImageOptions.Image; set { CaptionImageOptions.Image = value; Invalidate(); } }
         public GroupElementLocation CaptionImageLocation { get; set; }
+        public GroupElementLocation CustomHeaderButtonsLocation { get; set; }
         public Padding CaptionImagePadding { get; set; }
         public Collection<object> CustomHeaderButtons { get; } = new Collection<object>();
         public event GroupCaptionCustomDrawEventHandler CustomDrawCaption;
@@ -1355,7 +1368,7 @@ namespace DevExpress.XtraEditors
             TextRenderer.DrawText(e.Graphics, Text, AppearanceCaption.Options.UseFont ? AppearanceCaption.Font : Font, new Rectangle(x, 0, Width - x, r.Height), AppearanceCaption.ForeColor.IsEmpty ? ForeColor : AppearanceCaption.ForeColor, TextFormatFlags.VerticalCenter | TextFormatFlags.Left);
         }
     }
-    public class XtraScrollableControl : ScrollableControl, ISupportInitialize
+    public class XtraScrollableControl : ContainerControl, ISupportInitialize
     {
         public XtraScrollableControl() { AutoScroll = true; }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
@@ -1388,6 +1401,8 @@ namespace DevExpress.XtraEditors
         public Color InactiveGlowColor { get; set; }
         public FormBorderEffect FormBorderEffect { get; set; }
         public bool ShowMdiChildCaptionInParentTitle { get; set; }
+        public bool CloseBox { get; set; } = true;
+        protected override CreateParams CreateParams { get { var p = base.CreateParams; if (!CloseBox) p.ClassStyle |= 0x200; return p; } }
     }
     public enum FormBorderEffect { Default, None, Shadow, Glow }
 
@@ -1433,6 +1448,10 @@ namespace DevExpress.XtraEditors
         public int ItemCount => List.Items.Count;
         public int ItemHeight { get => List.ItemHeight; set { } }
         public bool HotTrackItems { get; set; }
+        public bool IncrementalSearch { get; set; }
+        public bool ShowFocusRect { get; set; } = true;
+        public IStyleController StyleController { get; set; }
+        public SortOrder SortOrder { get => List.Sorted ? SortOrder.Ascending : SortOrder.None; set => List.Sorted = value != SortOrder.None; }
         public bool MultiColumn { get => List.MultiColumn; set => List.MultiColumn = value; }
         public bool SortOrder2 { get; set; }
         public int TopIndex { get => List.TopIndex; set => List.TopIndex = value; }
@@ -1457,6 +1476,7 @@ namespace DevExpress.XtraEditors
         public CheckedListBoxControl() { Controls.Remove(List); Controls.Add(clb); clb.ItemCheck += (s, e) => ItemCheck?.Invoke(this, new ItemCheckEventArgs(e.Index, e.NewValue, e.CurrentValue)); clb.SelectedIndexChanged += (s, e) => SelectedIndexChanged2?.Invoke(this, e); }
         public CheckedListBox.ObjectCollection Items => clb.Items;
         public CheckDrawMode CheckMode { get; set; }
+        public string CheckMember { get; set; }
         public CheckStyles CheckStyle { get; set; }
         public bool CheckOnClick { get => clb.CheckOnClick; set => clb.CheckOnClick = value; }
         public new object DataSource { get => clb.DataSource; set => clb.DataSource = value; }
@@ -1477,6 +1497,7 @@ namespace DevExpress.XtraEditors
     }
 
     public enum TileItemContentAlignment { Default, TopLeft, TopCenter, TopRight, MiddleLeft, MiddleCenter, MiddleRight, BottomLeft, BottomCenter, BottomRight, Manual }
+    public enum TileItemImageScaleMode { Default, NoScale, Stretch, StretchHorizontal, StretchVertical, ZoomInside, ZoomOutside, Squeeze }
     public enum TileItemSize { Default, Small, Medium, Wide, Large }
     public class TileItemElement { public string Text { get; set; } public Image Image { get; set; } public TileItemContentAlignment TextAlignment { get; set; } public TileItemContentAlignment ImageAlignment { get; set; } public AppearanceObject Appearance => Normal; public AppearanceObject Normal { get; } = new AppearanceObject(); public Point TextLocation { get; set; } public Point ImageLocation { get; set; } public Size ImageSize { get; set; } }
     public class TileItemEventArgs : EventArgs { public TileItemEventArgs(TileItem i) { Item = i; } public TileItem Item { get; } }
@@ -1492,6 +1513,8 @@ namespace DevExpress.XtraEditors
         public bool Visible { get; set; } = true;
         public bool Checked { get; set; }
         public Image BackgroundImage { get; set; }
+        public TileItemContentAlignment BackgroundImageAlignment { get; set; }
+        public TileItemImageScaleMode BackgroundImageScaleMode { get; set; }
         public Appearances AppearanceItem { get; } = new Appearances();
         public TileItemContentAlignment TextAlignment2 { get; set; }
         public int Id { get; set; }
@@ -1509,6 +1532,7 @@ namespace DevExpress.XtraEditors
         public int ItemSize { get; set; } = 120;
         public int MaxId { get; set; }
         public bool AllowDrag { get; set; }
+        protected bool AnimateArrival { get; set; }
         public bool AllowSelectedItem { get; set; }
         public bool ShowText { get; set; }
         public TileItemContentAlignment ItemContentAnimation { get; set; }
@@ -1538,6 +1562,7 @@ namespace DevExpress.XtraEditors
 
     public static class XtraMessageBox
     {
+        public static bool AllowCustomLookAndFeel { get; set; }
         public static bool AllowHtmlText { get; set; }
         public static DialogResult Show(string text) => MessageBox.Show(text);
         public static DialogResult Show(string text, string caption) => MessageBox.Show(text, caption);

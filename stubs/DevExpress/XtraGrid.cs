@@ -21,13 +21,14 @@ using DevExpress.XtraGrid.Views.Grid.ViewInfo;
 namespace DevExpress.XtraGrid
 {
     public class ViewRepositoryCollection : Collection<BaseView> { public void AddRange(BaseView[] v) { foreach (var x in v) Add(x); } }
-    public class GridLevelNode { public Collection<GridLevelNode> Nodes { get; } = new Collection<GridLevelNode>(); public BaseView LevelTemplate { get; set; } public string RelationName { get; set; } }
+    public class GridLevelNode { public GridLevelNodeCollection Nodes { get; } = new GridLevelNodeCollection(); public BaseView LevelTemplate { get; set; } public string RelationName { get; set; } }
+    public class GridLevelNodeCollection : Collection<GridLevelNode> { public GridLevelNode Add(string relation, BaseView template) { var n = new GridLevelNode { RelationName = relation, LevelTemplate = template }; Add(n); return n; } }
     public class GridControlNavigator { public NavigatorButtons Buttons { get; } = new NavigatorButtons(); public bool Visible { get; set; } }
     public class NavigatorButtons { public NavigatorButton Append { get; } = new NavigatorButton(); public NavigatorButton Remove { get; } = new NavigatorButton(); public NavigatorButton Edit { get; } = new NavigatorButton(); public NavigatorButton EndEdit { get; } = new NavigatorButton(); public NavigatorButton CancelEdit { get; } = new NavigatorButton(); }
     public class NavigatorButton { public bool Visible { get; set; } = true; public bool Enabled { get; set; } = true; }
 
     /// <summary>The grid control: shows its MainView's columns of DataSource in a DataGridView.</summary>
-    public class GridControl : Control, ISupportInitialize
+    public class GridControl : BaseControl
     {
         public const int InvalidRowHandle = int.MinValue, NewItemRowHandle = int.MinValue + 1, AutoFilterRowHandle = int.MinValue + 2;
         internal readonly GridBox Box;
@@ -37,10 +38,8 @@ namespace DevExpress.XtraGrid
         public RepositoryItemCollection RepositoryItems { get; } = new RepositoryItemCollection();
         public GridLevelNode LevelTree { get; } = new GridLevelNode();
         public GridControlNavigator EmbeddedNavigator { get; } = new GridControlNavigator();
-        public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel();
         public bool UseEmbeddedNavigator { get; set; }
         public bool ShowOnlyPredefinedDetails { get; set; }
-        public ToolTipController ToolTipController { get; set; }
         public BaseView MainView { get => main; set { main = value; if (value != null) { if (!ViewCollection.Contains(value)) ViewCollection.Add(value); value.Attach(this); } Rebind(); } }
         public BaseView DefaultView => main;
         public BaseView FocusedView { get => main; set { } }
@@ -56,8 +55,7 @@ namespace DevExpress.XtraGrid
         public void ForceInitialize() { }
         public void BeginUpdate() => Box.SuspendLayout();
         public void EndUpdate() { Box.ResumeLayout(); Box.Invalidate(); }
-        public void BeginInit() { }
-        public void EndInit() => Rebind();
+        public override void EndInit() => Rebind();
         internal void Rebind() => (main as ColumnView)?.Bind();
         public new bool Focus() => Box.Focus();
         public void ShowPrintPreview() { }
@@ -223,8 +221,11 @@ namespace DevExpress.XtraGrid.Views.Base
     /// <summary>A view of a GridControl.</summary>
     public class BaseView : Component, ISupportInitialize
     {
-        public GridControl GridControl { get; private set; }
-        internal virtual void Attach(GridControl g) { GridControl = g; }
+        GridControl grid;
+        public GridControl GridControl { get => grid; set { if (value != null && value != grid) Attach(value); } }
+        internal virtual void Attach(GridControl g) { grid = g; }
+        public virtual bool CloseEditor() => true;
+        public virtual bool UpdateCurrentRow() => true;
         public string Name { get; set; }
         public string ViewCaption { get; set; }
         public object Tag { get; set; }
@@ -567,7 +568,13 @@ namespace DevExpress.XtraGrid.Views.Base
             InitNewRow?.Invoke(this, new InitNewRowEventArgs(h));
             FocusedRowHandle = h; rowModified = true;
         }
-        public bool UpdateCurrentRow()
+        protected void UpdateCurrentRowCore() => UpdateCurrentRow();
+        public int GetFocusedDataSourceRowIndex() => GetDataSourceRowIndex(FocusedRowHandle);
+        protected object EditingCell => FocusedColumn;
+        protected void ActivateEditor(object cell) => ShowEditor();
+        protected bool AllowAutoPopulateColumns => true;
+        public IList<GridColumn> VisibleColumns => Columns.Where(c => c.Visible).OrderBy(c => c.VisibleIndex).ToList();
+        public override bool UpdateCurrentRow()
         {
             if (!CloseEditor()) return false;
             if (!ValidateCurrentRow()) return false;
@@ -688,7 +695,8 @@ namespace DevExpress.XtraGrid.Views.Base
             return true;
         }
         public bool ValidateEditor() => PostEditor();
-        public bool CloseEditor() { if (ActiveEditor == null) return true; if (!PostEditor()) return false; HideEditor(); return true; }
+        public bool CloseEditor(bool cause) => CloseEditor();
+        public override bool CloseEditor() { if (ActiveEditor == null) return true; if (!PostEditor()) return false; HideEditor(); return true; }
         public void HideEditor()
         {
             var ed = ActiveEditor; if (ed == null) return;
@@ -725,7 +733,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public int BestFitMaxRowCount { get; set; } = -1; public bool ShowViewCaption { get; set; } public bool ShowButtonMode2 { get; set; } public GroupFooterShowMode GroupFooterShowMode { get; set; } public bool AllowCellMerge { get; set; } public bool ShowHeaderPanel { get; set; } = true;
         public bool ShowFocusedFrame { get; set; } = true; public bool AllowHtmlDrawHeaders { get; set; } public bool AllowHtmlDrawGroups { get; set; } public bool ShowPreviewRowLines { get; set; } public int RowSeparatorHeight { get; set; } public bool EnableAppearanceFocusedRow { get; set; } = true;
     }
-    public class GridOptionsBehavior { public bool Editable { get; set; } = true; public bool ReadOnly { get; set; } public bool AllowAddRows2 { get; set; } public DefaultBoolean AllowAddRows { get; set; } public DefaultBoolean AllowDeleteRows { get; set; } public bool AutoPopulateColumns { get; set; } = true; public bool ImmediateUpdateRowPosition { get; set; } = true; public bool AutoSelectAllInEditor { get; set; } = true; public bool AllowIncrementalSearch { get; set; } public bool CopyToClipboardWithColumnHeaders { get; set; } = true; public bool FocusLeaveOnTab { get; set; } public DevExpress.XtraGrid.Views.Base.EditorShowMode EditorShowMode { get; set; } public GridEditingMode EditingMode { get; set; } public bool AllowPartialRedrawOnScrolling { get; set; } = true; public bool AutoExpandAllGroups { get; set; } public bool KeepFocusedRowOnUpdate { get; set; } = true; public bool AllowFixedGroups2 { get; set; } }
+    public class GridOptionsBehavior { public bool Editable { get; set; } = true; public bool ReadOnly { get; set; } public bool AllowAddRows2 { get; set; } public DefaultBoolean AllowAddRows { get; set; } public DefaultBoolean AllowDeleteRows { get; set; } public bool AutoPopulateColumns { get; set; } = true; public bool ImmediateUpdateRowPosition { get; set; } = true; public DefaultBoolean AllowPixelScrolling { get; set; } public bool AutoSelectAllInEditor { get; set; } = true; public bool AllowIncrementalSearch { get; set; } public bool CopyToClipboardWithColumnHeaders { get; set; } = true; public bool FocusLeaveOnTab { get; set; } public DevExpress.XtraGrid.Views.Base.EditorShowMode EditorShowMode { get; set; } public GridEditingMode EditingMode { get; set; } public bool AllowPartialRedrawOnScrolling { get; set; } = true; public bool AutoExpandAllGroups { get; set; } public bool KeepFocusedRowOnUpdate { get; set; } = true; public bool AllowFixedGroups2 { get; set; } }
     public class GridOptionsSelection { public bool EnableAppearanceFocusedCell { get; set; } = true; public bool EnableAppearanceFocusedRow { get; set; } = true; public bool EnableAppearanceHideSelection { get; set; } = true; public bool MultiSelect { get; set; } public GridMultiSelectMode MultiSelectMode { get; set; } public bool UseIndicatorForSelection { get; set; } = true; public bool InvertSelection { get; set; } public DefaultBoolean ShowCheckBoxSelectorInColumnHeader { get; set; } public int CheckBoxSelectorColumnWidth { get; set; } }
     public enum GridMultiSelectMode { RowSelect, CellSelect, CheckBoxRowSelect }
     public class GridOptionsCustomization { public bool AllowFilter { get; set; } = true; public bool AllowGroup { get; set; } = true; public bool AllowSort { get; set; } = true; public bool AllowColumnMoving { get; set; } = true; public bool AllowColumnResizing { get; set; } = true; public bool AllowQuickHideColumns { get; set; } = true; public bool AllowRowSizing { get; set; } public bool ShowSaveLoadLayoutButtons { get; set; } public bool AllowChangeColumnParent { get; set; } }
@@ -758,6 +766,9 @@ namespace DevExpress.XtraGrid.Views.Grid
     {
         public GridView() { }
         public GridView(IContainer c) { c?.Add(this); }
+        public GridView(GridControl g) { GridControl = g; }
+        /// <summary>Takes the other view's settings.</summary>
+        public void Assign(BaseView v, bool copyEvents) { if (v is GridView g) { RowHeight = g.RowHeight; FocusRectStyle = g.FocusRectStyle; } }
         public GridOptionsView OptionsView { get; } = new GridOptionsView();
         public GridOptionsBehavior OptionsBehavior { get; } = new GridOptionsBehavior();
         public GridOptionsSelection OptionsSelection { get; } = new GridOptionsSelection();
@@ -860,7 +871,15 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         public bool IsValid => HitTest != GridHitTest.None;
         public object View { get; set; }
     }
-    public class GridViewInfo { readonly GridView v; public GridViewInfo(GridView v) { this.v = v; } public Rectangle ViewRects2 => Rectangle.Empty; }
+    public class GridViewInfo { readonly GridView v; public GridViewInfo(GridView v) { this.v = v; } public GridColumnsInfo ColumnsInfo => new GridColumnsInfo(v); }
+    public class GridColumnInfo { public HorzAlignment DefaultValueAlignment { get; set; } }
+    public class GridColumnInfoArgs { public GridColumn Column { get; set; } public GridColumnInfo Info { get; } = new GridColumnInfo(); }
+    /// <summary>Per column: values of numbers and dates align right, others left.</summary>
+    public class GridColumnsInfo
+    {
+        readonly GridView v; internal GridColumnsInfo(GridView v) { this.v = v; }
+        public GridColumnInfoArgs this[GridColumn c] { get { var t = Nullable.GetUnderlyingType(c.ColumnType) ?? c.ColumnType; var a = new GridColumnInfoArgs { Column = c }; a.Info.DefaultValueAlignment = t.IsPrimitive && t != typeof(bool) && t != typeof(char) || t == typeof(decimal) || t == typeof(DateTime) ? HorzAlignment.Far : HorzAlignment.Near; return a; } }
+    }
 }
 
 namespace DevExpress.XtraGrid.Views.Layout
@@ -896,6 +915,7 @@ namespace DevExpress.XtraGrid.Views.Layout
         public DevExpress.XtraGrid.Views.Grid.GridOptionsFind OptionsFind { get; } = new DevExpress.XtraGrid.Views.Grid.GridOptionsFind();
         public DevExpress.XtraGrid.Views.Grid.GridOptionsFilter OptionsFilter { get; } = new DevExpress.XtraGrid.Views.Grid.GridOptionsFilter();
         public LayoutViewCard TemplateCard { get; set; }
+        public LayoutView(GridControl g) { GridControl = g; }
         public Size CardMinSize { get; set; }
         public string CardCaptionFormat { get; set; }
         public int CardHorzInterval { get; set; }
@@ -951,6 +971,10 @@ namespace DevExpress.XtraTreeList.Nodes
         public int Id { get; }
         internal object Row { get; }
         public TreeListNodes Nodes => new TreeListNodes(Node.Nodes);
+        public TreeListNode PrevVisibleNode => Node.PrevVisibleNode?.Tag as TreeListNode;
+        public TreeListNode NextVisibleNode => Node.NextVisibleNode?.Tag as TreeListNode;
+        public TreeListNode FirstNode => Node.FirstNode?.Tag as TreeListNode;
+        public bool Selected { get => Node.IsSelected; set { if (value) Node.TreeView.SelectedNode = Node; } }
         public TreeListNode ParentNode => Node.Parent?.Tag as TreeListNode;
         public bool Expanded { get => Node.IsExpanded; set { if (value) Node.Expand(); else Node.Collapse(); } }
         public bool Visible { get; set; } = true;

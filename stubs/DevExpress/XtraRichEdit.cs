@@ -73,7 +73,7 @@ namespace DevExpress.XtraRichEdit
         public void LoadDocument(string path) => LoadDocument(path, Path.GetExtension(path).Equals(".rtf", StringComparison.OrdinalIgnoreCase) ? DocumentFormat.Rtf : DocumentFormat.PlainText);
         public void SaveDocument(Stream s, DocumentFormat f) { if (f == DocumentFormat.Rtf) Box.SaveFile(s, RichTextBoxStreamType.RichText); else { var b = System.Text.Encoding.UTF8.GetBytes(Box.Text); s.Write(b, 0, b.Length); } Modified = false; }
         public void SaveDocument(string path, DocumentFormat f) { using (var s = File.Create(path)) SaveDocument(s, f); }
-        public void SaveDocumentAs() { using (var d = new SaveFileDialog { Filter = "RTF|*.rtf|Tekst|*.txt" }) if (d.ShowDialog(FindForm()) == DialogResult.OK) SaveDocument(d.FileName, d.FilterIndex == 1 ? DocumentFormat.Rtf : DocumentFormat.PlainText); }
+        public void SaveDocumentAs(IWin32Window owner) { using (var d = new SaveFileDialog { Filter = "RTF|*.rtf|Tekst|*.txt" }) if (d.ShowDialog(owner) == DialogResult.OK) SaveDocument(d.FileName, d.FilterIndex == 1 ? DocumentFormat.Rtf : DocumentFormat.PlainText); }
         public void ShowPrintDialog() { }
         public void ShowPrintPreview() { }
         public void ReplaceService<T>(T service) { if (service == null) services.Remove(typeof(T)); else services[typeof(T)] = service; }
