@@ -221,6 +221,15 @@ CREATE TABLE Bdrnaam (
     TmsUpdate datetime NULL,
     TmsCreate datetime NULL,
     bdr_IncassoCID varchar(100) NULL,
+    bdr_MailServerType int NOT NULL DEFAULT 0,
+    bdr_MailApplicationId varchar(100) NULL,
+    bdr_SmtpServer varchar(100) NULL,
+    bdr_SmtpPort int NOT NULL DEFAULT 0,
+    bdr_SmtpUser varchar(100) NULL,
+    bdr_SmtpPassword varchar(100) NULL,
+    bdr_SmtpDomain varchar(100) NULL,
+    bdr_SmtpSSL bit NOT NULL DEFAULT 0,
+    bdr_SmtpIgnoreCertificateErrors bit NOT NULL DEFAULT 0,
     PRIMARY KEY (bdr_Filiaalnr)
 )
 GO
@@ -417,9 +426,9 @@ CREATE TABLE AVastGeg (
     cfg_BetaalwijzeDirectNaFaktuur bit NOT NULL DEFAULT 0,
     cfg_FinVoorraadadministratie bit NOT NULL DEFAULT 0,
     cfg_KlantKrediettermijn smallint NOT NULL DEFAULT 0,
-    cfg_KlantKredietBepPerc float NOT NULL DEFAULT 0,
+    cfg_KlantKredietBepPerc decimal(9,2) NOT NULL DEFAULT 0,
     cfg_KlantKredietBepDagen smallint NOT NULL DEFAULT 0,
-    cfg_KlantBetalingsKortPerc float NOT NULL DEFAULT 0,
+    cfg_KlantBetalingsKortPerc decimal(9,2) NOT NULL DEFAULT 0,
     cfg_KlantBetalingsKortDagen smallint NOT NULL DEFAULT 0,
     cfg_BackupPath varchar(100) NULL,
     cfg_BackupComprimeren bit NOT NULL DEFAULT 0,
@@ -597,6 +606,24 @@ CREATE TABLE Kenteken (
     TmsUpdate datetime NULL,
     TmsCreate datetime NULL,
     ken_BandenGewisseld bit NULL,
+    ken_DatumEersteInschrijving datetime NULL,
+    ken_DatumAPKExtern bit NULL,
+    ken_AircoAanwezig bit NULL,
+    ken_OrderMelding varchar(100) NULL,
+    ken_IsLeenauto bit NULL,
+    ken_IsHuurauto bit NULL,
+    ken_Huurlabel varchar(100) NULL,
+    ken_Trekhaak bit NULL,
+    ken_Ktype int NULL,
+    ken_Distributieriem_Vervang_Datum datetime NULL,
+    ken_Distributieriem_Vervang_Tellerstand int NULL,
+    ken_Distributieriem_Interval_Maanden int NULL,
+    ken_Distributieriem_Interval_Afstand int NULL,
+    ken_Interieurfilter_Vervangen datetime NULL,
+    ken_Olie_Vervang_Datum datetime NULL,
+    ken_Olie_Vervang_Tellerstand int NULL,
+    ken_Olie_Interval_Maanden int NULL,
+    ken_Olie_Interval_Afstand int NULL,
     PRIMARY KEY (ken_GUID)
 )
 GO
@@ -809,6 +836,49 @@ CREATE TABLE OrderHeader (
     oh_LaatsteMutatiedatum datetime NOT NULL DEFAULT GETDATE(),
     oh_Notities varchar(max) NULL,
     oh_ReferentieKlant varchar(100) NULL,
+    oh_Klantsoort int NULL,
+    oh_KlantsoortOmschrijving varchar(100) NULL,
+    oh_ContactPers varchar(100) NULL,
+    oh_Land varchar(100) NULL,
+    oh_CorrType tinyint NULL,
+    oh_CorrKlantnr int NULL,
+    oh_CorrNaam varchar(100) NULL,
+    oh_CorrTelefoonnr varchar(100) NULL,
+    oh_CorrEMail varchar(100) NULL,
+    oh_CorrAdres varchar(100) NULL,
+    oh_CorrNr varchar(20) NULL,
+    oh_CorrPostcode varchar(20) NULL,
+    oh_CorrPlaats varchar(100) NULL,
+    oh_CorrLand varchar(100) NULL,
+    oh_AflDatumTijd datetime NULL,
+    oh_AfhalenBezorgen varchar(100) NULL,
+    oh_Krediettermijn int NULL,
+    oh_TotaalbedragExclBtw decimal(18,4) NULL,
+    oh_Status int NULL,
+    oh_Soort int NULL,
+    oh_Verkopernr int NULL,
+    oh_Verkopernaam varchar(100) NULL,
+    oh_BTWBerekenen bit NULL,
+    oh_FaktInSerie bit NULL,
+    oh_ISOCode varchar(10) NULL,
+    oh_Koers decimal(18,4) NULL,
+    oh_InternRegelnr int NULL,
+    oh_HFSPasnr int NULL,
+    oh_RouteID int NULL,
+    oh_RouteCode varchar(100) NULL,
+    oh_RouteNaam varchar(100) NULL,
+    oh_RouteTijd datetime NULL,
+    oh_Markering int NULL,
+    oh_OrderkostenBerekenen bit NULL,
+    oh_GeplandeTijd datetime NULL,
+    oh_BestedeTijd datetime NULL,
+    oh_EMail varchar(100) NULL,
+    oh_ROBNummer int NULL,
+    oh_AutoverkoopHeaderGuid uniqueidentifier NULL,
+    oh_PlanningID uniqueidentifier NULL,
+    TmsUpdate datetime NULL,
+    TmsCreate datetime NULL,
+    Uid smallint NULL,
     PRIMARY KEY (oh_Filiaalnr, oh_Ordernr)
 )
 GO
@@ -828,6 +898,34 @@ CREATE TABLE OrderDetail (
     od_Aantal decimal(18,4) NOT NULL DEFAULT 0,
     od_Brutoprijs decimal(18,4) NOT NULL DEFAULT 0,
     od_RegelTotaal decimal(18,4) NOT NULL DEFAULT 0,
+    od_BrutoprijsArtikelStam decimal(18,4) NULL,
+    od_BrutoprijsOorspronkelijk decimal(18,4) NULL,
+    od_KortingspercOorspronkelijk decimal(18,4) NULL,
+    od_Kortingsperc decimal(18,4) NULL,
+    od_KortingsCode int NULL,
+    od_NettoprijsOorspronkelijk decimal(18,4) NULL,
+    od_Nettoprijs decimal(18,4) NULL,
+    od_AantalOorspronkelijk decimal(18,4) NULL,
+    od_AantalTeLeveren decimal(18,4) NULL,
+    od_AantalBO decimal(18,4) NULL,
+    od_PrijsEenheid smallint NULL,
+    od_VerpakkingsEenheid varchar(100) NULL,
+    od_Verkoopeenheid decimal(18,4) NULL,
+    od_Btwcode int NULL,
+    od_RegelTotaalInclBTW decimal(18,4) NULL,
+    od_ArtikelGroep int NULL,
+    od_Kourantheidskode varchar(100) NULL,
+    od_Kode_Voorraad smallint NULL,
+    od_PartsnetOpgehaald smallint NULL,
+    od_PrijsAangepastDoorGebruiker int NULL,
+    od_RegelStatus int NULL,
+    od_AantalBesteld decimal(18,4) NULL,
+    TmsCreate datetime NULL,
+    od_Printen int NULL,
+    od_VerwerkingsID int NULL,
+    od_VerwerkingKostenKent bit NULL,
+    od_BovagKode int NULL,
+    od_KostprijsArbeid decimal(18,4) NULL,
     PRIMARY KEY (od_Filiaalnr, od_Ordernr, od_Regelnr)
 )
 GO
@@ -849,13 +947,142 @@ CREATE TABLE OrderPBDetail (
 )
 GO
 
-CREATE TABLE OrderHistHeader (ohh_Klantnr int NOT NULL)
+CREATE TABLE OrderHistHeader (
+    ohh_Klantnr int NOT NULL,
+    ohh_Filiaalnr smallint NULL,
+    ohh_Faktuurnr int NULL,
+    ohh_Ordernr int NULL,
+    ohh_Klantsoort int NULL,
+    ohh_KlantsoortOmschrijving varchar(100) NULL,
+    ohh_Naam varchar(100) NULL,
+    ohh_ContactPers varchar(100) NULL,
+    ohh_Adres varchar(100) NULL,
+    ohh_Nr varchar(100) NULL,
+    ohh_Postcode varchar(100) NULL,
+    ohh_Plaats varchar(100) NULL,
+    ohh_Land varchar(100) NULL,
+    ohh_CorrKlantnr int NULL,
+    ohh_CorrNaam varchar(100) NULL,
+    ohh_CorrTelefoonnr varchar(100) NULL,
+    ohh_CorrEMail varchar(100) NULL,
+    ohh_CorrAdres varchar(100) NULL,
+    ohh_CorrNr varchar(100) NULL,
+    ohh_CorrPostcode varchar(100) NULL,
+    ohh_CorrPlaats varchar(100) NULL,
+    ohh_CorrLand varchar(100) NULL,
+    ohh_Telefoonnr varchar(100) NULL,
+    ohh_AflDatumTijd datetime NOT NULL DEFAULT '1900-01-01',
+    ohh_AfhalenBezorgen varchar(100) NULL,
+    ohh_ReferentieKlant varchar(100) NULL,
+    ohh_Krediettermijn int NULL,
+    ohh_Orderdatum datetime NOT NULL DEFAULT '1900-01-01',
+    ohh_LaatsteMutatiedatum datetime NOT NULL DEFAULT '1900-01-01',
+    ohh_TotaalbedragExclBtw decimal(18,4) NULL,
+    ohh_Status int NULL,
+    ohh_Soort int NULL,
+    ohh_Verkopernr int NULL,
+    ohh_Verkopernaam varchar(100) NULL,
+    ohh_BTWBerekenen bit NULL,
+    ohh_FaktInSerie bit NULL,
+    ohh_Faktuurdatum datetime NOT NULL DEFAULT '1900-01-01',
+    ohh_BetalingskortPerc decimal(18,4) NULL,
+    ohh_KredietBepPerc decimal(18,4) NULL,
+    ohh_IncassokortPerc decimal(18,4) NULL,
+    ohh_BtwHoog decimal(18,4) NULL,
+    ohh_BtwLaag decimal(18,4) NULL,
+    ohh_GrslBtwH decimal(18,4) NULL,
+    ohh_GrslBtwL decimal(18,4) NULL,
+    ohh_GrslBtwN decimal(18,4) NULL,
+    ohh_BtwBedrHoog decimal(18,4) NULL,
+    ohh_BtwBedrLaag decimal(18,4) NULL,
+    ohh_Totaalfaktuur decimal(18,4) NULL,
+    ohh_TotBPMBedrag decimal(18,4) NULL,
+    ohh_TotExclBTWBPM decimal(18,4) NULL,
+    ohh_TotBTWBedrag decimal(18,4) NULL,
+    ohh_KredietBep decimal(18,4) NULL,
+    ohh_Incassokort decimal(18,4) NULL,
+    ohh_Proforma bit NULL,
+    ohh_ISOCode varchar(100) NULL,
+    ohh_Koers decimal(18,4) NULL,
+    ohh_Teken varchar(100) NULL,
+    ohh_InternRegelnr int NULL,
+    ohh_CodeExport bit NULL,
+    ohh_RouteID int NULL,
+    ohh_RouteCode varchar(100) NULL,
+    ohh_RouteNaam varchar(100) NULL,
+    ohh_RouteTijd datetime NOT NULL DEFAULT '1900-01-01',
+    ohh_Markering int NULL,
+    ohh_OrderkostenBerekenen bit NULL,
+    ohh_PrintLayoutnr int NULL,
+    ohh_Kenteken varchar(100) NULL,
+    ohh_KentekenGuid uniqueidentifier NULL,
+    ohh_Automerk varchar(100) NULL,
+    ohh_Autotype varchar(100) NULL,
+    ohh_Chasisnr varchar(100) NULL,
+    ohh_Kilometerstand int NULL,
+    ohh_GeplandeTijd datetime NOT NULL DEFAULT '1900-01-01',
+    ohh_BestedeTijd datetime NOT NULL DEFAULT '1900-01-01',
+    ohh_Notities varchar(100) NULL,
+    ohh_EMail varchar(100) NULL,
+    ohh_ROBNummer int NULL,
+    ohh_Passant bit NULL,
+    ohh_PrintDocumentID uniqueidentifier NULL,
+    ohh_AutoverkoopHeaderGuid uniqueidentifier NULL,
+    ohh_PlanningID uniqueidentifier NULL,
+    TmsUpdate datetime NULL,
+    TmsCreate datetime NULL,
+    Uid smallint NULL,
+    PRIMARY KEY (ohh_Filiaalnr, ohh_Faktuurnr)
+)
 GO
 
 CREATE TABLE OrderBODetail (bood_InternArtikelnr int NOT NULL)
 GO
 
-CREATE TABLE OrderDetailSub (ods_InternArtikelnr int NOT NULL)
+CREATE TABLE OrderDetailSub (
+    ods_InternArtikelnr int NOT NULL,
+    ods_ID uniqueidentifier NULL,
+    ods_OrderDetailID uniqueidentifier NULL,
+    ods_Filiaalnr smallint NULL,
+    ods_Ordernr int NULL,
+    ods_Regelnr int NULL,
+    ods_InternRegelnr int NULL,
+    ods_Artikelnr varchar(100) NULL,
+    ods_Omschrijving varchar(100) NULL,
+    ods_BrutoprijsArtikelStam decimal(18,4) NULL,
+    ods_BrutoprijsOorspronkelijk decimal(18,4) NULL,
+    ods_Brutoprijs decimal(18,4) NULL,
+    ods_KortingspercOorspronkelijk decimal(18,4) NULL,
+    ods_Kortingsperc decimal(18,4) NULL,
+    ods_KortingsCode int NULL,
+    ods_NettoprijsOorspronkelijk decimal(18,4) NULL,
+    ods_Nettoprijs decimal(18,4) NULL,
+    ods_AantalOorspronkelijk decimal(18,4) NULL,
+    ods_Aantal decimal(18,4) NULL,
+    ods_AantalTeLeveren decimal(18,4) NULL,
+    ods_AantalBO decimal(18,4) NULL,
+    ods_PrijsEenheid smallint NULL,
+    ods_VerpakkingsEenheid varchar(100) NULL,
+    ods_Verkoopeenheid decimal(18,4) NULL,
+    ods_Btwcode int NULL,
+    ods_Regelsoort varchar(100) NULL,
+    ods_RegelTotaal decimal(18,4) NULL,
+    ods_ArtikelGroep int NULL,
+    ods_Kourantheidskode varchar(100) NULL,
+    ods_Kode_Voorraad smallint NULL,
+    ods_PartsnetOpgehaald smallint NULL,
+    ods_PrijsAangepastDoorGebruiker int NULL,
+    ods_RegelStatus int NULL,
+    ods_AantalBesteld decimal(18,4) NULL,
+    TmsCreate datetime NULL,
+    ods_LinkID uniqueidentifier NULL,
+    ods_Printen int NULL,
+    ods_VerwerkingsID int NULL,
+    ods_VerwerkingKostenKent bit NULL,
+    ods_BovagKode int NULL,
+    ods_KostprijsArbeid decimal(18,4) NULL,
+    PRIMARY KEY (ods_ID)
+)
 GO
 
 -- Issued licence plates (DeleteExtendedData frees them).
@@ -903,7 +1130,41 @@ CREATE TABLE GipAanpasDetail (gapd_InternArtikelnr int NOT NULL)
 GO
 CREATE TABLE GipAanpasDetailHist (gapdh_InternArtikelnr int NOT NULL)
 GO
-CREATE TABLE SamengesteldArtikelDetail (sgad_InternArtikelnr int NOT NULL)
+CREATE TABLE SamengesteldArtikelDetail (
+    sgad_InternArtikelnr int NOT NULL,
+    sgad_id uniqueidentifier NULL,
+    sgad_sga_id uniqueidentifier NULL,
+    sgad_Regelnr int NULL,
+    sgad_InternRegelnr int NULL,
+    sgad_Artikelnr varchar(100) NULL,
+    sgad_Omschrijving varchar(100) NULL,
+    sgad_BrutoprijsArtikelStam decimal(18,4) NULL,
+    sgad_BrutoprijsOorspronkelijk decimal(18,4) NULL,
+    sgad_Brutoprijs decimal(18,4) NULL,
+    sgad_KortingspercOorspronkelijk decimal(18,4) NULL,
+    sgad_Kortingsperc decimal(18,4) NULL,
+    sgad_KortingsCode int NULL,
+    sgad_NettoprijsOorspronkelijk decimal(18,4) NULL,
+    sgad_Nettoprijs decimal(18,4) NULL,
+    sgad_AantalOorspronkelijk decimal(18,4) NULL,
+    sgad_Aantal decimal(18,4) NULL,
+    sgad_AantalTeLeveren decimal(18,4) NULL,
+    sgad_AantalBO decimal(18,4) NULL,
+    sgad_PrijsEenheid smallint NULL,
+    sgad_VerpakkingsEenheid varchar(100) NULL,
+    sgad_Verkoopeenheid decimal(18,4) NULL,
+    sgad_Btwcode int NULL,
+    sgad_Regelsoort varchar(100) NULL,
+    sgad_RegelTotaal decimal(18,4) NULL,
+    sgad_ArtikelGroep int NULL,
+    sgad_Kourantheidskode varchar(100) NULL,
+    sgad_Kode_Voorraad smallint NULL,
+    sgad_PartsnetOpgehaald smallint NULL,
+    sgad_PrijsAangepastDoorGebruiker int NULL,
+    sgad_RegelStatus int NULL,
+    sgad_AantalBesteld decimal(18,4) NULL,
+    PRIMARY KEY (sgad_id)
+)
 GO
 
 -- Rows of an article that DeleteArtikel removes with it.
@@ -913,17 +1174,53 @@ CREATE TABLE ArtikelVrrdLeverancier (avl_InternArtikelnummer int NOT NULL)
 GO
 CREATE TABLE ArtWijzInSeriePrijs (awsp_InternArtikelnr int NOT NULL, awsp_InternArtikelnrNieuw int NOT NULL DEFAULT 0)
 GO
-CREATE TABLE Banden (bndn_InternArtikelnr int NOT NULL)
+CREATE TABLE Banden (
+    bndn_InternArtikelnr int NOT NULL,
+    bndn_Breedte int NOT NULL DEFAULT 0,
+    bndn_Verhouding int NOT NULL DEFAULT 0,
+    bndn_Diameter int NOT NULL DEFAULT 0,
+    bndn_Snelheidsaanduiding varchar(10) NOT NULL DEFAULT '',
+    bndn_Fabrikant varchar(50) NOT NULL DEFAULT '',
+    bndn_Categorie varchar(50) NOT NULL DEFAULT '',
+    bndn_Afbeelding varchar(255) NULL,
+    bndn_AfbeeldingOrigineel varchar(255) NULL,
+    bndn_LastUpdated datetime NULL
+)
 GO
 CREATE TABLE KortInkoopActie (ikka_InternArtikelnr int NOT NULL)
 GO
 CREATE TABLE KortInkoopKond (kik_InternArtikelnr int NOT NULL)
 GO
-CREATE TABLE KortVerkActie (vkka_InternArtikelnr int NOT NULL)
+CREATE TABLE KortVerkActie (
+    vkka_InternArtikelnr int NOT NULL,
+    vkka_Artikelgroep int NOT NULL DEFAULT 0,
+    vkka_Klantsoort int NOT NULL DEFAULT 0,
+    vkka_DatumVan datetime NULL,
+    vkka_DatumTot datetime NULL,
+    vkka_IsKorting bit NOT NULL DEFAULT 0,
+    vkka_PrijsOfKorting decimal(18,4) NOT NULL DEFAULT 0
+)
 GO
-CREATE TABLE KortVerkKond (vkk_InternArtikelnr int NOT NULL)
+CREATE TABLE KortVerkKond (
+    vkk_InternArtikelnr int NOT NULL,
+    vkk_Klantnr int NOT NULL DEFAULT 0,
+    vkk_Klantsoort int NOT NULL DEFAULT 0,
+    vkk_Artikelgroep int NOT NULL DEFAULT 0,
+    vkk_Popcode varchar(20) NOT NULL DEFAULT '',
+    vkk_IsKorting smallint NOT NULL DEFAULT 0,
+    vkk_PrijsOfKorting decimal(18,4) NOT NULL DEFAULT 0
+)
 GO
-CREATE TABLE KortVerkStaffel (vkks_InternArtikelnr int NOT NULL)
+CREATE TABLE KortVerkStaffel (
+    vkks_InternArtikelnr int NOT NULL,
+    vkks_Klantnr int NOT NULL DEFAULT 0,
+    vkks_Klantsoort int NOT NULL DEFAULT 0,
+    vkks_Aantal int NOT NULL DEFAULT 0,
+    vkks_DatumVan datetime NULL,
+    vkks_DatumTot datetime NULL,
+    vkks_IsKorting bit NOT NULL DEFAULT 0,
+    vkks_PrijsOfKorting decimal(18,4) NOT NULL DEFAULT 0
+)
 GO
 
 -- Bookkeeping, creditor and RAI rows that keep a supplier from being deleted (brf/brs_Subkode 2 = supplier).

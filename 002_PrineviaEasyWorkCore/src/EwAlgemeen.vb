@@ -26,7 +26,7 @@ Public Class EwAlgemeen
     If IsNumeric(pValue) And Not IsNothing(pValue) Then
       ' Val only accepts a period as decimal separator, so commas are turned into periods first:
       ' "12,5" gives 12.5.
-      Return Val(CCpIntern(pValue))
+      Return Conversion.Val(CCpIntern(pValue))
     Else
       Return 0
     End If

@@ -404,7 +404,7 @@ Public Class EcVoortgangsIndicator
 
     Private m_Style As EcVoortgangStyle = EcVoortgangStyle.Werk
 
-    Public Property Style As EcVoortgangStyle
+    Public Property Style As EcVoortgangStyle Implements IVoortgang.Style
         Get
             Return m_Style
         End Get

@@ -35,7 +35,7 @@ Public Class UcDocumentViewer
     Private m_ActiveEditor As EcDocumentTypes.EditorTypes = Nothing
     Private m_RicheditInitialized As Boolean = False
     Private m_id As Object = Nothing
-    Private m_DefaultFont As Drawing.Font = Nothing
+    Private m_DefaultFont As System.Drawing.Font = Nothing
 
     ''' <summary>
     ''' Raised only from the save prompt, with the serialized rich-edit content and the id passed to
@@ -259,7 +259,7 @@ Public Class UcDocumentViewer
                     If Not String.IsNullOrEmpty(m_HighliteSearchText) Then
                         With DirectCast(m_ControlActive, EasyControls.RichEditControl)
                             .ReadOnly = True
-                            Dim myService As New CustomSyntaxHighlightService(.Document, New List(Of String) From {m_HighliteSearchText}, Drawing.Color.Lime)
+                            Dim myService As New CustomSyntaxHighlightService(.Document, New List(Of String) From {m_HighliteSearchText}, System.Drawing.Color.Lime)
                             .ReplaceService(Of DevExpress.XtraRichEdit.Services.ISyntaxHighlightService)(myService)
                             myService.ForceExecute()
                         End With
@@ -555,7 +555,7 @@ Public Class UcDocumentViewer
                             ' simple view. All other formats keep the panel font and the page
                             ' layout.
                             If documentType = EcDocumentTypes.DocumentTypes.txt Then
-                                m_ControlRichEdit.Appearance.Text.Font = New Drawing.Font("Courier New", m_DefaultFont.Size)
+                                m_ControlRichEdit.Appearance.Text.Font = New System.Drawing.Font("Courier New", m_DefaultFont.Size)
                                 m_ControlRichEdit.ActiveViewType = RichEditViewType.Simple
                             Else
                                 m_ControlRichEdit.Appearance.Text.Font = m_DefaultFont

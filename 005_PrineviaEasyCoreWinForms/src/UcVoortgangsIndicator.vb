@@ -9,7 +9,7 @@ Public Class UcVoortgangsIndicator
     Private WithEvents kbHook As EcKeyboardHook = Nothing
     Private m_allowRefocus As Boolean = False
 
-    Public Property AllowRefocus() As Boolean
+    Public Property AllowRefocus() As Boolean Implements IVoortgang.AllowRefocus
         Get
             Return m_allowRefocus
         End Get
@@ -21,7 +21,7 @@ Public Class UcVoortgangsIndicator
     ''' <summary>
     ''' Text is routed to the message label, so Text = Nothing in the constructor hides it.
     ''' </summary>
-    Public Overrides Property Text() As String
+    Public Overrides Property Text() As String Implements IVoortgang.Text
         Get
             Return Melding
         End Get
@@ -193,6 +193,32 @@ Public Class UcVoortgangsIndicator
     End Property
 
     Public Property Cancel As Boolean Implements IVoortgang.Cancel
+    Public Property BaseControl As Control Implements IVoortgang.BaseControl
+    Public Property AutoDisableBaseControl As Boolean Implements IVoortgang.AutoDisableBaseControl
+
+    Public ReadOnly Property IsVisible As Boolean Implements IVoortgang.IsVisible
+        Get
+            Return Me.Visible
+        End Get
+    End Property
+
+    Public Property StepValue As Integer Implements IVoortgang.StepValue
+        Get
+            Return P1Value
+        End Get
+        Set(value As Integer)
+            P1Value = value
+        End Set
+    End Property
+
+    Public Property StepValueMax As Integer Implements IVoortgang.StepValueMax
+        Get
+            Return P1Max
+        End Get
+        Set(value As Integer)
+            P1Max = value
+        End Set
+    End Property
 
     ''' <summary>
     ''' Setting the same style again does nothing, so label visibility is only recomputed on a real

@@ -271,8 +271,8 @@ Public Class frmSearch
         Dim Constant As New Constants.Constant
 
         With textboxcol1
-            'Data-veld invullen
-            .DataPropertyName = ColumnName
+            'Data-veld invullen (the column's own spelling: Mono binds case-sensitively)
+            .DataPropertyName = If(DataTable.Columns(ColumnName)?.ColumnName, ColumnName)
 
             'Nu de constanten ermee matchen
             If m_Constants.GetConstant(DataTable.TableName, ColumnName, Constant) Then

@@ -39,7 +39,7 @@ Public Class A_ComboBox
     Private pr_DataType As Type = Nothing
 
 
-    Private m_Text As String
+    Private m_Text As String = "" ' Mono cannot create a window whose Text is Nothing
     Private m_Item As Object
     Private m_Value As Object
 

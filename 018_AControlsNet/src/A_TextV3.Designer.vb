@@ -26,7 +26,7 @@ Partial Class A_TextV3
         Me.lblDescription = New System.Windows.Forms.Label()
         Me.pbIcon = New System.Windows.Forms.PictureBox()
         Me.txtInput = New System.Windows.Forms.TextBox()
-        Me.mtbInput = New System.Windows.Forms.MaskedTextBox()
+        Me.mtbInput = New MaskedTextBox()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         CType(Me.pbIcon, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()

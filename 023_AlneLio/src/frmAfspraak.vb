@@ -33,31 +33,30 @@ Public Class frmAfspraak
     Public Sub New(ByVal DC As JalvoVio.JalvoVio)
         g_DC = DC
         g_AVastGeg = DC.GetAVastGeg().FirstOrDefault()
-        Application.CurrentCulture = New Globalization.CultureInfo("nl-NL")
         Text = "Afspraak"
         ClientSize = New Size(520, 560)
         Dim panel As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.TopDown, .WrapContents = False, .AutoScroll = True}
-        atDatum = NewText("Datum", Enums.ControlStyles.DateField)
-        atStartTijd = NewText("Starttijd", Enums.ControlStyles.TimeField)
-        atDuur = NewText("Duur (minuten)", Enums.ControlStyles.Numeric)
-        acbMonteur = NewCombo("Monteur", {"Algemeen"}, g_DC.GetGebruiker(-1, True)?.ToList().Select(Function(g) New Object() {g.gebr_UserId, g.gebr_Naam}))
-        acbActiviteit = NewCombo("Activiteit", {"(geen)"}, g_DC.GetPlanningActiviteit()?.ToList().Select(Function(a) New Object() {a.pact_ActiviteitID, a.pact_Naam}))
-        atWerkorder = NewText("Werkorder", Enums.ControlStyles.Numeric)
+        atDatum = NewText("atDatum", "Datum", Enums.ControlStyles.DateField)
+        atStartTijd = NewText("atStartTijd", "Starttijd", Enums.ControlStyles.TimeField)
+        atDuur = NewText("atDuur", "Duur (minuten)", Enums.ControlStyles.Numeric)
+        acbMonteur = NewCombo("acbMonteur", "Monteur", {"Algemeen"}, g_DC.GetGebruiker(-1, True)?.ToList().Select(Function(g) New Object() {g.gebr_UserId, g.gebr_Naam}))
+        acbActiviteit = NewCombo("acbActiviteit", "Activiteit", {"(geen)"}, g_DC.GetPlanningActiviteit()?.ToList().Select(Function(a) New Object() {a.pact_ActiviteitID, a.pact_Naam}))
+        atWerkorder = NewText("atWerkorder", "Werkorder", Enums.ControlStyles.Numeric)
         lblWerkorder = New Label With {.AutoSize = True}
-        acbWerkorderAanmaken = New A_Checkbox With {.LabelEnabled = True, .LabelWidth = 120, .LabelText = "Werkorder aanmaken", .IconType = Enums.IconTypes.None}
-        atOpmerking = NewText("Opmerking", Enums.ControlStyles.Standard)
-        atOpmerkingMonteur = NewText("Opmerking monteur", Enums.ControlStyles.Standard)
-        ahsHerhaling = New A_DatumHerhaalSelector
+        acbWerkorderAanmaken = New A_Checkbox With {.Name = "acbWerkorderAanmaken", .LabelEnabled = True, .LabelWidth = 120, .LabelText = "Werkorder aanmaken", .IconType = Enums.IconTypes.None}
+        atOpmerking = NewText("atOpmerking", "Opmerking", Enums.ControlStyles.Standard)
+        atOpmerkingMonteur = NewText("atOpmerkingMonteur", "Opmerking monteur", Enums.ControlStyles.Standard)
+        ahsHerhaling = New A_DatumHerhaalSelector With {.Name = "ahsHerhaling"}
         panel.Controls.AddRange(New Control() {atDatum, atStartTijd, atDuur, acbMonteur, acbActiviteit, atWerkorder, lblWerkorder, acbWerkorderAanmaken, atOpmerking, atOpmerkingMonteur, ahsHerhaling})
         Controls.Add(panel)
         panel.BringToFront()
     End Sub
 
-    Private Function NewText(caption As String, style As Enums.ControlStyles) As A_TextV3
-        Return New A_TextV3 With {.LabelEnabled = True, .LabelWidth = 120, .LabelText = caption, .ControlStyle = style, .IconType = Enums.IconTypes.None, .Size = New Size(480, 22)}
+    Private Function NewText(name As String, caption As String, style As Enums.ControlStyles) As A_TextV3
+        Return New A_TextV3 With {.Name = name, .LabelEnabled = True, .LabelWidth = 120, .LabelText = caption, .ControlStyle = style, .IconType = Enums.IconTypes.None, .Size = New Size(480, 22)}
     End Function
 
-    Private Function NewCombo(caption As String, first As String(), rows As IEnumerable(Of Object())) As A_ComboBox
+    Private Function NewCombo(name As String, caption As String, first As String(), rows As IEnumerable(Of Object())) As A_ComboBox
         Dim dt As New DataTable
         dt.Columns.Add("ID", GetType(Integer))
         dt.Columns.Add("Naam", GetType(String))
@@ -67,7 +66,7 @@ Public Class frmAfspraak
                 dt.Rows.Add(r)
             Next
         End If
-        Return New A_ComboBox With {.LabelEnabled = True, .LabelWidth = 120, .LabelText = caption, .IconType = Enums.IconTypes.None, .Size = New Size(480, 24),
+        Return New A_ComboBox With {.Name = name, .LabelEnabled = True, .LabelWidth = 120, .LabelText = caption, .IconType = Enums.IconTypes.None, .Size = New Size(480, 24),
                                     .DataSource = dt, .DisplayMember = "Naam", .ValueMember = "ID"}
     End Function
 

@@ -21,7 +21,7 @@ namespace DevExpress.XtraLayout.Utils
 namespace DevExpress.XtraLayout
 {
     public enum TextAlignModeItem { UseParentOptions, AutoSize, CustomSize }
-    public class OptionsItemText { public int TextToControlDistance { get; set; } = 5; public TextAlignModeItem TextAlignMode { get; set; } }
+    public class OptionsItemText { public int TextToControlDistance { get; set; } = 5; }
     public class BaseLayoutItem : Component, ISupportInitialize
     {
         public string Name { get; set; }
@@ -33,7 +33,6 @@ namespace DevExpress.XtraLayout
         public Size Size { get; set; }
         public Utils.Padding Padding { get; set; }
         public Utils.Padding Spacing { get; set; }
-        public AppearanceObject AppearanceItemCaption { get; } = new AppearanceObject();
         public OptionsItemText OptionsItemText { get; } = new OptionsItemText();
         public void BeginInit() { }
         public void EndInit() { }
@@ -41,22 +40,19 @@ namespace DevExpress.XtraLayout
     public class LayoutControlItem : BaseLayoutItem { public Control Control { get; set; } }
     public class LayoutControlGroup : BaseLayoutItem
     {
-        public Collection<BaseLayoutItem> Items { get; } = new ItemList();
+        public BaseLayoutItemCollection Items { get; } = new BaseLayoutItemCollection();
         public DefaultBoolean EnableIndentsWithoutBorders { get; set; }
         public bool GroupBordersVisible { get; set; } = true;
-        class ItemList : Collection<BaseLayoutItem> { }
     }
-    public static class LayoutItemsExt { public static void AddRange(this Collection<BaseLayoutItem> c, BaseLayoutItem[] items) { foreach (var i in items) c.Add(i); } }
+    public class BaseLayoutItemCollection : Collection<BaseLayoutItem> { public void AddRange(BaseLayoutItem[] items) { foreach (var i in items) Add(i); } }
     /// <summary>A container; its children keep the bounds the designer gave them.</summary>
     public class LayoutControl : Panel, ISupportInitialize
     {
         public LayoutControlGroup Root { get; set; } = new LayoutControlGroup();
-        public UserLookAndFeel2 LookAndFeel2 { get; set; }
         public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel();
         public void BeginInit() { }
         public void EndInit() { }
     }
-    public class UserLookAndFeel2 { }
 }
 
 namespace DevExpress.XtraCharts
@@ -140,7 +136,7 @@ namespace DevExpress.XtraCharts
 
 namespace DevExpress.XtraGauges.Win
 {
-    public class GaugeControl : Control, ISupportInitialize { public List<object> Gauges { get; } = new List<object>(); public bool AutoLayout { get; set; } = true; public void BeginInit() { } public void EndInit() { } }
+    public class GaugeControl : Control, ISupportInitialize { public void BeginInit() { } public void EndInit() { } }
 }
 
 namespace DevExpress.XtraPdfViewer
@@ -153,6 +149,7 @@ namespace DevExpress.XtraPdfViewer
     {
         byte[] doc;
         public PdfViewer() { SetStyle(ControlStyles.ResizeRedraw, true); }
+        public AppearanceObject Appearance { get; } = new AppearanceObject();
         public bool AcceptsTab { get; set; }
         public bool DetachStreamAfterLoadComplete { get; set; }
         public new bool DoubleBuffered { get => base.DoubleBuffered; set => base.DoubleBuffered = value; }

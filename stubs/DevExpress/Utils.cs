@@ -3,6 +3,7 @@ using System;
 using System.Collections.Generic;
 using System.ComponentModel;
 using System.Drawing;
+using System.Linq;
 using System.Runtime.CompilerServices;
 using System.Windows.Forms;
 
@@ -19,7 +20,6 @@ namespace DevExpress.Utils
     public enum ToolTipLocation { Default, BottomLeft, BottomCenter, BottomRight, TopLeft, TopCenter, TopRight, LeftTop, LeftCenter, LeftBottom, RightTop, RightCenter, RightBottom }
     public enum ToolTipIconType { None, Application, Asterisk, Error, Exclamation, Hand, Information, Question, Warning, WindLogo }
     public enum GroupElementLocation { Default, BeforeText, AfterText }
-    public enum Locations { Default, Left, Top, Right, Bottom }
 
     public class TextOptions
     {
@@ -35,7 +35,6 @@ namespace DevExpress.Utils
         public bool UseForeColor { get; set; }
         public bool UseBorderColor { get; set; }
         public bool UseTextOptions { get; set; }
-        public bool UseImage { get; set; }
     }
     public class AppearanceDefault
     {
@@ -57,14 +56,12 @@ namespace DevExpress.Utils
         public Color BackColor2 { get; set; }
         public Color BorderColor { get; set; }
         public float FontSizeDelta { get; set; }
-        public FontStyle FontStyleDelta { get; set; }
         public System.Drawing.Drawing2D.LinearGradientMode GradientMode { get; set; }
         public Image Image { get; set; }
         public AppearanceOptions Options { get; } = new AppearanceOptions();
         public TextOptions TextOptions { get; } = new TextOptions();
         public void Assign(AppearanceObject a) { font = a.font; back = a.back; fore = a.fore; BorderColor = a.BorderColor; Changed?.Invoke(this, EventArgs.Empty); }
         public void Reset() => Assign(new AppearanceObject());
-        public Font GetFont() => Font;
     }
     public class SerializableAppearanceObject : AppearanceObject { }
     /// <summary>Named appearances, made on first use.</summary>
@@ -74,19 +71,19 @@ namespace DevExpress.Utils
         System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() => GetEnumerator();
         readonly Dictionary<string, AppearanceObject> d = new Dictionary<string, AppearanceObject>();
         protected AppearanceObject G([CallerMemberName] string n = null) { if (!d.TryGetValue(n, out var a)) d[n] = a = new AppearanceObject(); return a; }
-        public AppearanceObject Normal => G(); public AppearanceObject Hovered => G(); public AppearanceObject Pressed => G(); public AppearanceObject Disabled => G();
-        public AppearanceObject Focused => G(); public AppearanceObject ReadOnly => G(); public AppearanceObject Header => G(); public AppearanceObject HeaderActive => G();
-        public AppearanceObject PageClient => G(); public AppearanceObject Empty => G(); public AppearanceObject EvenRow => G(); public AppearanceObject OddRow => G();
-        public AppearanceObject FocusedRow => G(); public AppearanceObject FocusedCell => G(); public AppearanceObject HideSelectionRow => G(); public AppearanceObject SelectedRow => G();
-        public AppearanceObject Row => G(); public AppearanceObject HeaderPanel => G(); public AppearanceObject VertLine => G(); public AppearanceObject HorzLine => G();
-        public AppearanceObject GroupRow => G(); public AppearanceObject FooterPanel => G(); public AppearanceObject ViewCaption => G(); public AppearanceObject Item => G();
-        public AppearanceObject ItemHotTracked => G(); public AppearanceObject ItemPressed => G(); public AppearanceObject ItemDisabled => G(); public AppearanceObject GroupHeader => G();
-        public AppearanceObject GroupHeaderActive => G(); public AppearanceObject GroupHeaderHotTracked => G(); public AppearanceObject GroupHeaderPressed => G(); public AppearanceObject Background => G();
-        public AppearanceObject Caption => G(); public AppearanceObject FieldCaption => G(); public AppearanceObject FieldValue => G(); public AppearanceObject Card => G();
-        public AppearanceObject FocusedCardCaption => G(); public AppearanceObject CardCaption => G(); public AppearanceObject SelectedCardCaption => G(); public AppearanceObject FieldEditingValue => G();
-        public AppearanceObject Button => G(); public AppearanceObject ButtonDisabled => G(); public AppearanceObject ButtonHover => G(); public AppearanceObject ButtonPressed => G();
-        public AppearanceObject ItemNormal => G(); public AppearanceObject AppearanceCaption => G(); public AppearanceObject Preview => G(); public AppearanceObject TopNewRow => G();
-        public AppearanceObject ItemActive => G(); public AppearanceObject ColumnFilterButton => G();
+        public AppearanceObject ColumnFilterButton => G(); public AppearanceObject ColumnFilterButtonActive => G(); public AppearanceObject CustomizationFormHint => G();
+        public AppearanceObject DetailTip => G(); public AppearanceObject Empty => G(); public AppearanceObject EvenRow => G();
+        public AppearanceObject FieldCaption => G(); public AppearanceObject FieldValue => G(); public AppearanceObject FilterCloseButton => G();
+        public AppearanceObject FilterPanel => G(); public AppearanceObject FixedLine => G(); public AppearanceObject FocusedCell => G();
+        public AppearanceObject FocusedRow => G(); public AppearanceObject FooterPanel => G(); public AppearanceObject GroupButton => G();
+        public AppearanceObject GroupFooter => G(); public AppearanceObject GroupPanel => G(); public AppearanceObject GroupRow => G();
+        public AppearanceObject HeaderActive => G(); public AppearanceObject HeaderPanel => G(); public AppearanceObject HideSelectionRow => G();
+        public AppearanceObject HorzLine => G(); public AppearanceObject Item => G(); public AppearanceObject ItemActive => G();
+        public AppearanceObject ItemDisabled => G(); public AppearanceObject ItemHotTracked => G(); public AppearanceObject ItemPressed => G();
+        public AppearanceObject Lines => G(); public AppearanceObject NavigationPaneHeader => G(); public AppearanceObject Normal => G();
+        public AppearanceObject OddRow => G(); public AppearanceObject PageClient => G(); public AppearanceObject Preview => G(); public AppearanceObject Row => G();
+        public AppearanceObject RowSeparator => G(); public AppearanceObject SelectedRow => G(); public AppearanceObject TopNewRow => G();
+        public AppearanceObject VertLine => G(); public AppearanceObject ViewCaption => G();
     }
 
     public class KeyShortcut
@@ -136,10 +133,8 @@ namespace DevExpress.Utils
         public string Title { get; set; }
         public SuperToolTip SuperTip { get; set; }
         public ToolTipType ToolTipType { get; set; }
-        public ToolTipIconType IconType { get; set; }
         public ToolTipLocation ToolTipLocation { get; set; }
         public ToolTipAnchor ToolTipAnchor { get; set; }
-        public Point ToolTipPosition { get; set; }
         public bool Interval { get; set; }
     }
     public class ToolTipControllerShowEventArgs : EventArgs
@@ -151,7 +146,6 @@ namespace DevExpress.Utils
         public SuperToolTip SuperTip { get; set; }
         public ToolTipType ToolTipType { get; set; }
         public ToolTipLocation ToolTipLocation { get; set; }
-        public ToolTipIconType IconType { get; set; }
         public bool Show { get; set; } = true;
         public AppearanceObject Appearance { get; } = new AppearanceObject();
     }
@@ -164,39 +158,24 @@ namespace DevExpress.Utils
     }
     public delegate void ToolTipControllerGetActiveObjectInfoEventHandler(object sender, ToolTipControllerGetActiveObjectInfoEventArgs e);
     public delegate void ToolTipControllerBeforeShowEventHandler(object sender, ToolTipControllerShowEventArgs e);
-    public delegate void ToolTipControllerCustomDrawEventHandler(object sender, EventArgs e);
     /// <summary>Shows plain text tooltips through a WinForms ToolTip.</summary>
     public class ToolTipController : Component
     {
         readonly ToolTip tip = new ToolTip();
         public ToolTipController() { }
         public ToolTipController(IContainer c) : this() { c?.Add(this); }
-        public static ToolTipController DefaultController { get; } = new ToolTipController();
         public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceTitle { get; } = new AppearanceObject();
         public bool AllowHtmlText { get; set; }
-        public bool Rounded { get; set; }
-        public bool ShowBeak { get; set; }
-        public bool ShowShadow { get; set; }
-        public bool KeepWhileHovered { get; set; }
-        public bool CloseOnClick { get; set; }
         public bool Active { get => tip.Active; set => tip.Active = value; }
         public int AutoPopDelay { get => tip.AutoPopDelay; set => tip.AutoPopDelay = value; }
         public int InitialDelay { get => tip.InitialDelay; set => tip.InitialDelay = value; }
         public int ReshowDelay { get => tip.ReshowDelay; set => tip.ReshowDelay = value; }
         public ToolTipType ToolTipType { get; set; }
         public ToolTipLocation ToolTipLocation { get; set; }
-        public ToolTipIconType IconType { get; set; }
-        public ToolTipIconSize IconSize { get; set; }
         public event ToolTipControllerGetActiveObjectInfoEventHandler GetActiveObjectInfo;
         public event ToolTipControllerBeforeShowEventHandler BeforeShow;
-        public event EventHandler CustomDraw;
         public void SetToolTip(Control c, string text) => tip.SetToolTip(c, text);
         public string GetToolTip(Control c) => tip.GetToolTip(c);
-        public void SetSuperTip(Control c, SuperToolTip t) => tip.SetToolTip(c, t?.ToString());
-        public void SetTitle(Control c, string t) { }
-        public void SetToolTipIconType(Control c, ToolTipIconType t) { }
-        public void SetAllowHtmlText(Control c, DefaultBoolean b) { }
         public void ShowHint(string text, Point p) => ShowHint(new ToolTipControlInfo(null, text), p);
         public void ShowHint(ToolTipControlInfo info) => ShowHint(info, Cursor.Position);
         public void ShowHint(ToolTipControlInfo info, Point p)
@@ -207,11 +186,8 @@ namespace DevExpress.Utils
         }
         public void ShowHint(ToolTipControllerShowEventArgs a) { BeforeShow?.Invoke(this, a); var f = Form.ActiveForm; if (a.Show && f != null) tip.Show(a.ToolTip ?? a.SuperTip?.ToString() ?? "", f, f.PointToClient(Cursor.Position), 5000); }
         public void ShowHint(ToolTipControllerShowEventArgs a, Control c) { BeforeShow?.Invoke(this, a); if (a.Show && c != null) tip.Show(a.ToolTip ?? a.SuperTip?.ToString() ?? "", c, 0, c.Height, AutoPopDelay > 0 ? AutoPopDelay : 5000); }
-        public ToolTipControllerShowEventArgs CreateShowArgs() => new ToolTipControllerShowEventArgs();
-        public void HideHint() { foreach (Form f in Application.OpenForms) tip.Hide(f); }
         internal ToolTipControlInfo Ask(Control c, Point p) { var a = new ToolTipControllerGetActiveObjectInfoEventArgs(c, p); GetActiveObjectInfo?.Invoke(this, a); return a.Info; }
     }
-    public enum ToolTipIconSize { Small, Large }
 
     /// <summary>A list of images, as an ImageList that also keeps the Image objects.</summary>
     public class ImageCollection : Component
@@ -221,11 +197,8 @@ namespace DevExpress.Utils
         public List<Image> Images { get; } = new List<Image>();
         public Size ImageSize { get; set; } = new Size(16, 16);
         public ImageCollectionStreamer ImageStream { get; set; }
-        public Color TransparentColor { get; set; }
         public void AddImage(Image i) => Images.Add(i);
         public void AddImage(Image i, string key) { Images.Add(i); keys.Add(key); }
-        public void InsertGalleryImage(string name, string file, Image i, int index) => Images.Insert(Math.Min(index, Images.Count), i);
-        public void InsertImage(Image i, string name, Type t, string res, int index) => Images.Insert(Math.Min(index, Images.Count), i);
         readonly List<string> keys = new List<string>();
         public void BeginInit() { }
         public void EndInit() { }
@@ -242,14 +215,28 @@ namespace DevExpress.Utils.Drawing
         public GraphicsCache(Graphics g) { Graphics = g; }
         public GraphicsCache(PaintEventArgs e) { Graphics = e.Graphics; }
         public Graphics Graphics { get; }
-        public Brush GetSolidBrush(Color c) => new SolidBrush(c);
-        public Pen GetPen(Color c) => new Pen(c);
+        public GraphicsPainter Paint => new GraphicsPainter();
         public void FillRectangle(Brush b, Rectangle r) => Graphics.FillRectangle(b, r);
         public void FillRectangle(Color c, Rectangle r) { using (var b = new SolidBrush(c)) Graphics.FillRectangle(b, r); }
         public void DrawRectangle(Pen p, Rectangle r) => Graphics.DrawRectangle(p, r);
         public void DrawString(string s, Font f, Brush b, Rectangle r, StringFormat sf) => Graphics.DrawString(s, f, b, r, sf);
         public void DrawImage(Image i, Rectangle r) => Graphics.DrawImage(i, r);
         public void Dispose() { }
+    }
+}
+
+namespace DevExpress.Utils.Drawing
+{
+    public class GraphicsPainter
+    {
+        /// <summary>Draws text with the part [start, start + highlight length) on a highlight colour.</summary>
+        public void DrawMultiColorString(GraphicsCache cache, Rectangle r, string text, string highlight, AppearanceObject a, Color fore, Color back, bool useHotkeyPrefix, int start)
+        {
+            var g = cache.Graphics; var f = a.Font; int n = Math.Min(highlight?.Length ?? 0, Math.Max(0, text.Length - start)); var fl = TextFormatFlags.NoPadding | TextFormatFlags.VerticalCenter | TextFormatFlags.NoPrefix;
+            int x0 = r.X + TextRenderer.MeasureText(g, text.Substring(0, start), f, r.Size, fl).Width, w = TextRenderer.MeasureText(g, text.Substring(start, n), f, r.Size, fl).Width;
+            if (n > 0) using (var b = new SolidBrush(back)) g.FillRectangle(b, x0, r.Y, w, r.Height);
+            TextRenderer.DrawText(g, text, f, r, fore, fl);
+        }
     }
 }
 
@@ -268,10 +255,7 @@ namespace DevExpress.LookAndFeel
         public event EventHandler StyleChanged;
         public void SetSkinStyle(string s) { SkinName = s; StyleChanged?.Invoke(this, EventArgs.Empty); }
         public void SetSkinStyle(SkinStyle s) => SetSkinStyle(s.ToString());
-        public void SetDefaultStyle() { }
         public void Assign(UserLookAndFeel l) { Style = l.Style; SkinName = l.SkinName; }
-        public UserLookAndFeel ActiveLookAndFeel => this;
-        public string ActiveSkinName => SkinName;
     }
     public class DefaultLookAndFeel : Component
     {
@@ -294,6 +278,24 @@ namespace DevExpress.Data
         public int ControllerRow { get; }
     }
     public delegate void SelectionChangedEventHandler(object sender, SelectionChangedEventArgs e);
+    /// <summary>The rows and fields of a data source (DataTable, DataSet + member, BindingSource, list).</summary>
+    internal static class DataHelper
+    {
+        public static System.Collections.IList List(object ds, string member = null)
+        {
+            if (ds is System.Data.DataSet set && !string.IsNullOrEmpty(member)) return set.Tables[member]?.DefaultView;
+            if (ds is IListSource ls) ds = ls.GetList();
+            return ds as System.Collections.IList ?? (ds is System.Collections.IEnumerable en ? en.Cast<object>().ToList() : null);
+        }
+        public static PropertyDescriptorCollection Props(object ds, string member = null)
+        {
+            var l = List(ds, member);
+            if (l is ITypedList tl) return tl.GetItemProperties(null);
+            if (l != null && l.Count > 0) return TypeDescriptor.GetProperties(l[0]);
+            var t = l?.GetType().GetInterfaces().FirstOrDefault(i => i.IsGenericType && i.GetGenericTypeDefinition() == typeof(IList<>))?.GetGenericArguments()[0];
+            return t != null ? TypeDescriptor.GetProperties(t) : PropertyDescriptorCollection.Empty;
+        }
+    }
 }
 namespace DevExpress.Data.Mask
 {

@@ -32,7 +32,6 @@ namespace DevExpress.XtraTab
         public Appearances Appearance { get; } = new Appearances();
         public string Tooltip { get; set; }
         public SuperToolTip SuperTip { get; set; }
-        public DefaultBoolean ShowCloseButton { get; set; }
         public XtraTabControl TabControl => Owner;
     }
     public class XtraTabPageCollection : Collection<XtraTabPage>
@@ -56,22 +55,15 @@ namespace DevExpress.XtraTab
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
-        public XtraEditors.Controls.BorderStyles BorderStylePage { get; set; }
         public string PaintStyleName { get; set; }
-        public DefaultBoolean MultiLine { get; set; }
-        public DevExpress.XtraTab.TabButtons HeaderButtons { get; set; }
-        public DevExpress.XtraTab.TabButtonShowMode HeaderButtonsShowMode { get; set; }
-        public DevExpress.XtraTab.TabOrientation HeaderOrientation { get; set; }
         public DevExpress.XtraTab.ClosePageButtonShowMode ClosePageButtonShowMode { get; set; }
         public object Images { get; set; }
         public TabHeaderLocation HeaderLocation { get => loc; set { loc = value; strip.Dock = value == TabHeaderLocation.Bottom ? DockStyle.Bottom : value == TabHeaderLocation.Left ? DockStyle.Left : value == TabHeaderLocation.Right ? DockStyle.Right : DockStyle.Top; strip.FlowDirection = value == TabHeaderLocation.Left || value == TabHeaderLocation.Right ? FlowDirection.TopDown : FlowDirection.LeftToRight; } }
         public virtual DefaultBoolean ShowTabHeader { get => showHeader; set { showHeader = value; strip.Visible = value != DefaultBoolean.False; } }
         public event TabPageChangedEventHandler SelectedPageChanged;
         public event TabPageChangingEventHandler SelectedPageChanging;
-        public event EventHandler CloseButtonClick;
         public event TabPageEventHandler Selected;
         public XtraTabPage SelectedTabPage { get => selected; set => Select(value); }
-        public int SelectedTabPageIndex { get => selected == null ? -1 : TabPages.IndexOf(selected); set => Select(value >= 0 && value < TabPages.Count ? TabPages[value] : null); }
         void Select(XtraTabPage p)
         {
             if (p == selected || (p != null && !TabPages.Contains(p))) return;
@@ -104,9 +96,6 @@ namespace DevExpress.XtraTab
         public void BeginUpdate() { }
         public void EndUpdate() => Header();
     }
-    public enum TabButtons { None, Prev, Next, Close, Default }
-    public enum TabButtonShowMode { Default, Always, WhenNeeded, Never }
-    public enum TabOrientation { Default, Horizontal, Vertical }
     public enum ClosePageButtonShowMode { Default, InActiveTabPageHeader, InAllTabPageHeaders }
 }
 namespace DevExpress.XtraTab.ViewInfo
@@ -133,8 +122,6 @@ namespace DevExpress.XtraNavBar
         public bool Enabled { get; set; } = true;
         public Image SmallImage { get; set; }
         public Image LargeImage { get; set; }
-        public int SmallImageIndex { get; set; } = -1;
-        public int LargeImageIndex { get; set; } = -1;
         public object Tag { get; set; }
         public ImageOptions ImageOptions { get; } = new ImageOptions();
         public SuperToolTip SuperTip { get; set; }
@@ -148,7 +135,6 @@ namespace DevExpress.XtraNavBar
         public event NavBarLinkEventHandler LinkPressed;
         internal void RaiseClicked(NavBarItemLink l) { LinkPressed?.Invoke(this, new NavBarLinkEventArgs(l)); LinkClicked?.Invoke(this, new NavBarLinkEventArgs(l)); }
         public NavBarItemLinkCollection Links { get; } = new NavBarItemLinkCollection(null);
-        public bool CanDrag { get; set; } = true;
     }
     public class NavBarItemLink
     {
@@ -158,7 +144,6 @@ namespace DevExpress.XtraNavBar
         public string Caption => Item.Caption;
         public bool Visible { get => Item.Visible; set => Item.Visible = value; }
         public bool Enabled { get => Item.Enabled; set => Item.Enabled = value; }
-        public NavBarControl NavBar => Group?.Nav;
         public void PerformClick() { Item.RaiseClicked(this); Group?.Nav?.RaiseLinkClicked(this); }
     }
     public class NavBarItemLinkCollection : Collection<NavBarItemLink>
@@ -178,11 +163,9 @@ namespace DevExpress.XtraNavBar
         public NavBarItemLinkCollection ItemLinks { get; }
         public bool Expanded { get => expanded; set { expanded = value; Nav?.Rebuild(); } }
         public NavBarGroupStyle GroupStyle { get; set; }
-        public bool GroupCaptionUseImage { get; set; }
-        public ImageOptions GroupCaptionImage { get; } = new ImageOptions();
         public Control ControlContainer { get; set; }
-        public int GroupClientHeight { get; set; }
         public NavBarItemLink AddItem() { var i = new NavBarItem(); return ItemLinks.Add(i); }
+        public List<NavBarItemLink> VisibleItemLinks => ItemLinks.Where(l => l.Visible).ToList();
         public NavBarItemLink SelectedLink { get => Nav?.SelectedLink; set { if (Nav != null) Nav.SelectedLink = value; } }
     }
     public class NavElementCollection<T> : Collection<T> where T : NavElement
@@ -194,10 +177,9 @@ namespace DevExpress.XtraNavBar
         protected override void RemoveItem(int i) { base.RemoveItem(i); nav.Rebuild(); }
         protected override void ClearItems() { base.ClearItems(); nav.Rebuild(); }
     }
-    public class NavPaneOptions { public int ExpandedWidth { get; set; } = 200; public bool ShowOverflowPanel { get; set; } = true; public bool ShowOverflowButton { get; set; } = true; public bool ShowExpandButton { get; set; } = true; public NavPaneState NavPaneState { get; set; } public bool AllowOptionsMenuItem { get; set; } = true; public bool ShowHeaderText { get; set; } = true; public bool ShowGroupImageInHeader { get; set; } }
+    public class NavPaneOptions { public int ExpandedWidth { get; set; } = 200; public bool ShowOverflowPanel { get; set; } = true; public bool ShowOverflowButton { get; set; } = true; public bool ShowExpandButton { get; set; } = true; public NavPaneState NavPaneState { get; set; } }
     public enum NavPaneState { Expanded, Collapsed }
     public class NavBarViewInfoRegistrator { }
-    public class BaseViewInfoRegistrator { }
     /// <summary>Groups (headers) with item links below them, in a scrolling panel; a click on a link raises LinkClicked.</summary>
     public class NavBarControl : ScrollableControl, ISupportInitialize
     {
@@ -214,19 +196,12 @@ namespace DevExpress.XtraNavBar
         public NavBarViewKind PaintStyleKind { get; set; }
         public NavBarDragDrop DragDropFlags { get; set; }
         public bool ExplorerBarShowGroupButtons { get; set; } = true;
-        public bool ShowGroupHint { get; set; } = true;
-        public bool ShowLinkHint { get; set; } = true;
-        public bool AllowSelectedLink { get; set; }
-        public object SmallImages { get; set; }
-        public object LargeImages { get; set; }
         public XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         public NavBarGroup ActiveGroup { get => active ?? Groups.FirstOrDefault(); set { active = value; Rebuild(); } }
         NavBarGroup active;
         public NavBarItemLink SelectedLink { get; set; }
-        public int LinkSelectionMode2 { get; set; }
         public event NavBarLinkEventHandler LinkClicked;
         public event NavBarLinkEventHandler LinkPressed;
-        public event EventHandler ActiveGroupChanged2;
         internal void RaiseLinkClicked(NavBarItemLink l) { SelectedLink = l; LinkPressed?.Invoke(this, new NavBarLinkEventArgs(l)); LinkClicked?.Invoke(this, new NavBarLinkEventArgs(l)); }
         public void BeginInit() => init++;
         public void EndInit() { init = 0; Rebuild(); }
@@ -260,7 +235,6 @@ namespace DevExpress.XtraNavBar
 namespace DevExpress.XtraNavBar.ViewInfo
 {
     public class SkinExplorerBarViewInfoRegistrator : DevExpress.XtraNavBar.NavBarViewInfoRegistrator { }
-    public class SkinNavigationPaneViewInfoRegistrator : DevExpress.XtraNavBar.NavBarViewInfoRegistrator { }
 }
 
 namespace DevExpress.XtraBars
@@ -298,29 +272,18 @@ namespace DevExpress.XtraBars
         public Image Glyph { get => ImageOptions.Image; set => ImageOptions.Image = value; }
         public ImageOptions ImageOptions { get; } = new ImageOptions();
         public SuperToolTip SuperTip { get; set; }
-        public BarShortcut ItemShortcut { get; set; }
         public BarItemPaintStyle PaintStyle { get; set; }
         public CheckBoxVisibility CheckBoxVisibility { get; set; }
         public BarManager Manager { get; internal set; }
         public LinksInfo LinksPersistInfo { get; } = new LinksInfo();
-        public RepositoryItemHolder2 Holder2 { get; set; }
         public event ItemClickEventHandler ItemClick;
         public void PerformClick() { var e = new ItemClickEventArgs(this, new BarItemLink(this)); ItemClick?.Invoke(this, e); Manager?.RaiseItemClick(e); }
     }
-    public class RepositoryItemHolder2 { }
-    public class BarShortcut { public BarShortcut() { } public BarShortcut(Keys k) { Key = k; } public Keys Key { get; } }
-    public class BarButtonItem : BarItem { public BarButtonStyle ButtonStyle { get; set; } public bool Down { get; set; } public int GroupIndex { get; set; } public bool AllowAllUp { get; set; } }
-    public enum BarButtonStyle { Default, Check, DropDown, CheckDropDown }
-    public class BarCheckItem : BarItem { public bool Checked { get; set; } }
-    public class BarSubItem : BarItem { }
-    public class BarStaticItem : BarItem { }
-    public class BarEditItem : BarItem { public XtraEditors.Repository.RepositoryItem Edit { get; set; } public object EditValue { get; set; } public int EditWidth { get; set; } }
-    public class BarOptions { public bool AllowQuickCustomization { get; set; } = true; public bool DisableClose { get; set; } public bool DisableCustomization { get; set; } public bool UseWholeRow { get; set; } public bool DrawDragBorder { get; set; } = true; public bool MultiLine { get; set; } }
+    public class BarOptions { public bool AllowQuickCustomization { get; set; } = true; public bool DisableClose { get; set; } public bool DisableCustomization { get; set; } public bool UseWholeRow { get; set; } }
     public class Bar : Component
     {
         public Bar() { }
         public Bar(BarManager m) { m?.Bars.Add(this); }
-        public string BarName { get; set; }
         public string Text { get; set; }
         public int DockCol { get; set; }
         public int DockRow { get; set; }
@@ -332,11 +295,9 @@ namespace DevExpress.XtraBars
         public bool Visible { get; set; } = true;
         public BarManager Manager { get; internal set; }
     }
-    public class BarDockControl : Panel { public BarManager Manager { get; set; } public BarDockStyle DockStyle2 { get; set; } }
-    public class StandaloneBarDockControl : BarDockControl { public StandaloneBarDockControl() { Size = new Size(200, 26); } public bool AutoSize2 { get; set; } public bool IsVertical { get; set; } }
-    public class BarAndDockingController : Component { public BarAndDockingController() { } public BarAndDockingController(IContainer c) { c?.Add(this); } public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel(); public BarAndDockingControllerAppearances AppearancesBar { get; } = new BarAndDockingControllerAppearances(); public BarAndDockingControllerAppearances AppearancesBackstageView { get; } = new BarAndDockingControllerAppearances(); public BarAndDockingControllerAppearances AppearancesRibbon { get; } = new BarAndDockingControllerAppearances(); public BarAndDockingControllerProperties PropertiesBar { get; } = new BarAndDockingControllerProperties(); }
-    public class BarAndDockingControllerAppearances : Appearances { public AppearanceObject ItemsFont { get; } = new AppearanceObject(); public AppearanceObject Bar => Normal; }
-    public class BarAndDockingControllerProperties { public bool AllowLinkLighting { get; set; } public DefaultBoolean ScaleIcons { get; set; } }
+    public class BarDockControl : Panel { public BarManager Manager { get; set; } }
+    public class StandaloneBarDockControl : BarDockControl { public StandaloneBarDockControl() { Size = new Size(200, 26); } }
+    public class BarAndDockingController : Component { public BarAndDockingController() { } public BarAndDockingController(IContainer c) { c?.Add(this); } public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel(); }
     public class BarItems : Collection<BarItem> { readonly BarManager m; internal BarItems(BarManager m) { this.m = m; } public void AddRange(BarItem[] items) { foreach (var i in items) Add(i); } protected override void InsertItem(int i, BarItem x) { x.Manager = m; base.InsertItem(i, x); } }
     public class BarsCollection : Collection<Bar> { readonly BarManager m; internal BarsCollection(BarManager m) { this.m = m; } public void AddRange(Bar[] bars) { foreach (var b in bars) Add(b); } protected override void InsertItem(int i, Bar b) { b.Manager = m; base.InsertItem(i, b); } }
     /// <summary>Puts its bars as ToolStrips into the top dock control (or a bar's standalone dock control) when the form shows.</summary>
@@ -354,13 +315,7 @@ namespace DevExpress.XtraBars
         public bool AllowCustomization { get; set; } = true;
         public bool AllowMoveBarOnToolbar { get; set; } = true;
         public bool AllowQuickCustomization { get; set; } = true;
-        public bool AllowShowToolbarsPopup { get; set; } = true;
-        public bool ShowFullMenus { get; set; }
-        public bool ShowScreenTipsInToolbars { get; set; } = true;
-        public Bar MainMenu { get; set; }
-        public Bar StatusBar { get; set; }
         public object Images { get; set; }
-        public object LargeImages { get; set; }
         public BarAndDockingController Controller { get; set; }
         public ToolTipController ToolTipController { get; set; }
         public event ItemClickEventHandler ItemClick;
@@ -398,24 +353,18 @@ namespace DevExpress.XtraBars.Docking
 {
     public enum DockingStyle { Float, Top, Bottom, Left, Right, Fill }
     public class ControlContainer : Panel { }
-    public class DockPanelOptions { public bool AllowDockBottom { get; set; } = true; public bool AllowDockTop { get; set; } = true; public bool AllowDockLeft { get; set; } = true; public bool AllowDockRight { get; set; } = true; public bool ShowCloseButton { get; set; } = true; public bool ShowAutoHideButton { get; set; } = true; public bool ShowMaximizeButton { get; set; } = true; public bool AllowFloating { get; set; } = true; public bool AllowDockFill { get; set; } = true; public bool FloatOnDblClick { get; set; } = true; }
+    public class DockPanelOptions { public bool AllowDockBottom { get; set; } = true; public bool AllowDockTop { get; set; } = true; public bool AllowDockRight { get; set; } = true; public bool ShowCloseButton { get; set; } = true; public bool ShowMaximizeButton { get; set; } = true; public bool AllowFloating { get; set; } = true; public bool AllowDockFill { get; set; } = true; public bool FloatOnDblClick { get; set; } = true; }
     /// <summary>A docked panel with a caption; its ControlContainer holds the content.</summary>
     public class DockPanel : Panel, ISupportInitialize
     {
         DockingStyle dock;
         public DockPanel() { Controls.Add(ControlContainer); ControlContainer.Dock = DockStyle.Fill; }
         public ControlContainer ControlContainer { get; } = new ControlContainer();
-        public string ID2 { get; set; }
         public Guid ID { get; set; }
-        public DockingStyle Dock2 { get; set; }
         public new DockingStyle Dock { get => dock; set { dock = value; base.Dock = value == DockingStyle.Top ? DockStyle.Top : value == DockingStyle.Bottom ? DockStyle.Bottom : value == DockingStyle.Left ? DockStyle.Left : value == DockingStyle.Right ? DockStyle.Right : value == DockingStyle.Fill ? DockStyle.Fill : DockStyle.None; } }
-        public DockingStyle SavedDock { get; set; }
         public Size OriginalSize { get; set; }
         public DockPanelOptions Options { get; } = new DockPanelOptions();
         public DockVisibility Visibility { get => Visible ? DockVisibility.Visible : DockVisibility.Hidden; set => Visible = value != DockVisibility.Hidden; }
-        public Size FloatSize { get; set; }
-        public Point FloatLocation { get; set; }
-        public int SavedIndex { get; set; }
         public Image Image { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
@@ -428,10 +377,8 @@ namespace DevExpress.XtraBars.Docking
         public DockManager(IContainer c) { c?.Add(this); }
         public ContainerControl Form { get; set; }
         public DockPanelCollection RootPanels { get; } = new DockPanelCollection();
-        public string[] TopZIndexControls { get; set; }
         public BarAndDockingController Controller { get; set; }
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
-        public DockPanel AddPanel(DockingStyle s) { var p = new DockPanel { Dock = s }; RootPanels.Add(p); Form?.Controls.Add(p); return p; }
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -442,7 +389,6 @@ namespace DevExpress.XtraBars.Ribbon
     public enum RibbonControlColorScheme { Default, Yellow, Blue, Green, Orange, Purple, Red }
     public class BackstageViewItemEventArgs : EventArgs { public BackstageViewItemEventArgs(BackstageViewItemBase i) { Item = i; } public BackstageViewItemBase Item { get; } }
     public delegate void BackstageViewItemEventHandler(object sender, BackstageViewItemEventArgs e);
-    public class BackstageViewTabItemChangedEventArgs : EventArgs { public BackstageViewTabItemChangedEventArgs(BackstageViewTabItem prev, BackstageViewTabItem sel) { PrevItem = prev; SelectedItem = sel; } public BackstageViewTabItem PrevItem { get; } public BackstageViewTabItem SelectedItem { get; } }
     public class BackstageViewItemBase : Component
     {
         internal BackstageViewControl Owner;
@@ -463,7 +409,6 @@ namespace DevExpress.XtraBars.Ribbon
         public SuperToolTip SuperTip { get; set; }
     }
     public class BackstageViewItem : BackstageViewItemBase { public event BackstageViewItemEventHandler ItemClick; internal void RaiseClick() => ItemClick?.Invoke(this, new BackstageViewItemEventArgs(this)); }
-    public class BackstageViewButtonItem : BackstageViewItem { }
     public class BackstageViewItemSeparator : BackstageViewItemBase { }
     public class BackstageViewTabItem : BackstageViewItem
     {
@@ -495,8 +440,6 @@ namespace DevExpress.XtraBars.Ribbon
         public RibbonControlColorScheme ColorScheme { get; set; }
         public int LeftPaneMinWidth { get; set; } = 150;
         public DevExpress.XtraBars.Ribbon.BackstageViewStyle Style { get; set; }
-        public Control OwnerControl { get; set; }
-        public bool VisibleInDesignTime { get; set; }
         public event BackstageViewItemEventHandler SelectedTabChanged;
         public event BackstageViewItemEventHandler ItemClick;
         public BackstageViewTabItem SelectedTab { get => selected; set { if (value == selected) return; selected = value; Relayout(); OnSelectedTabChanged(value); } }
@@ -543,7 +486,7 @@ namespace DevExpress.XtraBars.Ribbon
     }
     public enum BackstageViewStyle { Default, Classic, Office2013 }
 
-    public class RibbonHitInfo { public GalleryItem GalleryItem { get; set; } public GalleryItemGroup GalleryItemGroup { get; set; } public bool InGalleryItem => GalleryItem != null; }
+    public class RibbonHitInfo { public GalleryItem GalleryItem { get; set; } public GalleryItemGroup GalleryItemGroup { get; set; } }
     public class GalleryItemClickEventArgs : EventArgs { public GalleryItemClickEventArgs(object ribbon, Gallery.BaseGallery gallery, GalleryItem item) { Gallery = gallery; Item = item; } public Gallery.BaseGallery Gallery { get; } public GalleryItem Item { get; } }
     public delegate void GalleryItemClickEventHandler(object sender, GalleryItemClickEventArgs e);
     public class GalleryItem
@@ -554,7 +497,6 @@ namespace DevExpress.XtraBars.Ribbon
         public string Description { get; set; }
         public string Hint { get; set; }
         public Image Image { get => ImageOptions.Image; set => ImageOptions.Image = value; }
-        public Image HoverImage { get; set; }
         public ImageOptions ImageOptions { get; } = new ImageOptions();
         public bool Checked { get; set; }
         public bool Visible { get; set; } = true;
@@ -581,7 +523,6 @@ namespace DevExpress.XtraBars.Ribbon
         public Gallery.GalleryControlGallery Gallery => gallery ?? (gallery = CreateGallery());
         protected virtual Gallery.GalleryControlGallery CreateGallery() => new Gallery.GalleryControlGallery(this);
         public GalleryControlClient GalleryControlClient { get; } = new GalleryControlClient { Visible = false };
-        public GalleryControlClient Controls2 => GalleryControlClient;
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         public int DesignGalleryGroupIndex { get; set; }
@@ -621,10 +562,7 @@ namespace DevExpress.XtraBars.Ribbon.Gallery
         public Size ImageSize { get; set; } = new Size(32, 32);
         public int ColumnCount { get; set; }
         public bool ShowItemText { get; set; }
-        public bool ShowGroupCaption { get; set; } = true;
-        public bool AllowHoverImages { get; set; }
         public ItemCheckMode ItemCheckMode { get; set; }
-        public DevExpress.XtraEditors.ImageLocation ItemImageLocation { get; set; }
         public Appearances Appearance { get; } = new Appearances();
         public object Images { get; set; }
         public event GalleryItemClickEventHandler ItemClick;
@@ -634,7 +572,6 @@ namespace DevExpress.XtraBars.Ribbon.Gallery
         public DevExpress.Utils.Drawing.ImageLayoutMode ItemImageLayout { get; set; }
         public Size ItemSize { get; set; }
         public CheckDrawMode CheckDrawMode { get; set; }
-        public void SetItemCheck(GalleryItem i, bool v) => i.Checked = v;
     }
     public class GalleryControlGallery : BaseGallery
     {
@@ -642,7 +579,6 @@ namespace DevExpress.XtraBars.Ribbon.Gallery
         public GalleryControlGallery() { }
         public GalleryControlGallery(GalleryControl c) { GalleryControl = c; }
         public GalleryControl GalleryControl { get; }
-        public bool AutoSize2 { get; set; }
         public GalleryControlGalleryViewInfo ViewInfo => (GalleryControlGalleryViewInfo)(vi ?? (vi = CreateViewInfo()));
         protected virtual BaseGalleryViewInfo CreateViewInfo() => new GalleryControlGalleryViewInfo(this);
     }

@@ -61,7 +61,6 @@ namespace DevExpress.XtraEditors.Controls
         protected override void RemoveItem(int i) { base.RemoveItem(i); Renumber(); }
         protected override void ClearItems() { base.ClearItems(); Changed?.Invoke(); }
         void Renumber() { for (int i = 0; i < Count; i++) this[i].Index = i; Changed?.Invoke(); }
-        public EditorButton this[object kindOrIndex] => this[Convert.ToInt32(kindOrIndex)];
     }
     public class LookUpColumnInfo
     {
@@ -170,13 +169,8 @@ namespace DevExpress.XtraEditors.Mask
         public MaskType MaskType { get; set; }
         public string EditMask { get; set; } = "";
         public bool UseMaskAsDisplayFormat { get; set; }
-        public bool IgnoreMaskBlank { get; set; } = true;
-        public bool SaveLiteral { get; set; } = true;
         public bool ShowPlaceHolders { get; set; } = true;
-        public char PlaceHolder { get; set; } = '_';
         public AutoCompleteType AutoComplete { get; set; }
-        public bool BeepOnError { get; set; }
-        public System.Globalization.CultureInfo Culture { get; set; }
     }
     public enum AutoCompleteType { Default, None, Strong, Optimistic }
     public class MaskSettings { readonly Dictionary<string, object> d = new Dictionary<string, object>(); public void Set(string key, object value) => d[key] = value; public object Get(string key) => d.TryGetValue(key, out var v) ? v : null; }
@@ -204,7 +198,6 @@ namespace DevExpress.XtraEditors.Repository
         public BorderStyles BorderStyle { get => bs; set { bs = value; Changed(); } }
         public ExceptionMode ExceptionMode { get; set; }
         public EditValueChangedFiringMode EditValueChangedFiringMode { get; set; }
-        public int EditValueChangedDelay { get; set; }
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public AppearanceObject AppearanceFocused { get; } = new AppearanceObject();
@@ -263,11 +256,6 @@ namespace DevExpress.XtraEditors.Repository
         public bool ValidateOnEnterKey { get; set; }
         public bool HideSelection { get; set; } = true;
         public bool AutoComplete { get; set; }
-        public HorzAlignment GlyphAlignment { get; set; }
-        public bool ShowNullValuePromptWhenFocused { get; set; }
-        public bool AllowHtmlDraw { get; set; }
-        public bool ContextImage { get; set; }
-        public Image ContextImageOptions { get; set; }
         public virtual object ParseText(string s)
         {
             if (s == null || s.Length == 0) return s == null ? null : (object)"";
@@ -279,7 +267,7 @@ namespace DevExpress.XtraEditors.Repository
             }
         }
     }
-    public class RepositoryItemMemoEdit : RepositoryItemTextEdit { public ScrollBars ScrollBars { get; set; } = ScrollBars.Vertical; public bool WordWrap { get; set; } = true; public bool AcceptsReturn { get; set; } = true; public bool AcceptsTab { get; set; } public int LinesCount { get; set; } }
+    public class RepositoryItemMemoEdit : RepositoryItemTextEdit { public ScrollBars ScrollBars { get; set; } = ScrollBars.Vertical; public bool WordWrap { get; set; } = true; public bool AcceptsReturn { get; set; } = true; public bool AcceptsTab { get; set; } }
     public class RepositoryItemButtonEdit : RepositoryItemTextEdit
     {
         public RepositoryItemButtonEdit() { Buttons.Changed = Changed; if (DefaultButton != null) Buttons.Add(new EditorButton(DefaultButton.Value)); }
@@ -298,14 +286,7 @@ namespace DevExpress.XtraEditors.Repository
         protected override ButtonPredefines? DefaultButton => ButtonPredefines.Combo;
         public KeyShortcut CloseUpKey { get; set; } = new KeyShortcut(Keys.F4);
         public int PopupWidth { get; set; }
-        public Size PopupFormSize { get; set; }
-        public Size PopupFormMinSize { get; set; }
-        public ShowDropDown ShowDropDown2 { get; set; }
-        public bool ShowPopupShadow { get; set; }
-        public bool ImmediatePopup { get; set; }
-        public bool CloseOnOuterMouseClick { get; set; } = true;
         public bool SuppressMouseEventOnOuterMouseClick { get; set; }
-        public PopupBorderStyles PopupBorderStyle { get; set; }
         public event CancelEventHandler QueryPopUp;
         public event CancelEventHandler QueryCloseUp;
         public event EventHandler Popup;
@@ -331,11 +312,7 @@ namespace DevExpress.XtraEditors.Repository
         public int BestFitRowCount { get; set; }
         public BestFitMode BestFitMode { get; set; }
         public SearchMode SearchMode { get; set; }
-        public bool HotTrackItems { get; set; }
-        public event QueryDisplayTextEventHandler QueryDisplayText;
-        public event QueryResultValueEventHandler QueryResultValue;
-        internal IList Rows => ListOf(ds);
-        internal static IList ListOf(object ds) => ds is IListSource ls ? ls.GetList() : ds as IList ?? (ds is IEnumerable en ? en.Cast<object>().ToList() : null);
+        internal IList Rows => Data.DataHelper.List(ds);
         internal static object Field(object row, string f)
         {
             if (row == null) return null;
@@ -343,25 +320,19 @@ namespace DevExpress.XtraEditors.Repository
             var p = TypeDescriptor.GetProperties(row)[f];
             return p != null ? p.GetValue(row) : null;
         }
-        public object GetDataSourceValue(string field, int rowIndex) { var r = Rows; return r != null && rowIndex >= 0 && rowIndex < r.Count ? Field(r[rowIndex], field) : null; }
         public object GetDataSourceRowByKeyValue(object key) { var r = Rows; if (r == null) return null; foreach (var x in r) if (Equals(Field(x, ValueMember), key) || (key != null && Convert.ToString(Field(x, ValueMember)) == Convert.ToString(key))) return x; return null; }
-        public object GetDataSourceValue(object row, string field) => Field(row, field);
         public int GetDataSourceRowIndex(string field, object value) { var r = Rows; if (r != null) for (int i = 0; i < r.Count; i++) if (Equals(Field(r[i], field), value)) return i; return -1; }
-        public object GetKeyValue(int rowIndex) => GetDataSourceValue(ValueMember, rowIndex);
-        public object GetKeyValueByDisplayText(string text) { var r = Rows; if (r != null) foreach (var x in r) if (Convert.ToString(Field(x, DisplayMember)) == text) return Field(x, ValueMember); return null; }
         public override string GetDisplayText(object value)
         {
             var row = value == null || value is DBNull ? null : GetDataSourceRowByKeyValue(value);
             string t = row != null ? Convert.ToString(Field(row, DisplayMember)) : (value == null || value is DBNull ? NullText : Convert.ToString(value));
-            var q = new QueryDisplayTextEventArgs(value, t); QueryDisplayText?.Invoke(this, q);
-            var a = new CustomDisplayTextEventArgs(value, q.DisplayText); RaiseCustomDisplayText(this, a); return a.DisplayText;
+            var a = new CustomDisplayTextEventArgs(value, t); RaiseCustomDisplayText(this, a); return a.DisplayText;
         }
     }
     public enum SearchMode { Default, OnlyInPopup, AutoComplete, AutoFilter, AutoSearch }
     public class RepositoryItemLookUpEdit : RepositoryItemLookUpEditBase
     {
         public LookUpColumnInfoCollection Columns { get; } = new LookUpColumnInfoCollection();
-        public bool AutoSearchColumnIndex { get; set; }
         public void BestFit() { }
         public void PopulateColumns() { Columns.Clear(); if (Rows != null && Rows.Count > 0) foreach (PropertyDescriptor p in TypeDescriptor.GetProperties(Rows[0])) Columns.Add(p.Name); else if (DataSource is System.Data.DataTable t) foreach (System.Data.DataColumn c in t.Columns) Columns.Add(c.ColumnName); }
         public void ForceInitialize() { }
@@ -372,7 +343,6 @@ namespace DevExpress.XtraEditors.Repository
         public RepositoryItemComboBox() { Items.Changed = Changed; }
         public ComboBoxItemCollection Items { get; } = new ComboBoxItemCollection();
         public int DropDownRows { get; set; } = 7;
-        public bool CycleOnDblClick { get; set; } = true;
         public bool Sorted { get; set; }
         public event EventHandler SelectedIndexChanged;
         internal void RaiseSelectedIndexChanged(object s) => SelectedIndexChanged?.Invoke(s, EventArgs.Empty);
@@ -382,7 +352,6 @@ namespace DevExpress.XtraEditors.Repository
         public RepositoryItemImageComboBox() { Items.Changed = Changed; }
         public ImageComboBoxItemCollection Items { get; } = new ImageComboBoxItemCollection();
         public object SmallImages { get; set; }
-        public object LargeImages { get; set; }
         public int DropDownRows { get; set; } = 7;
         public bool CycleOnDblClick { get; set; } = true;
         public bool HotTrackItems { get; set; }
@@ -397,12 +366,6 @@ namespace DevExpress.XtraEditors.Repository
         public RepositoryItemTimeEdit VistaTimeProperties => CalendarTimeProperties;
         public DateTime MinValue { get; set; } = DateTime.MinValue;
         public DateTime MaxValue { get; set; } = DateTime.MaxValue;
-        public DefaultBoolean ShowClear { get; set; }
-        public DefaultBoolean ShowToday { get; set; }
-        public DefaultBoolean CalendarTimeEditing { get; set; }
-        public DefaultBoolean VistaDisplayMode { get; set; }
-        public DefaultBoolean VistaEditTime { get; set; }
-        public bool ShowWeekNumbers { get; set; }
         public DayOfWeek FirstDayOfWeek { get; set; } = DayOfWeek.Monday;
         public CalendarView CalendarView { get; set; }
         public override object ParseText(string s) => string.IsNullOrWhiteSpace(s) ? null : DateTime.TryParse(s, out var t) ? (object)t : null;
@@ -411,7 +374,6 @@ namespace DevExpress.XtraEditors.Repository
     public class RepositoryItemBaseSpinEdit : RepositoryItemButtonEdit
     {
         protected override ButtonPredefines? DefaultButton => ButtonPredefines.SpinUp;
-        public bool AllowNullInput2 { get; set; }
         public event SpinEventHandler Spin;
         internal bool RaiseSpin(object s, bool up) { var e = new SpinEventArgs(up); Spin?.Invoke(s, e); return e.Handled; }
     }
@@ -421,14 +383,12 @@ namespace DevExpress.XtraEditors.Repository
         public decimal MinValue { get => min; set { min = value; Changed(); } }
         public decimal MaxValue { get => max; set { max = value; Changed(); } }
         public decimal Increment { get; set; } = 1;
-        public bool IsFloatValue { get; set; } = true;
         public override object ParseText(string s) => decimal.TryParse(s, out var d) ? (object)d : (object)0m;
     }
     public class RepositoryItemTimeEdit : RepositoryItemBaseSpinEdit
     {
         public RepositoryItemTimeEdit() { Mask.EditMask = "HH:mm"; DisplayFormat.FormatString = "HH:mm"; DisplayFormat.FormatType = FormatType.DateTime; }
         public TimeEditStyle TimeEditStyle { get; set; }
-        public DefaultBoolean ShowDropDown2 { get; set; }
         public override object ParseText(string s) => string.IsNullOrWhiteSpace(s) ? null : DateTime.TryParse(s, out var t) ? (object)t : null;
     }
     public enum TimeEditStyle { SpinButtons, TouchUI }
@@ -441,56 +401,51 @@ namespace DevExpress.XtraEditors.Repository
         public object ValueUnchecked { get; set; } = false;
         public object ValueGrayed { get; set; }
         public bool AllowGrayed { get; set; }
-        public int RadioGroupIndex { get; set; } = -1;
         public HorzAlignment GlyphAlignment { get; set; }
-        public HorzAlignment GlyphVAlignment { get; set; }
         public Image PictureChecked { get; set; }
         public Image PictureUnchecked { get; set; }
         public Image PictureGrayed { get; set; }
         public CheckBoxOptions CheckBoxOptions { get; } = new CheckBoxOptions();
         public ImageOptionsCollection ImageOptions { get; } = new ImageOptionsCollection();
-        public bool FullFocusRect { get; set; }
         public event EventHandler CheckedChanged;
         internal void RaiseCheckedChanged(object s) => CheckedChanged?.Invoke(s, EventArgs.Empty);
         public override string GetDisplayText(object value) => Equals(value, ValueChecked) ? "Ja" : "Nee";
     }
-    public class CheckBoxOptions { public CheckBoxStyle Style { get; set; } public Color SvgColorChecked { get; set; } }
+    public class CheckBoxOptions { public CheckBoxStyle Style { get; set; } }
     public enum CheckBoxStyle { Default, Custom, SvgCheckBox1, SvgToggle1, SvgStar1, SvgFlag1, SvgHeart1, SvgThumb1, SvgLock1, SvgRadio1, SvgRadio2, Radio, CheckBox }
-    public class ImageOptionsCollection { public Image ImageChecked { get; set; } public Image ImageUnchecked { get; set; } public Image ImageGrayed { get; set; } }
+    public class ImageOptionsCollection { public Image ImageChecked { get; set; } public Image ImageUnchecked { get; set; } }
     public class RepositoryItemRadioGroup : RepositoryItem
     {
         public RepositoryItemRadioGroup() { Items.Changed = Changed; }
         public RadioGroupItemCollection Items { get; } = new RadioGroupItemCollection();
         public int Columns { get; set; }
-        public bool EnableFocusRect { get; set; }
         public ItemHorzAlignment ItemHorzAlignment { get; set; }
         public ItemVertAlignment ItemVertAlignment { get; set; }
-        public RadioGroupItemsLayout ItemsLayout { get; set; }
         public override string GetDisplayText(object value) => Items.FirstOrDefault(i => Equals(i.Value, value))?.Description ?? base.GetDisplayText(value);
     }
     public enum ItemHorzAlignment { Default, Near, Center, Far, Stretch }
     public enum ItemVertAlignment { Default, Top, Center, Bottom, Stretch }
-    public enum RadioGroupItemsLayout { Default, Column, Flow }
     public class RepositoryItemPictureEdit : RepositoryItem
     {
         public PictureSizeMode SizeMode { get; set; }
         public bool ShowMenu { get; set; } = true;
         public bool ShowZoomSubMenu { get; set; }
-        public DefaultBoolean ShowZoomSubMenu2 { get; set; }
         public float ZoomAccelerationFactor { get; set; } = 1;
-        public ContentAlignment PictureAlignment { get; set; } = ContentAlignment.MiddleCenter;
         public PictureStoreMode PictureStoreMode { get; set; }
-        public InterpolationMode PictureInterpolationMode { get; set; }
-        public bool ShowCameraMenuItem { get; set; }
-        public bool NullTextVisible { get; set; }
         public override string GetDisplayText(object value) => "";
     }
     public enum PictureStoreMode { Default, Image, ByteArray }
     public enum InterpolationMode { Default, Low, High, Bilinear, Bicubic, NearestNeighbor, HighQualityBilinear, HighQualityBicubic }
-    public class RepositoryItemBlobBaseEdit : RepositoryItemPopupBase { public bool ShowIcon { get; set; } = true; }
+    public class RepositoryItemBlobBaseEdit : RepositoryItemPopupBase { }
     public class RepositoryItemImageEdit : RepositoryItemBlobBaseEdit { public PictureSizeMode SizeMode { get; set; } public bool ShowMenu { get; set; } = true; public override string GetDisplayText(object value) => ""; }
-    public class RepositoryItemMemoExEdit : RepositoryItemBlobBaseEdit { public ScrollBars ScrollBars { get; set; } = ScrollBars.Vertical; public bool WordWrap { get; set; } = true; public bool ShowIcon2 { get; set; } }
-    public class RepositoryItemPopupContainerEdit : RepositoryItemPopupBase { public PopupContainerControl PopupControl { get; set; } public bool PopupSizeable { get; set; } = true; public bool ShowPopupCloseButton { get; set; } = true; }
+    public class RepositoryItemMemoExEdit : RepositoryItemBlobBaseEdit { public ScrollBars ScrollBars { get; set; } = ScrollBars.Vertical; public bool WordWrap { get; set; } = true; }
+    public class RepositoryItemPopupContainerEdit : RepositoryItemPopupBase
+    {
+        public event QueryDisplayTextEventHandler QueryDisplayText;
+        public event QueryResultValueEventHandler QueryResultValue;
+        internal object ResultValue(object s, object v) { var e = new QueryResultValueEventArgs { Value = v }; QueryResultValue?.Invoke(s, e); return e.Value; }
+        public override string GetDisplayText(object value) { var q = new QueryDisplayTextEventArgs(value, base.GetDisplayText(value)); QueryDisplayText?.Invoke(this, q); return q.DisplayText; }
+        public PopupContainerControl PopupControl { get; set; } }
     public class RepositoryItemCheckedComboBoxEdit : RepositoryItemPopupContainerEdit
     {
         public RepositoryItemCheckedComboBoxEdit() { Items.Changed = Changed; }
@@ -499,15 +454,12 @@ namespace DevExpress.XtraEditors.Repository
         public object DataSource { get; set; }
         public string DisplayMember { get; set; }
         public string ValueMember { get; set; }
-        public bool SelectAllItemVisible { get; set; } = true;
         public int DropDownRows { get; set; } = 7;
     }
-    public class RepositoryItemProgressBar : RepositoryItem { public int Minimum { get; set; } public int Maximum { get; set; } = 100; public int Step { get; set; } = 10; public bool ShowTitle { get; set; } public ProgressViewStyle ProgressViewStyle { get; set; } public bool PercentView { get; set; } = true; public Color StartColor { get; set; } public Color EndColor { get; set; } public ProgressKind ProgressKind { get; set; } }
+    public class RepositoryItemProgressBar : RepositoryItem { public int Minimum { get; set; } public int Maximum { get; set; } = 100; public int Step { get; set; } = 10; public ProgressViewStyle ProgressViewStyle { get; set; } public ProgressKind ProgressKind { get; set; } }
     public enum ProgressViewStyle { Broken, Solid }
     public enum ProgressKind { Horizontal, Vertical }
     public class RepositoryItemMarqueeProgressBar : RepositoryItemProgressBar { public int MarqueeAnimationSpeed { get; set; } = 100; public bool Stopped { get; set; } }
-    public class RepositoryItemHyperLinkEdit : RepositoryItemButtonEdit { public string Caption { get; set; } }
-    public class RepositoryItemZoomTrackBar : RepositoryItem { }
 }
 
 namespace DevExpress.XtraEditors.ViewInfo
@@ -523,6 +475,13 @@ namespace DevExpress.XtraEditors.ViewInfo
         public Rectangle Bounds { get; set; }
         public AppearanceObject PaintAppearance { get; } = new AppearanceObject();
         protected int CalcMinHeight(Graphics g) => (int)Math.Ceiling(PaintAppearance.Font.GetHeight(g)) + 4;
+    }
+    public class EditorButtonObjectInfoArgs { public DevExpress.Utils.Drawing.ObjectState State { get; set; } }
+    public class ButtonEditViewInfo : BaseEditViewInfo
+    {
+        public ButtonEditViewInfo(RepositoryItem item) : base(item) { foreach (var b in (item as RepositoryItemButtonEdit)?.Buttons ?? new EditorButtonCollection()) RightButtons.Add(new EditorButtonObjectInfoArgs()); }
+        public List<EditorButtonObjectInfoArgs> RightButtons { get; } = new List<EditorButtonObjectInfoArgs>();
+        public void Clear() => RightButtons.Clear();
     }
 }
 namespace DevExpress.XtraEditors.Drawing
@@ -566,21 +525,13 @@ namespace DevExpress.XtraEditors
     {
         public static Font DefaultFont { get => AppearanceObject.DefaultFont; set => AppearanceObject.DefaultFont = value; }
         public static Font DefaultMenuFont { get => AppearanceObject.DefaultMenuFont; set => AppearanceObject.DefaultMenuFont = value; }
-        public static DefaultBoolean AllowDpiScale { get; set; }
-        public static DefaultBoolean AllowFormSkins { get; set; }
-        public static bool AllowAutoFilterConditionChange { get; set; }
-        public static void EnableFormSkins() { }
-        public static void SetDPIAware() { }
-        public static void ForceDirectXPaint() { }
-        public static void LoadApplicationSettings() { }
-        public static string DefaultPrintFont { get; set; }
     }
 
     public interface IEditValue { object EditValue { get; set; } }
     /// <summary>The text box inside a text editor.</summary>
     public class TextBoxMaskBox : TextBox { }
 
-    public class ImageOptions { public Image Image { get; set; } public ImageLocation Location { get; set; } public object ImageList { get; set; } public int ImageIndex { get; set; } = -1; public ImageAlignToText ImageToTextAlignment { get; set; } public int ImageToTextIndent { get; set; } public object SvgImage { get; set; } public Size SvgImageSize { get; set; } }
+    public class ImageOptions { public Image Image { get; set; } public ImageLocation Location { get; set; } public object ImageList { get; set; } public int ImageIndex { get; set; } = -1; }
     public enum ImageAlignToText { None, LeftTop, LeftCenter, LeftBottom, RightTop, RightCenter, RightBottom, TopLeft, TopCenter, TopRight, BottomLeft, BottomCenter, BottomRight }
 
     /// <summary>Common base of the stand-in controls: tooltips, look and feel, border.</summary>
@@ -589,13 +540,9 @@ namespace DevExpress.XtraEditors
         SuperToolTip superTip; string toolTip;
         public SuperToolTip SuperTip { get => superTip; set { superTip = value; Tip(value?.ToString()); } }
         public string ToolTip { get => toolTip; set { toolTip = value; Tip(value); } }
-        public string ToolTipTitle { get; set; }
         public ToolTipIconType ToolTipIconType { get; set; }
         public ToolTipAnchor ToolTipAnchor { get; set; }
         public ToolTipController ToolTipController { get; set; }
-        public bool ShowToolTips { get; set; } = true;
-        public bool AllowHtmlTextInToolTip2 { get; set; }
-        public DefaultBoolean AllowHtmlTextInToolTip { get; set; }
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public IStyleController StyleController { get; set; }
         public bool IsDesignMode => DesignMode;
@@ -604,7 +551,6 @@ namespace DevExpress.XtraEditors
         public virtual void EndInit() { }
         ToolTip tt;
         void Tip(string s) { if (tt == null) tt = new ToolTip(); tt.SetToolTip(this, s); foreach (Control c in Controls) tt.SetToolTip(c, s); }
-        public bool IsLoading => false;
         public new bool DesignMode => base.DesignMode;
     }
     public class BaseStyleControl : BaseControl
@@ -633,8 +579,6 @@ namespace DevExpress.XtraEditors
         public AppearanceObject AppearanceDropDownHeader { get; } = new AppearanceObject();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public BorderStyles BorderStyle { get; set; }
-        public BorderStyles ButtonsStyle { get; set; }
-        public PopupBorderStyles PopupBorderStyle { get; set; }
         public virtual void BeginInit() { }
         public virtual void EndInit() { }
     }
@@ -682,16 +626,12 @@ namespace DevExpress.XtraEditors
             { e.Handled = e.SuppressKeyPress = true; var f = FindForm(); f?.SelectNextControl(this, true, true, true, true); }
         }
         public virtual bool EnterMoveNextControl { get; set; }
-        public bool InplaceType => false;
         public bool IsModified { get; set; }
         public object OldEditValue { get; private set; }
         public string ErrorText { get => err; set { err = value; ep = ep ?? new ErrorProvider(); ep.SetError(this, value ?? ""); } }
         string err; ErrorProvider ep;
-        public Image ErrorIcon { get; set; }
         public ErrorIconAlignment ErrorIconAlignment { get; set; }
         public bool ReadOnly { get => props.ReadOnly; set => props.ReadOnly = value; }
-        public bool IsEditorActive => ContainsFocus;
-        public bool EditorContainsFocus => ContainsFocus;
         public virtual object EditValue { get => editValue; set => SetEditValue(value, false); }
         public event EventHandler EditValueChanged;
         public event ChangingEventHandler EditValueChanging;
@@ -766,14 +706,7 @@ namespace DevExpress.XtraEditors
         public bool DoValidate(PopupCloseMode m) => DoValidate();
         public void Reset() => EditValue = null;
         public void SelectAll() { if (Box is TextBoxBase t) t.SelectAll(); else if (Box is ComboBox c) c.SelectAll(); }
-        public void DeselectAll() { if (Box is TextBoxBase t) t.SelectionLength = 0; }
-        public void SendKey(Message m, KeyEventArgs e) { }
-        public void SendKey(object m, KeyEventArgs e) { }
         public void RefreshEditValue() => UpdateBox();
-        public void ClosePopup2() { }
-        public void CancelUpdateEditValue() { }
-        public virtual void Refresh2() { }
-        public bool ShowToolTips2 { get; set; }
     }
 
     public class TextEdit : BaseEdit
@@ -803,8 +736,6 @@ namespace DevExpress.XtraEditors
         public void Copy() => TextBox?.Copy();
         public void Cut() => TextBox?.Cut();
         public void Paste() => TextBox?.Paste();
-        public int MaxLength2 { get; set; }
-        public event EventHandler Spin2;
     }
     public class MemoEdit : TextEdit
     {
@@ -891,7 +822,6 @@ namespace DevExpress.XtraEditors
         }
         /// <summary>Closes the popup taking its value.</summary>
         public void ClosePopup() { accept = true; if (dd != null && dd.Visible) dd.Close(); else if (IsPopupOpen) EndPopup(true, PopupCloseMode.Normal); }
-        public void CancelPopup() { accept = false; dd?.Close(); }
         void EndPopup(bool acceptValue, PopupCloseMode mode)
         {
             var q = new CancelEventArgs(); QueryCloseUp?.Invoke(this, q); Properties.RaiseQueryCloseUp(this);
@@ -932,7 +862,6 @@ namespace DevExpress.XtraEditors
         protected override RepositoryItem CreateRepositoryItem() => new RepositoryItemTimeEdit();
         public new RepositoryItemTimeEdit Properties => (RepositoryItemTimeEdit)base.Properties;
         public DateTime Time { get => EditValue is DateTime d ? d : EditValue is TimeSpan ts ? DateTime.MinValue + ts : DateTime.MinValue; set => EditValue = value; }
-        public TimeSpan TimeSpan2 => Time.TimeOfDay;
         protected override void DoSpin(bool up) => EditValue = Time.AddMinutes(up ? 1 : -1);
     }
     public class BaseSpinEdit : ButtonEdit
@@ -1062,12 +991,7 @@ namespace DevExpress.XtraEditors
             return -1;
         }
         protected override string FormatValue(object v, bool focused) => Properties.GetDisplayText(v);
-        public object GetSelectedDataRow() { int i = IndexOfValue(EditValue); return i < 0 ? null : rows[i]; }
-        public object GetColumnValue(string field) => RepositoryItemLookUpEditBase.Field(GetSelectedDataRow(), field);
         public int ItemIndex { get => IndexOfValue(EditValue); set => EditValue = ItemValue(value); }
-        public object OldEditValue2 => null;
-        public event EventHandler ItemIndexChanged2;
-        public void RefreshList() => OnPropertiesChanged();
     }
     public class LookUpEdit : LookUpEditBase
     {
@@ -1085,6 +1009,8 @@ namespace DevExpress.XtraEditors
         protected override RepositoryItem CreateRepositoryItem() => new RepositoryItemPopupContainerEdit();
         public new RepositoryItemPopupContainerEdit Properties => (RepositoryItemPopupContainerEdit)base.Properties;
         protected override Control PopupControl() { var p = Properties.PopupControl; if (p != null) { p.Visible = true; p.Owner = this; } return p; }
+        protected override object PopupValue() => Properties.ResultValue(this, EditValue);
+        protected override string FormatValue(object v, bool focused) => Properties.GetDisplayText(v);
     }
     public class PopupContainerControl : PanelControl { public PopupContainerEdit OwnerEdit => Owner; internal PopupContainerEdit Owner; }
     public class CheckedComboBoxEdit : PopupContainerEdit
@@ -1106,8 +1032,6 @@ namespace DevExpress.XtraEditors
             return string.Join(Properties.SeparatorChar + " ", Items.Where(i => i.CheckState == CheckState.Checked).Select(i => Convert.ToString(i.Value)));
         }
         public void SetEditValue(object v) => EditValue = v;
-        public void CheckAll() { foreach (var i in Items) i.CheckState = CheckState.Checked; EditValue = string.Join(Properties.SeparatorChar + " ", Items.Select(i => Convert.ToString(i.Value))); }
-        public void RefreshEditValue2() { }
     }
     public class BlobBaseEdit : PopupBaseEdit { }
     public class MemoExEdit : BlobBaseEdit
@@ -1195,7 +1119,6 @@ namespace DevExpress.XtraEditors
         public void LoadImage() { using (var d = new OpenFileDialog()) if (d.ShowDialog() == DialogResult.OK) Image = Image.FromFile(d.FileName); }
     }
 
-    public class ProgressBarBaseControl : BaseEdit { }
     public class ProgressBarControl : BaseEdit
     {
         protected override RepositoryItem CreateRepositoryItem() => new RepositoryItemProgressBar();
@@ -1220,19 +1143,15 @@ namespace DevExpress.XtraEditors
         LabelAutoSizeMode mode;
         public LabelControl() { SetStyle(ControlStyles.Selectable, false); SetStyle(ControlStyles.SupportsTransparentBackColor | ControlStyles.OptimizedDoubleBuffer | ControlStyles.ResizeRedraw, true); BackColor = Color.Transparent; Fit(); }
         public LabelAutoSizeMode AutoSizeMode { get => mode; set { mode = value; Fit(); } }
-        public bool AllowHtmlString { get; set; }
         public ImageAlignToText ImageAlignToText { get; set; }
         public ImageOptions ImageOptions { get; } = new ImageOptions();
         public LineLocation LineLocation { get; set; }
         public bool AutoEllipsis { get; set; }
         public LineOrientation LineOrientation { get; set; }
         public bool LineVisible { get; set; }
-        public LabelLineStyle LineStyle { get; set; }
-        public bool ShowLineShadow { get; set; }
         public Image Image { get => ImageOptions.Image; set { ImageOptions.Image = value; Invalidate(); } }
         public Color LineColor { get; set; }
         public bool UseMnemonic { get; set; } = true;
-        public event EventHandler HyperlinkClick;
         protected override void OnTextChanged(EventArgs e) { base.OnTextChanged(e); Fit(); Invalidate(); }
         protected override void OnFontChanged(EventArgs e) { base.OnFontChanged(e); Fit(); }
         protected override void ApplyAppearance() { base.ApplyAppearance(); Fit(); }
@@ -1256,26 +1175,19 @@ namespace DevExpress.XtraEditors
             if (LineVisible) using (var p = new Pen(LineColor.IsEmpty ? SystemColors.ControlDark : LineColor)) e.Graphics.DrawLine(p, 0, Height - 1, Width, Height - 1);
         }
     }
-    public enum LabelLineStyle { Default, Solid, Dash, Dot }
-    public class HyperlinkLabelControl : LabelControl { }
 
     public class SimpleButton : Button, ISupportInitialize
     {
         public SimpleButton() { }
         public ImageOptions ImageOptions { get; } = new ImageOptions();
         public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public AppearanceObject AppearanceHovered { get; } = new AppearanceObject();
-        public AppearanceObject AppearancePressed { get; } = new AppearanceObject();
         public AppearanceObject AppearanceDisabled { get; } = new AppearanceObject();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public BorderStyles ButtonStyle { get; set; }
         public BaseButtonPaintStyle PaintStyle { get; set; }
         public bool AllowFocus { get => GetStyle(ControlStyles.Selectable); set => SetStyle(ControlStyles.Selectable, value); }
-        public bool AllowGlyphSkinning { get; set; }
-        public bool AutoWidthInLayoutControl { get; set; }
         public DefaultBoolean ShowFocusRectangle { get; set; }
         public void ResetSuperTip() => SuperTip = null;
-        public bool AllowHtmlDraw { get; set; }
         public ImageLocation ImageLocation { get => ImageOptions.Location; set => ImageOptions.Location = value; }
         public SuperToolTip SuperTip { get => st; set { st = value; (tt = tt ?? new ToolTip()).SetToolTip(this, value?.ToString()); } }
         SuperToolTip st; ToolTip tt;
@@ -1294,10 +1206,7 @@ namespace DevExpress.XtraEditors
         }
         protected override void OnCreateControl() { EndInit(); base.OnCreateControl(); }
     }
-    public class CheckButton : SimpleButton { public bool Checked { get; set; } public int GroupIndex { get; set; } public event EventHandler CheckedChanged; }
-    public class DropDownButton : SimpleButton { }
 
-    public class XtraPanel : Panel { }
     public class PanelControl : Panel, ISupportInitialize
     {
         BorderStyles bs;
@@ -1305,11 +1214,8 @@ namespace DevExpress.XtraEditors
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public new BorderStyles BorderStyle { get => bs; set { bs = value; Invalidate(); } }
-        public bool ContentImageAlignment2 { get; set; }
         public Image ContentImage { get; set; }
         public ContentAlignment ContentImageAlignment { get; set; }
-        public bool AllowTouchScroll { get; set; }
-        public bool FireScrollEventOnMouseWheel { get; set; }
         public SuperToolTip SuperTip { get; set; }
         public string ToolTip { get; set; }
         public virtual void BeginInit() { }
@@ -1341,16 +1247,10 @@ namespace DevExpress.XtraEditors
         bool showCaption = true;
         public GroupControl() { AppearanceCaption.Changed += (s, e) => { PerformLayout(); Invalidate(); }; }
         public AppearanceObject AppearanceCaption { get; } = new AppearanceObject();
-        public bool ShowCaption { get => showCaption; set { showCaption = value; PerformLayout(); Invalidate(); } }
-        public Locations CaptionLocation { get; set; }
         public ImageOptions CaptionImageOptions { get; } = new ImageOptions();
         public Image CaptionImage { get => CaptionImageOptions.Image; set { CaptionImageOptions.Image = value; Invalidate(); } }
-        public GroupElementLocation CaptionImageLocation { get; set; }
         public GroupElementLocation CustomHeaderButtonsLocation { get; set; }
-        public Padding CaptionImagePadding { get; set; }
-        public Collection<object> CustomHeaderButtons { get; } = new Collection<object>();
         public event GroupCaptionCustomDrawEventHandler CustomDrawCaption;
-        public event EventHandler CustomButtonClick;
         protected override bool DrawsBorder => BorderStyle != BorderStyles.NoBorder;
         int CaptionHeight => showCaption ? Math.Max(AppearanceCaption.Font.Height, CaptionImage?.Height ?? 0) + 6 : 0;
         public override Rectangle DisplayRectangle { get { var r = base.DisplayRectangle; int h = CaptionHeight; return new Rectangle(r.X, r.Y + h, r.Width, Math.Max(0, r.Height - h)); } }
@@ -1373,8 +1273,6 @@ namespace DevExpress.XtraEditors
         public XtraScrollableControl() { AutoScroll = true; }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
-        public bool AlwaysScrollActiveControlIntoView { get; set; } = true;
-        public bool FireScrollEventOnMouseWheel { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -1384,9 +1282,8 @@ namespace DevExpress.XtraEditors
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public SuperToolTip SuperTip { get; set; }
         public string ToolTip { get; set; }
-        public bool AllowTouchScroll { get; set; }
     }
-    public class FormIconOptions { public Icon Icon { get; set; } public Image Image { get; set; } public bool ShowIcon { get; set; } = true; public object SvgImage { get; set; } }
+    public class FormIconOptions { public Icon Icon { get; set; } public Image Image { get; set; } }
     public class XtraForm : Form
     {
         public XtraForm() { IconOptions2 = new FormIconOptions(); }
@@ -1395,20 +1292,14 @@ namespace DevExpress.XtraEditors
         protected override void OnLoad(EventArgs e) { if (IconOptions2.Icon != null) Icon = IconOptions2.Icon; if (Appearance.Options.UseFont) Font = Appearance.Font; if (!Appearance.BackColor.IsEmpty) BackColor = Appearance.BackColor; base.OnLoad(e); }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
-        public bool AllowFormGlass { get; set; }
-        public DefaultBoolean AllowMdiBar { get; set; }
-        public Color ActiveGlowColor { get; set; }
-        public Color InactiveGlowColor { get; set; }
         public FormBorderEffect FormBorderEffect { get; set; }
-        public bool ShowMdiChildCaptionInParentTitle { get; set; }
         public bool CloseBox { get; set; } = true;
         protected override CreateParams CreateParams { get { var p = base.CreateParams; if (!CloseBox) p.ClassStyle |= 0x200; return p; } }
     }
     public enum FormBorderEffect { Default, None, Shadow, Glow }
 
-    public class SplitGroupPanel : Panel { public bool ShowCaption { get; set; } public AppearanceObject AppearanceCaption { get; } = new AppearanceObject(); public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle2 { get; set; } }
+    public class SplitGroupPanel : Panel { public AppearanceObject AppearanceCaption { get; } = new AppearanceObject(); }
     public enum SplitFixedPanel { None, Panel1, Panel2 }
-    public enum SplitPanelVisibility { Both, Panel1, Panel2 }
     /// <summary>Two panels with a splitter, on a WinForms SplitContainer.</summary>
     public class SplitContainerControl : Control, ISupportInitialize
     {
@@ -1417,15 +1308,10 @@ namespace DevExpress.XtraEditors
         public SplitGroupPanel Panel1 { get; } = new SplitGroupPanel();
         public SplitGroupPanel Panel2 { get; } = new SplitGroupPanel();
         public bool Horizontal { get => sc.Orientation == Orientation.Vertical; set => sc.Orientation = value ? Orientation.Vertical : Orientation.Horizontal; }
-        public int SplitterPosition { get => sc.SplitterDistance; set { try { sc.SplitterDistance = value; } catch (InvalidOperationException) { } catch (ArgumentException) { } } }
         public SplitFixedPanel FixedPanel { get => (SplitFixedPanel)(int)sc.FixedPanel; set => sc.FixedPanel = (FixedPanel)(int)value; }
-        public SplitPanelVisibility PanelVisibility { get => sc.Panel1Collapsed ? SplitPanelVisibility.Panel2 : sc.Panel2Collapsed ? SplitPanelVisibility.Panel1 : SplitPanelVisibility.Both; set { sc.Panel1Collapsed = value == SplitPanelVisibility.Panel2; sc.Panel2Collapsed = value == SplitPanelVisibility.Panel1; } }
         public bool IsSplitterFixed { get => sc.IsSplitterFixed; set => sc.IsSplitterFixed = value; }
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public AppearanceObject Appearance { get; } = new AppearanceObject();
-        public bool ShowCaption { get; set; }
-        public bool ShowSplitGlyph2 { get; set; }
-        public event EventHandler SplitterPositionChanged { add => sc.SplitterMoved += (s, e) => value(s, e); remove { } }
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -1447,35 +1333,28 @@ namespace DevExpress.XtraEditors
         public ListBox.SelectedIndexCollection SelectedIndices => List.SelectedIndices;
         public int ItemCount => List.Items.Count;
         public int ItemHeight { get => List.ItemHeight; set { } }
-        public bool HotTrackItems { get; set; }
         public bool IncrementalSearch { get; set; }
         public bool ShowFocusRect { get; set; } = true;
         public IStyleController StyleController { get; set; }
         public SortOrder SortOrder { get => List.Sorted ? SortOrder.Ascending : SortOrder.None; set => List.Sorted = value != SortOrder.None; }
         public bool MultiColumn { get => List.MultiColumn; set => List.MultiColumn = value; }
-        public bool SortOrder2 { get; set; }
         public int TopIndex { get => List.TopIndex; set => List.TopIndex = value; }
         public int IndexFromPoint(Point p) => List.IndexFromPoint(p);
         public object GetItem(int i) => List.Items[i];
-        public object GetItemValue(int i) { var o = List.Items[i]; return string.IsNullOrEmpty(ValueMember) ? o : RepositoryItemLookUpEditBase.Field(o, ValueMember); }
         public string GetItemText(int i) => List.GetItemText(List.Items[i]);
         public void SetSelected(int i, bool v) => List.SetSelected(i, v);
-        public void UnSelectAll() => List.ClearSelected();
         public void BeginUpdate() => List.BeginUpdate();
         public void EndUpdate() => List.EndUpdate();
         public event EventHandler SelectedIndexChanged;
         public event EventHandler SelectedValueChanged;
-        public void Refresh2() { }
     }
     public class ListBoxControl : BaseListBoxControl { public ListBox.ObjectCollection Items => List.Items; }
-    public class ImageListBoxItem { public ImageListBoxItem() { } public ImageListBoxItem(object value) { Value = value; } public ImageListBoxItem(object value, int imageIndex) { Value = value; ImageIndex = imageIndex; } public object Value { get; set; } public string Description { get; set; } public int ImageIndex { get; set; } = -1; public override string ToString() => Description ?? Convert.ToString(Value); }
-    public class ImageListBoxControl : BaseListBoxControl { public ListBox.ObjectCollection Items => List.Items; public object ImageList { get; set; } public string ImageIndexMember { get; set; } }
+    public class ImageListBoxControl : BaseListBoxControl { public ListBox.ObjectCollection Items => List.Items; public object ImageList { get; set; } }
     public class CheckedListBoxControl : BaseListBoxControl
     {
         readonly CheckedListBox clb = new CheckedListBox { Dock = DockStyle.Fill, CheckOnClick = true, IntegralHeight = false };
         public CheckedListBoxControl() { Controls.Remove(List); Controls.Add(clb); clb.ItemCheck += (s, e) => ItemCheck?.Invoke(this, new ItemCheckEventArgs(e.Index, e.NewValue, e.CurrentValue)); clb.SelectedIndexChanged += (s, e) => SelectedIndexChanged2?.Invoke(this, e); }
         public CheckedListBox.ObjectCollection Items => clb.Items;
-        public CheckDrawMode CheckMode { get; set; }
         public string CheckMember { get; set; }
         public CheckStyles CheckStyle { get; set; }
         public bool CheckOnClick { get => clb.CheckOnClick; set => clb.CheckOnClick = value; }
@@ -1490,8 +1369,6 @@ namespace DevExpress.XtraEditors
         public void SetItemChecked(int i, bool v) => clb.SetItemChecked(i, v);
         public CheckState GetItemCheckState(int i) => clb.GetItemCheckState(i);
         public void SetItemCheckState(int i, CheckState v) => clb.SetItemCheckState(i, v);
-        public void CheckAll() { for (int i = 0; i < clb.Items.Count; i++) clb.SetItemChecked(i, true); }
-        public void UnCheckAll() { for (int i = 0; i < clb.Items.Count; i++) clb.SetItemChecked(i, false); }
         public event ItemCheckEventHandler ItemCheck;
         public event EventHandler SelectedIndexChanged2;
     }
@@ -1499,7 +1376,7 @@ namespace DevExpress.XtraEditors
     public enum TileItemContentAlignment { Default, TopLeft, TopCenter, TopRight, MiddleLeft, MiddleCenter, MiddleRight, BottomLeft, BottomCenter, BottomRight, Manual }
     public enum TileItemImageScaleMode { Default, NoScale, Stretch, StretchHorizontal, StretchVertical, ZoomInside, ZoomOutside, Squeeze }
     public enum TileItemSize { Default, Small, Medium, Wide, Large }
-    public class TileItemElement { public string Text { get; set; } public Image Image { get; set; } public TileItemContentAlignment TextAlignment { get; set; } public TileItemContentAlignment ImageAlignment { get; set; } public AppearanceObject Appearance => Normal; public AppearanceObject Normal { get; } = new AppearanceObject(); public Point TextLocation { get; set; } public Point ImageLocation { get; set; } public Size ImageSize { get; set; } }
+    public class TileItemElement { public string Text { get; set; } public Image Image { get; set; } public AppearanceObject Appearance => Normal; public AppearanceObject Normal { get; } = new AppearanceObject(); public Point ImageLocation { get; set; } public Size ImageSize { get; set; } }
     public class TileItemEventArgs : EventArgs { public TileItemEventArgs(TileItem i) { Item = i; } public TileItem Item { get; } }
     public delegate void TileItemClickEventHandler(object sender, TileItemEventArgs e);
     public class TileItem : Component
@@ -1516,7 +1393,6 @@ namespace DevExpress.XtraEditors
         public TileItemContentAlignment BackgroundImageAlignment { get; set; }
         public TileItemImageScaleMode BackgroundImageScaleMode { get; set; }
         public Appearances AppearanceItem { get; } = new Appearances();
-        public TileItemContentAlignment TextAlignment2 { get; set; }
         public int Id { get; set; }
         public event TileItemClickEventHandler ItemClick;
         internal void RaiseClick(TileControl c) { ItemClick?.Invoke(this, new TileItemEventArgs(this)); c.RaiseItemClick(this); }
@@ -1527,18 +1403,10 @@ namespace DevExpress.XtraEditors
     {
         public TileControl() { AutoScroll = true; }
         public Collection<TileGroup> Groups { get; } = new Collection<TileGroup>();
-        public Appearances AppearanceItem { get; } = new Appearances();
-        public Appearances AppearanceGroupText { get; } = new Appearances();
         public int ItemSize { get; set; } = 120;
-        public int MaxId { get; set; }
         public bool AllowDrag { get; set; }
         protected bool AnimateArrival { get; set; }
-        public bool AllowSelectedItem { get; set; }
-        public bool ShowText { get; set; }
-        public TileItemContentAlignment ItemContentAnimation { get; set; }
         public new Orientation Orientation { get; set; }
-        public int IndentBetweenGroups { get; set; }
-        public int IndentBetweenItems { get; set; }
         public new Padding Padding { get => base.Padding; set => base.Padding = value; }
         public event TileItemClickEventHandler ItemClick;
         internal void RaiseItemClick(TileItem i) => ItemClick?.Invoke(this, new TileItemEventArgs(i));

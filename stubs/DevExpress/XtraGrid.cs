@@ -23,8 +23,8 @@ namespace DevExpress.XtraGrid
     public class ViewRepositoryCollection : Collection<BaseView> { public void AddRange(BaseView[] v) { foreach (var x in v) Add(x); } }
     public class GridLevelNode { public GridLevelNodeCollection Nodes { get; } = new GridLevelNodeCollection(); public BaseView LevelTemplate { get; set; } public string RelationName { get; set; } }
     public class GridLevelNodeCollection : Collection<GridLevelNode> { public GridLevelNode Add(string relation, BaseView template) { var n = new GridLevelNode { RelationName = relation, LevelTemplate = template }; Add(n); return n; } }
-    public class GridControlNavigator { public NavigatorButtons Buttons { get; } = new NavigatorButtons(); public bool Visible { get; set; } }
-    public class NavigatorButtons { public NavigatorButton Append { get; } = new NavigatorButton(); public NavigatorButton Remove { get; } = new NavigatorButton(); public NavigatorButton Edit { get; } = new NavigatorButton(); public NavigatorButton EndEdit { get; } = new NavigatorButton(); public NavigatorButton CancelEdit { get; } = new NavigatorButton(); }
+    public class GridControlNavigator { public NavigatorButtons Buttons { get; } = new NavigatorButtons(); public bool Visible { get; set; } public Padding Margin { get; set; } public AppearanceObject Appearance { get; } = new AppearanceObject(); }
+    public class NavigatorButtons { public NavigatorButton Remove { get; } = new NavigatorButton(); public NavigatorButton Edit { get; } = new NavigatorButton(); public NavigatorButton EndEdit { get; } = new NavigatorButton(); public NavigatorButton CancelEdit { get; } = new NavigatorButton(); }
     public class NavigatorButton { public bool Visible { get; set; } = true; public bool Enabled { get; set; } = true; }
 
     /// <summary>The grid control: shows its MainView's columns of DataSource in a DataGridView.</summary>
@@ -38,8 +38,6 @@ namespace DevExpress.XtraGrid
         public RepositoryItemCollection RepositoryItems { get; } = new RepositoryItemCollection();
         public GridLevelNode LevelTree { get; } = new GridLevelNode();
         public GridControlNavigator EmbeddedNavigator { get; } = new GridControlNavigator();
-        public bool UseEmbeddedNavigator { get; set; }
-        public bool ShowOnlyPredefinedDetails { get; set; }
         public BaseView MainView { get => main; set { main = value; if (value != null) { if (!ViewCollection.Contains(value)) ViewCollection.Add(value); value.Attach(this); } Rebind(); } }
         public BaseView DefaultView => main;
         public BaseView FocusedView { get => main; set { } }
@@ -61,8 +59,6 @@ namespace DevExpress.XtraGrid
         public void ShowPrintPreview() { }
         public void Print() { }
         public void ExportToXlsx(string path) => ExportToText(path, "\t");
-        public void ExportToXls(string path) => ExportToText(path, "\t");
-        public void ExportToCsv(string path) => ExportToText(path, ";");
         void ExportToText(string path, string sep)
         {
             var sb = new System.Text.StringBuilder();
@@ -102,12 +98,12 @@ namespace DevExpress.XtraGrid.Columns
     public enum FixedStyle { None, Left, Right }
     public class OptionsColumn
     {
-        public bool AllowEdit { get; set; } = true; public bool ReadOnly { get; set; } public bool AllowFocus { get; set; } = true; public bool AllowSort2 { get; set; } = true;
-        public DefaultBoolean AllowSort { get; set; } public bool AllowMove { get; set; } = true; public bool AllowSize { get; set; } = true; public bool FixedWidth { get; set; } public bool ShowCaption { get; set; } = true;
-        public DefaultBoolean AllowGroup { get; set; } public bool AllowIncrementalSearch { get; set; } = true; public bool ShowInCustomizationForm { get; set; } = true; public bool TabStop { get; set; } = true;
-        public bool AllowShowHide { get; set; } = true; public bool AllowMerge { get; set; } public bool Printable { get; set; } = true; public bool ImmediateUpdateRowPosition { get; set; }
+        public bool AllowEdit { get; set; } = true; public bool ReadOnly { get; set; } public bool AllowFocus { get; set; } = true; 
+        public DefaultBoolean AllowSort { get; set; } 
+        public DefaultBoolean AllowGroup { get; set; } public bool TabStop { get; set; } = true;
+        public bool Printable { get; set; } = true; 
     }
-    public class OptionsColumnFilter { public bool AllowFilter { get; set; } = true; public bool AllowAutoFilter { get; set; } = true; public bool ImmediateUpdateAutoFilter { get; set; } = true; public DevExpress.XtraGrid.Columns.AutoFilterCondition AutoFilterCondition { get; set; } public DevExpress.XtraGrid.Columns.FilterPopupMode FilterPopupMode { get; set; } }
+    public class OptionsColumnFilter { public bool AllowFilter { get; set; } = true; public DevExpress.XtraGrid.Columns.AutoFilterCondition AutoFilterCondition { get; set; } public DevExpress.XtraGrid.Columns.FilterPopupMode FilterPopupMode { get; set; } }
     public enum AutoFilterCondition { Default, Like, Equals, Contains, BeginsWith, EndsWith }
     public enum FilterPopupMode { Default, List, CheckedList, Date, DateSmart, Excel }
     public class ColumnFilterInfo { public ColumnFilterInfo() { } public ColumnFilterInfo(string filter) { FilterString = filter; } public string FilterString { get; } = ""; public static readonly ColumnFilterInfo Empty = new ColumnFilterInfo(); }
@@ -116,7 +112,6 @@ namespace DevExpress.XtraGrid.Columns
     {
         public void AddRange(GridColumnSortInfo[] s) { foreach (var x in s) Add(x); }
         protected override void InsertItem(int i, GridColumnSortInfo s) { base.InsertItem(i, s); s.Column.SortOrder = s.SortOrder; }
-        public void ClearAndAddRange(GridColumnSortInfo[] s) { Clear(); AddRange(s); }
     }
     /// <summary>A column: a FieldName of the data, shown with Caption when Visible.</summary>
     public class GridColumn : Component
@@ -127,7 +122,6 @@ namespace DevExpress.XtraGrid.Columns
         public string Name { get; set; }
         public string FieldName { get => fieldName; set { fieldName = value ?? ""; Changed(); } }
         public string Caption { get => caption ?? fieldName; set { caption = value; Changed(); } }
-        public string CustomizationCaption { get; set; }
         public bool Visible { get => vis >= 0; set { if (value == Visible) return; vis = value ? (view == null ? 0 : view.Columns.Max(c => c.vis) + 1) : -1; Changed(); } }
         public int VisibleIndex { get => vis; set { vis = value; Changed(); } }
         public int Width { get => width; set { width = value; Changed(); } }
@@ -143,16 +137,12 @@ namespace DevExpress.XtraGrid.Columns
         public AppearanceObject AppearanceCell { get; } = new AppearanceObject();
         public AppearanceObject AppearanceHeader { get; } = new AppearanceObject();
         public ColumnSortOrder SortOrder { get => sort; set { sort = value; Changed(); } }
-        public int SortIndex { get; set; } = -1;
-        public int GroupIndex { get; set; } = -1;
         public UnboundColumnType UnboundType { get; set; }
-        public string UnboundExpression { get; set; }
         public Type ColumnType => view?.FieldType(FieldName) ?? typeof(object);
         public FixedStyle Fixed { get; set; }
         public string ToolTip { get; set; }
         public object Tag { get; set; }
         public ShowButtonModeEnum ShowButtonMode { get; set; }
-        public ImageAlignment2 ImageAlignment { get; set; }
         public ColumnFilterInfo FilterInfo { get => filter; set { filter = value ?? ColumnFilterInfo.Empty; view?.ApplyFilter(); } }
         public void ClearFilter() => FilterInfo = ColumnFilterInfo.Empty;
         public ColumnView View => view;
@@ -166,9 +156,7 @@ namespace DevExpress.XtraGrid.Columns
         internal GridColumnCollection(ColumnView v) { view = v; }
         public GridColumn this[string fieldName] => ColumnByFieldName(fieldName);
         public GridColumn ColumnByFieldName(string f) => this.FirstOrDefault(c => string.Equals(c.FieldName, f, StringComparison.OrdinalIgnoreCase));
-        public GridColumn ColumnByName(string n) => this.FirstOrDefault(c => c.Name == n);
         public void AddRange(GridColumn[] cols) { foreach (var c in cols) base.InsertItem(Count, Own(c)); view.LayoutChanged(); }
-        public GridColumn AddField(string f) { var c = new GridColumn { FieldName = f }; Add(c); return c; }
         public GridColumn AddVisible(string f) => AddVisible(f, f);
         public GridColumn AddVisible(string f, string caption) { var c = new GridColumn { FieldName = f, Caption = caption }; Add(c); c.Visible = true; return c; }
         GridColumn Own(GridColumn c) { c.view = view; return c; }
@@ -176,7 +164,7 @@ namespace DevExpress.XtraGrid.Columns
         protected override void RemoveItem(int i) { base.RemoveItem(i); view.LayoutChanged(); }
         protected override void ClearItems() { base.ClearItems(); view.LayoutChanged(); }
     }
-    public class LayoutViewColumn : GridColumn { public Views.Layout.LayoutViewField LayoutViewField { get; set; } public Views.Layout.LayoutViewField LayoutViewField2 => LayoutViewField; }
+    public class LayoutViewColumn : GridColumn { public Views.Layout.LayoutViewField LayoutViewField { get; set; } }
 }
 
 namespace DevExpress.XtraGrid.Views.Base
@@ -197,13 +185,13 @@ namespace DevExpress.XtraGrid.Views.Base
     public class CustomColumnDisplayTextEventArgs : EventArgs
     {
         public CustomColumnDisplayTextEventArgs(GridColumn c, object v, string text, int listRow) { Column = c; Value = v; DisplayText = text; ListSourceRowIndex = listRow; }
-        public GridColumn Column { get; } public object Value { get; } public string DisplayText { get; set; } public int ListSourceRowIndex { get; } public bool IsForGroupRow => false;
+        public GridColumn Column { get; } public object Value { get; } public string DisplayText { get; set; } public int ListSourceRowIndex { get; } 
     }
     public delegate void CustomColumnDisplayTextEventHandler(object sender, CustomColumnDisplayTextEventArgs e);
     public class CustomColumnDataEventArgs : EventArgs
     {
         public CustomColumnDataEventArgs(GridColumn c, int listRow, object row, object value, bool get) { Column = c; ListSourceRowIndex = listRow; Row = row; Value = value; IsGetData = get; }
-        public GridColumn Column { get; } public int ListSourceRowIndex { get; } public object Row { get; } public object Value { get; set; } public bool IsGetData { get; } public bool IsSetData => !IsGetData;
+        public GridColumn Column { get; } public int ListSourceRowIndex { get; } public object Row { get; } public object Value { get; set; } public bool IsGetData { get; } 
     }
     public delegate void CustomColumnDataEventHandler(object sender, CustomColumnDataEventArgs e);
     public class RowAllowEventArgs : EventArgs { public RowAllowEventArgs(int h, bool allow) { RowHandle = h; Allow = allow; } public int RowHandle { get; } public bool Allow { get; set; } }
@@ -214,7 +202,7 @@ namespace DevExpress.XtraGrid.Views.Base
     {
         public RowCellCustomDrawEventArgs(Graphics g, Rectangle r, AppearanceObject a, int h, GridColumn c, object v, string t) { Graphics = g; Bounds = r; Appearance = a; RowHandle = h; Column = c; CellValue = v; DisplayText = t; Cache = new DevExpress.Utils.Drawing.GraphicsCache(g); }
         public Graphics Graphics { get; } public DevExpress.Utils.Drawing.GraphicsCache Cache { get; } public Rectangle Bounds { get; } public AppearanceObject Appearance { get; } public int RowHandle { get; } public GridColumn Column { get; } public object CellValue { get; } public string DisplayText { get; set; } public bool Handled { get; set; }
-        public void DefaultDraw() { }
+        public DevExpress.XtraGrid.Views.Grid.ViewInfo.GridCellInfo Cell { get; internal set; }
     }
     public delegate void RowCellCustomDrawEventHandler(object sender, RowCellCustomDrawEventArgs e);
 
@@ -233,9 +221,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public Appearances AppearancePrint { get; } = new Appearances();
         public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         public object DataSource => GridControl?.DataSource;
-        public bool IsFocusedView => GridControl?.ContainsFocus ?? false;
         public bool IsEditing => false;
-        public bool IsLoading => false;
         public event EventHandler Click;
         public event EventHandler DoubleClick;
         public event KeyEventHandler KeyDown;
@@ -263,16 +249,10 @@ namespace DevExpress.XtraGrid.Views.Base
         public virtual void EndInit() { }
         public virtual void BeginUpdate() { }
         public virtual void EndUpdate() { }
-        public void BeginDataUpdate() => BeginUpdate();
-        public void EndDataUpdate() => EndUpdate();
         public virtual void LayoutChanged() { }
         public void Invalidate() => GridControl?.Box.Invalidate();
-        public BaseHitInfo CalcHitInfo2(Point p) => null;
-        public virtual BaseHitInfo CalcHitInfo(Point p) => new GridHitInfo();
-        public void SaveLayoutToXml(string f) { }
-        public void RestoreLayoutFromXml(string f) { }
-        public void SaveLayoutToStream(System.IO.Stream s) { }
-        public void RestoreLayoutFromStream(System.IO.Stream s) { }
+        public BaseHitInfo CalcHitInfo(Point p) => CalcHitInfoCore(p);
+        protected virtual BaseHitInfo CalcHitInfoCore(Point p) => new GridHitInfo();
     }
     public class BaseHitInfo { public Point HitPoint { get; set; } }
 
@@ -342,7 +322,7 @@ namespace DevExpress.XtraGrid.Views.Base
         PropertyDescriptor Prop(string f)
         {
             if (GridControl?.DataSource == null || string.IsNullOrEmpty(f)) return null;
-            var props = ListBindingHelper.GetListItemProperties(GridControl.DataSource, GridControl.DataMember, null);
+            var props = DataHelper.Props(GridControl.DataSource, GridControl.DataMember);
             return props.Find(f, true);
         }
         internal void Bind()
@@ -367,7 +347,7 @@ namespace DevExpress.XtraGrid.Views.Base
             var g = GridControl; if (g?.DataSource == null) return;
             Columns.Clear();
             int i = 0;
-            foreach (PropertyDescriptor p in ListBindingHelper.GetListItemProperties(g.DataSource, g.DataMember, null))
+            foreach (PropertyDescriptor p in DataHelper.Props(g.DataSource, g.DataMember))
                 if (!typeof(IList).IsAssignableFrom(p.PropertyType) || p.PropertyType == typeof(byte[])) Columns.Add(new GridColumn { FieldName = p.Name, Caption = p.DisplayName, VisibleIndex = i++ });
         }
         public void PopulateColumns(object ds) { }
@@ -414,9 +394,7 @@ namespace DevExpress.XtraGrid.Views.Base
             if (List is IBindingListView lv && lv.SupportsFiltering) { if (f.Length == 0) lv.RemoveFilter(); else lv.Filter = f; }
         }
         string filterString = "", findFilter = "";
-        public string ActiveFilterString { get => filterString; set { filterString = value ?? ""; ApplyFilter(); } }
         public bool ActiveFilterEnabled { get; set; } = true;
-        public void ClearColumnsFilter() { foreach (var c in Columns) c.FilterInfo = null; ActiveFilterString = ""; }
         public void ApplyFindFilter(string text)
         {
             var cols = Columns.Where(c => c.Visible && FieldType(c.FieldName) == typeof(string)).ToList();
@@ -468,17 +446,20 @@ namespace DevExpress.XtraGrid.Views.Base
         {
             if (CustomDrawCell == null || e.RowIndex < 0) return;
             var c = ColOf(e.ColumnIndex); if (c == null) return;
-            var a = new RowCellCustomDrawEventArgs(e.Graphics, e.CellBounds, new AppearanceObject(), e.RowIndex, c, GetRowCellValue(e.RowIndex, c), Convert.ToString(e.FormattedValue));
+            var t = Convert.ToString(e.FormattedValue); var ri = c.RealColumnEdit;
+            var a = new RowCellCustomDrawEventArgs(e.Graphics, e.CellBounds, new AppearanceObject(), e.RowIndex, c, GetRowCellValue(e.RowIndex, c), t) { Cell = new DevExpress.XtraGrid.Views.Grid.ViewInfo.GridCellInfo { ViewInfo = ri is RepositoryItemButtonEdit ? new DevExpress.XtraEditors.ViewInfo.ButtonEditViewInfo(ri) : new DevExpress.XtraEditors.ViewInfo.BaseEditViewInfo(ri) } };
             CustomDrawCell(this, a);
-            if (a.Handled) e.Handled = true;
+            if (a.Handled) { e.Handled = true; return; }
+            if (a.DisplayText == t && a.Appearance.ForeColor.IsEmpty) return;
+            e.PaintBackground(e.ClipBounds, Box.Rows[e.RowIndex].Selected);
+            TextRenderer.DrawText(e.Graphics, a.DisplayText, e.CellStyle.Font, e.CellBounds, a.Appearance.ForeColor.IsEmpty ? e.CellStyle.ForeColor : a.Appearance.ForeColor, TextFormatFlags.VerticalCenter | TextFormatFlags.Left);
+            e.Handled = true;
         }
 
         // ---- rows ----
         public int RowCount => Box?.Rows.Count ?? 0;
         public int DataRowCount => RowCount;
         public bool IsValidRowHandle(int h) => h >= 0 && h < RowCount;
-        public bool IsDataRow(int h) => IsValidRowHandle(h);
-        public bool IsGroupRow(int h) => false;
         public bool IsNewItemRow(int h) => h == GridControl.NewItemRowHandle;
         public int FocusedRowHandle
         {
@@ -509,11 +490,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public object GetRow(int h) => IsValidRowHandle(h) ? Box.Rows[h].DataBoundItem : null;
         public object GetFocusedRow() => GetRow(FocusedRowHandle);
         public DataRow GetDataRow(int h) => (GetRow(h) as DataRowView)?.Row;
-        public DataRow GetFocusedDataRow() => GetDataRow(FocusedRowHandle);
-        public int GetDataSourceRowIndex(int h) { var r = GetRow(h); var l = Box?.DataSource == null ? null : ListBindingHelper.GetList(GridControl.DataSource, GridControl.DataMember) as IList; if (r == null) return -1; if (r is DataRowView drv && drv.Row.Table != null) return drv.Row.Table.Rows.IndexOf(drv.Row); return l?.IndexOf(r) ?? -1; }
-        public int GetRowHandle(int listIndex) { for (int h = 0; h < RowCount; h++) if (GetDataSourceRowIndex(h) == listIndex) return h; return GridControl.InvalidRowHandle; }
-        public int LocateByValue(string field, object value) { for (int h = 0; h < RowCount; h++) if (Equals(GetRowCellValue(h, field), value)) return h; return GridControl.InvalidRowHandle; }
-        public int LocateByValue(int start, GridColumn c, object value) { for (int h = Math.Max(0, start); h < RowCount; h++) if (Equals(GetRowCellValue(h, c), value)) return h; return GridControl.InvalidRowHandle; }
+        public int GetDataSourceRowIndex(int h) { var r = GetRow(h); var l = Box?.DataSource == null ? null : DataHelper.List(GridControl.DataSource, GridControl.DataMember); if (r == null) return -1; if (r is DataRowView drv && drv.Row.Table != null) return drv.Row.Table.Rows.IndexOf(drv.Row); return l?.IndexOf(r) ?? -1; }
         public object GetRowCellValue(int h, string field) => GetRowCellValue(h, Columns[field] ?? new GridColumn { FieldName = field });
         public object GetRowCellValue(int h, GridColumn c)
         {
@@ -523,13 +500,9 @@ namespace DevExpress.XtraGrid.Views.Base
         }
         public string GetRowCellDisplayText(int h, GridColumn c) => GetDisplayText(c, GetRowCellValue(h, c), h);
         public string GetRowCellDisplayText(int h, string field) => GetRowCellDisplayText(h, Columns[field] ?? new GridColumn { FieldName = field });
-        public object GetListSourceRowCellValue(int listIndex, string field) => GetRowCellValue(GetRowHandle(listIndex), field);
         public object GetFocusedRowCellValue(string field) => GetRowCellValue(FocusedRowHandle, field);
         public object GetFocusedRowCellValue(GridColumn c) => GetRowCellValue(FocusedRowHandle, c);
-        public string GetFocusedRowCellDisplayText(GridColumn c) => GetRowCellDisplayText(FocusedRowHandle, c);
-        public string GetFocusedRowCellDisplayText(string field) => GetRowCellDisplayText(FocusedRowHandle, field);
         public object GetFocusedValue() => GetRowCellValue(FocusedRowHandle, FocusedColumn);
-        public string GetFocusedDisplayText() => GetRowCellDisplayText(FocusedRowHandle, FocusedColumn);
         public object FocusedValue => GetFocusedValue();
         public void SetRowCellValue(int h, string field, object v) => SetRowCellValue(h, Columns[field] ?? new GridColumn { FieldName = field }, v);
         public void SetRowCellValue(int h, GridColumn c, object v)
@@ -556,9 +529,7 @@ namespace DevExpress.XtraGrid.Views.Base
         }
         public void SetFocusedRowCellValue(string field, object v) => SetRowCellValue(FocusedRowHandle, field, v);
         public void SetFocusedRowCellValue(GridColumn c, object v) => SetRowCellValue(FocusedRowHandle, c, v);
-        public void SetFocusedValue(object v) => SetRowCellValue(FocusedRowHandle, FocusedColumn, v);
         public void DeleteRow(int h) { var r = GetRow(h); if (r is DataRowView drv) drv.Delete(); else if (r != null && List is IList l && !l.IsReadOnly && !l.IsFixedSize) l.Remove(r); }
-        public void DeleteSelectedRows() { foreach (var h in GetSelectedRows().OrderByDescending(x => x)) DeleteRow(h); }
         public void AddNewRow()
         {
             if (!(List is IBindingList bl) || !bl.AllowNew) return;
@@ -611,19 +582,11 @@ namespace DevExpress.XtraGrid.Views.Base
         public void MoveFirst() => FocusedRowHandle = 0;
         public void MoveLast() => FocusedRowHandle = RowCount - 1;
         public void MoveNext() => FocusedRowHandle = FocusedRowHandle + 1;
-        public void MovePrev() => FocusedRowHandle = FocusedRowHandle - 1;
         public void MoveBy(int n) => FocusedRowHandle = Math.Max(0, Math.Min(RowCount - 1, FocusedRowHandle + n));
-        public void MakeRowVisible(int h) { if (IsValidRowHandle(h)) Box.FirstDisplayedScrollingRowIndex = h; }
-        public int[] GetSelectedRows() => Box == null ? new int[0] : Box.SelectedRows.Cast<DataGridViewRow>().Select(r => r.Index).OrderBy(i => i).ToArray();
-        public void SelectRow(int h) { if (IsValidRowHandle(h)) Box.Rows[h].Selected = true; }
-        public void UnselectRow(int h) { if (IsValidRowHandle(h)) Box.Rows[h].Selected = false; }
-        public bool IsRowSelected(int h) => IsValidRowHandle(h) && Box.Rows[h].Selected;
         public void ClearSelection() => Box?.ClearSelection();
         public void SelectAll() => Box?.SelectAll();
-        public int SelectedRowsCount => Box?.SelectedRows.Count ?? 0;
         public void SetColumnError(GridColumn c, string text) { if (c != null && map.TryGetValue(c, out var dc) && IsValidRowHandle(FocusedRowHandle)) Box.Rows[FocusedRowHandle].Cells[dc.Index].ErrorText = text ?? ""; else if (IsValidRowHandle(FocusedRowHandle)) Box.Rows[FocusedRowHandle].ErrorText = text ?? ""; }
         public void ClearColumnErrors() { if (IsValidRowHandle(FocusedRowHandle)) { var r = Box.Rows[FocusedRowHandle]; r.ErrorText = ""; foreach (DataGridViewCell c in r.Cells) c.ErrorText = ""; } }
-        public bool HasColumnErrors => IsValidRowHandle(FocusedRowHandle) && Box.Rows[FocusedRowHandle].Cells.Cast<DataGridViewCell>().Any(c => c.ErrorText.Length > 0);
 
         // ---- editing: an editor made from the column's repository item over the cell ----
         protected virtual bool ViewEditable => true;
@@ -723,43 +686,35 @@ namespace DevExpress.XtraGrid.Views.Grid
     public enum GroupFooterShowMode { Hidden, VisibleIfExpanded, VisibleAlways }
     public class InitNewRowEventArgs : EventArgs { public InitNewRowEventArgs(int h) { RowHandle = h; } public int RowHandle { get; } }
     public delegate void InitNewRowEventHandler(object sender, InitNewRowEventArgs e);
-    public enum GridEditingMode { Default, Inplace, EditForm, EditFormInplace, EditFormInplaceHideCurrentRow }
     public class GridOptionsView
     {
-        public bool ShowIndicator { get; set; } = true; public bool ShowGroupPanel { get; set; } = true; public bool EnableAppearanceEvenRow { get; set; } public bool EnableAppearanceOddRow { get; set; }
+        public bool ShowIndicator { get; set; } = true; public bool ShowGroupPanel { get; set; } = true; public bool EnableAppearanceEvenRow { get; set; } 
         public ShowFilterPanelMode ShowFilterPanelMode { get; set; } public bool ShowColumnHeaders { get; set; } = true; public bool ColumnAutoWidth { get; set; } = true; public NewItemRowPosition NewItemRowPosition { get; set; }
-        public bool ShowVerticalLines2 { get; set; } public DefaultBoolean ShowVerticalLines { get; set; } public DefaultBoolean ShowHorizontalLines { get; set; } public bool ShowHorzLines { get; set; } = true; public bool ShowVertLines { get; set; } = true;
-        public bool ShowFooter { get; set; } public bool ShowGroupedColumns { get; set; } public bool ShowPreview { get; set; } public bool RowAutoHeight { get; set; } public bool ShowAutoFilterRow { get; set; } public bool ShowDetailButtons { get; set; } = true;
-        public int BestFitMaxRowCount { get; set; } = -1; public bool ShowViewCaption { get; set; } public bool ShowButtonMode2 { get; set; } public GroupFooterShowMode GroupFooterShowMode { get; set; } public bool AllowCellMerge { get; set; } public bool ShowHeaderPanel { get; set; } = true;
-        public bool ShowFocusedFrame { get; set; } = true; public bool AllowHtmlDrawHeaders { get; set; } public bool AllowHtmlDrawGroups { get; set; } public bool ShowPreviewRowLines { get; set; } public int RowSeparatorHeight { get; set; } public bool EnableAppearanceFocusedRow { get; set; } = true;
+        public DefaultBoolean ShowVerticalLines { get; set; } public bool ShowHorzLines { get; set; } = true; public bool ShowVertLines { get; set; } = true;
+        public bool ShowFooter { get; set; } public bool RowAutoHeight { get; set; } 
+        public int BestFitMaxRowCount { get; set; } = -1; public GroupFooterShowMode GroupFooterShowMode { get; set; } public bool ShowHeaderPanel { get; set; } = true;
+        public bool ShowFocusedFrame { get; set; } = true; public bool EnableAppearanceFocusedRow { get; set; } = true;
     }
-    public class GridOptionsBehavior { public bool Editable { get; set; } = true; public bool ReadOnly { get; set; } public bool AllowAddRows2 { get; set; } public DefaultBoolean AllowAddRows { get; set; } public DefaultBoolean AllowDeleteRows { get; set; } public bool AutoPopulateColumns { get; set; } = true; public bool ImmediateUpdateRowPosition { get; set; } = true; public DefaultBoolean AllowPixelScrolling { get; set; } public bool AutoSelectAllInEditor { get; set; } = true; public bool AllowIncrementalSearch { get; set; } public bool CopyToClipboardWithColumnHeaders { get; set; } = true; public bool FocusLeaveOnTab { get; set; } public DevExpress.XtraGrid.Views.Base.EditorShowMode EditorShowMode { get; set; } public GridEditingMode EditingMode { get; set; } public bool AllowPartialRedrawOnScrolling { get; set; } = true; public bool AutoExpandAllGroups { get; set; } public bool KeepFocusedRowOnUpdate { get; set; } = true; public bool AllowFixedGroups2 { get; set; } }
-    public class GridOptionsSelection { public bool EnableAppearanceFocusedCell { get; set; } = true; public bool EnableAppearanceFocusedRow { get; set; } = true; public bool EnableAppearanceHideSelection { get; set; } = true; public bool MultiSelect { get; set; } public GridMultiSelectMode MultiSelectMode { get; set; } public bool UseIndicatorForSelection { get; set; } = true; public bool InvertSelection { get; set; } public DefaultBoolean ShowCheckBoxSelectorInColumnHeader { get; set; } public int CheckBoxSelectorColumnWidth { get; set; } }
-    public enum GridMultiSelectMode { RowSelect, CellSelect, CheckBoxRowSelect }
-    public class GridOptionsCustomization { public bool AllowFilter { get; set; } = true; public bool AllowGroup { get; set; } = true; public bool AllowSort { get; set; } = true; public bool AllowColumnMoving { get; set; } = true; public bool AllowColumnResizing { get; set; } = true; public bool AllowQuickHideColumns { get; set; } = true; public bool AllowRowSizing { get; set; } public bool ShowSaveLoadLayoutButtons { get; set; } public bool AllowChangeColumnParent { get; set; } }
-    public class GridOptionsMenu { public bool EnableColumnMenu { get; set; } = true; public bool EnableFooterMenu { get; set; } = true; public bool EnableGroupPanelMenu { get; set; } = true; public bool ShowAutoFilterRowItem { get; set; } = true; public bool ShowGroupSortSummaryItems { get; set; } = true; public bool ShowDateTimeGroupIntervalItems { get; set; } = true; public bool ShowAddNewSummaryItem2 { get; set; } public DefaultBoolean ShowAddNewSummaryItem { get; set; } public bool ShowSplitItem { get; set; } = true; public bool ShowConditionalFormattingItem { get; set; } }
-    public class GridOptionsFilter { public bool AllowColumnMRUFilterList { get; set; } = true; public bool AllowMRUFilterList { get; set; } = true; public bool AllowFilterEditor { get; set; } = true; public DevExpress.XtraGrid.ColumnFilterMode FilterMode2 { get; set; } public Data.ColumnSortOrder DefaultFilterEditorView2 { get; set; } public bool AllowFilterIncrementalSearch { get; set; } = true; public bool ShowAllTableValuesInFilterPopup { get; set; } public bool UseNewCustomFilterDialog { get; set; } public DevExpress.XtraGrid.ColumnFilterMode FilterMode { get; set; } }
-    public class GridOptionsNavigation { public bool UseTabKey { get; set; } = true; public bool EnterMoveNextColumn { get; set; } public bool AutoFocusNewRow { get; set; } public bool AutoMoveRowFocus { get; set; } = true; public bool UseOfficePageNavigation { get; set; } = true; }
-    public class GridOptionsDetail { public bool ShowDetailTabs { get; set; } = true; public bool EnableMasterViewMode { get; set; } = true; public bool SmartDetailExpand { get; set; } = true; public bool AllowZoomDetail { get; set; } = true; public bool AllowExpandEmptyDetails { get; set; } public bool ShowEmbeddedDetailIndent2 { get; set; } public DefaultBoolean ShowEmbeddedDetailIndent { get; set; } public DetailMode DetailMode { get; set; } }
+    public class GridOptionsBehavior { public bool Editable { get; set; } = true; public bool ReadOnly { get; set; } public DefaultBoolean AllowAddRows { get; set; } public DefaultBoolean AllowDeleteRows { get; set; } public DefaultBoolean AllowPixelScrolling { get; set; } public DevExpress.XtraGrid.Views.Base.EditorShowMode EditorShowMode { get; set; } }
+    public class GridOptionsSelection { public bool EnableAppearanceFocusedCell { get; set; } = true; public bool EnableAppearanceFocusedRow { get; set; } = true; public bool MultiSelect { get; set; } public bool UseIndicatorForSelection { get; set; } = true; }
+    public class GridOptionsCustomization { public bool AllowFilter { get; set; } = true; public bool AllowGroup { get; set; } = true; public bool AllowSort { get; set; } = true; public bool AllowColumnMoving { get; set; } = true; public bool AllowQuickHideColumns { get; set; } = true; public bool ShowSaveLoadLayoutButtons { get; set; } }
+    public class GridOptionsMenu { public bool EnableColumnMenu { get; set; } = true; public bool EnableFooterMenu { get; set; } = true; public bool EnableGroupPanelMenu { get; set; } = true; public bool ShowAutoFilterRowItem { get; set; } = true; }
+    public class GridOptionsFilter { public bool AllowColumnMRUFilterList { get; set; } = true; public bool AllowMRUFilterList { get; set; } = true; public bool AllowFilterEditor { get; set; } = true; public DevExpress.XtraGrid.ColumnFilterMode FilterMode { get; set; } }
+    public class GridOptionsNavigation { public bool UseTabKey { get; set; } = true; public bool EnterMoveNextColumn { get; set; } }
+    public class GridOptionsDetail { public bool ShowDetailTabs { get; set; } = true; public bool EnableMasterViewMode { get; set; } = true; public bool SmartDetailExpand { get; set; } = true; public bool AllowZoomDetail { get; set; } = true; public DetailMode DetailMode { get; set; } }
     public enum DetailMode { Classic, Embedded, Default }
-    public class GridOptionsFind { public bool AllowFindPanel { get; set; } = true; public bool AlwaysVisible { get; set; } public bool ShowCloseButton { get; set; } = true; public bool ShowFindButton { get; set; } = true; public bool ShowClearButton { get; set; } = true; public string FindNullPrompt { get; set; } public int FindDelay { get; set; } = 1000; public FindMode FindMode { get; set; } public string FindFilterColumns { get; set; } = "*"; }
+    public class GridOptionsFind { public bool AllowFindPanel { get; set; } = true; public FindMode FindMode { get; set; } }
     public enum FindMode { Default, Always, FindClick }
-    public class OptionsLayoutColumns { public bool AddNewColumns { get; set; } = true; public bool RemoveOldColumns { get; set; } = true; public bool StoreLayout { get; set; } = true; public bool StoreAppearance { get; set; } public bool StoreAllOptions { get; set; } }
-    public class OptionsLayoutGrid { public OptionsLayoutColumns Columns { get; } = new OptionsLayoutColumns(); public bool StoreAllOptions { get; set; } public bool StoreAppearance { get; set; } public bool StoreDataSettings { get; set; } = true; public bool StoreVisualOptions { get; set; } = true; public bool AddNewColumns { get => Columns.AddNewColumns; set => Columns.AddNewColumns = value; } }
-    public class GridOptionsPrint { public bool PrintHeader { get; set; } = true; public bool PrintDetails { get; set; } public bool PrintFooter { get; set; } = true; public bool PrintGroupFooter { get; set; } = true; public bool PrintHorzLines { get; set; } = true; public bool PrintVertLines { get; set; } = true; public bool AutoWidth { get; set; } = true; public bool EnableAppearanceEvenRow { get; set; } public bool UsePrintStyles { get; set; } = true; public bool PrintPreview { get; set; } public bool ExpandAllDetails { get; set; } public bool PrintFilterInfo { get; set; } }
-    public class GridOptionsHint { public bool ShowCellHints { get; set; } = true; public bool ShowColumnHeaderHints { get; set; } = true; public bool ShowFooterHints { get; set; } = true; }
-    public class GridOptionsClipboard { public DefaultBoolean AllowCopy { get; set; } public DefaultBoolean CopyColumnHeaders { get; set; } }
-    public class GridOptionsEditForm { public int ColumnCount { get; set; } = 3; }
+    public class OptionsLayoutColumns { public bool AddNewColumns { get; set; } = true; public bool RemoveOldColumns { get; set; } = true; }
+    public class OptionsLayoutGrid { public OptionsLayoutColumns Columns { get; } = new OptionsLayoutColumns(); public bool AddNewColumns { get => Columns.AddNewColumns; set => Columns.AddNewColumns = value; } }
+    public class GridOptionsPrint { public bool PrintHeader { get; set; } = true; public bool PrintDetails { get; set; } public bool AutoWidth { get; set; } = true; public bool EnableAppearanceEvenRow { get; set; } }
 
-    public class RowClickEventArgs : MouseEventArgs { public RowClickEventArgs(MouseEventArgs e, int h) : base(e.Button, e.Clicks, e.X, e.Y, e.Delta) { RowHandle = h; } public int RowHandle { get; } public bool Handled { get; set; } public Point Location2 => Location; public DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo HitInfo { get; internal set; } }
+    public class RowClickEventArgs : MouseEventArgs { public RowClickEventArgs(MouseEventArgs e, int h) : base(e.Button, e.Clicks, e.X, e.Y, e.Delta) { RowHandle = h; } public int RowHandle { get; } public bool Handled { get; set; } public DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo HitInfo { get; internal set; } }
     public delegate void RowClickEventHandler(object sender, RowClickEventArgs e);
     public class RowCellClickEventArgs : MouseEventArgs { public RowCellClickEventArgs(MouseEventArgs e, int h, GridColumn c, object v) : base(e.Button, e.Clicks, e.X, e.Y, e.Delta) { RowHandle = h; Column = c; CellValue = v; } public int RowHandle { get; } public GridColumn Column { get; } public object CellValue { get; } public bool Handled { get; set; } }
     public delegate void RowCellClickEventHandler(object sender, RowCellClickEventArgs e);
     public class MasterRowEmptyEventArgs : EventArgs { public MasterRowEmptyEventArgs(int h, int rel) { RowHandle = h; RelationIndex = rel; } public int RowHandle { get; } public int RelationIndex { get; } public bool IsEmpty { get; set; } }
     public delegate void MasterRowEmptyEventHandler(object sender, MasterRowEmptyEventArgs e);
-    public class PopupMenuShowingEventArgs : EventArgs { public DevExpress.XtraGrid.Views.Grid.GridMenuType MenuType { get; set; } public bool Allow { get; set; } = true; public Point Point { get; set; } public DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo HitInfo { get; set; } }
-    public enum GridMenuType { User, Summary, Column, Group, Row }
-    public delegate void PopupMenuShowingEventHandler(object sender, PopupMenuShowingEventArgs e);
 
     /// <summary>A grid view: rows and columns in the GridControl's DataGridView.</summary>
     public class GridView : ColumnView
@@ -780,24 +735,12 @@ namespace DevExpress.XtraGrid.Views.Grid
         public GridOptionsFind OptionsFind { get; } = new GridOptionsFind();
         public OptionsLayoutGrid OptionsLayout { get; } = new OptionsLayoutGrid();
         public GridOptionsPrint OptionsPrint { get; } = new GridOptionsPrint();
-        public GridOptionsHint OptionsHint { get; } = new GridOptionsHint();
-        public GridOptionsClipboard OptionsClipboard { get; } = new GridOptionsClipboard();
         public DrawFocusRectStyle FocusRectStyle { get; set; }
+        public GroupFooterShowMode GroupFooterShowMode { get; set; }
         public int RowHeight { get; set; } = -1;
-        public int GroupCount => 0;
-        public int IndicatorWidth { get; set; } = -1;
-        public int LevelIndent { get; set; }
-        public int HorzScrollStep { get; set; }
-        public int ColumnPanelRowHeight { get; set; } = -1;
-        public string GroupPanelText { get; set; }
-        public ScrollVisibility HorzScrollVisibility { get; set; }
-        public ScrollVisibility VertScrollVisibility { get; set; }
-        public string PreviewFieldName { get; set; }
-        public GridColumn GroupedColumn2 { get; set; }
         public event RowClickEventHandler RowClick;
         public event RowCellClickEventHandler RowCellClick;
         public event MasterRowEmptyEventHandler MasterRowEmpty;
-        public event PopupMenuShowingEventHandler PopupMenuShowing;
         protected virtual bool IsAllowPixelScrollingAutoRowHeight => false;
         protected virtual bool AllowMasterDetail => OptionsDetail.EnableMasterViewMode;
         protected override bool ViewEditable => OptionsBehavior.Editable && !OptionsBehavior.ReadOnly;
@@ -823,7 +766,8 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (Appearance.HeaderPanel.Options.UseFont) b.ColumnHeadersDefaultCellStyle.Font = Appearance.HeaderPanel.Font;
             b.AutoSizeColumnsMode = OptionsView.ColumnAutoWidth ? DataGridViewAutoSizeColumnsMode.Fill : DataGridViewAutoSizeColumnsMode.None;
         }
-        public override BaseHitInfo CalcHitInfo(Point p) => CalcHitInfo(p.X, p.Y);
+        public new GridHitInfo CalcHitInfo(Point p) => CalcHitInfo(p.X, p.Y);
+        protected override BaseHitInfo CalcHitInfoCore(Point p) => CalcHitInfo(p.X, p.Y);
         public GridHitInfo CalcHitInfo(int x, int y)
         {
             var hi = new GridHitInfo { HitPoint = new Point(x, y) };
@@ -835,21 +779,10 @@ namespace DevExpress.XtraGrid.Views.Grid
             return hi;
         }
         public GridViewInfo GetViewInfo() => new GridViewInfo(this);
-        public void ExpandAllGroups() { }
-        public void CollapseAllGroups() { }
-        public void ExpandMasterRow(int h) { }
-        public void ShowCustomization() { }
-        public void ClearSorting() { foreach (var c in Columns) c.SortOrder = ColumnSortOrder.None; }
-        public void ClearGrouping() { }
-        public void ShowFindPanel() { }
-        public void HideFindPanel() { }
-        public void ActivateEditor2() { }
-        public void CopyToClipboard() { var o = Box?.GetClipboardContent(); if (o != null) Clipboard.SetDataObject(o); }
         public void ShowPrintPreview() => GridControl?.ShowPrintPreview();
         public void Print() => GridControl?.Print();
         public void ExportToXlsx(string path) => GridControl?.ExportToXlsx(path);
     }
-    public enum ScrollVisibility { Auto, Never, Always }
 }
 
 namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
@@ -862,15 +795,13 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         public GridHitTest HitTest { get; set; }
         public bool InRow => HitTest == GridHitTest.RowCell || HitTest == GridHitTest.RowIndicator || HitTest == GridHitTest.Row;
         public bool InRowCell => HitTest == GridHitTest.RowCell;
-        public bool InColumn => HitTest == GridHitTest.Column;
         public bool InColumnPanel => HitTest == GridHitTest.Column || HitTest == GridHitTest.ColumnPanel;
         public bool InGroupPanel => HitTest == GridHitTest.GroupPanel;
         public bool InGroupColumn => HitTest == GridHitTest.GroupPanelColumn;
-        public bool InFooter => HitTest == GridHitTest.Footer;
-        public bool InFilterPanel => HitTest == GridHitTest.FilterPanel;
         public bool IsValid => HitTest != GridHitTest.None;
         public object View { get; set; }
     }
+    public class GridCellInfo { public DevExpress.XtraEditors.ViewInfo.BaseEditViewInfo ViewInfo { get; set; } }
     public class GridViewInfo { readonly GridView v; public GridViewInfo(GridView v) { this.v = v; } public GridColumnsInfo ColumnsInfo => new GridColumnsInfo(v); }
     public class GridColumnInfo { public HorzAlignment DefaultValueAlignment { get; set; } }
     public class GridColumnInfoArgs { public GridColumn Column { get; set; } public GridColumnInfo Info { get; } = new GridColumnInfo(); }
@@ -888,17 +819,15 @@ namespace DevExpress.XtraGrid.Views.Layout
     public enum LayoutCardArrangeRule { ShowWholeCards, AllowPartialCards }
     public enum ScrollBarOrientation { Default, Horizontal, Vertical }
     public class LayoutViewField : DevExpress.XtraLayout.LayoutControlItem { public LayoutViewColumn Column { get; set; } public int EditorPreferredWidth { get; set; } }
-    public class LayoutViewCard : DevExpress.XtraLayout.LayoutControlGroup { public string CustomizationFormText2 { get; set; } }
-    public class LayoutViewOptionsView { public LayoutViewMode ViewMode { get; set; } public LayoutCardArrangeRule CardArrangeRule { get; set; } public bool ShowCardCaption { get; set; } = true; public bool ShowHeaderPanel { get; set; } = true; public bool ShowCardExpandButton { get; set; } = true; public bool ShowFilterPanelMode2 { get; set; } public ShowFilterPanelMode ShowFilterPanelMode { get; set; } public bool ShowCardLines { get; set; } = true; public bool AllowHotTrackFields { get; set; } = true; public DevExpress.XtraGrid.Views.Layout.CardsAlignment ContentAlignment { get; set; } public bool ShowFieldHints { get; set; } = true; public bool ShowCardFieldBorders { get; set; } public bool ShowEmptyFields { get; set; } = true; public bool ShowFieldCaptions2 { get; set; } public bool FocusRectStyle2 { get; set; } }
+    public class LayoutViewCard : DevExpress.XtraLayout.LayoutControlGroup { public GroupElementLocation HeaderButtonsLocation { get; set; } }
+    public class LayoutViewOptionsView { public LayoutViewMode ViewMode { get; set; } public LayoutCardArrangeRule CardArrangeRule { get; set; } public bool ShowHeaderPanel { get; set; } = true; public ShowFilterPanelMode ShowFilterPanelMode { get; set; } public bool AllowHotTrackFields { get; set; } = true; public DevExpress.XtraGrid.Views.Layout.CardsAlignment ContentAlignment { get; set; } }
     public enum CardsAlignment { Near, Center, Far }
-    public class LayoutViewOptionsBehavior { public bool Editable { get; set; } = true; public bool ReadOnly { get; set; } public bool AllowExpandCollapse { get; set; } = true; public bool AllowRuntimeCustomization { get; set; } = true; public bool AutoFocusCardOnScrolling { get; set; } public bool AllowSwitchViewModes { get; set; } = true; public bool AllowPanCards { get; set; } = true; public bool UseTabKey { get; set; } }
-    public class LayoutViewOptionsMultiRecordMode { public ScrollBarOrientation MultiRowScrollBarOrientation { get; set; } public bool StretchCardToViewHeight { get; set; } public bool StretchCardToViewWidth { get; set; } public int MaxCardColumns { get; set; } public int MaxCardRows { get; set; } }
-    public class LayoutViewOptionsItemText { public int TextToControlDistance { get; set; } = 5; public DevExpress.XtraLayout.TextAlignModeItem AlignMode { get; set; } }
-    public class LayoutViewOptionsCustomization { public bool AllowFilter { get; set; } = true; public bool AllowSort { get; set; } = true; public bool ShowGroupCardCaptions { get; set; } = true; public bool ShowGroupView { get; set; } = true; public bool ShowGroupCards { get; set; } = true; public bool ShowGroupLayout { get; set; } = true; public bool ShowGroupHiddenItems { get; set; } = true; public bool ShowGroupLayoutTreeView { get; set; } = true; public bool ShowGroupFields { get; set; } = true; public bool ShowResetShrinkButtons { get; set; } = true; public bool ShowSaveLoadLayoutButtons { get; set; } = true; }
-    public class LayoutViewOptionsPrint { public bool PrintCardCaption { get; set; } = true; public bool PrintSelectedCardsOnly { get; set; } public bool UsePrintStyles { get; set; } }
+    public class LayoutViewOptionsBehavior { public DefaultBoolean AllowAddRows { get; set; } public DefaultBoolean AllowDeleteRows { get; set; } public bool Editable { get; set; } = true; public bool ReadOnly { get; set; } public bool UseTabKey { get; set; } }
+    public class LayoutViewOptionsMultiRecordMode { public ScrollBarOrientation MultiRowScrollBarOrientation { get; set; } }
+    public class LayoutViewOptionsItemText { public int TextToControlDistance { get; set; } = 5; }
+    public class LayoutViewOptionsCustomization { public bool AllowFilter { get; set; } = true; public bool AllowSort { get; set; } = true; public bool ShowSaveLoadLayoutButtons { get; set; } = true; }
+    public class LayoutViewOptionsPrint { }
     public class LayoutViewOptionsSelection { public bool MultiSelect { get; set; } }
-    public class LayoutViewOptionsCarouselMode { }
-    public class LayoutViewOptionsSingleRecordMode { public bool StretchCardToViewWidth { get; set; } public bool StretchCardToViewHeight { get; set; } }
     /// <summary>A card view; the stand-in shows its visible fields as rows of the grid.</summary>
     public class LayoutView : ColumnView
     {
@@ -911,25 +840,22 @@ namespace DevExpress.XtraGrid.Views.Layout
         public LayoutViewOptionsCustomization OptionsCustomization { get; } = new LayoutViewOptionsCustomization();
         public LayoutViewOptionsPrint OptionsPrint { get; } = new LayoutViewOptionsPrint();
         public LayoutViewOptionsSelection OptionsSelection { get; } = new LayoutViewOptionsSelection();
-        public LayoutViewOptionsSingleRecordMode OptionsSingleRecordMode { get; } = new LayoutViewOptionsSingleRecordMode();
         public DevExpress.XtraGrid.Views.Grid.GridOptionsFind OptionsFind { get; } = new DevExpress.XtraGrid.Views.Grid.GridOptionsFind();
         public DevExpress.XtraGrid.Views.Grid.GridOptionsFilter OptionsFilter { get; } = new DevExpress.XtraGrid.Views.Grid.GridOptionsFilter();
         public LayoutViewCard TemplateCard { get; set; }
+        public DevExpress.XtraGrid.Views.Grid.OptionsLayoutGrid OptionsLayout { get; } = new DevExpress.XtraGrid.Views.Grid.OptionsLayoutGrid();
         public LayoutView(GridControl g) { GridControl = g; }
         public Size CardMinSize { get; set; }
         public string CardCaptionFormat { get; set; }
-        public int CardHorzInterval { get; set; }
-        public int CardVertInterval { get; set; }
-        public Collection<DevExpress.XtraLayout.BaseLayoutItem> HiddenItems { get; } = new Collection<DevExpress.XtraLayout.BaseLayoutItem>();
-        public DevExpress.XtraGrid.Views.Grid.DrawFocusRectStyle FocusRectStyle2 { get; set; }
+        public DevExpress.XtraLayout.BaseLayoutItemCollection HiddenItems { get; } = new DevExpress.XtraLayout.BaseLayoutItemCollection();
         protected override bool ViewEditable => OptionsBehavior.Editable && !OptionsBehavior.ReadOnly;
         public event DevExpress.XtraGrid.Views.Layout.Events.LayoutViewCardCaptionImageEventHandler CustomCardCaptionImage;
         public event DevExpress.XtraGrid.Views.Layout.Events.LayoutViewCardStyleEventHandler CustomCardStyle;
         public event DevExpress.XtraGrid.Views.Layout.Events.LayoutViewFieldValueStyleEventHandler CustomFieldValueStyle;
         public void SetCardCollapsed(int h, bool collapsed) { }
-        public bool GetCardCollapsed(int h) => false;
         public void InvalidateCardCaption(int h) => RefreshRow(h);
-        public override BaseHitInfo CalcHitInfo(Point p)
+        protected override BaseHitInfo CalcHitInfoCore(Point p) => CalcHitInfo(p);
+        public new DevExpress.XtraGrid.Views.Layout.ViewInfo.LayoutViewHitInfo CalcHitInfo(Point p)
         {
             var hi = new DevExpress.XtraGrid.Views.Layout.ViewInfo.LayoutViewHitInfo { HitPoint = p };
             if (Box == null) return hi;
@@ -943,11 +869,11 @@ namespace DevExpress.XtraGrid.Views.Layout
 }
 namespace DevExpress.XtraGrid.Views.Layout.ViewInfo
 {
-    public class LayoutViewHitInfo : BaseHitInfo { public int RowHandle { get; set; } public GridColumn Column { get; set; } public bool InCardCaption { get; set; } public bool InField { get; set; } public bool InCard => RowHandle >= 0; public bool InFieldValue => InField; }
+    public class LayoutViewHitInfo : BaseHitInfo { public LayoutViewHitInfo HitCard => this; public int RowHandle { get; set; } public GridColumn Column { get; set; } public bool InCardCaption { get; set; } public bool InField { get; set; } public bool InCard => RowHandle >= 0; }
 }
 namespace DevExpress.XtraGrid.Views.Layout.Events
 {
-    public class LayoutViewCardCaptionImageEventArgs : EventArgs { public LayoutViewCardCaptionImageEventArgs(int h) { RowHandle = h; } public int RowHandle { get; } public Image Image { get; set; } public int ImageIndex { get; set; } = -1; public object ImageList { get; set; } public bool CaptionImageVisible { get; set; } = true; }
+    public class LayoutViewCardCaptionImageEventArgs : EventArgs { public LayoutViewCardCaptionImageEventArgs(int h) { RowHandle = h; } public int RowHandle { get; } public Image Image { get; set; } public int ImageIndex { get; set; } = -1; public object ImageList { get; set; } }
     public delegate void LayoutViewCardCaptionImageEventHandler(object sender, LayoutViewCardCaptionImageEventArgs e);
     public class LayoutViewCardStyleEventArgs : EventArgs { public LayoutViewCardStyleEventArgs(int h) { RowHandle = h; } public int RowHandle { get; } public AppearanceObject Appearance { get; } = new AppearanceObject(); public DevExpress.Utils.Drawing.ObjectState State { get; set; } }
     public delegate void LayoutViewCardStyleEventHandler(object sender, LayoutViewCardStyleEventArgs e);
@@ -959,7 +885,7 @@ namespace DevExpress.XtraGrid
     public enum ColumnFilterMode { Value, DisplayText }
 }
 namespace DevExpress.XtraGrid.Views.Base { public enum EditorShowMode { Default, MouseDown, MouseUp, Click, MouseDownFocused } }
-namespace DevExpress.XtraGrid.Blending { public class XtraGridBlending : Component { public XtraGridBlending() { } public XtraGridBlending(IContainer c) { c?.Add(this); } public GridControl GridControl { get; set; } public bool Enabled { get; set; } public bool AlphaStyles2 { get; set; } public Dictionary<string, int> AlphaStyles { get; } = new Dictionary<string, int>(); } }
+namespace DevExpress.XtraGrid.Blending { public class XtraGridBlending : Component { public XtraGridBlending() { } public XtraGridBlending(IContainer c) { c?.Add(this); } public GridControl GridControl { get; set; } public bool Enabled { get; set; } public Dictionary<string, int> AlphaStyles { get; } = new Dictionary<string, int>(); } }
 
 namespace DevExpress.XtraTreeList.Nodes
 {
@@ -982,6 +908,7 @@ namespace DevExpress.XtraTreeList.Nodes
         public int Level => Node.Level;
         public object Tag { get; set; }
         public object GetValue(object column) => Tree.GetValue(this, column);
+        public object this[object column] { get => GetValue(column); set => SetValue(column, value); }
         public string GetDisplayText(object column) => Convert.ToString(GetValue(column));
         public void SetValue(object column, object value) => Tree.SetValue(this, column, value);
         public void ExpandAll() => Node.ExpandAll();
@@ -1001,11 +928,11 @@ namespace DevExpress.XtraTreeList.Columns
     {
         public string Name { get; set; } public string FieldName { get; set; } public string Caption { get; set; } public bool Visible { get; set; } public int VisibleIndex { get; set; } = -1; public int Width { get; set; } = 75; public int MinWidth { get; set; }
         public RepositoryItem ColumnEdit { get; set; } public FormatInfo Format { get; } = new FormatInfo(); public AppearanceObject AppearanceCell { get; } = new AppearanceObject(); public AppearanceObject AppearanceHeader { get; } = new AppearanceObject();
-        public DevExpress.XtraTreeList.Columns.TreeListOptionsColumn OptionsColumn { get; } = new DevExpress.XtraTreeList.Columns.TreeListOptionsColumn(); public DevExpress.XtraTreeList.Columns.TreeListOptionsColumnFilter OptionsFilter { get; } = new DevExpress.XtraTreeList.Columns.TreeListOptionsColumnFilter(); public ColumnSortOrder SortOrder { get; set; } public int SortIndex { get; set; } = -1; public int AbsoluteIndex { get; internal set; }
+        public DevExpress.XtraTreeList.Columns.TreeListOptionsColumn OptionsColumn { get; } = new DevExpress.XtraTreeList.Columns.TreeListOptionsColumn(); public DevExpress.XtraTreeList.Columns.TreeListOptionsColumnFilter OptionsFilter { get; } = new DevExpress.XtraTreeList.Columns.TreeListOptionsColumnFilter(); public ColumnSortOrder SortOrder { get; set; } public int AbsoluteIndex { get; internal set; }
         public DevExpress.XtraTreeList.ShowButtonModeEnum ShowButtonMode { get; set; } public UnboundColumnType UnboundType { get; set; }
     }
-    public class TreeListOptionsColumn { public bool AllowEdit { get; set; } = true; public bool AllowFocus { get; set; } = true; public bool ReadOnly { get; set; } public bool AllowSort { get; set; } = true; public bool AllowMove { get; set; } = true; public bool AllowSize { get; set; } = true; public bool ShowInCustomizationForm { get; set; } = true; public bool FixedWidth { get; set; } }
-    public class TreeListOptionsColumnFilter { public bool AllowFilter { get; set; } = true; public bool AllowAutoFilter { get; set; } = true; }
+    public class TreeListOptionsColumn { public bool AllowEdit { get; set; } = true; public bool AllowFocus { get; set; } = true; public bool ReadOnly { get; set; } public bool AllowSort { get; set; } = true; }
+    public class TreeListOptionsColumnFilter { public bool AllowFilter { get; set; } = true; }
     public class TreeListColumnCollection : Collection<TreeListColumn>
     {
         public void AddRange(TreeListColumn[] c) { foreach (var x in c) Add(x); }
@@ -1029,18 +956,17 @@ namespace DevExpress.XtraTreeList
     {
         public CustomDrawNodeCellEventArgs(Graphics g, Rectangle r, TreeListNode n, TreeListColumn c, string text) { Graphics = g; Bounds = r; Node = n; Column = c; CellText = text; Cache = new DevExpress.Utils.Drawing.GraphicsCache(g); }
         public Graphics Graphics { get; } public DevExpress.Utils.Drawing.GraphicsCache Cache { get; } public Rectangle Bounds { get; } public TreeListNode Node { get; } public TreeListColumn Column { get; } public string CellText { get; set; } public object CellValue => Node.GetValue(Column); public AppearanceObject Appearance { get; } = new AppearanceObject(); public bool Handled { get; set; }
-        public void DefaultDraw() { }
     }
     public delegate void CustomDrawNodeCellEventHandler(object sender, CustomDrawNodeCellEventArgs e);
     public class TreeListHitInfo { public TreeListNode Node { get; set; } public TreeListColumn Column { get; set; } public HitInfoType HitInfoType { get; set; } public bool InRow => Node != null; public bool InRowCell => HitInfoType == HitInfoType.Cell; }
-    public class TreeListOptionsBehavior { public bool Editable { get; set; } = true; public bool ReadOnly { get; set; } public bool AllowCopyToClipboard { get; set; } = true; public bool AllowQuickHideColumns { get; set; } = true; public bool ExpandNodeOnDrag { get; set; } = true; public bool ExpandNodesOnIncrementalSearch { get; set; } public bool ResizeNodes { get; set; } = true; public bool AllowIncrementalSearch { get; set; } public bool EnableFiltering { get; set; } public bool PopulateServiceColumns { get; set; } public bool AutoPopulateColumns { get; set; } = true; }
-    public class TreeListOptionsView { public bool ShowColumns { get; set; } = true; public bool ShowIndicator { get; set; } = true; public bool ShowHorzLines { get; set; } = true; public bool ShowVertLines { get; set; } = true; public bool ShowButtons { get; set; } = true; public bool ShowRoot { get; set; } = true; public bool ShowFocusedFrame { get; set; } = true; public bool ShowTreeLines2 { get; set; } public DefaultBoolean ShowTreeLines { get; set; } public bool AutoWidth { get; set; } = true; public bool EnableAppearanceEvenRow { get; set; } public bool EnableAppearanceOddRow { get; set; } public bool ShowFilterPanelMode2 { get; set; } public bool ShowAutoFilterRow { get; set; } public bool ShowSummaryFooter { get; set; } public bool ShowCheckBoxes { get; set; } public DevExpress.XtraTreeList.TreeListFocusRectStyle FocusRectStyle { get; set; } }
+    public class TreeListOptionsBehavior { public bool Editable { get; set; } = true; public bool ReadOnly { get; set; } public bool AllowCopyToClipboard { get; set; } = true; public bool AllowQuickHideColumns { get; set; } = true; public bool ExpandNodeOnDrag { get; set; } = true; public bool ExpandNodesOnIncrementalSearch { get; set; } public bool ResizeNodes { get; set; } = true; }
+    public class TreeListOptionsView { public bool ShowIndicator { get; set; } = true; public bool ShowHorzLines { get; set; } = true; public bool ShowVertLines { get; set; } = true; public bool ShowFocusedFrame { get; set; } = true; public bool AutoWidth { get; set; } = true; public bool EnableAppearanceEvenRow { get; set; } public DevExpress.XtraTreeList.TreeListFocusRectStyle FocusRectStyle { get; set; } }
     public enum TreeListFocusRectStyle { Default, None, Cell, Row, RowFocus, RowFullFocus }
-    public class TreeListOptionsFilter { public bool AllowColumnMRUFilterList { get; set; } = true; public bool AllowFilterEditor { get; set; } = true; public bool AllowMRUFilterList { get; set; } = true; public FilterMode FilterMode { get; set; } public bool ShowAllValuesInFilterPopup { get; set; } }
-    public class TreeListOptionsSelection { public bool EnableAppearanceFocusedCell { get; set; } = true; public bool EnableAppearanceFocusedRow { get; set; } = true; public bool MultiSelect { get; set; } public bool InvertSelection { get; set; } }
+    public class TreeListOptionsFilter { public bool AllowColumnMRUFilterList { get; set; } = true; public bool AllowFilterEditor { get; set; } = true; public bool AllowMRUFilterList { get; set; } = true; public FilterMode FilterMode { get; set; } }
+    public class TreeListOptionsSelection { public bool EnableAppearanceFocusedCell { get; set; } = true; public bool EnableAppearanceFocusedRow { get; set; } = true; public bool MultiSelect { get; set; } }
     public class TreeListOptionsMenu { public bool EnableColumnMenu { get; set; } = true; public bool EnableFooterMenu { get; set; } = true; public bool ShowAutoFilterRowItem { get; set; } = true; }
-    public class TreeListOptionsCustomization { public bool AllowFilter { get; set; } = true; public bool AllowSort { get; set; } = true; public bool AllowColumnMoving { get; set; } = true; public bool AllowColumnResizing { get; set; } = true; public bool AllowQuickHideColumns { get; set; } = true; }
-    public class TreeListOptionsFind { public bool AllowFindPanel { get; set; } public bool AlwaysVisible { get; set; } }
+    public class TreeListOptionsCustomization { public bool AllowFilter { get; set; } = true; public bool AllowSort { get; set; } = true; public bool AllowQuickHideColumns { get; set; } = true; }
+    public class TreeListOptionsFind { public bool AllowFindPanel { get; set; } }
 
     /// <summary>A tree of the DataSource's rows (KeyFieldName/ParentFieldName) in a TreeView; node text from the visible columns.</summary>
     public class TreeList : Control, ISupportInitialize
@@ -1071,16 +997,14 @@ namespace DevExpress.XtraTreeList
         public TreeListOptionsMenu OptionsMenu { get; } = new TreeListOptionsMenu();
         public TreeListOptionsCustomization OptionsCustomization { get; } = new TreeListOptionsCustomization();
         public TreeListOptionsFind OptionsFind { get; } = new TreeListOptionsFind();
+        public DevExpress.XtraGrid.Views.Grid.OptionsLayoutGrid OptionsLayout { get; } = new DevExpress.XtraGrid.Views.Grid.OptionsLayoutGrid();
+        public ShowButtonModeEnum ShowButtonMode { get; set; }
         public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel();
         public RepositoryItemCollection RepositoryItems { get; } = new RepositoryItemCollection();
         public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         public string KeyFieldName { get; set; } = "ID";
         public string ParentFieldName { get; set; } = "ParentID";
-        public string PreviewFieldName { get; set; }
         public object RootValue { get; set; } = 0;
-        public int TreeLevelWidth { get; set; }
-        public object SelectImageList { get; set; }
-        public object StateImageList { get; set; }
         public object DataSource { get => ds; set { ds = value; RefreshDataSource(); } }
         public string DataMember { get; set; }
         public TreeListNodes Nodes => new TreeListNodes(tv.Nodes);
@@ -1100,7 +1024,7 @@ namespace DevExpress.XtraTreeList
         public void RefreshDataSource()
         {
             tv.BeginUpdate(); tv.Nodes.Clear(); all.Clear();
-            var list = ds == null ? null : ListBindingHelper.GetList(ds, DataMember) as IList;
+            var list = ds == null ? null : DataHelper.List(ds, DataMember);
             if (list != null)
             {
                 var byKey = new Dictionary<string, TreeListNode>();
@@ -1121,14 +1045,9 @@ namespace DevExpress.XtraTreeList
         internal object GetValue(TreeListNode n, object column) => Field(n.Row, column is TreeListColumn c ? c.FieldName : Convert.ToString(column));
         internal void SetValue(TreeListNode n, object column, object value) { var p = TypeDescriptor.GetProperties(n.Row)[column is TreeListColumn c ? c.FieldName : Convert.ToString(column)]; p?.SetValue(n.Row, value); n.Node.Text = NodeText(n); }
         public TreeListNode FindNodeByID(int id) => all.FirstOrDefault(n => n.Id == id);
-        public TreeListNode FindNodeByKeyID(object key) => all.FirstOrDefault(n => Equals(Convert.ToString(Field(n.Row, KeyFieldName)), Convert.ToString(key)));
-        public TreeListNode FindNodeByFieldValue(string field, object v) => all.FirstOrDefault(n => Equals(Field(n.Row, field), v));
         public void SetFocusedNode(TreeListNode n) => FocusedNode = n;
-        public object GetDataRecordByNode(TreeListNode n) => n?.Row;
         public void ExpandAll() => tv.ExpandAll();
         public void CollapseAll() => tv.CollapseAll();
-        public void ExpandToLevel(int level) { foreach (var n in all) if (n.Level < level) n.Node.Expand(); }
-        public void MakeNodeVisible(TreeListNode n) => n?.Node.EnsureVisible();
         public void BestFitColumns() { }
         public TreeListHitInfo CalcHitInfo(Point p)
         {

@@ -24,14 +24,14 @@ namespace DevExpress.XtraRichEdit
     public class BehaviorOptions
     {
         public DocumentCapability Copy { get; set; } public DocumentCapability CreateNew { get; set; } public DocumentCapability Cut { get; set; } public DocumentCapability Drag { get; set; } public DocumentCapability Drop { get; set; }
-        public DocumentCapability Open { get; set; } public DocumentCapability Paste { get; set; } public DocumentCapability Save { get; set; } public DocumentCapability SaveAs { get; set; } public DocumentCapability Printing { get; set; }
+        public DocumentCapability Open { get; set; } public DocumentCapability Paste { get; set; } public DocumentCapability Save { get; set; } public DocumentCapability Printing { get; set; }
         public RichEditBaseValueSource FontSource { get; set; } public RichEditBaseValueSource ForeColorSource { get; set; }
     }
     public class FieldOptions { public bool UseCurrentCultureDateTimeFormat { get; set; } }
     public class MailMergeOptions { public bool KeepLastParagraph { get; set; } }
     public class RichEditControlOptions { public DocumentCapabilitiesOptions DocumentCapabilities { get; } = new DocumentCapabilitiesOptions(); public BehaviorOptions Behavior { get; } = new BehaviorOptions(); public FieldOptions Fields { get; } = new FieldOptions(); public MailMergeOptions MailMerge { get; } = new MailMergeOptions(); }
-    public class SimpleView { public DevExpress.Portable.PortablePadding Padding { get; set; } public Color BackColor { get; set; } public bool AllowDisplayLineNumbers { get; set; } }
-    public class RichEditViews { public SimpleView SimpleView { get; } = new SimpleView(); public SimpleView DraftView { get; } = new SimpleView(); public SimpleView PrintLayoutView { get; } = new SimpleView(); }
+    public class SimpleView { public DevExpress.Portable.PortablePadding Padding { get; set; } public Color BackColor { get; set; } }
+    public class RichEditViews { public SimpleView SimpleView { get; } = new SimpleView(); }
     public class RichEditView { readonly RichEditControl c; internal RichEditView(RichEditControl c) { this.c = c; } public float ZoomFactor { get => c.Box.ZoomFactor; set { if (value > 0.0156f && value < 64f) c.Box.ZoomFactor = value; } } }
     public class RichEditAppearance { public AppearanceObject Text { get; } = new AppearanceObject(); }
 
@@ -77,7 +77,6 @@ namespace DevExpress.XtraRichEdit
         public void ShowPrintDialog() { }
         public void ShowPrintPreview() { }
         public void ReplaceService<T>(T service) { if (service == null) services.Remove(typeof(T)); else services[typeof(T)] = service; }
-        public T GetService<T>() => services.TryGetValue(typeof(T), out var s) ? (T)s : default(T);
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -151,7 +150,7 @@ namespace DevExpress.XtraRichEdit.UI
         public object EditValue { get; set; }
         public int OutlineLevel { get; set; }
     }
-    public class RichEditBar : DevExpress.XtraBars.Bar { public XtraRichEdit.RichEditControl Control2 { get; set; } public new XtraRichEdit.RichEditControl Control { get; set; } }
+    public class RichEditBar : DevExpress.XtraBars.Bar { public new XtraRichEdit.RichEditControl Control { get; set; } }
     public class RichEditBarController : Component, ISupportInitialize { public List<DevExpress.XtraBars.BarItem> BarItems { get; } = new List<DevExpress.XtraBars.BarItem>(); public XtraRichEdit.RichEditControl Control { get; set; } public void BeginInit() { } public void EndInit() { } }
     public class GalleryChangeTableStyleItem : RichEditItem
     {

@@ -136,7 +136,7 @@ Public Class CheckEdit
   End Property
 
 
-  <DefaultValue(GetType(Drawing.Size), C_DefaultMinimumSize)>
+  <DefaultValue(GetType(System.Drawing.Size), C_DefaultMinimumSize)>
   Shadows Property MinimumSize As System.Drawing.Size
     Get
       Return MyBase.MinimumSize

@@ -420,8 +420,8 @@ Namespace EasyControls
             m_labelMode = False
 
             ' The parts are converted implicitly to Integer, so "100,22" becomes Size(100, 22).
-            Size = New Drawing.Size(C_DefaultSize.Split(","c)(0), C_DefaultSize.Split(","c)(1))
-            MinimumSize = New Drawing.Size(C_DefaultMinimumSize.Split(","c)(0), C_DefaultMinimumSize.Split(","c)(1))
+            Size = New System.Drawing.Size(C_DefaultSize.Split(","c)(0), C_DefaultSize.Split(","c)(1))
+            MinimumSize = New System.Drawing.Size(C_DefaultMinimumSize.Split(","c)(0), C_DefaultMinimumSize.Split(","c)(1))
             ' "3,1,3,1" becomes Padding(left 3, top 1, right 3, bottom 1).
             Margin = New Padding(C_DefaultMargin.Split(","c)(0), C_DefaultMargin.Split(","c)(1), C_DefaultMargin.Split(","c)(2), C_DefaultMargin.Split(","c)(3))
             DropDownStyle = DirectCast([Enum].Parse(GetType(ComboBoxStyle), C_DefaultDropDownStyle), ComboBoxStyle)

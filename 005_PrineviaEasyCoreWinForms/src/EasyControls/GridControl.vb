@@ -159,7 +159,7 @@ Public Class GridControl
                         ' sizes are raised to 8.25. Example: 9.75 gives 8.25, 8.25 gives 6.75, 7
                         ' gives 8.25.
                         If gv.Appearance.HeaderPanel.Font.Size >= 8.25 Then
-                            gv.Appearance.HeaderPanel.Font = New Font(gv.Appearance.HeaderPanel.Font.FontFamily, gv.Appearance.HeaderPanel.Font.Size - 1.5, FontStyle.Bold)
+                            gv.Appearance.HeaderPanel.Font = New Font(gv.Appearance.HeaderPanel.Font.FontFamily, CSng(gv.Appearance.HeaderPanel.Font.Size - 1.5), FontStyle.Bold)
                         Else
                             gv.Appearance.HeaderPanel.Font = New Font(gv.Appearance.HeaderPanel.Font.FontFamily, 8.25, FontStyle.Bold)
                         End If

@@ -128,7 +128,7 @@ Namespace EasyControls
             Properties.AppearanceReadOnly.BorderColor = Color.Transparent
             Properties.AppearanceReadOnly.Options.UseBorderColor = True
             ' Builds a bold copy of the current read-only font.
-            Properties.AppearanceReadOnly.Font = New Drawing.Font(Properties.AppearanceReadOnly.Font, FontStyle.Bold)
+            Properties.AppearanceReadOnly.Font = New System.Drawing.Font(Properties.AppearanceReadOnly.Font, FontStyle.Bold)
 
 
             Me.BackColor = Color.Transparent

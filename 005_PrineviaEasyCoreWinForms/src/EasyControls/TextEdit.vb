@@ -231,7 +231,7 @@ Public Class TextEdit
                     Me.Properties.AppearanceReadOnly.Options.UseBorderColor = True
 
                     If m_EmailControl OrElse m_PhoneControl Then
-                        Me.Properties.AppearanceReadOnly.Font = New System.Drawing.Font(Me.Properties.AppearanceReadOnly.Font, System.Drawing.FontStyle.Bold Or Drawing.FontStyle.Underline)
+                        Me.Properties.AppearanceReadOnly.Font = New System.Drawing.Font(Me.Properties.AppearanceReadOnly.Font, System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline)
                         Me.Cursor = Cursors.Hand
                         Me.MaskBox.Cursor = Cursors.Hand
                     Else
@@ -258,7 +258,7 @@ Public Class TextEdit
                     ' Color.Empty).
                     Me.Properties.AppearanceFocused.Options.UseBackColor = Not (Me.Properties.AppearanceFocused.BackColor = Nothing)
                     Me.TabStop = previousTabStop
-                    Me.BackColor = Drawing.Color.Empty
+                    Me.BackColor = System.Drawing.Color.Empty
                     Me.Cursor = Cursors.Default
                     Me.MaskBox.Cursor = Cursors.IBeam
                 End If
@@ -701,7 +701,7 @@ Public Class TextEdit
         ' applies it on the next switch. Passing False does not remove styling that has already
         ' been applied.
         If value AndAlso LabelMode Then
-            Me.Properties.AppearanceReadOnly.Font = New System.Drawing.Font(Me.Properties.AppearanceReadOnly.Font, System.Drawing.FontStyle.Bold Or Drawing.FontStyle.Underline)
+            Me.Properties.AppearanceReadOnly.Font = New System.Drawing.Font(Me.Properties.AppearanceReadOnly.Font, System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline)
             Me.Cursor = Cursors.Hand
             Me.MaskBox.Cursor = Cursors.Hand
         End If
@@ -712,7 +712,7 @@ Public Class TextEdit
         ' Unlike MarkAsEmail, the bold/underline and hand cursor are applied to the control itself
         ' at once, whether or not label mode is on.
         If value Then
-            Me.Font = New System.Drawing.Font(Me.Font, System.Drawing.FontStyle.Bold Or Drawing.FontStyle.Underline)
+            Me.Font = New System.Drawing.Font(Me.Font, System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline)
             Me.Cursor = Cursors.Hand
         End If
     End Sub

@@ -19,9 +19,9 @@ Namespace My.Resources
                 Return Img("box_view")
             End Get
         End Property
-        Friend ReadOnly Property cancel_text As Bitmap
+        Friend ReadOnly Property cancel_text As String
             Get
-                Return Img("cancel_text")
+                Return ResourceManager.GetString("cancel_text")
             End Get
         End Property
         Friend ReadOnly Property chart_pie As Bitmap

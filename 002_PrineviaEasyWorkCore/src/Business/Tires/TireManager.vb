@@ -44,7 +44,7 @@ Public Class TireManager
 
             ' Val reads the price with "." as the decimal separator whatever the culture and stops
             ' at the first character it cannot read. So "12,50" gives 12 and plain text gives 0.
-            Dim band As New TireImport(row!InternArtikelnr, row!Artikelnr, row!Artikelgroep, row!Omschrijving, row!ArtikelgroepOmschrijving, row!Fabrikant, Val(row!Brutoprijs.ToString), 1, m_connectionstring)
+            Dim band As New TireImport(row!InternArtikelnr, row!Artikelnr, row!Artikelgroep, row!Omschrijving, row!ArtikelgroepOmschrijving, row!Fabrikant, Conversion.Val(row!Brutoprijs.ToString), 1, m_connectionstring)
             If band.BandOK Then
 
                 Dim tire As New DboTire
