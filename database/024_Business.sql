@@ -772,7 +772,7 @@ CREATE TABLE AtlSoortOrder (
 )
 GO
 
-CREATE TABLE VoorCorkode (voor_kode int NOT NULL PRIMARY KEY)
+CREATE TABLE VoorCorkode (voor_kode int NOT NULL PRIMARY KEY, voor_omschrijving varchar(100) NULL, voor_grootboekrekening int NOT NULL DEFAULT 0)
 GO
 
 CREATE TABLE BandenOpslag (
@@ -895,9 +895,9 @@ CREATE TABLE OrderDetail (
     od_Regelsoort varchar(1) NOT NULL DEFAULT 'A',
     od_Artikelnr varchar(100) NULL,
     od_Omschrijving varchar(100) NULL,
-    od_Aantal decimal(18,4) NOT NULL DEFAULT 0,
-    od_Brutoprijs decimal(18,4) NOT NULL DEFAULT 0,
-    od_RegelTotaal decimal(18,4) NOT NULL DEFAULT 0,
+    od_Aantal decimal(18,4) NULL DEFAULT 0,
+    od_Brutoprijs decimal(18,4) NULL DEFAULT 0,
+    od_RegelTotaal decimal(18,4) NULL DEFAULT 0,
     od_BrutoprijsArtikelStam decimal(18,4) NULL,
     od_BrutoprijsOorspronkelijk decimal(18,4) NULL,
     od_KortingspercOorspronkelijk decimal(18,4) NULL,
@@ -920,7 +920,7 @@ CREATE TABLE OrderDetail (
     od_PrijsAangepastDoorGebruiker int NULL,
     od_RegelStatus int NULL,
     od_AantalBesteld decimal(18,4) NULL,
-    TmsCreate datetime NULL,
+    TmsCreate datetime NULL DEFAULT GETDATE(),
     od_Printen int NULL,
     od_VerwerkingsID int NULL,
     od_VerwerkingKostenKent bit NULL,
@@ -1074,7 +1074,7 @@ CREATE TABLE OrderDetailSub (
     ods_PrijsAangepastDoorGebruiker int NULL,
     ods_RegelStatus int NULL,
     ods_AantalBesteld decimal(18,4) NULL,
-    TmsCreate datetime NULL,
+    TmsCreate datetime NULL DEFAULT GETDATE(),
     ods_LinkID uniqueidentifier NULL,
     ods_Printen int NULL,
     ods_VerwerkingsID int NULL,
@@ -1116,11 +1116,12 @@ CREATE TABLE Divart (
 GO
 
 -- Goods receipts, stock corrections and other rows that keep an article or supplier from being deleted.
-CREATE TABLE GoedOntHeader (goe_Levnr int NOT NULL)
+CREATE TABLE GoedOntHeader (goe_Levnr int NOT NULL, goe_Filiaalnr smallint NOT NULL DEFAULT 0, goe_GoedOntnr int NOT NULL DEFAULT 0, goe_Naam varchar(100) NULL, goe_Boekingsdatum datetime NULL)
 GO
 CREATE TABLE GoedOntHistHeader (goeh_Levnr int NOT NULL)
 GO
-CREATE TABLE GoedOntDetail (goed_InternArtikelnr int NOT NULL)
+CREATE TABLE GoedOntDetail (goed_InternArtikelnr int NOT NULL, goed_Filiaalnr smallint NOT NULL DEFAULT 0, goed_GoedOntnr int NOT NULL DEFAULT 0, goed_Regelnr smallint NOT NULL DEFAULT 0, goed_Artikelnr varchar(100) NULL,
+    goed_Omschrijving varchar(100) NULL, goed_Aantal decimal(18,4) NOT NULL DEFAULT 0, goed_AantalOntvangen decimal(18,4) NOT NULL DEFAULT 0, goed_Nettoprijs decimal(18,4) NOT NULL DEFAULT 0, goed_InkoopprijsArtikelstam decimal(18,4) NOT NULL DEFAULT 0)
 GO
 CREATE TABLE ArtikelMutaties (artm_InternArtikelnr int NOT NULL, artm_Levernr int NOT NULL DEFAULT 0)
 GO
@@ -1187,7 +1188,7 @@ CREATE TABLE Banden (
     bndn_LastUpdated datetime NULL
 )
 GO
-CREATE TABLE KortInkoopActie (ikka_InternArtikelnr int NOT NULL)
+CREATE TABLE KortInkoopActie (ikka_InternArtikelnr int NOT NULL, ikka_Levnr int NOT NULL DEFAULT 0, ikka_PrijsOfKorting decimal(18,4) NOT NULL DEFAULT 0, ikka_DatumTot datetime NULL)
 GO
 CREATE TABLE KortInkoopKond (kik_InternArtikelnr int NOT NULL)
 GO
@@ -1236,7 +1237,7 @@ CREATE TABLE ArtikelgroepInkoop (agi_Leverancier int NOT NULL)
 GO
 CREATE TABLE Crereg (cmr_crednr int NOT NULL)
 GO
-CREATE TABLE RaiArtgroepLev (agl_Leverancier int NOT NULL)
+CREATE TABLE RaiArtgroepLev (agl_Leverancier int NOT NULL, agl_ArtgroepLev varchar(20) NOT NULL DEFAULT '', agl_Artgroep int NOT NULL DEFAULT 0)
 GO
 CREATE TABLE Raidetail (raid_Leverancier int NOT NULL)
 GO

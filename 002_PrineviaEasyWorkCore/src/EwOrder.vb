@@ -163,6 +163,7 @@ Public Class EwOrder
                     dbo.ods_VerwerkingKostenKent = dboRegel.od_VerwerkingKostenKent
                     dbo.ods_BovagKode = dboRegel.od_BovagKode
                     dbo.ods_KostprijsArbeid = dboRegel.od_KostprijsArbeid
+                    dbo.TmsCreate = dboRegel.TmsCreate
 
                     ds.Tables(0).Rows.Add(dbo.LinkedDataRow)
                     ds.Update()

@@ -103,7 +103,7 @@ Public Class Bestellen
 						Next
 						' Cancelling leaves InternArtikelnr as it was, so the part ends up in the
 						' not-ordered list.
-						If .ShowDialog(GetGlobalParentForm) = DialogResult.OK Then
+						If .ShowDialog(GlobalFunctions.GetGlobalParentForm) = DialogResult.OK Then
 							Application.DoEvents()
 							If .GetResultaat.ID = 0 Then
 								art.InternArtikelnr = ""

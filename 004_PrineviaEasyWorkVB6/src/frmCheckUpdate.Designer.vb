@@ -87,7 +87,7 @@ Partial Class frmCheckUpdate
         Me.WebBrowser1.Size = New System.Drawing.Size(497, 438)
         Me.WebBrowser1.TabIndex = 0
         Me.WebBrowser1.TabStop = False
-        Me.WebBrowser1.Url = New System.Uri("http://www.vendor.example/download/_latestversion.htm", System.UriKind.Absolute)
+        Me.WebBrowser1.Url = New System.Uri(My.Settings.VersionPageUrl, System.UriKind.Absolute)
         Me.WebBrowser1.WebBrowserShortcutsEnabled = False
         '
         'frmCheckUpdate

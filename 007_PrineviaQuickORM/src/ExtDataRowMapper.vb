@@ -5,7 +5,7 @@ Imports System.Xml
 ''' <summary>
 ''' Base of the generated Dbo*Row classes: typed access to the columns of one linked DataRow.
 ''' A DBNull column reads as the type's default; strings read as Nothing, or "" while
-''' ReturnZeroWhenDBNull is set. Setters write Nothing as DBNull.
+''' ReturnZeroWhenDBNull is set; a detached new row stores the empty value it reads. Setters write Nothing as DBNull.
 ''' </summary>
 Public Class ExtDataRowMapper(Of T)
     Implements INotifyPropertyChanged
@@ -46,17 +46,22 @@ Public Class ExtDataRowMapper(Of T)
     ''' </summary>
     Protected Sub InitializeDBNullValues()
         For Each col As DataColumn In m_linkedDataRow.Table.Columns
-            If Not col.AutoIncrement AndAlso Not col.ReadOnly AndAlso DBNull.Value.Equals(m_linkedDataRow(col)) Then
-                If col.DataType Is GetType(String) Then
-                    m_linkedDataRow(col) = ""
-                ElseIf col.DataType Is GetType(Date) Then
-                    m_linkedDataRow(col) = CDate(SqlTypes.SqlDateTime.MinValue)
-                ElseIf col.DataType.IsValueType Then
-                    m_linkedDataRow(col) = Activator.CreateInstance(col.DataType)
-                End If
-            End If
+            If DBNull.Value.Equals(m_linkedDataRow(col)) Then EmptyValue(col)
         Next
     End Sub
+
+    Private Function EmptyValue(col As DataColumn) As Object
+        If Not col.AutoIncrement AndAlso Not col.ReadOnly Then
+            If col.DataType Is GetType(String) Then
+                m_linkedDataRow(col) = ""
+            ElseIf col.DataType Is GetType(Date) Then
+                m_linkedDataRow(col) = CDate(SqlTypes.SqlDateTime.MinValue)
+            ElseIf col.DataType.IsValueType Then
+                m_linkedDataRow(col) = Activator.CreateInstance(col.DataType)
+            End If
+        End If
+        Return m_linkedDataRow(col)
+    End Function
 
     Public Function IsDBNull(columnName As String) As Boolean
         Return DBNull.Value.Equals(m_linkedDataRow(columnName))
@@ -64,6 +69,8 @@ Public Class ExtDataRowMapper(Of T)
 
     Private Function GetRaw(columnName As String) As Object
         Dim value As Object = m_linkedDataRow(columnName)
+        ' A new row not yet added takes its type's empty value on first read (as InitializeDBNullValues gives it).
+        If DBNull.Value.Equals(value) AndAlso m_linkedDataRow.RowState = DataRowState.Detached Then value = EmptyValue(m_linkedDataRow.Table.Columns(columnName))
         Return If(DBNull.Value.Equals(value), Nothing, value)
     End Function
 

@@ -3,7 +3,7 @@ Public Enum ExtDataSetState
 	SingleTable
 	SingleTableNoRows
 	MultipleTables
-	Filled
+	Filled = SingleTable
 End Enum
 
 Public Enum ExtRowPointerMode

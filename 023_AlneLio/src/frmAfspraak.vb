@@ -67,7 +67,7 @@ Public Class frmAfspraak
             Next
         End If
         Return New A_ComboBox With {.Name = name, .LabelEnabled = True, .LabelWidth = 120, .LabelText = caption, .IconType = Enums.IconTypes.None, .Size = New Size(480, 24),
-                                    .DataSource = dt, .DisplayMember = "Naam", .ValueMember = "ID"}
+                                    .DisplayMember = "Naam", .ValueMember = "ID", .DataSource = dt}
     End Function
 
     Public Overloads Function ShowDialog(ByVal owner As IWin32Window, ByVal AfspraakID As Integer, ByVal Datum As Date, ByVal Werkordernummer As Integer,
@@ -133,10 +133,7 @@ Public Class frmAfspraak
         End Select
     End Sub
 
-    ''' <summary>
-    ''' A clash is reported once with the suggested free start filled in; F9 again on the start
-    ''' warned about saves it.
-    ''' </summary>
+    ''' <summary>A clash is reported once, with the first free start; F9 again on the same start saves it.</summary>
     Private Function Save() As Boolean
         Dim start As Date = CDate(atDatum.Value).Date.Add(CDate(atStartTijd.Value).TimeOfDay)
         Dim duur As Integer = CInt(atDuur.Value), monteur As Integer = CInt(acbMonteur.Value), werkorder As Integer = CInt(atWerkorder.Value)
@@ -149,15 +146,9 @@ Public Class frmAfspraak
         Dim suggested As Date
         If g_AVastGeg.cfg_PlanningOverboekControle AndAlso monteur > 0 AndAlso start <> m_WarnedStart AndAlso
            Not g_DC.CheckAvailabilityViewPlanningAfspraak(id, monteur, start, start.AddMinutes(duur), JalvoVio.JalvoVio.TimeCheckMode.Check_Block, True, suggested) Then
+            m_WarnedStart = start
             StatusMode = StatusModes.Warning
-            If suggested = Date.MinValue Then
-                m_WarnedStart = start
-                StatusText = "De monteur is dan al ingepland (F9: toch opslaan)"
-            Else
-                m_WarnedStart = suggested
-                atStartTijd.Value = suggested
-                StatusText = "De monteur is dan al ingepland; vrij vanaf " & suggested.ToString("HH:mm") & " (F9: opslaan)"
-            End If
+            StatusText = "De monteur is dan al ingepland" & If(suggested = Date.MinValue, "", "; vrij vanaf " & suggested.ToString("HH:mm")) & " (F9: toch opslaan)"
             Return False
         End If
         Dim herhaalID As Integer = 0, oudeHerhaling As Integer = If(m_Afspraak Is Nothing, 0, m_Afspraak.pa_HerhalingID)

@@ -131,4 +131,173 @@ Partial Public Class HostJobs
         PrintOrder002(cs, 1, 4802)
     End Sub
 
+    ''' <summary>Customer 501 (relation "Garage De Vries") with e-mail, phone and mobile number; returns the relation number.</summary>
+    Public Shared Function InsertKlant002(cs As String, klantnr As Integer, email As String, telefoon As String, mobiel As String, bijgewerkt As Date) As Integer
+        Sql002(cs, "DELETE FROM Relaties WHERE rel_InternRelatienr IN (SELECT kla_Relatienr FROM RelKlanten WHERE kla_Klantnr = @p0); DELETE FROM RelKlanten WHERE kla_Klantnr = @p0", klantnr)
+        Sql002(cs, "INSERT INTO Relaties (rel_Naam, rel_EmailAdres, rel_Telefoonnr, rel_Mobielnr, TmsUpdate) VALUES ('Garage De Vries', @p0, @p1, @p2, @p3)", email, telefoon, mobiel, bijgewerkt)
+        Dim rel As Integer = Row002(cs, "SELECT MAX(rel_InternRelatienr) FROM Relaties")(0)
+        Sql002(cs, "INSERT INTO RelKlanten (kla_Klantnr, kla_Relatienr, kla_Actief, kla_GUID) VALUES (@p0, @p1, 1, @p2)", klantnr, rel, Guid.NewGuid())
+        Return rel
+    End Function
+
+    ''' <summary>J002-5: work order 4805 has other contact data than customer 501: the check reports it (and whether the customer's data are older), then the order takes the customer's data.</summary>
+    Public Shared Sub J002_5(args As String())
+        Dim cs = Setting("EasyWork")
+        InsertKlant002(cs, 501, "info@devries.example", "0201234567", "0612345678", Now.AddDays(-30))
+        Sql002(cs, "DELETE FROM OrderHeader WHERE oh_Filiaalnr = 1 AND oh_Ordernr = 4805")
+        Sql002(cs, "INSERT INTO OrderHeader (oh_Filiaalnr, oh_Ordernr, oh_Klantnr, oh_CorrKlantnr, oh_Naam, oh_CorrEMail, oh_CorrTelefoonnr, oh_EMail, oh_Telefoonnr, TmsUpdate) VALUES (1, 4805, 501, 501, 'Garage De Vries', 'jan@devries.example', '0612345678', 'jan@devries.example', '0612345678', @p0)", Now.AddDays(-1))
+        Dim r = OrderFunctions.ControleerContactgegevens(cs, 1, 4805)
+        Console.WriteLine("ControleerContactgegevens: afwijkend {0}, klantgegevens verouderd {1}", r.Afwijkend, r.KlantgegevensVerouderd)
+        OrderFunctions.OverschrijfContactgegevens(cs, 1, 4805)
+        Dim h = Row002(cs, "SELECT oh_EMail, oh_Telefoonnr FROM OrderHeader WHERE oh_Filiaalnr = 1 AND oh_Ordernr = 4805")
+        Console.WriteLine("OverschrijfContactgegevens: order e-mail {0}, telefoon {1}", h("oh_EMail"), h("oh_Telefoonnr"))
+        Sql002(cs, "UPDATE OrderHeader SET oh_CorrEMail = 'info@devries.example' WHERE oh_Filiaalnr = 1 AND oh_Ordernr = 4805")
+        r = OrderFunctions.ControleerContactgegevens(cs, 1, 4805)
+        Console.WriteLine("zelfde e-mail, telefoon = mobiel nummer klant: afwijkend {0}", r.Afwijkend)
+    End Sub
+
+    ''' <summary>The user's answer to EwArtikelImport's questions: take the description over, keep the price.</summary>
+    Public Shared Sub Antwoord002(message As String, ByRef result As MsgBoxResult)
+        result = If(message.Contains("omschrijving"), MsgBoxResult.Yes, MsgBoxResult.No)
+        Console.WriteLine("  vraag: {0} -> {1}", message, result)
+    End Sub
+
+    Private Shared Sub PrintArtikel002(cs As String, intern As Integer)
+        Dim ctx As New ExtDbContext(cs)
+        Dim a = DboArtikelStamRow.GetArtikel(cs, intern)
+        Console.WriteLine("  artikel {0}: {1} '{2}' groep {3} lev {4} prijs {5:0.00} courant {6} (was {7}) btw {8} voorraadkode {9} EAN {10} herkomst {11} vaste verkoopprijs {12}", intern, a.art_Artikelnr, a.art_Omschrijving, a.art_Artikelgroep, a.art_HoofdLevnr, a.art_Verkoopprijs, a.art_Kourantheidskode, a.art_Kourantheidskode_Voorlaatste, a.art_BTWCode, a.art_Kode_voorraad, a.art_Barcode, a.art_Herkomst_Artikel, a.art_GeenAutUpdVerkoopprijs)
+        For Each r As DataRow In ctx.GetDataTable("SELECT * FROM ArtikelInkoop WHERE arti_InternArtikelnr = @p0", intern).Rows
+            Console.WriteLine("  inkoop lev {0}: {1} {2:0.00} -{3}% eenheid {4} ({5})", r("arti_Levnr"), r("arti_ArtikelnrLev"), r("arti_InkoopPrijs"), CDec(r("arti_InkoopHandelsKorting")).ToString("0.##"), r("arti_Prijseenheid"), r("arti_Valuta"))
+        Next
+        For Each r As DataRow In ctx.GetDataTable("SELECT * FROM ArtikelVrrdGeg WHERE avr_InternArtikelnr = @p0 ORDER BY avr_Filiaalnr", intern).Rows
+            Console.WriteLine("  voorraad filiaal {0}: gemiddelde inkoopprijs {1:0.00}", r("avr_Filiaalnr"), r("avr_GemiddeldeInkoopPrijs"))
+        Next
+    End Sub
+
+    ''' <summary>J002-6: supplier 300 delivers article OF-1234 (his number LEV-OF1234, his group 7): creates it from group 12's standard, finds it again, then updates it (the user is asked).</summary>
+    Public Shared Sub J002_6(args As String())
+        Dim cs = Setting("EasyWork")
+        Sql002(cs, "DELETE FROM ArtikelInkoop WHERE arti_Levnr = 300; DELETE FROM ArtikelVrrdGeg WHERE avr_InternArtikelnr IN (SELECT art_InternArtikelnr FROM ArtikelStam WHERE art_Artikelnr = 'OF-1234'); DELETE FROM ArtikelStam WHERE art_Artikelnr = 'OF-1234'")
+        Sql002(cs, "DELETE FROM ArtikelStandaard WHERE arts_Artikelgroep = 12; INSERT INTO ArtikelStandaard (arts_Artikelgroep, arts_Kode_voorraad, arts_HoofdLevnr, arts_BTWCode, arts_Verkoopeenheid, arts_Prijseenheid, arts_GeenAutUpdVerkoopprijs, arts_Actief) VALUES (12, 1, 300, 2, 1, 1, 1, 0)")
+        Sql002(cs, "DELETE FROM RaiArtgroepLev WHERE agl_Leverancier = 300; INSERT INTO RaiArtgroepLev (agl_Leverancier, agl_ArtgroepLev, agl_Artgroep) VALUES (300, '7', 12)")
+        Sql002(cs, "DELETE FROM Bdrnaam; INSERT INTO Bdrnaam (bdr_Filiaalnr, bdr_Filiaalnaam) VALUES (1, 'Ergens'), (2, 'Elders')")
+        Dim imp As New EwArtikelImport(New ExtDbContext(cs))
+        AddHandler imp.ShowMessageBox, AddressOf Antwoord002
+        Dim intern = imp.ArtikelAanmaken(12, "A", 300, "OF-1234", "LEV-OF1234", "Oliefilter", 7, 10D, 20D, 14.95D, 1, 1, 1, 1, 1, 0, 0D, 0, 0D, "8712345678901", "BOSCH", ImportActieOmschrijving.Direct_overnemen, -1, 1)
+        Console.WriteLine("ArtikelAanmaken: {0}", intern)
+        PrintArtikel002(cs, intern)
+        Dim exact As Boolean, gevonden As List(Of DboArtikelStamRow) = Nothing
+        Console.WriteLine("ArtikelAanwezig (LEV-OF1234 bij 300): {0}, exact {1}: {2}", imp.ArtikelAanwezig("OF-1234", "LEV-OF1234", 300, "7", exact, gevonden), exact, String.Join(", ", gevonden.Select(Function(a) a.art_InternArtikelnr & " " & a.art_Artikelnr)))
+        Console.WriteLine("ArtikelAanwezig (OF-1234, groep 7 van 300): {0}, exact {1}", imp.ArtikelAanwezig("OF-1234", "", 300, "7", exact, gevonden), exact)
+        Console.WriteLine("ArtikelAanwezig (XX-999): {0}", imp.ArtikelAanwezig("XX-999", "", 300, "", exact, gevonden))
+        Console.WriteLine("ArtikelBijwerken (courant B, inkoop 11.00, verkoop 15.95):")
+        imp.ArtikelBijwerken(intern, "B", 300, "OF-1234", "LEV-OF1234", "Oliefilter P9192", 7, 11D, 20D, 15.95D, 1, 1, 1, 1, 0, 0D, 0, 0D, ImportActieOmschrijving.Vragen_voor_overnemen, ImportActiePrijzen.Vragen_voor_overnemen)
+        PrintArtikel002(cs, intern)
+    End Sub
+
+    ''' <summary>The job's own document exporter: loads an invoice from OrderHistHeader/OrderHistDetail and writes it as a one-page PDF.</summary>
+    Public Class FactuurExporter002
+        Implements IDocumentExporter
+        Private ReadOnly m_cs As String
+        Private m_regels As List(Of String)
+        Public Property Achtergrond As Boolean
+        Public Sub New(cs As String)
+            m_cs = cs
+        End Sub
+        Public Sub LoadDocument(filiaalnr As Integer, soort As Integer, documentnr As Integer) Implements IDocumentExporter.LoadDocument
+            Dim ctx As New ExtDbContext(m_cs)
+            Dim h = ctx.GetFirstDataRow("SELECT * FROM OrderHistHeader WHERE (ohh_Filiaalnr = @p0 OR @p0 = 0) AND ohh_Faktuurnr = @p1", filiaalnr, documentnr)
+            If h Is Nothing Then Throw New ArgumentException("Factuur " & documentnr & " niet gevonden")
+            m_regels = New List(Of String) From {String.Format("Factuur {0} van {1:dd-MM-yyyy} - {2}", documentnr, h("ohh_Faktuurdatum"), h("ohh_Naam"))}
+            For Each r As DataRow In ctx.GetDataTable("SELECT * FROM OrderHistDetail WHERE ohd_Filiaalnr = @p0 AND ohd_Faktuurnr = @p1 ORDER BY ohd_Regelnr", h("ohh_Filiaalnr"), documentnr).Rows
+                m_regels.Add(String.Format("{0} {1} {2:0.##} x {3:0.00} = {4:0.00}", r("ohd_Regelnr"), r("ohd_Omschrijving"), r("ohd_Aantal"), r("ohd_Nettoprijs"), r("ohd_RegelTotaal")))
+            Next
+            m_regels.Add(String.Format("Totaal {0:0.00}", h("ohh_Totaalfaktuur")))
+        End Sub
+        Public Sub SetBackground() Implements IDocumentExporter.SetBackground
+            Achtergrond = True
+        End Sub
+        Public Sub ExportToPdf(filePath As String) Implements IDocumentExporter.ExportToPdf
+            Using f = IO.File.Create(filePath)
+                ExportToPdf(f)
+            End Using
+        End Sub
+        Public Sub ExportToPdf(stream As IO.Stream) Implements IDocumentExporter.ExportToPdf
+            Dim pdf As New C1.C1Pdf.C1PdfDocument()
+            Using font As New Font("Arial", 10)
+                If Achtergrond Then pdf.DrawString("KOPIE", font, Brushes.Gray, New PointF(500, 20))
+                For i = 0 To m_regels.Count - 1
+                    pdf.DrawString(m_regels(i), font, Brushes.Black, New PointF(50, 60 + 16 * i))
+                Next
+            End Using
+            pdf.Save(stream)
+        End Sub
+        Public Sub CloseDocument() Implements IDocumentExporter.CloseDocument
+            m_regels = Nothing
+        End Sub
+    End Class
+
+    ''' <summary>Plate 12-ABC-3 (Volkswagen Golf, 120000 km, owner 501); returns its guid.</summary>
+    Public Shared Function InsertKenteken002(cs As String, kenteken As String) As Guid
+        Dim guid = System.Guid.NewGuid()
+        Sql002(cs, "DELETE FROM Autohistorie WHERE ah_KentekenGUID IN (SELECT ken_GUID FROM Kenteken WHERE ken_Kenteken = @p0); DELETE FROM Kenteken WHERE ken_Kenteken = @p0", kenteken)
+        Sql002(cs, "INSERT INTO Kenteken (ken_GUID, ken_Filiaalnr, ken_Kenteken, ken_Automerk, ken_Autotype, ken_Chasisnr, ken_Tellerstand, ken_DatumAPK, ken_Eigenaar) VALUES (@p0, 0, @p1, 'Volkswagen', 'Golf', 'WVWZZZ1JZXW000001', 120000, @p2, 501)", guid, kenteken, New Date(2027, 3, 31))
+        Return guid
+    End Function
+
+    ''' <summary>Records the history of a plate: work order 4711, invoice 9001, an owner change, an RDW odometer registration and an own document.</summary>
+    Public Shared Function Registreer002(cs As String, ken As Guid) As List(Of String)
+        Dim velden As New List(Of Prinevia.Generic.PropertyList) From {New Prinevia.Generic.PropertyList("Tellerstand", "121500"), New Prinevia.Generic.PropertyList("Eenheid", "K")}
+        Return New List(Of String) From {
+            "werkorder " & EwAutohistorie.addWerkorderLink(cs, ken, 1, 4711, Today.AddDays(-4), 185D, "Grote beurt"),
+            "factuur " & EwAutohistorie.addFactuurLink(cs, ken, 1, 9001, Today.AddDays(-3), 223.85D, ""),
+            "eigenaar " & EwAutohistorie.addWijzigingEigenaarLink(cs, ken, 501, "Garage De Vries", 502, "J. Jansen", ""),
+            "RDW tellerstand " & EwAutohistorie.addRDWTellerstandLink(cs, ken, 121500, "K", Today, "TR-0001", velden, "Tellerstand geregistreerd"),
+            "eigen document " & EwAutohistorie.addUpdateEigendocument(cs, Guid.NewGuid(), ken, "keuring.txt", 1, "Keuringsrapport", Text.Encoding.UTF8.GetBytes("Keuring: remmen voor 60% over, banden 5 mm."))}
+    End Function
+
+    ''' <summary>J002-8: records vehicle-history entries for plate 12-ABC-3, links an existing document, deletes the work-order entry again and lists what is stored.</summary>
+    Public Shared Sub J002_8(args As String())
+        Dim cs = Setting("EasyWork"), ken = InsertKenteken002(cs, "12-ABC-3")
+        Console.WriteLine("vastgelegd: " & String.Join(", ", Registreer002(cs, ken)))
+        Dim doc = Row002(cs, "SELECT doc_ID, doc_LinkID FROM Documenten WHERE doc_Bestandsnaam = 'keuring.txt' ORDER BY doc_ID DESC")
+        Console.WriteLine("document {0} ook als koppeling: {1}", doc("doc_ID"), EwAutohistorie.addEigendocumentLink(cs, ken, doc("doc_ID"), "Keuringsrapport (kopie)"))
+        Dim wo As Guid = Row002(cs, "SELECT ah_ID FROM Autohistorie WHERE ah_KentekenGUID = @p0 AND ah_Soort = 2", ken)(0)
+        EwAutohistorie.deleteAutohistorieRegel(cs, wo)
+        For Each r As DataRow In New ExtDbContext(cs).GetDataTable("SELECT * FROM Autohistorie WHERE ah_KentekenGUID = @p0 ORDER BY ah_Soort, ah_Omschrijving", ken).Rows
+            Dim x = CStr(If(IsDBNull(r("ah_DataXML")), "", r("ah_DataXML")))
+            Console.WriteLine("  soort {0,-2} {1,-28} tellerstand {2} (overgenomen {3}) {4}", r("ah_Soort"), CType(CInt(r("ah_Soort")), DboAutohistorieRow.Regelsoort), r("ah_Tellerstand"), r("ah_TellerstandOvergenomen"), r("ah_Omschrijving"))
+            Console.WriteLine("     " & System.Text.RegularExpressions.Regex.Replace(x.Substring(x.IndexOf(">"c) + 1), "\s+| xmlns:\w+=""[^""]*""", " "))
+        Next
+    End Sub
+
+    ''' <summary>J002-7: the history of plate 12-ABC-3: all entries, a search, the linked invoice (with PDF from the job's exporter) and document, and the export as text.</summary>
+    Public Shared Sub J002_7(args As String())
+        Dim cs = Setting("EasyWork"), ken = InsertKenteken002(cs, "12-ABC-3")
+        InsertFactuur002(cs, 9001)
+        Sql002(cs, "UPDATE OrderHistHeader SET ohh_Verkopernr = 7, ohh_Verkopernaam = 'Piet', ohh_ISOCode = 'EUR' WHERE ohh_Faktuurnr = 9001")
+        Registreer002(cs, ken)
+        Dim rows = EwAutohistorie.GetAutoHistorie(cs, 1, ken, Nothing, Nothing, Nothing, Today.AddYears(-1), Today)
+        For Each r In rows
+            Console.WriteLine("  {0:dd-MM-yyyy} {1,-28} {2,7} {3}", r.Datum, r.SoortCode, r.Tellerstand, r.ItemOmschrijving)
+        Next
+        Console.WriteLine("zoek 'remblok': " & String.Join(", ", EwAutohistorie.GetAutoHistorie(cs, 1, ken, "remblok", Nothing, Nothing, Today.AddYears(-1), Today).Select(Function(r) r.SoortCode.ToString())))
+        Console.WriteLine("zonder eigenaar/RDW: " & String.Join(", ", EwAutohistorie.GetAutoHistorie(cs, 1, ken, "", Nothing, {7, 10}, Today.AddYears(-1), Today).Select(Function(r) r.SoortCode.ToString())))
+        Dim exporter As New FactuurExporter002(cs)
+        Using factuur = EwAutohistorie.getLinkedDocument(cs, rows.First(Function(r) r.SoortCode = DboAutohistorieRow.Regelsoort.Factuur), exporter, Nothing)
+            Using ms As New IO.MemoryStream()
+                exporter.ExportToPdf(ms)
+                Console.WriteLine("factuur: {0}, regels {1}, subregels {2}, PDF {3} bytes ({4}), achtergrond {5}", factuur.DocumentType, factuur.Data.Tables(0).Rows.Count, If(factuur.Data.Tables.Count > 1, factuur.Data.Tables(1).Rows.Count, 0), ms.Length, Text.Encoding.ASCII.GetString(ms.ToArray(), 0, 5), exporter.Achtergrond)
+            End Using
+        End Using
+        exporter.CloseDocument()
+        Using doc = EwAutohistorie.getLinkedDocument(cs, rows.First(Function(r) r.SoortCode = DboAutohistorieRow.Regelsoort.Eigen_document), exporter, Nothing)
+            Console.WriteLine("eigen document: {0}, alleen lezen {1}: {2}", doc.DocumentType, doc.DocumentAlleenLezen, Text.Encoding.UTF8.GetString(doc.Document))
+        End Using
+        Using rdw = EwAutohistorie.getLinkedDocument(cs, rows.First(Function(r) r.SoortCode = DboAutohistorieRow.Regelsoort.RDW_tellerstand_registratie), exporter, Nothing)
+            Console.WriteLine("RDW antwoordvelden: " & String.Join(", ", rdw.Data.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString() & "=" & r(1).ToString())))
+        End Using
+        Console.WriteLine(EwAutohistorie.ExportToText(cs, exporter, ken, rows, Nothing, Nothing))
+    End Sub
+
 End Class

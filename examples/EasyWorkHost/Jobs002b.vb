@@ -182,4 +182,325 @@ Partial Public Class HostJobs
         Console.WriteLine("article RF-200 ({0}) has no picture: LOGO {1}x{2}", nr200, bm200.Width, bm200.Height)
     End Sub
 
+    Private Class PrintLog02b
+        Implements Prinevia.EasyWork.Core.Printers.IPrintLogger
+        Public Sub Log(message As String) Implements Prinevia.EasyWork.Core.Printers.IPrintLogger.Log
+            Console.WriteLine("  log: " & message)
+        End Sub
+    End Class
+
+    ''' <summary>J002-16 [layout]: the printer of this PC for a list layout (PrinterConfiguratie, keyed by the machine name); the default printer from the installed printers.</summary>
+    Public Shared Sub J002_16(args As String())
+        Dim cs = Setting("EasyWork"), soort = Arg(args, 0, "FAKT"), host = Environment.MachineName
+        Console.WriteLine("host {0}; installed printers: {1}", host, String.Join(", ", Drawing.Printing.PrinterSettings.InstalledPrinters.Cast(Of String)()))
+        Sql02b(cs, "DELETE FROM PrinterConfiguratie WHERE pc_Hostname = @p0", host)
+        Sql02b(cs, "DELETE FROM PLijstlayoutGroep WHERE pllg_ID IN (1, 2)")
+        Sql02b(cs, "DELETE FROM PLijstlayoutSoort WHERE plls_Soort IN ('FAKT', 'WO')")
+        Sql02b(cs, "INSERT INTO PLijstlayoutGroep (pllg_ID, pllg_Omschrijving) VALUES (1, 'Facturen'), (2, 'Werkorders')")
+        Sql02b(cs, "INSERT INTO PLijstlayoutSoort (plls_Soort, plls_Omschrijving, plls_Groep) VALUES ('FAKT', 'Factuur', 1), ('WO', 'Werkorder', 2)")
+        Sql02b(cs, "INSERT INTO PrinterConfiguratie (pc_ID, pc_Hostname, pc_LayoutGroep, pc_PrinterNaam) VALUES (901, @p0, 2, NULL)", host)
+        Using db = New SqlSessionFactory(cs).OpenSession()
+            Dim pm As New Printers.PrinterManager(db, New PrintLog02b())
+            Try
+                pm.Init()
+                Console.WriteLine("Init: default printer {0}", pm.DefaultPrinterConfiguratie?.PrinterNaam)
+            Catch ex As Exception
+                Console.WriteLine("Init: {0}: {1} (saving the default printer reads its DEVMODE; Mono has no PrinterSettings.GetHdevmode)", ex.GetType().Name, ex.Message)
+            End Try
+            Sql02b(cs, "INSERT INTO PrinterConfiguratie (pc_ID, pc_Hostname, pc_LayoutGroep, pc_PrinterNaam) VALUES (900, @p0, NULL, '')", host)
+            For Each s In {soort, "WO"}
+                Try
+                    Dim pc = pm.GetPrinterVoorLayout(s)
+                    Console.WriteLine("GetPrinterVoorLayout({0}): id {1}, group {2}, printer '{3}'", s, pc.ID, pc.LayoutGroep, pc.PrinterNaam)
+                Catch ex As Exception
+                    Console.WriteLine("GetPrinterVoorLayout({0}): {1}: {2}", s, ex.GetType().Name, ex.Message)
+                End Try
+            Next
+            Console.WriteLine("GetPrinterVoorLayoutgroep(1) is Nothing: {0}", pm.GetPrinterVoorLayoutgroep(1) Is Nothing)
+        End Using
+    End Sub
+
+    Private Class Request02b
+        Inherits Web.Hosting.SimpleWorkerRequest
+        Private ReadOnly m_ip As String
+        Public Sub New(ip As String)
+            MyBase.New("/", IO.Path.GetTempPath(), "KlantService.asmx", "", New IO.StringWriter())
+            m_ip = ip
+        End Sub
+        Public Overrides Function GetRemoteAddress() As String
+            Return m_ip
+        End Function
+    End Class
+
+    ''' <summary>A company web service as the company's web projects build it on EwBaseWebService.</summary>
+    Private Class KlantService02b
+        Inherits EwBaseWebService
+        Public Shared ConnectionString As String
+        Protected Overrides Sub InitWebService()
+            WebServiceId = 3
+        End Sub
+        <Web.Services.WebMethod()>
+        Public Function ZoekKlanten(appId As Integer, appSecret As String, userName As String, password As String, zoektekst As String) As DataSet
+            If Not HasClientAccess(ConnectionString, appId) Then Return Nothing
+            Dim uc = GetUserContext(ConnectionString, WebServiceId, appId, appSecret, userName, password)
+            If uc Is Nothing Then Return Nothing
+            Return GetResultSet(DboRelKlanten.GetBySearchText(ConnectionString, zoektekst), "Klanten" & uc.UserId)
+        End Function
+        <Web.Services.WebMethod()>
+        Public Function Verkoper(appId As Integer, appSecret As String, userName As String, password As String) As String
+            If GetWebserviceAccountID(ConnectionString, WebServiceId, appId, appSecret) < 0 Then Return "geen account"
+            Dim sc = GetSalesContext(ConnectionString, WebServiceId, appId, appSecret, userName, password)
+            Return If(sc Is Nothing, "geen verkoper", "verkoper " & sc.UserId)
+        End Function
+    End Class
+
+    ''' <summary>J002-17: a company web service on EwBaseWebService, called in-process from two client addresses: client access, customer and sales logins, the call log.</summary>
+    Public Shared Sub J002_17(args As String())
+        Dim cs = Setting("EasyWork")
+        KlantService02b.ConnectionString = cs
+        For Each t In {"WebServiceAccess", "WebServiceAccount", "WebServiceLog"}
+            Sql02b(cs, "DELETE FROM " & t & " WHERE WebServiceId = 3")
+        Next
+        Sql02b(cs, "INSERT INTO WebServiceAccess (WebServiceId, AppId, ClientHostIP) VALUES (3, 10, '127.0.0.1')")
+        Sql02b(cs, "INSERT INTO WebServiceAccount (WebServiceId, AppId, AppSecret) VALUES (3, 10, 'geheim-10')")
+        Sql02b(cs, "DELETE FROM RelKlanten WHERE kla_Klantnr = 5101")
+        Dim rel = Id02b(cs, "INSERT INTO Relaties (rel_Naam, rel_Gebruikersnaam, rel_Wachtwoord) VALUES ('Garage Klant', 'klant5101', 'pw5101')")
+        Sql02b(cs, "INSERT INTO RelKlanten (kla_Klantnr, kla_Relatienr, kla_GUID, kla_Actief, kla_MGKlantID) VALUES (5101, @p0, @p1, 1, 77)", rel, Guid.NewGuid())
+        Sql02b(cs, "DELETE FROM VertWVertegenwoordiger WHERE vwvt_Vertegenwoordigersnr = 12")
+        Sql02b(cs, "INSERT INTO VertWVertegenwoordiger (vwvt_Vertegenwoordigersnr, vwvt_Naam, vwvt_Gebruikersnaam, vwvt_Wachtwoord) VALUES (12, 'Piet Verkoop', 'piet', 'pw12')")
+        For Each c In {("127.0.0.1", "UID5101", "pw5101", "geheim-10"), ("127.0.0.1", "klant5101", "pw5101", "geheim-10"), ("127.0.0.1", "_MGID_", "77", "geheim-10"),
+                       ("127.0.0.1", "UID5101", "fout", "geheim-10"), ("127.0.0.1", "UID5101", "pw5101", "fout"), ("10.1.2.3", "UID5101", "pw5101", "geheim-10")}
+            Web.HttpContext.Current = New Web.HttpContext(New Request02b(c.Item1))
+            Dim ds = New KlantService02b().ZoekKlanten(10, c.Item4, c.Item2, c.Item3, "Garage")
+            Console.WriteLine("ZoekKlanten from {0} as {1}/{2}, secret {3}: {4}", c.Item1, c.Item2, c.Item3, c.Item4,
+                              If(ds Is Nothing, "refused", ds.DataSetName & ": " & String.Join(", ", ds.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r!kla_Klantnr & " " & r!rel_Naam))))
+        Next
+        Web.HttpContext.Current = New Web.HttpContext(New Request02b("127.0.0.1"))
+        Console.WriteLine("Verkoper piet/pw12: {0}; piet/fout: {1}; wrong secret: {2}", New KlantService02b().Verkoper(10, "geheim-10", "piet", "pw12"),
+                          New KlantService02b().Verkoper(10, "geheim-10", "piet", "fout"), New KlantService02b().Verkoper(10, "fout", "piet", "pw12"))
+        Console.WriteLine("CheckKlantWebLogin(5101, pw5101) = {0}", DboWebService.CheckKlantWebLogin(cs, 5101, "pw5101"))
+        Print02b("WebServiceLog", New Prinevia.QuickORM.ExtSqlCommand("SELECT WebServiceAccountId, ResultOK, Extra FROM WebServiceLog WHERE WebServiceId = 3 ORDER BY WebServiceLogId", False, cs).GetDataTable())
+    End Sub
+
+    ''' <summary>J002-18 [filiaal]: typed rows of EasyWork tables (VAT codes, stock-correction codes and headers: list, get, create, update) and the legacy ADO layer.</summary>
+    Public Shared Sub J002_18(args As String())
+        Dim cs = Setting("EasyWork"), filiaal = CInt(Arg(args, 0, "1"))
+        Sql02b(cs, "DELETE FROM BTWCodes")
+        Sql02b(cs, "INSERT INTO BTWCodes (btw_Btwcode, btw_Omschrijving, btw_Percentage) VALUES (0, 'Geen BTW', 0), (1, 'Laag', 9), (2, 'Hoog', 21)")
+        Sql02b(cs, "DELETE FROM VoorCorkode")
+        Sql02b(cs, "INSERT INTO VoorCorkode (voor_kode, voor_omschrijving, voor_grootboekrekening) VALUES (1, 'Breuk', 7010), (2, 'Telling', 7020)")
+        Console.WriteLine("DboBTWCodesRow.GetBTWCodes: " & String.Join("; ", DboBTWCodesRow.GetBTWCodes(cs).Select(Function(b) String.Format("{0} {1} {2}%", b.btw_Btwcode, b.btw_Omschrijving, b.btw_Percentage))))
+        Using db = New SqlSessionFactory(cs).OpenSession()
+            Console.WriteLine("GetBTWCode(2) = {0}; GetBTWCode(9) is Nothing: {1}", DboBTWCodesRow.GetBTWCode(cs, 2).btw_Omschrijving, DboBTWCodesRow.GetBTWCode(db, 9) Is Nothing)
+        End Using
+        Console.WriteLine("DboVoorCorkodeRow: " & String.Join("; ", DboVoorCorkodeRow.GetVoorraadCorrectieCodes(cs).Select(Function(k) k.voor_kode & " " & k.voor_omschrijving & " gb " & k.voor_grootboekrekening)) &
+                          "; code 2 = " & DboVoorCorkodeRow.GetVoorraadCorrectieCode(cs, 2).voor_omschrijving)
+
+        Dim ds = DboVoorCorHeaderRow.NewVoorraadCorrectie(cs, filiaal)
+        Dim kop As New DboVoorCorHeaderRow(ds.FirstTable.Rows(0)) With {.vch_Kode = 1, .vch_Omschrijving = "Breuk magazijn"}
+        ds.Update()
+        Dim nr = kop.vch_Correctienr
+        Console.WriteLine("created correction {0} of branch {1} ({2:yyyy-MM-dd})", nr, filiaal, kop.vch_Boekingsdatum)
+        Dim ds2 = DboVoorCorHeaderRow.GetVoorraadCorrectie(cs, nr, filiaal)
+        Dim kop2 As New DboVoorCorHeaderRow(ds2.FirstTable.Rows(0))
+        Console.WriteLine("read back: code {0}, '{1}'", kop2.vch_Kode, kop2.vch_Omschrijving)
+        kop2.vch_Omschrijving = "Breuk magazijn (geteld)"
+        ds2.Update()
+        Console.WriteLine("after update: '{0}'; corrections of branch {1}: {2}", New DboVoorCorHeaderRow(DboVoorCorHeaderRow.GetVoorraadCorrectie(cs, nr, filiaal).FirstTable.Rows(0)).vch_Omschrijving,
+                          filiaal, DboVoorCorHeaderRow.GetVoorraadCorrectiesDS(cs, 0, filiaal).FirstTable.Rows.Count)
+
+        Dim csb As New SqlClient.SqlConnectionStringBuilder(cs)
+        Dim conn As New Legacy.Database.AtlDbConnection With {.ServerName = csb.DataSource, .UserName = csb.UserID, .Password = csb.Password, .DatabaseName = csb.InitialCatalog}
+        conn.OpenConnection()
+        conn.BeginTransaction()
+        conn.Execute("UPDATE BTWCodes SET btw_Percentage = 10 WHERE btw_Btwcode = 1")
+        conn.RollBack()
+        conn.Transaction = Nothing
+        conn.Execute("UPDATE BTWCodes SET btw_Omschrijving = 'Verlaagd' WHERE btw_Btwcode = 1")
+        Dim t = Legacy.Database.AtlDbFunctions.BuildALDETOR_DataTable("SELECT btw_Btwcode, btw_Omschrijving, btw_Percentage FROM BTWCodes ORDER BY btw_Btwcode", conn)
+        Dim rijen As New List(Of String)
+        t.MoveFirst()
+        While Not t.EOF()
+            rijen.Add(t.Row()!btw_Omschrijving & " " & t.Row()!btw_Percentage)
+            t.MoveNext()
+        End While
+        Console.WriteLine("legacy (rolled back the 10%, kept the new name): {0} rows: {1}", t.Count(), String.Join(", ", rijen))
+        Dim meer As Boolean
+        Dim dr = Legacy.Database.AtlDbFunctions.BuildDataRow("SELECT * FROM BTWCodes WHERE btw_Percentage > 0 ORDER BY btw_Btwcode", conn, meer)
+        Console.WriteLine("BuildDataRow: {0}, more rows: {1}", dr!btw_Omschrijving, meer)
+        conn.CloseConnection()
+    End Sub
+
+    Private Shared Sub Factuur02b(cs As String, faktuurnr As Integer, klant As Integer, datum As Date, exclBtw As Decimal, Optional passant As Boolean = False, Optional verkoper As Integer = 0)
+        Sql02b(cs, "DELETE FROM OrderHistHeader WHERE ohh_Filiaalnr = 1 AND ohh_Faktuurnr = @p0", faktuurnr)
+        Sql02b(cs, "INSERT INTO OrderHistHeader (ohh_Filiaalnr, ohh_Faktuurnr, ohh_Klantnr, ohh_Naam, ohh_Faktuurdatum, ohh_TotaalbedragExclBtw, ohh_TotBTWBedrag, ohh_Totaalfaktuur, ohh_Passant, ohh_Verkopernr, ohh_Verkopernaam, ohh_ReferentieKlant) " &
+               "VALUES (1, @p0, @p1, 'Klant ' + CAST(@p1 AS varchar(10)), @p2, @p3, @p4, @p5, @p6, @p7, 'Verkoper ' + CAST(@p7 AS varchar(10)), 'ref ' + CAST(@p0 AS varchar(10)))",
+               faktuurnr, klant, datum, exclBtw, exclBtw * 0.21D, exclBtw * 1.21D, passant, verkoper)
+    End Sub
+
+    Private Shared Sub Regel02b(cs As String, faktuurnr As Integer, regel As Integer, datum As Date, artikel As Integer, artikelnr As String, groep As Integer, aantal As Decimal, netto As Decimal, Optional pakbon As Integer = 0)
+        Sql02b(cs, "INSERT INTO OrderHistDetail (ohd_Filiaalnr, ohd_Faktuurnr, ohd_Regelnr, ohd_Pakbonnr, ohd_Pakbondatum, ohd_InternArtikelnr, ohd_Artikelnr, ohd_Omschrijving, ohd_ArtikelGroep, ohd_Aantal, ohd_Nettoprijs, ohd_RegelTotaal) " &
+               "VALUES (1, @p0, @p1, @p2, @p3, @p4, @p5, 'Artikel ' + @p5, @p6, @p7, @p8, @p9)", faktuurnr, regel, pakbon, datum, artikel, artikelnr, groep, aantal, netto, aantal * netto)
+    End Sub
+
+    ''' <summary>J002-19 [klant]: management lists: turnover per month and its index against last year, turnover per article group, the day's returns and sales below cost, open items, stock corrections, goods-received deviations, mail-alert schedules.</summary>
+    Public Shared Sub J002_19(args As String())
+        Dim cs = Setting("EasyWork"), klant = CInt(Arg(args, 0, "8001")), jaar = Now.Year, vandaag = Now.Date
+        Sql02b(cs, "DELETE FROM OrderHistDetail WHERE ohd_Faktuurnr BETWEEN 19001 AND 19099")
+        Factuur02b(cs, 19001, klant, New Date(jaar, 1, 15), 1000)
+        Factuur02b(cs, 19002, klant, New Date(jaar, 3, 10), 500)
+        Factuur02b(cs, 19003, klant, New Date(jaar - 1, 1, 20), 800)
+        Factuur02b(cs, 19004, klant, New Date(jaar - 1, 3, 5), 500)
+        Factuur02b(cs, 19005, klant, New Date(jaar - 1, 5, 5), 200)
+        Factuur02b(cs, 19006, 0, vandaag, -60, True)
+        Regel02b(cs, 19001, 1, New Date(jaar, 1, 15), 9101, "RM-1", 30, 4, 200)
+        Regel02b(cs, 19001, 2, New Date(jaar, 1, 15), 9102, "OL-5", 31, 10, 20)
+        Regel02b(cs, 19003, 1, New Date(jaar - 1, 1, 20), 9101, "RM-1", 30, 4, 200)
+        Regel02b(cs, 19006, 1, vandaag, 9102, "OL-5", 31, -3, 20)
+        Regel02b(cs, 19006, 2, vandaag, 9103, "FI-9", 31, 2, 7)
+        Regel02b(cs, 19006, 3, vandaag, 9101, "RM-1", 30, 1, 150)
+        Sql02b(cs, "DELETE FROM ArtikelVrrdGeg WHERE avr_InternArtikelnr IN (9101, 9103)")
+        Sql02b(cs, "INSERT INTO ArtikelVrrdGeg (avr_Filiaalnr, avr_InternArtikelnr, avr_GemiddeldeInkoopPrijs) VALUES (1, 9103, 8), (1, 9101, 140)")
+        Sql02b(cs, "DELETE FROM ArtikelgroepStam WHERE artg_Artikelgroep = 30")
+        Sql02b(cs, "INSERT INTO ArtikelgroepStam (artg_Artikelgroep, artg_MinimumWinstmarge) VALUES (30, 10)")
+
+        Dim info = EwAfnameInformatie.GetByKlantnr(cs, klant)
+        Console.WriteLine("GetOmzetPerMaand {0}: {1}; {2}: {3}", jaar, String.Join(" ", info.OmzetDitJaar.Rows.Cast(Of DataRow).Select(Function(r) CDec(r!Omzet).ToString("0"))),
+                          jaar - 1, String.Join(" ", info.OmzetVorigJaar.Rows.Cast(Of DataRow).Select(Function(r) CDec(r!Omzet).ToString("0"))))
+        Console.WriteLine("EwAfnameInformatie index (month: index/cumulative): " & String.Join(", ", info.Indexes.Rows.Cast(Of DataRow).Where(Function(r) CInt(r!Maand) <= 5).Select(Function(r) r!Maand & ": " & r!Index & "/" & r!IndexCumulatief)))
+        Print02b("GetOmzetAfwijkingen", DboEsStatisiek.GetOmzetAfwijkingen(cs, klant, jaar))
+        Dim p1 As New EwPeriod With {.Name = "Dit jaar", .DateStart = New Date(jaar, 1, 1), .DateEnd = New Date(jaar, 12, 31)}, p2 As New EwPeriod With {.Name = "Vorig jaar", .DateStart = New Date(jaar - 1, 1, 1), .DateEnd = New Date(jaar - 1, 12, 31)}
+        Print02b("DboStatistiek.GetOmzet (groups 30,31)", DboStatistiek.GetOmzet(cs, klant, {30, 31}, p1, p2))
+        Print02b("DboStatistiek.GetOmzet (group 31 only)", DboStatistiek.GetOmzet(cs, klant, {31}, p1, p2))
+        Print02b("GetArtikelenRetour", DboViews.GetArtikelenRetour(cs, 1, vandaag))
+        Print02b("GetArtikelVerkochtOnderInkoopPrijs", DboViews.GetArtikelVerkochtOnderInkoopPrijs(cs, 1, vandaag))
+        Print02b("GetArtikelVerkochtOnderWinstMarge", DboViews.GetArtikelVerkochtOnderWinstMarge(cs, 1, vandaag))
+        Print02b("GetContanteCredits", DboViews.GetContanteCredits(cs, 1, vandaag))
+
+        Sql02b(cs, "DELETE FROM LijstLayOPDeb WHERE opd_debnummer = @p0", klant)
+        Sql02b(cs, "DELETE FROM RelKlanten WHERE kla_Klantnr = @p0", klant)
+        Dim rel = Id02b(cs, "INSERT INTO Relaties (rel_Naam) VALUES ('Transport Oost')")
+        Sql02b(cs, "INSERT INTO RelKlanten (kla_Klantnr, kla_Relatienr, kla_GUID, kla_Krediettermijn, kla_KredietLimiet) VALUES (@p0, @p1, @p2, 30, 1000)", klant, rel, Guid.NewGuid())
+        Sql02b(cs, "INSERT INTO LijstLayOPDeb (opd_debnummer, opd_faktnummer, opd_faktdatum, opd_Debet, opd_openstaand, laatstebetalingsdatum) VALUES " &
+               "(@p0, 1, @p1, 100, 0, @p2), (@p0, 2, @p3, 300, 0, @p4), (@p0, 3, @p5, 900, 900, NULL), (@p0, 4, @p6, 400, 400, NULL)",
+               klant, vandaag.AddDays(-100), vandaag.AddDays(-90), vandaag.AddDays(-80), vandaag.AddDays(-50), vandaag.AddDays(-45), vandaag.AddDays(-5))
+        Print02b("GetOpenstaandePostenDebiteur", DboLijstLayout.GetOpenstaandePostenDebiteur(cs, klant))
+        Console.WriteLine("GetGemiddeldeBetaaltermijn (2 years) = {0} days", DboLijstLayout.GetGemiddeldeBetaaltermijn(cs, klant, 2))
+        Print02b("GetOpenstaandVervallen", DboViews.GetOpenstaandVervallen(cs))
+        Print02b("GetKlantenBovenKredietlimiet", DboViews.GetKlantenBovenKredietlimiet(cs))
+
+        Sql02b(cs, "DELETE FROM VoorCorHeader WHERE vch_Correctienr = 19")
+        Sql02b(cs, "DELETE FROM VoorCorDetail WHERE vcd_Correctienr = 19")
+        Sql02b(cs, "DELETE FROM VoorCorkode WHERE voor_kode = 1")
+        Sql02b(cs, "INSERT INTO VoorCorkode (voor_kode, voor_omschrijving) VALUES (1, 'Telling')")
+        Sql02b(cs, "INSERT INTO VoorCorHeader (vch_Filiaalnr, vch_Correctienr, vch_Boekingsdatum, vch_Kode, vch_Omschrijving) VALUES (1, 19, @p0, 1, 'Telling schap 4')", vandaag.AddHours(9))
+        Sql02b(cs, "INSERT INTO VoorCorDetail (vcd_Filiaalnr, vcd_Correctienr, vcd_Regelnr, vcd_Artikelnr, vcd_Omschrijving, vcd_Aantal, vcd_BedragTotaal) VALUES (1, 19, 1, 'OL-5', 'Olie 5W30', -2, -30), (1, 19, 2, 'FI-9', 'Filter', 1, 7)")
+        Print02b("GetVoorraadCorrecties", DboVoorCor.GetVoorraadCorrecties(cs, 1, vandaag))
+
+        Sql02b(cs, "DELETE FROM GoedOntHeader WHERE goe_GoedOntnr = 19")
+        Sql02b(cs, "DELETE FROM GoedOntDetail WHERE goed_GoedOntnr = 19")
+        Sql02b(cs, "INSERT INTO GoedOntHeader (goe_Filiaalnr, goe_GoedOntnr, goe_Levnr, goe_Naam, goe_Boekingsdatum) VALUES (1, 19, 7001, 'Autoparts BV', @p0)", vandaag)
+        Sql02b(cs, "INSERT INTO GoedOntDetail (goed_Filiaalnr, goed_GoedOntnr, goed_Regelnr, goed_InternArtikelnr, goed_Artikelnr, goed_Omschrijving, goed_Aantal, goed_AantalOntvangen, goed_Nettoprijs, goed_InkoopprijsArtikelstam) VALUES " &
+               "(1, 19, 1, 9101, 'RM-1', 'Remblok', 4, 4, 140, 140), (1, 19, 2, 9102, 'OL-5', 'Olie', 10, 8, 15, 15), (1, 19, 3, 9103, 'FI-9', 'Filter', 5, 5, 8.5, 8)")
+        Print02b("DboGoedOnt.GetAfwijkingen", DboGoedOnt.GetAfwijkingen(cs, vandaag.AddDays(-1)))
+
+        For Each t In {"MailAlertProgramma", "MailAlertPlugin", "MailAlertSchedule", "MailAlertSubscription"}
+            Sql02b(cs, "DELETE FROM " & t)
+        Next
+        Sql02b(cs, "DELETE FROM OptieGebruikers WHERE gebr_UserId IN (21, 22)")
+        Sql02b(cs, "INSERT INTO OptieGebruikers (gebr_UserId, gebr_Naam) VALUES (21, 'Anna'), (22, 'Bram')")
+        Sql02b(cs, "INSERT INTO MailAlertProgramma (mapr_ID, mapr_Naam) VALUES (1, 'Debiteuren'), (2, 'Voorraad')")
+        Sql02b(cs, "INSERT INTO MailAlertPlugin (mapl_ID, mapl_Naam, mapl_Actief) VALUES (1, 'OpenstaandVervallen', 1), (2, 'Voorraadcorrecties', 1), (3, 'Oud', 0)")
+        Sql02b(cs, "INSERT INTO MailAlertSchedule (masc_PluginID, masc_Datum) VALUES (1, @p0), (1, @p1), (2, @p2)", vandaag.AddDays(-7), vandaag.AddDays(7), vandaag)
+        Sql02b(cs, "INSERT INTO MailAlertSubscription (masu_ProgrammaID, masu_PluginID, masu_GebruikerNr) VALUES (1, 1, 21), (1, 1, 22), (2, 2, 22)")
+        Console.WriteLine("mail alerts: programmes {0}; active plug-ins {1}; users of programme 1: {2}; subscriptions of Bram to 2: {3}; all: {4}",
+                          String.Join(", ", DboMailAlertProgramma.GetProgrammas(cs).Rows.Cast(Of DataRow).Select(Function(r) r!mapr_Naam)),
+                          String.Join(", ", DboMailAlertPlugin.GetActivePlugins(cs).Rows.Cast(Of DataRow).Select(Function(r) r!mapl_Naam)),
+                          String.Join(", ", DboMailAlertSubscription.GetUsers(cs, 1).Rows.Cast(Of DataRow).Select(Function(r) r!gebr_Naam)),
+                          DboMailAlertSubscription.GetSubscriptionsByUser(cs, 2, 22).Rows.Count, DboMailAlertSubscription.GetAllSubscriptions(cs).Rows.Count)
+        For Each plugin In {1, 2}
+            Dim due = DboMailAlertPlugin.GetPluginSchedule(cs, plugin)
+            Console.WriteLine("plug-in {0}: {1} schedule(s) due, subscribers {2}", plugin, due.Rows.Count, String.Join(", ", DboMailAlertPlugin.GetPluginSubscriptions(cs, plugin).Rows.Cast(Of DataRow).Select(Function(r) r!gebr_Naam)))
+            For Each r As DataRow In due.Rows
+                DboMailAlertPlugin.UpdateSchedule(cs, CInt(r!masc_ID))
+            Next
+            DboMailAlertPlugin.UpdateLastRun(cs, plugin)
+            Console.WriteLine("  after the run: {0} due", DboMailAlertPlugin.GetPluginSchedule(cs, plugin).Rows.Count)
+        Next
+    End Sub
+
+    ''' <summary>J002-20 [klant]: a customer's invoices in a period, an invoice and a packing slip as stored PDF, packing-slip lines found by search, the day's credit notes per salesperson.</summary>
+    Public Shared Sub J002_20(args As String())
+        Dim cs = Setting("EasyWork"), klant = CInt(Arg(args, 0, "8101")), vandaag = Now.Date
+        Sql02b(cs, "DELETE FROM OrderHistDetail WHERE ohd_Faktuurnr BETWEEN 20001 AND 20099")
+        Factuur02b(cs, 20001, klant, New Date(2024, 3, 1), 400, False, 5)
+        Factuur02b(cs, 20002, klant, New Date(2024, 4, 10), 250, False, 5)
+        Factuur02b(cs, 20003, klant, New Date(2023, 12, 20), 90, False, 5)
+        Factuur02b(cs, 20004, klant + 1, New Date(2024, 3, 2), 120, False, 5)
+        Factuur02b(cs, 20005, klant, vandaag, -40, False, 5)
+        Factuur02b(cs, 20006, klant + 1, vandaag, -25, False, 6)
+        Factuur02b(cs, 20007, klant + 1, vandaag, -10, False, 5)
+        Regel02b(cs, 20001, 1, New Date(2024, 2, 27), 9101, "RM-1", 30, 2, 150, 700)
+        Regel02b(cs, 20001, 2, New Date(2024, 2, 28), 9102, "OL-5", 31, 5, 20, 701)
+        Regel02b(cs, 20002, 1, New Date(2024, 4, 9), 9102, "OL-5", 31, 5, 20, 702)
+        Regel02b(cs, 20004, 1, New Date(2024, 3, 1), 9102, "OL-5", 31, 6, 20, 703)
+        Print02b("GetFacturenVoorKlant 2024", DboOrderHist.GetFacturenVoorKlant(cs, klant, New Date(2024, 1, 1), New Date(2024, 12, 31)))
+
+        Dim pdf = Text.Encoding.ASCII.GetBytes("%PDF-1.4 factuur 20001" & vbLf & "%%EOF")
+        Sql02b(cs, "DELETE FROM OrderFaktuurBestand WHERE Ofb_Faktuurnr IN (20001, 20004)")
+        Sql02b(cs, "INSERT INTO OrderFaktuurBestand (Ofb_Filiaalnr, Ofb_Faktuurnr, Ofb_BestandPDF) VALUES (1, 20001, @p0), (1, 20004, @p0)", pdf)
+        Dim b64 = DboOrderHist.GetFactuurPDF(cs, klant, 20001)
+        Console.WriteLine("GetFactuurPDF(20001): {0} base64 chars, starts '{1}'; invoice 20004 of another customer: {2}; 20002 without PDF: {3}", b64.Length,
+                          Text.Encoding.ASCII.GetString(Convert.FromBase64String(b64)).Substring(0, 8), If(DboOrderHist.GetFactuurPDF(cs, klant, 20004), "Nothing"), If(DboOrderHist.GetFactuurPDF(cs, klant, 20002), "Nothing"))
+        Sql02b(cs, "DELETE FROM OrderPakbonBestand WHERE Opb_Pakbonnr = 700")
+        Sql02b(cs, "INSERT INTO OrderPakbonBestand (Opb_Filiaalnr, Opb_Pakbonnr, Opb_BestandPDF) VALUES (1, 700, @p0)", pdf)
+        Dim pb = DboOrderHist.GetPakbonBestand(cs, 1, 700)
+        Console.WriteLine("GetPakbonBestand(1, 700): {0} bytes; (2, 700): {1}", Convert.FromBase64String(pb).Length, If(DboOrderHist.GetPakbonBestand(cs, 2, 700), "Nothing"))
+        Print02b("PakbonSearch Feb-Apr 2024", DboOrderHist.PakbonSearch(cs, klant, New Date(2024, 2, 1), New Date(2024, 4, 30), "", 0, 0))
+        Print02b("PakbonSearch article OL-5", DboOrderHist.PakbonSearch(cs, klant, New Date(2024, 2, 1), New Date(2024, 4, 30), "OL-5", 0, 0))
+        Print02b("PakbonSearch packing slip 700", DboOrderHist.PakbonSearch(cs, klant, New Date(2024, 1, 1), New Date(2024, 12, 31), Nothing, 700, 0))
+        Print02b("GetKreditNotaPerVerkoper today", DboOrderHist.GetKreditNotaPerVerkoper(cs, vandaag.AddHours(15)))
+    End Sub
+
+    ''' <summary>J002-21 [klant] [aantal]: price conditions of one article: agreements, volume prices and actions for a customer and customer kind, expired actions, the net purchase price, an exchange rate.</summary>
+    Public Shared Sub J002_21(args As String())
+        Dim cs = Setting("EasyWork"), klant = CInt(Arg(args, 0, "6001")), aantal = CInt(Arg(args, 1, "5")), soort = 3, groep = 40, vandaag = Now.Date
+        Sql02b(cs, "DELETE FROM ArtikelStam WHERE art_Artikelnr = 'WB-21'")
+        Dim art = Id02b(cs, "INSERT INTO ArtikelStam (art_Artikelnr, art_Verkort_Artikelnr, art_Omschrijving, art_Artikelgroep, art_HoofdLevnr, art_GUID) VALUES ('WB-21', 'WB21', 'Wisserblad', @p0, 7001, @p1)", groep, Guid.NewGuid())
+        For Each t In {"KortVerkKond", "KortVerkStaffel", "KortVerkActie", "KortInkoopActie", "KortInkoopStaffel"}
+            Sql02b(cs, "DELETE FROM " & t)
+        Next
+        Sql02b(cs, "INSERT INTO KortVerkKond (vkk_InternArtikelnr, vkk_Klantnr, vkk_Klantsoort, vkk_Artikelgroep, vkk_IsKorting, vkk_PrijsOfKorting) VALUES (@p0, @p1, 0, @p2, 1, 15), (0, @p1, 0, @p2, 1, 10), (@p0, 0, @p3, @p2, 0, 79.95), (0, 0, @p3, @p2, 1, 5)", art, klant, groep, soort)
+        Sql02b(cs, "INSERT INTO KortVerkStaffel (vkks_InternArtikelnr, vkks_Klantnr, vkks_Klantsoort, vkks_Aantal, vkks_DatumVan, vkks_DatumTot, vkks_IsKorting, vkks_PrijsOfKorting) VALUES " &
+               "(@p0, @p1, 0, 4, @p2, @p3, 1, 12), (@p0, @p1, 0, 10, @p2, @p3, 1, 20), (@p0, 0, @p4, 1, @p2, @p3, 0, 85), (@p0, @p1, 0, 1, @p5, @p6, 1, 30)", art, klant, vandaag.AddDays(-10), vandaag.AddDays(10), soort, vandaag.AddDays(-30), vandaag.AddDays(-5))
+        Sql02b(cs, "INSERT INTO KortVerkActie (vkka_InternArtikelnr, vkka_Artikelgroep, vkka_Klantsoort, vkka_DatumVan, vkka_DatumTot, vkka_IsKorting, vkka_PrijsOfKorting) VALUES " &
+               "(@p0, @p1, 0, @p2, @p3, 1, 25), (0, @p1, @p4, @p2, @p3, 0, 70), (0, @p1, 9, @p2, @p3, 0, 60), (@p0, @p1, 0, @p5, @p6, 1, 40)", art, groep, vandaag.AddDays(-1), vandaag.AddDays(6), soort, vandaag.AddDays(-20), vandaag.AddDays(-1))
+        Sql02b(cs, "INSERT INTO KortInkoopActie (ikka_InternArtikelnr, ikka_Levnr, ikka_PrijsOfKorting, ikka_DatumTot) VALUES (@p0, 7001, 5, @p1), (@p0, 7001, 8, @p2)", art, vandaag.AddDays(-3), vandaag.AddDays(3))
+        Sql02b(cs, "INSERT INTO KortInkoopStaffel (ikks_InternArtikelnr, ikks_Levnr, ikks_Aantal, ikks_PrijsOfKorting, ikks_DatumTot) VALUES (@p0, 7001, 50, 7, @p1)", art, vandaag.AddDays(-1))
+        Dim kond = Function(dt As DataTable) String.Join("; ", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Format("art {0} klant {1} soort {2}: {3} {4}", r!vkk_InternArtikelnr, r!vkk_Klantnr, r!vkk_Klantsoort, If(CInt(r!vkk_IsKorting) = 1, "korting %", "prijs"), CDec(r!vkk_PrijsOfKorting).ToString("0.00"))))
+        Console.WriteLine("article {0} (group {1}), customer {2} (kind {3})", art, groep, klant, soort)
+        Console.WriteLine("KortVerkKond.GetByKlantnr: " & kond(DboKortVerkKond.GetByKlantnr(cs, klant)))
+        Console.WriteLine("  by customer+group: {0} | customer+article: {1}", kond(DboKortVerkKond.GetByKlantnrAndArtikelgroep(cs, klant, groep)), kond(DboKortVerkKond.GetByKlantnrAndArtikelnr(cs, klant, art)))
+        Console.WriteLine("  by kind+group: {0} | kind+article: {1}", kond(DboKortVerkKond.GetByKlantsoortAndArtikelgroep(cs, soort, groep)), kond(DboKortVerkKond.GetByKlantsoortAndArtikelnr(cs, soort, art)))
+        Dim staffel = Function(dt As DataTable) String.Join("; ", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Format("klant {0} from {1}: {2} {3}", r!vkks_Klantnr, r!vkks_Aantal, If(CBool(r!vkks_IsKorting), "korting %", "prijs"), CDec(r!vkks_PrijsOfKorting).ToString("0.00"))))
+        For Each n In {aantal, 12}
+            Console.WriteLine("KortVerkStaffel for {0} pieces: {1}", n, staffel(DboKortVerkStaffel.GetByArtikelnrAndKlant(cs, vandaag, vandaag, art, klant, soort, n)))
+        Next
+        Console.WriteLine("KortVerkStaffel without customer (kind {0} only): {1}", soort, staffel(DboKortVerkStaffel.GetByArtikelnrAndKlant(cs, vandaag, vandaag, art, 0, soort, aantal)))
+        Console.WriteLine("KortVerkStaffel.GetByKlantnr: {0} row(s); expired volume prices: {1}", DboKortVerkStaffel.GetByKlantnr(cs, klant).Rows.Count, staffel(DboKortVerkStaffel.GetVerlopenVerkoopStaffel(cs)))
+        Dim actie = Function(dt As DataTable) String.Join("; ", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Format("art {0} kind {1}: {2} {3} until {4:yyyy-MM-dd}", r!vkka_InternArtikelnr, r!vkka_Klantsoort, If(CBool(r!vkka_IsKorting), "korting %", "prijs"), CDec(r!vkka_PrijsOfKorting).ToString("0.00"), r!vkka_DatumTot)))
+        Console.WriteLine("KortVerkActie for kind {0}: {1}", soort, actie(DboKortVerkActie.GetByArtikelnrAndKlant(cs, vandaag, vandaag, art, groep, soort)))
+        Console.WriteLine("expired sales actions: {0}", actie(DboKortVerkActie.GetVerlopenVerkoopActies(cs)))
+        Console.WriteLine("expired purchase actions: {0}; expired purchase volume prices: {1}", String.Join("; ", DboKortInkoopActie.GetVerlopenInkoopActies(cs).Rows.Cast(Of DataRow).Select(Function(r) "lev " & r!ikka_Levnr & " " & CDec(r!ikka_PrijsOfKorting).ToString("0.00"))),
+                          String.Join("; ", DboKortInkoopStaffel.GetVerlopenInkoopStaffel(cs).Rows.Cast(Of DataRow).Select(Function(r) "lev " & r!ikks_Levnr & " from " & r!ikks_Aantal)))
+
+        Sql02b(cs, "DELETE FROM ArtikelInkoop WHERE arti_InternArtikelnr = @p0", art)
+        Sql02b(cs, "INSERT INTO ArtikelInkoop (arti_InternArtikelnr, arti_Levnr, arti_InkoopPrijs, arti_InkoopHandelsKorting) VALUES (@p0, 7001, 50, 20), (@p0, 7002, 45, 0)", art)
+        Dim ink = DboArtikelInkoop.GetByArtikelNr(cs, art), net = DboArtikelInkoop.GetNettoprijsMetKorting(cs, art)
+        Console.WriteLine("purchase row of the main supplier: lev {0}, price {1:0.00}; GetNettoprijsMetKorting: {2:0.00} - {3:0.##}% = {4:0.00}", ink!arti_Levnr, ink!arti_InkoopPrijs, net!arti_InkoopPrijs, net!arti_InkoopHandelsKorting, net!arti_Nettoprijs)
+        Sql02b(cs, "DELETE FROM Valuta WHERE val_Isocode IN ('USD', 'GBP')")
+        Sql02b(cs, "INSERT INTO Valuta (val_Isocode, val_Omschrijving, val_Koers) VALUES ('USD', 'Dollar', 1.08567), ('GBP', 'Pond', 0.855)")
+        Console.WriteLine("DboValuta.GetKoers: ' USD ' = {0}, GBP = {1}, XXX = {2}", DboValuta.GetKoers(cs, " USD "), DboValuta.GetKoers(cs, "GBP"), DboValuta.GetKoers(cs, "XXX"))
+    End Sub
+
 End Class

@@ -176,10 +176,10 @@ Partial Public Class HostJobs
     End Sub
 
     ''' <summary>Runs act on the first shown form of type T, from the message loop (for modal dialogs).</summary>
-    Friend Shared Sub WhenShown015(Of T As Form)(act As Action(Of T))
+    Friend Shared Sub WhenShown015(Of T As Form)(act As Action(Of T), Optional typeName As String = Nothing)
         Dim tm As New Timer With {.Interval = 300}
         AddHandler tm.Tick, Sub()
-                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso (typeName Is Nothing OrElse x.GetType().Name = typeName))
                                 If f Is Nothing Then Return
                                 tm.Stop()
                                 tm.Dispose()

@@ -18,10 +18,9 @@ Partial Public Class HostJobs
     ''' <summary>Answers the next message box with Yes and prints its text.</summary>
     Private Shared Sub Yes023()
         WhenShown015(Of Form)(Sub(f)
-                                  If f.GetType().Name <> "MessageBoxForm" Then Return
-                                  Console.WriteLine("message box: {0} -> Yes", f.Text)
+                                  Console.WriteLine("message box '{0}' -> Yes", f.Text)
                                   f.DialogResult = DialogResult.Yes
-                              End Sub)
+                              End Sub, "MessageBoxForm")
     End Sub
 
     ''' <summary>The workstations run with Dutch regional settings (Mono ignores frmPlanning's Application.CurrentCulture).</summary>
@@ -91,7 +90,7 @@ Partial Public Class HostJobs
         Find023(Of Button)(Strip023(f, "Piet"), "btnAdd").PerformClick()
         Yes023()
         Click023(Tile023(Strip023(f, "Jan"), "10:00"), MouseButtons.Right)
-        Strip023(f, "Jan").ContextMenuStrip.Items("TSMIVerwijderen").PerformClick()
+        CType(GetType(ucDayStrip).GetProperty("TSMIVerwijderen", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Strip023(f, "Jan")), ToolStripItem).PerformClick()
         Pump023()
         Board023("after add and delete", f)
         If args.Length > 0 Then Snap015(f, args(0))
@@ -99,7 +98,7 @@ Partial Public Class HostJobs
         PrintPlanning015()
     End Sub
 
-    ''' <summary>J023-2: AddAppointment for Jan at the start of the day (taken: the free 11:30 is suggested and saved), weekly; ShowAppointment changes it to 45 minutes.</summary>
+    ''' <summary>J023-2: AddAppointment for Jan at the start of the day (taken: a free start is suggested; saved at 12:00), weekly; ShowAppointment changes it to 45 minutes.</summary>
     Public Shared Sub J023_2(args As String())
         Dutch023()
         Dim dc = SeedPlanning015()
@@ -112,6 +111,7 @@ Partial Public Class HostJobs
                                          Find023(Of A_DatumHerhaalSelector)(d, "ahsHerhaling").Reocurring = True
                                          Press015(d, 9)
                                          Console.WriteLine("  F9: " & d.StatusText)
+                                         Find023(Of A_TextV3)(d, "atStartTijd").Text = "12:00"
                                          Afspraak023(d)
                                          Press015(d, 9)
                                      End Sub)

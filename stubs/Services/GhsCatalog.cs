@@ -221,6 +221,41 @@ public class GhsCatalog : IService
             var ids = (productIds ?? "").Split(',', StringSplitOptions.RemoveEmptyEntries);
             return J(new { Products = Products.Where(p => ids.Contains($"{Bare(p.ArticleNo)}-{p.ValnevikGroup}")).Select(p => ProductJson(p, c)) });
         }));
+        // The GHS webshop as 002's session uses it: XML login with an auth token for the shop page, the cart camel-cased with the brand under product.
+        var tokens = new ConcurrentDictionary<string, string>();
+        var w = app.MapGroup("/ghs/shop");
+        w.MapPost("auth/credentials", async (HttpContext c) =>
+        {
+            var f = await c.Request.ReadFormAsync();
+            if (!Accounts.Any(a => a.ApiKey == c.Request.Headers["X-ApiKey"] && a.UserName.Equals(f["UserName"], StringComparison.OrdinalIgnoreCase) && a.Password == f["Password"]))
+                return Results.Content("<AuthenticateResponse><ResponseStatus><ErrorCode>Unauthorized</ErrorCode></ResponseStatus></AuthenticateResponse>", "application/xml", statusCode: 401);
+            var s = new Session { Id = Guid.NewGuid().ToString("N"), User = f["UserName"] };
+            Sessions[s.Id] = s;
+            var token = Guid.NewGuid().ToString("N");
+            tokens[token] = s.Id;
+            return Results.Content(new System.Xml.Linq.XElement("AuthenticateResponse", new System.Xml.Linq.XElement("SessionId", s.Id), new System.Xml.Linq.XElement("UserName", s.User),
+                new System.Xml.Linq.XElement("AuthToken", token)).ToString(), "application/xml");
+        });
+        w.MapGet("cart", (HttpContext c) => Auth(c, s => Results.Json(new
+        {
+            items = s.Cart.Select(l => new { id = l.Id, productId = l.P.Id, articleNo = l.P.ArticleNo, productName = l.P.Name, quantity = l.Quantity, brutoPrice = l.P.Bruto, nettoPrice = l.P.Netto, product = new { brandName = l.P.Brand } }),
+            totalAmount = Total(s),
+        })));
+        // The shop page (wsv_URL2): ?auth_token=, optionally under car/licenseplate/{plate}/home; its add links fill the session's cart.
+        w.MapGet("web/{**path}", (string path, string auth_token, string productId, int? quantity) =>
+        {
+            if (!tokens.TryGetValue(auth_token ?? "", out var id) || !Sessions.TryGetValue(id, out var s)) return Results.Content("Niet ingelogd", "text/plain", statusCode: 401);
+            var plate = Plates.FirstOrDefault(p => path != null && path.StartsWith("car/licenseplate/") && p.Nr == Bare(path.Split('/')[2]));
+            lock (s)
+            {
+                if (path == "add" && Products.FirstOrDefault(p => p.Id == productId) is { } add) s.Cart.Add(new Line("ci-" + ++s.Next, add, quantity ?? 1, null, null));
+                var html = new System.Text.StringBuilder($"<html><head><title>GHS webshop{(plate == null ? "" : " - " + plate.Nr)}</title></head><body><table>");
+                foreach (var p in Products.Where(p => plate == null || p.Cars.Intersect(plate.Cars).Any()))
+                    html.Append($"<tr><td>{p.ArticleNo}</td><td>{p.Brand} {p.Name}</td><td>{p.Netto:0.00}</td><td><a href=\"/ghs/shop/web/add?auth_token={auth_token}&amp;productId={p.Id}&amp;quantity=1\">In winkelwagen</a></td></tr>");
+                html.Append("</table><ul>").Append(string.Concat(s.Cart.Select(l => $"<li>{l.Quantity} x {l.P.ArticleNo} {l.P.Name}</li>"))).Append("</ul></body></html>");
+                return Results.Content(html.ToString(), "text/html");
+            }
+        });
         app.MapGet("/ghs/images/{id}.png", (string id) =>
         {
             if (!Products.Any(p => p.Id == id)) return Results.NotFound();

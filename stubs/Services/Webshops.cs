@@ -21,7 +21,7 @@ public class Webshops : IService
         public string Name = name;
         public (string Klant, string User, string Pwd)[] Accounts = accounts;
         public Art[] Arts = arts;
-        public int NextOrder = 70001 + name.Length * 1000;
+        public int NextOrder;
         public readonly ConcurrentDictionary<string, string> Sessions = new();   // token -> cart key
         public readonly ConcurrentDictionary<string, List<Line>> Carts = new();
         public readonly List<Order> Orders = new();
@@ -41,7 +41,7 @@ public class Webshops : IService
         new("rijsbergen", new[] { ("", "garage", "cartal1") }, new Art("MC-OC593", "Mahle", "Oliefilter", 12, 12.50m, 8.75m, "100593"), new Art("MC-2055516", "Michelin", "Band Primacy 4 205/55 R16 91V", 90, 109.00m, 76.30m, "900205")),
         new("grossiernu", new[] { ("GN-SEC-1", "garage", "gn2024") }, new Art("0 986 424 797", "Bosch", "Remblokset voor", 31, 41.50m, 29.05m, "GN-797"), new Art("HU 7008 z", "Mann", "Oliefilter element", 12, 13.40m, 9.38m, "GN-7008")),
         new("wmcat", new[] { ("", "WM4711", "wm2024") }, new Art("8GH 007 157-121", "Hella", "Halogeenlamp H7", 80, 7.95m, 5.57m, "WM-1571"), new Art("Z 252", "Beru", "Bougie", 40, 6.50m, 4.55m, "WM-0252")),
-    }.ToDictionary(s => s.Name);
+    }.Select((s, i) => { s.NextOrder = 11001 + 1000 * i; return s; }).ToDictionary(s => s.Name);
 
     static readonly CultureInfo Inv = CultureInfo.InvariantCulture;
     static readonly XNamespace Cat = "http://prinevia.example/", Usr = "http://prinevia.com/";
@@ -128,7 +128,20 @@ public class Webshops : IService
 
     public void Map(WebApplication app)
     {
-        // Pages a browser (or a job in its place) uses inside any shop.
+        MapPages(app);
+        MapTradeportal(app);
+        MapAldocPartsCat(app);
+        MapHashShops(app);
+        MapGamo(app);
+        MapRijsbergen(app);
+        MapGrossierNu(app);
+        StartTls(tls => { MapPages(tls); MapGrossierNu(tls); });
+        MapWmCat(app);
+    }
+
+    /// <summary>Pages a browser (or a job in its place) uses inside any shop.</summary>
+    static void MapPages(WebApplication app)
+    {
         app.MapGet("/webshop/{shop}", (string shop, string cart) => Shops.TryGetValue(shop, out var s) ? Page(s, cart, s.Name) : Results.NotFound());
         app.MapGet("/webshop/{shop}/add", (string shop, string cart, string nr, string aantal) =>
         {
@@ -144,14 +157,6 @@ public class Webshops : IService
             var nr = PlaceOrder(s, s.Sessions[cart], Take(c, true), "", "webshop");
             return Page(s, cart, nr == null ? "Winkelwagen is leeg" : "Order " + nr + " geplaatst");
         });
-        MapTradeportal(app);
-        MapAldocPartsCat(app);
-        MapHashShops(app);
-        MapGamo(app);
-        MapRijsbergen(app);
-        MapGrossierNu(app);
-        StartTls(MapGrossierNu);
-        MapWmCat(app);
     }
 
     // Hbase (catalog HBASE) and IWO (catalog PARTSBASE): CatalogInterface gives a catalogue URL with a basket id (ubid); MGv3: UserInterface keeps a basket per user.
