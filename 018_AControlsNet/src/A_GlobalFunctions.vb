@@ -103,6 +103,7 @@ Public Class A_GlobalFunctions
         ' Only three groups give 8 characters. "A1B2C3" gives "A-1-B-2-C-3" and "123456" is one
         ' run of 6, so both are rejected.
         If cResult.Length <> 8 Or Not isValid Then
+            isValid = False
             If InvalidFormatString = "" Then
                 ' The text is returned with its dashes removed, but not filtered and not
                 ' uppercased.

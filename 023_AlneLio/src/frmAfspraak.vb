@@ -93,12 +93,11 @@ Public Class frmAfspraak
         ahsHerhaling.StartDate = start
         ahsHerhaling.Reocurring = herhaling IsNot Nothing
         If herhaling IsNot Nothing Then
-            Dim h = herhaling
-            ahsHerhaling.EndDate = h.her_EindDatum
+            ahsHerhaling.EndDate = herhaling.her_EindDatum
             ahsHerhaling.ReoccurenceSettings = New A_DatumHerhaalSelector.RepeatSettings With {
-                .PerPeriod = h.her_PerPeriode, .Period = h.her_Periode, .EveryNth = h.her_IedereZoveelste,
-                .OnMonday = h.her_OpMaandag, .OnThuesday = h.her_OpDinsdag, .OnWednesday = h.her_OpWoensdag, .OnThursday = h.her_OpDonderdag,
-                .OnFriday = h.her_OpVrijdag, .OnSaturday = h.her_OpZaterdag, .OnSunday = h.her_OpZondag}
+                .PerPeriod = herhaling.her_PerPeriode, .Period = herhaling.her_Periode, .EveryNth = herhaling.her_IedereZoveelste,
+                .OnMonday = herhaling.her_OpMaandag, .OnThuesday = herhaling.her_OpDinsdag, .OnWednesday = herhaling.her_OpWoensdag, .OnThursday = herhaling.her_OpDonderdag,
+                .OnFriday = herhaling.her_OpVrijdag, .OnSaturday = herhaling.her_OpZaterdag, .OnSunday = herhaling.her_OpZondag}
         Else
             ahsHerhaling.EndDate = start.Date.AddMonths(1)
         End If

@@ -454,7 +454,7 @@ Public Class frmPlanning
         fraSearch.SortDirection = ComponentModel.ListSortDirection.Descending
         fraSearch.ShowDialog("view_planningafspraak", {"vpa_starttijd", "vpa_afspraakid", "vpa_kenteken", "vpa_klantnaam", "vpa_werkordernr", "vpa_monteurnaam"},
                              {"vpa_starttijd", "vpa_afspraakid", "vpa_kenteken", "vpa_klantnaam", "vpa_werkordernr", "vpa_opmerkingalgemeen", "vpa_monteurnaam"},
-                             "", {"vpa_filliaalnr=0"}, 0, ComponentModel.ListSortDirection.Descending, drAfspraakResult) ' order by starttijd desc    
+                             "", {"vpa_filiaalnr=0"}, 0, ComponentModel.ListSortDirection.Descending, drAfspraakResult) ' order by starttijd desc    
         ' The result stays Nothing when the search is closed without a choice.
         If drAfspraakResult IsNot Nothing Then
             ' The picker is moved first, so the planning behind the dialog shows the week or day

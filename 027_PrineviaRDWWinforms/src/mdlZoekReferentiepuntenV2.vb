@@ -21,7 +21,7 @@ Public Class mdlZoekReferentiepuntenV2
         _SetFunctietoetsV2(FunctionKeys.Annuleer_Esc, "Annuleer", True, False, control)
     End Sub
 
-    Private Sub mdlZoekReferentiepuntenV2__FunctietoetsIngedrukt(functietoets As FunctionButton.FunctionKeys, ByRef control As Control) Handles Me._FunctietoetsIngedrukt
+    Private Sub mdlZoekReferentiepuntenV2__FunctietoetsIngedrukt(functietoets As UcFunctieToetsen.FunctionButton.FunctionKeys, ByRef control As Control) Handles Me._FunctietoetsIngedrukt
         Select Case functietoets
 
             Case UcFunctieToetsen.FunctionButton.FunctionKeys.Annuleer_Esc

@@ -93,7 +93,7 @@ Partial Class ucAPKGebrekenKeuze
         '
         'ApkGebrekTreeNodeBindingSource
         '
-        Me.ApkGebrekTreeNodeBindingSource.DataSource = GetType(Global.Prinevia.RDW.Winforms.ApkGebrekTreeNode)
+        Me.ApkGebrekTreeNodeBindingSource.DataSource = GetType(Global.Prinevia.RDW.ApkGebrekTreeNode)
         '
         'ucAPKGebrekenKeuze
         '

@@ -360,12 +360,6 @@ Partial Public Class ucDiensten
         Return normalizedchassisnr.Substring(normalizedchassisnr.Length - 4)
     End Function
 
-    Public Enum LandWeergave
-        Code2Letters
-        Code3Letters
-        Landnaam
-    End Enum
-
     ''' <summary>
     ''' Rows come sorted by country name. Name is always the country name; Value is the chosen
     ''' column in upper case. A missing table gives an empty list.

@@ -21,25 +21,20 @@ Imports Prinevia.RDW.Winforms.VrijeRegistratie
 Partial Public Class ucDiensten
     Inherits UcBaseFunctionkeysDevX
 
-    Private ReadOnly m_ConnectionString As String = "" 'connectionstring naar catalogus met keuringsgegevens en kentekengegevens
-    Private ReadOnly m_ActiveUsername As String = "" 'username echt of gekoppeld
+    Private m_ConnectionString As String = "" 'connectionstring naar catalogus met keuringsgegevens en kentekengegevens
+    Private m_ActiveUsername As String = "" 'username echt of gekoppeld
     Private m_ActivePassword As String = "" 'password echt of gekoppeld
-    Private ReadOnly m_ActiveUsernumber As String = "" 'RDW usernumber
-    Private ReadOnly m_ActiveUsernumberRDCOverride As String = "" 'RDW usernumber voor RDC bij gebruik van koppelmodus
+    Private m_ActiveUsernumber As String = "" 'RDW usernumber
+    Private m_ActiveUsernumberRDCOverride As String = "" 'RDW usernumber voor RDC bij gebruik van koppelmodus
     Private m_AdresSteekproef As New RDW_Adres
     Private m_TestMode As Boolean = True 'default alles wordt getest op KiaModus = 0
-    Private ReadOnly m_CertificateName As String = ""
+    Private m_CertificateName As String = ""
     Private m_BezigMetVerwerken As Boolean = False
     Private ReadOnly m_ProgressBar As New EcVoortgangsIndicator
     Private WithEvents m_ActieveAutotgegevens As New CAutoGegevens
 
     Private m_KentekenChangedReplaceTellerstand As Boolean = False
     Private m_KentekenChangedForClear As Boolean = False
-    Private Class myUserSettings
-        Property ToonRepExportGoedkeur As Boolean
-    End Class
-
-    Private m_UserSettings As New myUserSettings
 
     Public Sub New()
         InitializeComponent()

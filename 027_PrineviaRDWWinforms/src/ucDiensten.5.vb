@@ -235,13 +235,13 @@ Partial Public Class ucDiensten
 
     If Not dr Is Nothing Then
       'Actieve auto gevonden. Vellen vullen
-      Dim brandstofcode As Winforms.RDW_Brandstofcode
+      Dim brandstofcode As RDW_Brandstofcode
       Try
         ' Any parse failure, such as an empty or unknown name, falls back to Benzine. A numeric
         ' string is parsed without error even when it is not a defined member.
         brandstofcode = [Enum].Parse(GetType(RDW_Brandstofcode), dr("Brandstof").ToString)
       Catch ex As Exception
-        brandstofcode = Winforms.RDW_Brandstofcode.Benzine
+        brandstofcode = RDW_Brandstofcode.Benzine
       End Try
 
       'Chassisnr of zoveel mogelijk chassisnr
@@ -314,7 +314,7 @@ Partial Public Class ucDiensten
                                      ByVal tellerstand As Integer, tellersoort As RDW_TellerstandEenheid, ByVal kentekencarddocumentnr As String, ByVal kentekencarddeel1 As String, ByVal kentekencarddeel2 As String, _
                                      Optional merk As String = "", Optional type As String = "", Optional ByVal eigenaarNaam As String = "", _
                                      Optional ByVal voertuigsoort As ApkGebrekVoertuigsoort = Nothing, Optional tellerRegistratieDatum As Nullable(Of Date) = Nothing, _
-                                     Optional ByVal indicatieLichtZwaar As RDW_IndicatieLichtZwaar = Winforms.RDW_IndicatieLichtZwaar.Licht, Optional ByVal eersteToelating As Date = Nothing, Optional noDataSharing As Boolean = False)
+                                     Optional ByVal indicatieLichtZwaar As RDW_IndicatieLichtZwaar = RDW_IndicatieLichtZwaar.Licht, Optional ByVal eersteToelating As Date = Nothing, Optional noDataSharing As Boolean = False)
 
         ' The vehicle object is updated once per call, before the control walk. The recursive
         ' calls write the same values again.

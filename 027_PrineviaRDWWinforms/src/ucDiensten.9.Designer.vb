@@ -2,47 +2,46 @@ Partial Public Class ucDiensten
     Inherits Prinevia.EasyCore.WinForms.UcBaseFunctionkeysDevX
 
     Friend WithEvents tpORxIntrekkenOpenstaandeVerkoop As DevExpress.XtraTab.XtraTabPage
-    Friend WithEvents TableLayoutPanel56 As EasyCore.WinForms.EasyControls.EasyTableLayoutPanel
-    Friend WithEvents GroupControl52 As EasyCore.WinForms.EasyControls.EasyGroupControl
-    Friend WithEvents TableLayoutPanel58 As EasyCore.WinForms.EasyControls.EasyTableLayoutPanel
-    Friend WithEvents LabelControl228 As EasyCore.WinForms.EasyControls.EasyLabelControl
-    Friend WithEvents LabelControl232 As EasyCore.WinForms.EasyControls.EasyLabelControl
-    Friend WithEvents ORxIntrekkenVerkoop_Kenteken As EasyCore.WinForms.EasyControls.EasyTextEdit
-    Friend WithEvents LabelControl235 As EasyCore.WinForms.EasyControls.EasyLabelControl
-    Friend WithEvents LabelControl272 As EasyCore.WinForms.EasyControls.EasyLabelControl
-    Friend WithEvents ORxIntrekkenVerkoop_Meldcode As EasyCore.WinForms.EasyControls.EasyTextEdit
-    Friend WithEvents ORxIntrekkenVerkoop_Verwerk As EasyCore.WinForms.EasyControls.EasyButton
-    Friend WithEvents GroupControl53 As EasyCore.WinForms.EasyControls.EasyGroupControl
+    Friend WithEvents TableLayoutPanel56 As EasyCore.WinForms.EasyControls.TableLayoutPanel
+    Friend WithEvents GroupControl52 As EasyCore.WinForms.EasyControls.GroupControl
+    Friend WithEvents TableLayoutPanel58 As EasyCore.WinForms.EasyControls.TableLayoutPanel
+    Friend WithEvents LabelControl228 As EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl232 As EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents ORxIntrekkenVerkoop_Kenteken As EasyCore.WinForms.EasyControls.TextEdit
+    Friend WithEvents LabelControl235 As EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl272 As EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents ORxIntrekkenVerkoop_Meldcode As EasyCore.WinForms.EasyControls.TextEdit
+    Friend WithEvents ORxIntrekkenVerkoop_Verwerk As EasyCore.WinForms.EasyControls.SimpleButton
+    Friend WithEvents GroupControl53 As EasyCore.WinForms.EasyControls.GroupControl
     Friend WithEvents GridView46 As DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents tpORxOpvragenOpenstaandeInkopen As DevExpress.XtraTab.XtraTabPage
-    Friend WithEvents TableLayoutPanel57 As EasyCore.WinForms.EasyControls.EasyTableLayoutPanel
-    Friend WithEvents GroupControl51 As EasyCore.WinForms.EasyControls.EasyGroupControl
-    Friend WithEvents GridColumn23 As EasyCore.WinForms.EasyControls.EasyGridColumn
-    Friend WithEvents GridColumn24 As EasyCore.WinForms.EasyControls.EasyGridColumn
-    Friend WithEvents GridColumn25 As EasyCore.WinForms.EasyControls.EasyGridColumn
-    Friend WithEvents GridColumn26 As EasyCore.WinForms.EasyControls.EasyGridColumn
-    Friend WithEvents GridColumn27 As EasyCore.WinForms.EasyControls.EasyGridColumn
-    Friend WithEvents GridColumn28 As EasyCore.WinForms.EasyControls.EasyGridColumn
-    Friend WithEvents GridColumn29 As EasyCore.WinForms.EasyControls.EasyGridColumn
-    Friend WithEvents GridColumn30 As EasyCore.WinForms.EasyControls.EasyGridColumn
-    Friend WithEvents GridColumn31 As EasyCore.WinForms.EasyControls.EasyGridColumn
-    Friend WithEvents GroupControl54 As EasyCore.WinForms.EasyControls.EasyGroupControl
+    Friend WithEvents TableLayoutPanel57 As EasyCore.WinForms.EasyControls.TableLayoutPanel
+    Friend WithEvents GroupControl51 As EasyCore.WinForms.EasyControls.GroupControl
+    Friend WithEvents GridColumn23 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn24 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn25 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn26 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn27 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn28 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn29 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn30 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn31 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GroupControl54 As EasyCore.WinForms.EasyControls.GroupControl
     Friend WithEvents GridView52 As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents GroupControl58 As EasyCore.WinForms.EasyControls.EasyGroupControl
-    Friend WithEvents TableLayoutPanel59 As EasyCore.WinForms.EasyControls.EasyTableLayoutPanel
-    Friend WithEvents ORxOpvragenOpenstaandeAankopen_Kenteken As EasyCore.WinForms.EasyControls.EasyTextEdit
-    Friend WithEvents LabelControl114 As EasyCore.WinForms.EasyControls.EasyLabelControl
-    Friend WithEvents LabelControl119 As EasyCore.WinForms.EasyControls.EasyLabelControl
-    Friend WithEvents ORxOpvragenOpenstaandeAankopen_Verwerk As EasyCore.WinForms.EasyControls.EasyButton
+    Friend WithEvents GroupControl58 As EasyCore.WinForms.EasyControls.GroupControl
+    Friend WithEvents TableLayoutPanel59 As EasyCore.WinForms.EasyControls.TableLayoutPanel
+    Friend WithEvents ORxOpvragenOpenstaandeAankopen_Kenteken As EasyCore.WinForms.EasyControls.TextEdit
+    Friend WithEvents LabelControl114 As EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents LabelControl119 As EasyCore.WinForms.EasyControls.LabelControl
+    Friend WithEvents ORxOpvragenOpenstaandeAankopen_Verwerk As EasyCore.WinForms.EasyControls.SimpleButton
     Friend WithEvents tpORxOpvragenOpenstaandeDocumentnummers As DevExpress.XtraTab.XtraTabPage
     Friend WithEvents tpORxAanvragenTenaamstellingscodes As DevExpress.XtraTab.XtraTabPage
     Friend WithEvents tpORxOpvragenVoorraadstatus As DevExpress.XtraTab.XtraTabPage
-    Friend WithEvents TableLayoutPanel60 As EasyCore.WinForms.EasyControls.EasyTableLayoutPanel
-    Friend WithEvents GroupControl55 As EasyCore.WinForms.EasyControls.EasyGroupControl
+    Friend WithEvents TableLayoutPanel60 As EasyCore.WinForms.EasyControls.TableLayoutPanel
+    Friend WithEvents GroupControl55 As EasyCore.WinForms.EasyControls.GroupControl
     Friend WithEvents GridView50 As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents GroupControl56 As EasyCore.WinForms.EasyControls.EasyGroupControl
-    Friend WithEvents TableLayoutPanel61 As EasyCore.WinForms.EasyControls.EasyTableLayoutPanel
-    Friend WithEvents ScStandaardTekst As DevExpress.XtraEditors.StyleController
+    Friend WithEvents GroupControl56 As EasyCore.WinForms.EasyControls.GroupControl
+    Friend WithEvents TableLayoutPanel61 As EasyCore.WinForms.EasyControls.TableLayoutPanel
 
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponentPart11()

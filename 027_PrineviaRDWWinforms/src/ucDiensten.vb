@@ -62,7 +62,7 @@ Partial Public Class ucDiensten
     ''' Declared WithEvents in the same way as the other event sources above. Swapping the settings
     ''' object moves any Handles-bound handlers to the new instance.
     ''' </summary>
-    Private WithEvents m_UserSettings As myUserSettings
+    Private WithEvents m_UserSettings As New myUserSettings
 #End Region
 #Region "Public properties"
     ''' <summary>

@@ -42,6 +42,7 @@ Public Enum RDW_Brandstofcode
     W = 9
     X = 10
     Geen = 11
+    Benzine = B
 End Enum
 
 Public Structure RDW_Carrosserie
@@ -101,6 +102,30 @@ Public Enum RDW_Dienst As ULong
     ORV_OpvragenAankopen = 8589934592UL
     ORV_OpvragenOpenstaandeDocumentnummers = 17179869184UL
     ORV_OpvragenDocumentTenaamstellingscodes = 34359738368UL
+    BPM = BPM_opvragenBpmGegevens
+    DVS = DVS_documentVerificatieSysteem
+    OKR = OKR_opvoerenTellerstandOnderhoud
+    APK_AanvragenFormulier = EKIAPK_opvragenAPKrapport
+    APK_AfmeldenMelding = EKIAPK_opvoerenMeldingGoedkeuringAPK
+    APK_RaadplegenResultaat = EKIAPK_opvragenMeldingGoedkeuring
+    APK_Tcp = EKIAPK_opvragenTechnischeControlepunten
+    APK_OpvragenVoertuigIdentificatie = EKIAPK_opvragenTechnischeGegevensTbvKeuringsinstantie
+    APK_WijzigenKeurmeester = EKIAPK_wijzigenAdresKeurmeester
+    APK_OpvragenKeuringsinstantie = EKIAPK_opvragenKeuringsinstantie
+    APK_OpvragenKeurmeester = EKIAPK_opvragenKeurmeester
+    APK_WijzigenPincode = EKIAPK_wijzigenPincode
+    ORX_Demontage = ORX_aanvragenAutodemontage
+    ORX_VoorraadBewijs = ORX_opvragenBedrijfsvoorraadbewijs
+    ORX_ExportKenteken = ORX_aanvragenExportKenteken
+    ORX_ExportVerklaring = ORX_aanvragenExportVerklaring
+    ORX_InBedrijfsvoorraad = ORX_opnemenInBedrijfsvoorraad
+    ORX_VrijwaringsBewijs = ORX_opvragenVrijwaringsbewijs
+    ORX_WokVoorraadstatus = ORX_opvragenWokstatus
+    ORX_InvoerenVerkoop = ORV_VastleggenVerkoop
+    ORX_IntrekkenOpenstaandeVerkoop = ORV_IntrekkenVerkoop
+    ORX_Kenteken_OpvragenVoorraadstatus = ORV_RaadplegenVerkoop
+    ORX_Kenteken_OpvragenOpenstaandeAankopen = ORV_OpvragenAankopen
+    ORX_Tenaamstellingscodes = ORV_OpvragenDocumentTenaamstellingscodes
 End Enum
 
 ''' <summary>
@@ -149,6 +174,9 @@ End Enum
 Public Enum RDW_OKRBroncode
     SCH = 0
     ROB = 1
+    schade = SCH
+    onderhoud = ROB
+    Bestuurder = ROB
 End Enum
 
 ''' <summary>
@@ -159,6 +187,9 @@ Public Enum RDW_Provider As UInteger
     VWE = 2UI
     ROB = 4UI
     A2SP = 8UI
+    RDC_Gateway = RDC
+    CarsDas = A2SP
+    Testprovider = 16UI
 End Enum
 
 Public Enum RDW_RedenNietUitlezenVerbruik
@@ -166,6 +197,7 @@ Public Enum RDW_RedenNietUitlezenVerbruik
     T = 1
     E = 2
     NVT = 3
+    CDeeffect = T
 End Enum
 
 Public Enum RDW_SoortBevoegdheidKeurmeester
@@ -189,6 +221,9 @@ Public Enum RDW_SoortErkenningKeuringsinstantie
     LP = 4
     RL = 5
     AT = 6
+    Bedrijf = AL
+    Onbekend = AL
+    Volledig_erkend_of_vrijstelling = AZ
 End Enum
 
 Public Enum RDW_SoortLegitimatie
@@ -198,6 +233,7 @@ Public Enum RDW_SoortLegitimatie
     V = 3
     I = 4
     Onbekend = 5
+    BSN = 6
 End Enum
 
 Public Enum RDW_SoortMeldendeInstantie
@@ -217,6 +253,7 @@ Public Enum RDW_SoortMeldingKeuringsinstantie
     CU = 4
     CP = 5
     KL = 6
+    Eigen_KI = PC
 End Enum
 
 Public Enum RDW_SoortToegestaanObject
@@ -259,6 +296,11 @@ Public Enum RDW_TellerstandEenheid
     ''' as an index must exclude it.
     ''' </summary>
     Geen_Teller = -1
+    Kilometers = Kilometer
+    Mijlen = Miles
+    Mijl = Miles
+    GeenEenheid = Geen_Teller
+    OnbekendEenheid = 3
 End Enum
 
 ''' <summary>

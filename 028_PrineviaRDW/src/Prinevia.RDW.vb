@@ -217,6 +217,18 @@ Namespace EventData
             ROB_IMS_InvoerenFactuur = 403
             BPM_Opvragen = 501
             DVS_Opvragen = 601
+            APKRapport = EKIAPK_APKRaadplegen
+            APKVoertuiggegevens = EKIAPK_TechnischeGegevensTbvKeuringsinstantie
+            BPM = BPM_Opvragen
+            Keuringsinstanties_APK_Werkelijke_melding = EKIAPK_Melding
+            MeldingAPK = EKIAPK_Melding
+            aanvragen_exportverklaring = ORX_ExportVerklaring
+            kentekencard_aanvragen_overdrachtverklaring = ORX_KentekencardOverdrachtsVerklaring
+            kentekencard_aanvragen_tellerrapport = ORX_Tellerrapport
+            ophalen_bedrijfsvoorraadbewijs = ORX_Bedrijfsvoorraadbewijs
+            ophalen_vrijwaringsbewijs = ORX_Vrijwaringsbewijs
+            opname_in_de_bedrijfsvoorraad = ORX_OpnemenInBedrijfsvoorraad
+            dienstEKIAPK_OpvragenTechnischeControlepunten = EKIAPK_TechnischeControlepunten
         End Enum
 
         Public Property Result As Diensten.Result

@@ -10,6 +10,10 @@ Public Class ROB_Enums
     WillNotBeInvoiced
     WillNotBeInvoicedForWarrantyOrLeniencyReasons
     Unknown
+    Rejected
+    Submitted
+    Invoiceable = ReadyForInvoicing
+    NotInvoiceable = NotReadyForInvoicing
   End Enum
 
   Public Enum eServiceRequestStatusus

@@ -267,7 +267,7 @@ Partial Public Class HostJobs
         For Each r As DataRow In New ExtDbContext(cs).GetDataTable("SELECT * FROM Autohistorie WHERE ah_KentekenGUID = @p0 ORDER BY ah_Soort, ah_Omschrijving", ken).Rows
             Dim x = CStr(If(IsDBNull(r("ah_DataXML")), "", r("ah_DataXML")))
             Console.WriteLine("  soort {0,-2} {1,-28} tellerstand {2} (overgenomen {3}) {4}", r("ah_Soort"), CType(CInt(r("ah_Soort")), DboAutohistorieRow.Regelsoort), r("ah_Tellerstand"), r("ah_TellerstandOvergenomen"), r("ah_Omschrijving"))
-            Console.WriteLine("     " & System.Text.RegularExpressions.Regex.Replace(x.Substring(x.IndexOf(">"c) + 1), "\s+| xmlns:\w+=""[^""]*""", " "))
+            Console.WriteLine("     " & System.Text.RegularExpressions.Regex.Replace(x.Substring(x.IndexOf(">"c) + 1), " xmlns:\w+=""[^""]*""", ""))
         Next
     End Sub
 
@@ -298,6 +298,68 @@ Partial Public Class HostJobs
             Console.WriteLine("RDW antwoordvelden: " & String.Join(", ", rdw.Data.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString() & "=" & r(1).ToString())))
         End Using
         Console.WriteLine(EwAutohistorie.ExportToText(cs, exporter, ken, rows, Nothing, Nothing))
+    End Sub
+
+    ''' <summary>J002-9: plate data of customer 501: looks up 12-ABC-3, adds 34-XYZ-5, sets odometer, chassis, APK date, owner and driver, remaining BPM, plates of the customer and plate lines in past invoices.</summary>
+    Public Shared Sub J002_9(args As String())
+        Dim cs = Setting("EasyWork"), ctx As New ExtDbContext(cs)
+        InsertKenteken002(cs, "12-ABC-3")
+        Sql002(cs, "DELETE FROM Kenteken WHERE ken_Kenteken = '34-XYZ-5'")
+        Dim art = InsertArtikel002(cs, "BOS-100")
+        InsertFactuur002(cs, 9001)
+        Sql002(cs, "UPDATE OrderHistDetail SET ohd_InternArtikelnr = @p0 WHERE ohd_Faktuurnr = 9001 AND ohd_Artikelnr = 'BOS-100'", art)
+        Sql002(cs, "DELETE FROM BPMtabel; INSERT INTO BPMtabel (bpmn_ouderdom_vanaf_maanden, bpmn_ouderdom_tot_maanden, bpmn_bpm_afschrijving, bpmn_maand_afschrijving) VALUES (0, 12, 0, 2), (12, 36, 24, 1.5), (36, 600, 60, 0.5)")
+        Dim k = DboKentekenRow.GetKenteken(cs, "12-ABC-3")
+        Console.WriteLine("GetKenteken 12-ABC-3: {0} {1}, {2} km, chassis {3} (meldcode {4}), logo {5}, eigenaar {6}", k.ken_Automerk, k.ken_Autotype, k.ken_Tellerstand, k.ken_Chasisnr, k.ken_Meldcode, k.ken_CarLogoBrand, DboKentekenRow.GetEigenaar(cs, k.ken_GUID))
+        Dim nieuw = DboKentekenRow.AddKenteken(cs, "34-XYZ-5")
+        Console.WriteLine("AddKenteken 34-XYZ-5: nieuw {0}, tweede keer dezelfde {1}", nieuw.ken_GUID <> Guid.Empty, DboKentekenRow.AddKenteken(cs, "34-XYZ-5").ken_GUID = nieuw.ken_GUID)
+        DboKentekenRow.SetTellerstand(cs, "12-ABC-3", 125000, "K")
+        Console.WriteLine("tellerstand 12-ABC-3: {0}, geregistreerd {1:dd-MM-yyyy}", DboKentekenRow.GetTellerstand(cs, "12-ABC-3"), DboKentekenRow.GetTellerRegistratieDatum(cs, "12-ABC-3"))
+        DboKentekenRow.SetChassisnummer(cs, "34-XYZ-5", "WAUZZZ8V5KA106598")
+        DboKentekenRow.SetAPKVervalDatum(cs, "34-XYZ-5", New Date(2027, 6, 30), True)
+        DboKentekenRow.SetEigenaar(cs, nieuw.ken_GUID, 501)
+        DboKentekenRow.SetBestuurder(cs, nieuw.ken_GUID, 502)
+        Sql002(cs, "UPDATE Kenteken SET ken_Automerk = 'Audi', ken_DatumEersteToelating = @p0, ken_BrutoBPMBedrag = 10000 WHERE ken_Kenteken = '34-XYZ-5'", Today.AddMonths(-24))
+        k = DboKentekenRow.GetKenteken(cs, nieuw.ken_GUID)
+        Console.WriteLine("34-XYZ-5: chassis {0}, APK {1:dd-MM-yyyy} (extern {2}), eigenaar {3}, bestuurder {4}, logo {5}, rest-BPM {6:0.00}", DboKentekenRow.GetChassisnummer(cs, "34-XYZ-5"), k.ken_DatumAPK, k.ken_DatumAPKExtern, DboKentekenRow.GetEigenaar(cs, k.ken_GUID), DboKentekenRow.GetBestuurder(cs, k.ken_GUID), k.ken_CarLogoBrand, k.BerekenRestBPM(cs, Today))
+        Console.WriteLine("kentekens van klant 501: " & String.Join(", ", New EwKentekenManager(ctx).GetKentekensVoorKlant(501)))
+        Dim z = DboKentekenRow.ZoekKentekenBijKlant(cs, 502, "34-XYZ-5")
+        Console.WriteLine("ZoekKentekenBijKlant 502 / 34-XYZ-5: gevonden {0}, bij klant {1}; 503: {2}", z.KentekenGevonden, z.MatchGevonden, DboKentekenRow.ZoekKentekenBijKlant(cs, 503, "34-XYZ-5").MatchGevonden)
+        Dim hist As New EwKentekenHistorie(New EwContext(cs, False, 1), 0, "12-ABC-3")
+        For Each r As DataRow In hist.Orderregels.Rows
+            Console.WriteLine("  factuur {0} van {1:dd-MM-yyyy} bij {2} km: {3} {4} x {5:0.00}", r("ohd_Faktuurnr"), r("ohh_Faktuurdatum"), r("ohh_Kilometerstand"), r("ohd_Artikelnr"), CDec(r("ohd_Aantal")).ToString("0.##"), r("ohd_Nettoprijs"))
+        Next
+    End Sub
+
+    ''' <summary>J002-10: tyre lists from the own tyre table, tyre data read from article numbers by mask, and a search through the tyre service (SOAP and HTTP POST) at ServicesUrl.</summary>
+    Public Shared Sub J002_10(args As String())
+        Dim cs = Setting("EasyWork"), url = Setting("ServicesUrl") & "/BandenInterface.asmx"
+        Sql002(cs, "DELETE FROM Banden; DELETE FROM BandenMasks; DELETE FROM BandenCategorie; DELETE FROM BandenCategorieKeywords; DELETE FROM BandenFabrikanten")
+        Sql002(cs, "INSERT INTO Banden (bndn_InternArtikelnr, bndn_Breedte, bndn_Verhouding, bndn_Diameter, bndn_Snelheidsaanduiding, bndn_Fabrikant, bndn_Categorie) VALUES (901, 205, 55, 16, 'V', 'MICHELIN', 'Zomer'), (902, 195, 65, 15, 'T', 'PIRELLI', 'Winter'), (903, 205, 55, 16, 'H', 'MICHELIN', 'Winter'), (904, 95, 80, 14, 'Q', 'VREDESTEIN', '')")
+        Sql002(cs, "INSERT INTO BandenMasks (bmsk_ID, bmsk_Mask) VALUES (1, 'B&@@@##$$%'), (2, '&@@@##$$')")
+        Sql002(cs, "INSERT INTO BandenCategorie (bcat_ID, bcat_Omschrijving, bcat_Default, bcat_ArtikelnrStartsWith, bcat_Aanduidingen) VALUES (1, 'Zomer', 1, '', ''), (2, 'Winter', 0, 'BW', 'M+S'), (3, 'Bestel', 0, '', 'C')")
+        Sql002(cs, "INSERT INTO BandenCategorieKeywords (bckw_ID, bckw_Keyword, bckw_Categorie) VALUES (1, 'ALPIN', 2), (2, 'SNOW', 2)")
+        Sql002(cs, "INSERT INTO BandenFabrikanten (bfabr_FabrikantCode, bfabr_Fabrikant, bfabr_VasteCategorie) VALUES ('M', 'MICHELIN', -1), ('P', 'PIRELLI', -1), ('V', 'VREDESTEIN', 3)")
+        Dim db As New EwBanden(cs)
+        Console.WriteLine("eigen tabel: breedtes {0}; verhoudingen {1}; diameters {2}; snelheden {3}; fabrikanten {4}; categorieen {5}", String.Join(",", db.GetAlleBreedtes()), String.Join(",", db.GetAlleVerhoudingen()), String.Join(",", db.GetAlleDiameters()), String.Join(",", db.GetAlleSnelheidsaanduidingen()), String.Join(",", db.GetAlleFabrikanten()), String.Join(",", db.GetAlleCategorien()))
+        Dim man As New EwBandenManager(cs)
+        For Each a In {("BM2055516V", "ENERGY SAVER 205/55R16 91V"), ("BM2055516H", "ALPIN 6 205/55 R16 91H"), ("P1956515", "CINTURATO 195/65 R15 91T"), ("V1956515", "COMTRAC 195/65 R15 98/96T")}
+            Dim b = man.GetBandFromArtikel(a.Item1, a.Item2)
+            Console.WriteLine("  {0,-11} -> {1}/{2} R{3} {4}, fabrikant {5}, categorie {6}, mask {7}", a.Item1, b.Breedte, b.Verhouding, b.Diameter, b.Snelheidsaanduiding, b.Fabrikant, b.Categorie, b.Mask)
+        Next
+        Dim ws As New EwBanden(17, "banden-geheim", "garage", "welkom", url) With {.Breedte = 205, .Verhouding = 55, .Diameter = 16}
+        Console.WriteLine("dienst: fabrikanten {0}; categorieen {1}", String.Join(",", ws.GetAlleFabrikanten()), String.Join(",", ws.GetAlleCategorien()))
+        Dim dt = ws.GetBanden()
+        Console.WriteLine("GetBanden 205/55 R16: {0}", dt.Rows.Count)
+        For Each r As DataRow In dt.Rows
+            Console.WriteLine("  {0,-11} {1,-30} bruto {2,7} netto {3,7} voorraad {4}", r("Artikelnr"), r("Omschrijving"), r("Verkoopprijs"), r("NettoPrijs"), r("Voorraad"))
+        Next
+        ws.AlleenBandenMetVoorraad = True
+        ws.BandenAantalAanvraag = 4
+        ws.Fabrikant = "MICHELIN"
+        For Each b In ws.GetBandenAsObjects()
+            Console.WriteLine("GetBandenAsObjects (MICHELIN, 4 op voorraad): {0} {1} netto {2:0.00}, {3}, label {4}/{5}/{6} dB", b.Artikelnummer, b.Omschrijving, b.NettoPrijs, b.CategorieTekst, b.FuelEfficiencyClass, b.WetGripClass, b.RollNoiseValue)
+        Next
     End Sub
 
 End Class

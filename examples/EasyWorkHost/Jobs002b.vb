@@ -75,7 +75,7 @@ Partial Public Class HostJobs
             msg.AddRecipient(aan, "Klant")
             msg.AddAttachmentFromBytes("factuur.txt", Text.Encoding.UTF8.GetBytes("Factuur, totaal 121,00"))
             Dim result As EwMailResult = cfg.CreateMailClient(cs, filiaal).Send(msg)
-            Console.WriteLine("  Send: ResultCode {0}, {1}", result.ResultCode, result.Message.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)(0))
+            Console.WriteLine("  Send: ResultCode {0}, {1}", result.ResultCode, result.Message.Split({vbCr, vbLf, "   at "}, StringSplitOptions.RemoveEmptyEntries)(0).Trim())
         Next
         Dim leeg As New EwMailMessage With {.FromSummary = "noord@garage.example", .Subject = "zonder ontvanger"}
         Dim r = New EwMailClient(cs, 1).Send(leeg)

@@ -53,7 +53,7 @@ Partial Public Class HostJobs
     End Function
 
     ''' <summary>The catalogue user: picks the car (when a choice is shown), adds 2 brake discs and 1 air filter, and takes the cart over with F12 (or F4).</summary>
-    Friend Shared Function CatalogueUser003(carText As String, lastKey As Keys) As ScreenUser
+    Friend Shared Function CatalogueUser003(carText As String, lastKey As Keys, Optional png As String = Nothing) As ScreenUser
         Return New ScreenUser(
             Sub(f)
                 Dim cars = Module003().Controls.Find("sccAutotypesCompleet", True)(0)
@@ -68,18 +68,19 @@ Partial Public Class HostJobs
             Sub(f) ClickRow003(Module003().Controls.Find("gcArtikelen", True)(0), "Luchtfilter", "colToevoegen"),
             Sub(f)
                 Tab003("Winkelwagen")
+                If png IsNot Nothing Then ScreenUser.Shot(f, png)
                 ScreenUser.Key(CType(Module003(), Form), lastKey)
             End Sub)
     End Function
 
-    ''' <summary>J003-1 [plate] [car] [F12|F4]: the catalogue screen for a licence plate as 004 shows it; the user fills the cart; prints the cart taken over.</summary>
+    ''' <summary>J003-1 [plate] [car] [F12|F4] [png]: the catalogue screen for a licence plate as 004 shows it; the user fills the cart; prints the cart taken over.</summary>
     Public Shared Sub J003_1(args As String())
         Dim ghs = GhsSettings()
         Dim main As New MainControl
         Dim init = main.InitializeData(ghs.ApiKey, ghs.ApiUrl, ghs.Username, ghs.Password, Arg(args, 0, "1-ABC-23"))
         Console.WriteLine("InitializeData: IsOK={0} {1} {2}", init.IsOK, init.ErrorCode, init.ErrorMessage)
         Dim result As DialogResult
-        Using CatalogueUser003(Arg(args, 1, "2.0 TDI"), If(Arg(args, 2, "F12") = "F4", Keys.F4, Keys.F12))
+        Using CatalogueUser003(Arg(args, 1, "2.0 TDI"), If(Arg(args, 2, "F12") = "F4", Keys.F4, Keys.F12), Arg(args, 3, Nothing))
             result = FrmShowUcFunctionKeys.ShowModuleDialog(main, FormBorderStyle.Sizable, True, FormStartPosition.CenterScreen, False, Nothing, True)
         End Using
         Console.WriteLine("ShowModuleDialog -> {0}; cart {1} line(s):", result, main.Winkelwagen.Count)

@@ -16,18 +16,18 @@ Partial Public Class HostJobs
         f.FKeysControl.CaptionButton(A_FkeysControl.at_FKeysEnum.F9Save, "F9 (Opslaan)")
         f.FKeysControl.CustomButtons = A_FkeysControl.at_FKeysEnum.F2 Or A_FkeysControl.at_FKeysEnum.F9
         AddHandler f.FKeyPressed, Sub(b, e)
-                                      Console.WriteLine("FKeyPressed {0} ({1})", b, e.KeyCode)
+                                      Console.WriteLine("FKeyPressed " & e.KeyCode.ToString())
                                       f.StatusMode = If(b = A_FkeysControl.at_FKeysEnum.F9Save, DORDAZA_BaseForm.StatusModes.Ok, DORDAZA_BaseForm.StatusModes.Warning)
-                                      f.StatusText = b.ToString() & " afgehandeld"
+                                      f.StatusText = e.KeyCode.ToString() & " afgehandeld"
                                   End Sub
         AddHandler f.SpecialKeyPressed, Sub(k) Console.WriteLine("SpecialKeyPressed " & k.ToString())
         f.Show()
         Press015(f, 9)
-        Console.WriteLine("status {0}: {1}", f.StatusMode, f.StatusText)
+        Console.WriteLine("status: " & f.StatusText)
         For Each k In {Keys.F2, Keys.F7, Keys.Enter}
             Key018(f, k)
         Next
-        Console.WriteLine("status {0}: {1}", f.StatusMode, f.StatusText)
+        Console.WriteLine("status: " & f.StatusText)
         If args.Length > 0 Then Snap015(f, args(0))
         f.StatusMode = DORDAZA_BaseForm.StatusModes.Clear
         Console.WriteLine("Clear: '{0}'", f.StatusText)

@@ -59,7 +59,7 @@ Partial Public Class HostJobs
                           d.Controls.OfType(Of FlowLayoutPanel)().First().Controls.OfType(Of Label)().First().Text, Find023(Of A_TextV3)(d, "atOpmerking").Text)
     End Sub
 
-    ''' <summary>J023-1 [file]: the planning board on 10 March 2026: week, per mechanic (F12), a day on and back, open Jan's 08:00, add one for Piet at 15:00, delete Jan's 10:00.</summary>
+    ''' <summary>J023-1 [file]: the planning board on 10 March 2026: week, per mechanic (F12), a day on and back, open Jan's 08:00, add one for Piet at 15:00, find AB12 (F6), delete Jan's 10:00.</summary>
     Public Shared Sub J023_1(args As String())
         Dutch023()
         Dim dc = SeedPlanning015()
@@ -88,6 +88,17 @@ Partial Public Class HostJobs
                                          Press015(d, 9)
                                      End Sub)
         Find023(Of Button)(Strip023(f, "Piet"), "btnAdd").PerformClick()
+        WhenShown015(Of JalvoVio.frmSearch)(Sub(s)
+                                                 s.Controls.Find("txtSearch", True)(0).Text = "AB12"
+                                                 Press015(s, 6)
+                                                 Console.WriteLine("F6 find 'AB12': " & s.StatusText)
+                                                 WhenShown015(Of frmAfspraak)(Sub(d)
+                                                                                  Afspraak023(d)
+                                                                                  Press015(d, 5)
+                                                                              End Sub)
+                                                 Press015(s, 9)
+                                             End Sub)
+        Press015(f, 6)
         Yes023()
         Click023(Tile023(Strip023(f, "Jan"), "10:00"), MouseButtons.Right)
         CType(GetType(ucDayStrip).GetProperty("TSMIVerwijderen", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Strip023(f, "Jan")), ToolStripItem).PerformClick()
@@ -115,6 +126,7 @@ Partial Public Class HostJobs
                                          Afspraak023(d)
                                          Press015(d, 9)
                                      End Sub)
+        Console.WriteLine("AddAppointment(10-03-2026, work order 5001, Jan, 60 min):")
         f.AddAppointment(Dag015, 5001, 1, 60, "Proefrit", "Na beurt")
         Dim id = dc.GetViewPlanningAfspraak(Dag015, 1).Max(Function(v) v.vpa_AfspraakID)
         WhenShown015(Of frmAfspraak)(Sub(d)
@@ -122,6 +134,7 @@ Partial Public Class HostJobs
                                          Find023(Of A_TextV3)(d, "atDuur").Text = "45"
                                          Press015(d, 9)
                                      End Sub)
+        Console.WriteLine("ShowAppointment({0}), duration 45:", id)
         f.ShowAppointment(id)
         f.Close()
         PrintPlanning015()
@@ -183,7 +196,6 @@ Partial Public Class HostJobs
         Find023(Of A_TextV3)(frm, "txtOmschrijving").Text = "Storing zoeken"
         If args.Length > 0 Then Snap015(frm, args(0))
         ctl.VB6_FKeyPressed(9)
-        Console.WriteLine("F8, F9: " & frm.StatusText)
         WhenShown015(Of JalvoVio.frmSearch)(Sub(s)
                                                  s.Controls.Find("txtSearch", True)(0).Text = "Cur"
                                                  Press015(s, 6)
@@ -194,7 +206,7 @@ Partial Public Class HostJobs
         Find023(Of A_TextV3)(frm, "txtOmschrijving").Text = "Cursus APK"
         ctl.VB6_FKeyPressed(9)
         Find023(Of A_TextV3)(frm, "txtActiviteitID").Text = "2"
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {New KeyEventArgs(Keys.Enter)})
+        Key018(frm, Keys.Enter)
         Console.WriteLine("Enter on 2: {0}", Find023(Of A_TextV3)(frm, "txtNaam").Text)
         Yes023()
         ctl.VB6_FKeyPressed(4)

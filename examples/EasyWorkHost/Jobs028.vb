@@ -59,6 +59,7 @@ Partial Public Class HostJobs
                     .SoortErkenningKeuringsinstantie = RDW_SoortErkenningKeuringsinstantie.AL : .SoortMeldingKeuringsinstantie = RDW_SoortMeldingKeuringsinstantie.IB
                     .Tellerstand = goed.Item3 : .TellerEenheid = RDW_TellerstandEenheid.Kilometer : .PasnummerKeurmeester = "123456" : .PincodeKeurmeester = "1234"
                     .Klantreferentie = "WO-" & goed.Item1 : .VoertuigGebreken.Add(goed.Item4)
+                    .AdresSteekproef = New RDW_Adres With {.Straat = "Industrieweg", .Huisnummer = "5", .Postcode = "5678CD", .Woonplaats = "Werkdorp"}
                 End With
                 Dim r = rdw.dienstEKIAPK_MeldingGoedkeuringAPK(data, provider, RdwUser, RdwPassword)
                 RdwToon($"{provider} goedkeuring {goed.Item1}", r, data.Antwoord, "TransactiecodeErkenning", "VervaldatumKeuring", "SteekproefKIIndicator", "EindeQuarantaineTijd", "RDWMelding")

@@ -494,6 +494,7 @@ namespace DevExpress.XtraEditors
 	/// <summary>Common base of the stand-in controls: tooltips, look and feel, border.</summary>
 	public class BaseControl : Control, ISupportInitialize
 	{
+		public BaseControl() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
 		SuperToolTip superTip; string toolTip;
 		public SuperToolTip SuperTip { get => superTip; set { superTip = value; Tip(value?.ToString()); } }
 		public string ToolTip { get => toolTip; set { toolTip = value; Tip(value); } }
@@ -672,7 +673,7 @@ namespace DevExpress.XtraEditors
 		}
 		public new RepositoryItemTextEdit Properties => (RepositoryItemTextEdit)base.Properties;
 		protected TextBox TextBox => Box as TextBox;
-		public TextBoxMaskBox MaskBox => null;
+		public TextBoxMaskBox MaskBox => Box as TextBoxMaskBox;
 		internal override void OnPropertiesChanged()
 		{
 			if (TextBox != null) { TextBox.MaxLength = Properties.MaxLength > 0 ? Properties.MaxLength : 32767; TextBox.PasswordChar = Properties.PasswordChar; TextBox.UseSystemPasswordChar = Properties.UseSystemPasswordChar; }

@@ -330,7 +330,7 @@ partial class Session : ITypes, IDisposable
         }
         var rows = new List<object[]>();
         if (!fmtOnly) while (r.Read()) { var v = new object[n]; r.GetValues(v); rows.Add(v); }
-        for (int i = 0; i < n; i++) cols[i].Type ??= Infer(rows.Select(v => v[i]));
+        for (int i = 0; i < n; i++) { cols[i].Type ??= Infer(rows.Select(v => v[i])); if (rows.Any(v => v[i] is DBNull)) cols[i].NotNull = false; }
         var types = cols.Select(x => x.NotNull ? x.Type.NotNull() : x.Type).ToArray();
         w.U8(0x81); w.U16(n);
         foreach (var col in cols)
