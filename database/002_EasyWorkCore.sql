@@ -219,7 +219,7 @@ CREATE TABLE Autohistorie (
     ah_ID uniqueidentifier NOT NULL PRIMARY KEY,
     ah_KentekenGUID uniqueidentifier NULL,
     ah_Tellerstand int NULL,
-    ah_TellerstandOvergenomen bit NULL,
+    ah_TellerstandOvergenomen bit NOT NULL DEFAULT 0,
     ah_Soort int NULL,
     ah_Omschrijving varchar(255) NULL,
     ah_DataXML xml NULL,

@@ -62,7 +62,10 @@ CREATE TABLE Gebruikers (
     gebr_Naam varchar(50) NOT NULL,
     gebr_VolledigeNaam varchar(100) NULL,
     gebr_Kleur varchar(20) NULL,
-    gebr_Planbaar bit NOT NULL DEFAULT 0
+    gebr_Planbaar bit NOT NULL DEFAULT 0,
+    gebr_Keurmeester bit NOT NULL DEFAULT 0,
+    gebr_Pasnummer varchar(20) NULL,
+    gebr_Keurmeesternaam varchar(100) NULL
 )
 GO
 

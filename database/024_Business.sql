@@ -7,7 +7,10 @@ CREATE TABLE OptieGebruikers (
     gebr_Password nvarchar(50) NOT NULL DEFAULT '',
     gebr_OpstartFiliaal smallint NOT NULL DEFAULT 1,
     gebr_ToegestaneFilialen varchar(100) NOT NULL DEFAULT '',
-    gebr_ToonPopupBijAwijkendFiliaal bit NOT NULL DEFAULT 0
+    gebr_ToonPopupBijAwijkendFiliaal bit NOT NULL DEFAULT 0,
+    gebr_NaamVolledig varchar(100) NULL,
+    gebr_Keurmeester bit NOT NULL DEFAULT 0,
+    gebr_KeurmeesterPasnummer varchar(20) NULL
 )
 GO
 
@@ -624,6 +627,10 @@ CREATE TABLE Kenteken (
     ken_Olie_Vervang_Tellerstand int NULL,
     ken_Olie_Interval_Maanden int NULL,
     ken_Olie_Interval_Afstand int NULL,
+    ken_KentekenVerkort varchar(20) NULL,
+    ken_Brandstof varchar(10) NULL,
+    ken_Kilometerstand int NULL,
+    ken_Datum_afg_deel1 datetime NULL,
     PRIMARY KEY (ken_GUID)
 )
 GO

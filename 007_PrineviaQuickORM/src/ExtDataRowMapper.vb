@@ -5,7 +5,7 @@ Imports System.Xml
 ''' <summary>
 ''' Base of the generated Dbo*Row classes: typed access to the columns of one linked DataRow.
 ''' A DBNull column reads as the type's default; strings read as Nothing, or "" while
-''' ReturnZeroWhenDBNull is set; a detached new row stores the empty value it reads. Setters write Nothing as DBNull.
+''' ReturnZeroWhenDBNull is set; a detached new row stores that value in a NOT NULL column. Setters write Nothing as DBNull.
 ''' </summary>
 Public Class ExtDataRowMapper(Of T)
     Implements INotifyPropertyChanged
@@ -69,8 +69,8 @@ Public Class ExtDataRowMapper(Of T)
 
     Private Function GetRaw(columnName As String) As Object
         Dim value As Object = m_linkedDataRow(columnName)
-        ' A new row not yet added takes its type's empty value on first read (as InitializeDBNullValues gives it).
-        If DBNull.Value.Equals(value) AndAlso m_linkedDataRow.RowState = DataRowState.Detached Then value = EmptyValue(m_linkedDataRow.Table.Columns(columnName))
+        ' A new row not yet added gives a NOT NULL column its type's empty value on first read, so it is not inserted as NULL.
+        If DBNull.Value.Equals(value) AndAlso m_linkedDataRow.RowState = DataRowState.Detached AndAlso Not m_linkedDataRow.Table.Columns(columnName).AllowDBNull Then value = EmptyValue(m_linkedDataRow.Table.Columns(columnName))
         Return If(DBNull.Value.Equals(value), Nothing, value)
     End Function
 

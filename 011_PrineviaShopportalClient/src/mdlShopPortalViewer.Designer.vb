@@ -26,7 +26,7 @@ Partial Class mdlShopPortalViewer
         Me.TableLayoutPanel1 = New Prinevia.EasyCore.WinForms.EasyControls.TableLayoutPanel(Me.components)
         Me.GroupControlMain = New Prinevia.EasyCore.WinForms.EasyControls.GroupControl()
         Me.TableLayoutPanelMain = New Prinevia.EasyCore.WinForms.EasyControls.TableLayoutPanel(Me.components)
-        Me.WebBrowserMain = New Prinevia.MultiBrowser.ucMultiBrowser()
+        Me.WebBrowserMain = New ucMultiBrowser()
         CType(Me.ScStandaardTekst, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ScResultaatTekst, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PcTop, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -181,6 +181,6 @@ Partial Class mdlShopPortalViewer
     Friend WithEvents TableLayoutPanel1 As EasyCore.WinForms.EasyControls.TableLayoutPanel
     Friend WithEvents GroupControlMain As EasyCore.WinForms.EasyControls.GroupControl
     Friend WithEvents TableLayoutPanelMain As EasyCore.WinForms.EasyControls.TableLayoutPanel
-    Friend WithEvents WebBrowserMain As MultiBrowser.ucMultiBrowser
+    Friend WithEvents WebBrowserMain As ucMultiBrowser
 
 End Class

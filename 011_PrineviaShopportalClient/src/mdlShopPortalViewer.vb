@@ -50,9 +50,9 @@ Public Class mdlShopPortalViewer
   ''' Needs Init to have run first, because m_shopPortal is used without a null check.
   ''' </summary>
   Private Sub mdlShopPortalViewer__AllowClose(ByRef allow As Boolean) Handles Me._AllowClose
-    ' A result still at Cancel when closing means the cart was never taken over, so the portal is
+    ' A result still at Initialized when closing means the cart was never taken over, so the portal is
     ' told to cancel.
-    If m_shopPortal.Result = ShopPortalResult.Cancel Then m_shopPortal.Cancel()
+    If m_shopPortal.Result = ShopPortalResult.Initialized Then m_shopPortal.Cancel()
     ' The browser is disposed only when the close goes ahead, so a refused close keeps a working
     ' page.
     If allow Then WebBrowserMain.Dispose()

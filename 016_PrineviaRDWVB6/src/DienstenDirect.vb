@@ -597,9 +597,9 @@ Public Class DienstenDirect
 
             .DatumTijdRegistratie = DatumTijdRegistratie
             If isSchade Then
-                .Broncode = RDW_OKRBroncode.schade
+                .Broncode = RDW_OKRBroncode.SCH
             Else
-                .Broncode = RDW_OKRBroncode.onderhoud
+                .Broncode = RDW_OKRBroncode.ROB
             End If
 
         End With

@@ -205,18 +205,16 @@ Public Class mdlWebshop
     End Sub
 
     Private Sub mdlWebshop__FunctietoetsIngedrukt(ByVal functietoets As FunctionButton.FunctionKeys, ByRef control As Control) Handles Me._FunctietoetsIngedrukt
-        With UcFunctieToetsen.FunctionButton
-            Select Case functietoets
-                Case .FunctionKeys.F1
-                    WebBrowserMG?.GoBack()
-                Case .FunctionKeys.F10
-                    BestellenDirect()
-                Case .FunctionKeys.F11
-                    Importeren()
-                Case .FunctionKeys.F12
-                    Me.Close(False)
-            End Select
-        End With
+        Select Case functietoets
+            Case FunctionButton.FunctionKeys.F1
+                WebBrowserMG?.GoBack()
+            Case FunctionButton.FunctionKeys.F10
+                BestellenDirect()
+            Case FunctionButton.FunctionKeys.F11
+                Importeren()
+            Case FunctionButton.FunctionKeys.F12
+                Me.Close(False)
+        End Select
     End Sub
 
     ''' <summary>

@@ -41,7 +41,7 @@ namespace Prinevia.Webshops.VB6
         public void StartPortal(string apiKey, string username, string password, string kenteken, string titel, bool useChromium)
         {
             // Internet Explorer is the default; Chromium is used only when the caller asks for it.
-            ShopPortal.Browsers browser = ShopPortal.Browsers.InternetExplorer;
+            ShopPortal.Browsers browser = ShopPortal.Browsers.DotNet;
             if (useChromium == true)
                 browser = ShopPortal.Browsers.Chromium;
             m_shopPortal.StartPortal(GlobalFunctions.GetGlobalParentForm(), apiKey, username, password, kenteken, titel, browser);
@@ -178,7 +178,7 @@ namespace Prinevia.Webshops.VB6
             bool ret = default;
             bool OK = default;
             DboWebshopVastGegRow webshopGegevens = DboWebshopVastGegRow.GetWebshopById(connectionString, 0, webshopID);
-            mdlWebshop.Browsers browser = mdlWebshop.Browsers.InternetExplorer;
+            mdlWebshop.Browsers browser = mdlWebshop.Browsers.DotNet;
             if (useChromium == true)
                 browser = mdlWebshop.Browsers.Chromium;
             // Cleared before the lookup so a failed or empty session never leaves articles from an
@@ -190,7 +190,7 @@ namespace Prinevia.Webshops.VB6
             var frmWebshop = new mdlWebshop();
             frmWebshop.Init(webshopGegevens, true, kenteken, "", browser);
             // Modal call; execution resumes here only after the user closes the webshop window.
-            FrmShowUcFunctionKeys.ShowModuleDialog(frmWebshop, FormBorderStyle.Sizable, false, FormStartPosition.CenterParent, Enums.WindowSizeMode.Maximized, GlobalFunctions.GetGlobalParentForm(), false);
+            FrmShowUcFunctionKeys.ShowModuleDialog(frmWebshop, FormBorderStyle.Sizable, false, FormStartPosition.CenterParent, Prinevia.EasyCore.WinForms.Enums.WindowSizeMode.Maximized, GlobalFunctions.GetGlobalParentForm(), false);
             // The list is created only when the user picked at least one article, so an empty
             // session leaves m_artikelen null and GetArtikelAantal reports 0.
             if (frmWebshop.Artikelen.Count > 0)

@@ -177,10 +177,10 @@ Partial Public Class ucDiensten
         '(Dit geldt ook voor het vrijstellings ondernemers kenmerk; welke hier niet gebruikt kan worden.)
 
         If APKMelding_IndicatieLichtZwaar.EditValue = "Licht" Then
-            APKMelden_ErkenningKI.EditValue = RDW_SoortErkenningKeuringsinstantie.Onbekend
+            APKMelden_ErkenningKI.EditValue = RDW_SoortErkenningKeuringsinstantie.AL
             m_ActieveAutotgegevens.Gewichtsklasse = RDW_IndicatieLichtZwaar.Licht
         Else
-            APKMelden_ErkenningKI.EditValue = RDW_SoortErkenningKeuringsinstantie.Volledig_erkend_of_vrijstelling
+            APKMelden_ErkenningKI.EditValue = RDW_SoortErkenningKeuringsinstantie.AZ
             m_ActieveAutotgegevens.Gewichtsklasse = RDW_IndicatieLichtZwaar.Zwaar
         End If
         FillRedenNietUitlezenVerbruik(APKMelding_RedenNietUitlezenVerbruik, m_ActieveAutotgegevens)

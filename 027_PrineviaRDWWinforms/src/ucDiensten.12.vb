@@ -78,7 +78,7 @@ Partial Public Class ucDiensten
                     If APKMelding_Tellersoort.EditValue = "Kilometers" Then
                         .TellerEenheid = RDW_TellerstandEenheid.Kilometers
                     Else
-                        .TellerEenheid = RDW_TellerstandEenheid.Mijlen
+                        .TellerEenheid = RDW_TellerstandEenheid.Miles
                     End If
                     .Tellerstand = EcGlobalFunctions.ToInt(APKMelden_Tellerstand.Text, 0)
                 End If
@@ -223,7 +223,7 @@ Partial Public Class ucDiensten
                     If APKMelding_Tellersoort.EditValue = "Kilometers" Then
                         .TellerEenheid = RDW_TellerstandEenheid.Kilometers
                     Else
-                        .TellerEenheid = RDW_TellerstandEenheid.Mijlen
+                        .TellerEenheid = RDW_TellerstandEenheid.Miles
                     End If
                     .Tellerstand = EcGlobalFunctions.ToInt(APKMelden_Tellerstand.Text, 0)
                 End If

@@ -118,7 +118,7 @@ Partial Public Class ucDiensten
             If OKR_Tellersoort.EditValue = "Kilometers" Then
                 .TellerEenheid = RDW_TellerstandEenheid.Kilometers
             Else
-                .TellerEenheid = RDW_TellerstandEenheid.Mijlen
+                .TellerEenheid = RDW_TellerstandEenheid.Miles
             End If
             .Tellerstand = EcGlobalFunctions.ToInt(OKR_Tellerstand.Text, 0)
             .RDCNummer = m_ActiveUsernumber
@@ -175,7 +175,7 @@ Partial Public Class ucDiensten
                 If ORxDemontage_TellerSoort.EditValue = "Kilometers" Then
                     .TellerEenheid = RDW_TellerstandEenheid.Kilometers
                 Else
-                    .TellerEenheid = RDW_TellerstandEenheid.Mijlen
+                    .TellerEenheid = RDW_TellerstandEenheid.Miles
                 End If
                 .Tellerstand = EcGlobalFunctions.ToInt(ORxDemontage_Tellerstand.Text, 0)
             End If
@@ -279,7 +279,7 @@ Partial Public Class ucDiensten
                 If ORxExportKnt_Tellersoort.EditValue = "Kilometers" Then
                     .TellerEenheid = RDW_TellerstandEenheid.Kilometers
                 Else
-                    .TellerEenheid = RDW_TellerstandEenheid.Mijlen
+                    .TellerEenheid = RDW_TellerstandEenheid.Miles
                 End If
                 .Tellerstand = EcGlobalFunctions.ToInt(ORxExportKnt_Tellerstand.Text, 0)
             End If

@@ -103,7 +103,7 @@ Partial Public Class ucDiensten
                 If ORxEVerklaring_TellerSoort.EditValue = "Kilometers" Then
                     .TellerEenheid = RDW_TellerstandEenheid.Kilometer
                 Else
-                    .TellerEenheid = RDW_TellerstandEenheid.Mijl
+                    .TellerEenheid = RDW_TellerstandEenheid.Miles
                 End If
                 .Tellerstand = Prinevia.EasyCore.EcGlobalFunctions.ToInt(ORxEVerklaring_Tellerstand.Text, 0)
             End If
@@ -230,7 +230,7 @@ Partial Public Class ucDiensten
                 If ORxInBedrijfsVrrd_Tellersoort.EditValue = "Kilometers" Then
                     .TellerEenheid = RDW_TellerstandEenheid.Kilometer
                 Else
-                    .TellerEenheid = RDW_TellerstandEenheid.Mijl
+                    .TellerEenheid = RDW_TellerstandEenheid.Miles
                 End If
                 .Tellerstand = Prinevia.EasyCore.EcGlobalFunctions.ToInt(ORxInBedrijfsVrrd_Tellerstand.Text, 0)
             End If

@@ -45,7 +45,7 @@ Partial Public Class ucDiensten
                         If APKMelding_Tellersoort.EditValue = "Kilometers" Then
                             .TellerEenheid = RDW_TellerstandEenheid.Kilometers
                         Else
-                            .TellerEenheid = RDW_TellerstandEenheid.Mijlen
+                            .TellerEenheid = RDW_TellerstandEenheid.Miles
                         End If
                         .Tellerstand = APKMelden_Tellerstand.Text.ToInt(0)
                     End If
@@ -78,7 +78,7 @@ Partial Public Class ucDiensten
                         If APKMelding_Tellersoort.EditValue = "Kilometers" Then
                             .TellerEenheid = RDW_TellerstandEenheid.Kilometers
                         Else
-                            .TellerEenheid = RDW_TellerstandEenheid.Mijlen
+                            .TellerEenheid = RDW_TellerstandEenheid.Miles
                         End If
                         .Tellerstand = APKMelden_Tellerstand.Text.ToInt(0)
                     End If
@@ -219,7 +219,7 @@ Partial Public Class ucDiensten
         ' Navigation runs first so SelectedTabPage is the target page when the fields are filled.
         nbi_LinkClicked(nbiAPKMelding, Nothing)
         With pcDiensten
-            FillKentekenVelden(.SelectedTabPage, kentekenVerkort, chassisnr, RDW_Brandstofcode.Benzine,
+            FillKentekenVelden(.SelectedTabPage, kentekenVerkort, chassisnr, RDW_Brandstofcode.B,
                                tellerstand, tellersoort, kentekencarddocumentnr, kentekencarddeel1, kentekencarddeel2,
                                "", "", "", Nothing, Nothing, RDW_IndicatieLichtZwaar.Licht, Date.MinValue, False)
         End With
@@ -231,7 +231,7 @@ Partial Public Class ucDiensten
     Public Sub startVoertuiggegevens(kentekenVerkort As String, chassisnr As String, kentekencarddocumentnr As String, kentekencarddeel1 As String, kentekencarddeel2 As String)
         nbi_LinkClicked(nbiAPKVoertuiggegevens, Nothing)
         With pcDiensten
-            FillKentekenVelden(.SelectedTabPage, kentekenVerkort, chassisnr, RDW_Brandstofcode.Benzine,
+            FillKentekenVelden(.SelectedTabPage, kentekenVerkort, chassisnr, RDW_Brandstofcode.B,
                                0, RDW_TellerstandEenheid.Kilometers, kentekencarddocumentnr, kentekencarddeel1, kentekencarddeel2,
                                "", "", "", Nothing, Nothing, RDW_IndicatieLichtZwaar.Licht, Date.MinValue, False)
         End With
@@ -242,7 +242,7 @@ Partial Public Class ucDiensten
                               tellersoort As RDW_TellerstandEenheid, kentekencarddocumentnr As String, kentekencarddeel1 As String, kentekencarddeel2 As String)
         nbi_LinkClicked(nbiOKRTellerstand, Nothing)
         With pcDiensten
-            FillKentekenVelden(.SelectedTabPage, kentekenVerkort, chassisnr, RDW_Brandstofcode.Benzine,
+            FillKentekenVelden(.SelectedTabPage, kentekenVerkort, chassisnr, RDW_Brandstofcode.B,
                                tellerstand, tellersoort, kentekencarddocumentnr, kentekencarddeel1, kentekencarddeel2,
                                "", "", "", Nothing, Nothing, RDW_IndicatieLichtZwaar.Licht, Date.MinValue, False)
         End With

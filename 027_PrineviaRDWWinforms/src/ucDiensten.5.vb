@@ -241,7 +241,7 @@ Partial Public Class ucDiensten
         ' string is parsed without error even when it is not a defined member.
         brandstofcode = [Enum].Parse(GetType(RDW_Brandstofcode), dr("Brandstof").ToString)
       Catch ex As Exception
-        brandstofcode = RDW_Brandstofcode.Benzine
+        brandstofcode = RDW_Brandstofcode.B
       End Try
 
       'Chassisnr of zoveel mogelijk chassisnr

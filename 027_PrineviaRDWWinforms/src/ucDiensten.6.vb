@@ -285,7 +285,7 @@ Partial Public Class ucDiensten
                                         Dim pasnummer As String = CStr(keuzeFrm.GetResultaat.Object)
                                         ' ToList makes a new list, so filtering here leaves the
                                         ' bar's own item list as it was.
-                                        apkItemsTeMelden = New BindingList(Of ucMultiAPKBar.APKBarItem)(apkItemsTeMelden.Where(Function(item) item.APKI_PassNummer = pasnummer).ToList())
+                                        apkItemsTeMelden = New BindingList(Of ucMultiAPKBar.APKBarItem)(apkItemsTeMelden.Where(Function(item) item.Pasnummer = pasnummer).ToList())
                                     End If
 
                                     Dim apkInfo As New List(Of ucMultiAPKBar.APKBarItem)

@@ -100,15 +100,15 @@ Partial Public Class ucDiensten
         ' DropDownRows equals the number of enum values, so the whole list shows without
         ' scrolling.
         APKMelden_ErkenningKI.Properties.DropDownRows = [Enum].GetValues(GetType(RDW_SoortErkenningKeuringsinstantie)).Length
-        APKMelden_ErkenningKI.DefaultValue = RDW_SoortErkenningKeuringsinstantie.Bedrijf
+        APKMelden_ErkenningKI.DefaultValue = RDW_SoortErkenningKeuringsinstantie.AL
 
         APKMelden_MeldingKI.Properties.DataSource = [Enum].GetValues(GetType(RDW_SoortMeldingKeuringsinstantie))
         APKMelden_MeldingKI.Properties.DropDownRows = [Enum].GetValues(GetType(RDW_SoortMeldingKeuringsinstantie)).Length
-        APKMelden_MeldingKI.DefaultValue = RDW_SoortMeldingKeuringsinstantie.Eigen_KI
+        APKMelden_MeldingKI.DefaultValue = RDW_SoortMeldingKeuringsinstantie.PC
 
         APKMelding_RedenNietUitlezenVerbruik.Properties.DataSource = [Enum].GetValues(GetType(RDW_RedenNietUitlezenVerbruik))
         APKMelding_RedenNietUitlezenVerbruik.Properties.DropDownRows = [Enum].GetValues(GetType(RDW_RedenNietUitlezenVerbruik)).Length
-        APKMelding_RedenNietUitlezenVerbruik.DefaultValue = RDW_RedenNietUitlezenVerbruik.CDeeffect
+        APKMelding_RedenNietUitlezenVerbruik.DefaultValue = RDW_RedenNietUitlezenVerbruik.T
 
         APKMelding_IndicatieLichtZwaar.Properties.DataSource = "Licht;Zwaar;Landbouw".Split(CChar(";"))
         APKMelding_IndicatieLichtZwaar.Properties.DropDownRows = 3
@@ -128,7 +128,7 @@ Partial Public Class ucDiensten
 
         APKRaadplegen_ErkenningKI.Properties.DataSource = [Enum].GetValues(GetType(RDW_SoortErkenningKeuringsinstantie))
         APKRaadplegen_ErkenningKI.Properties.DropDownRows = [Enum].GetValues(GetType(RDW_SoortErkenningKeuringsinstantie)).Length
-        APKRaadplegen_ErkenningKI.DefaultValue = RDW_SoortErkenningKeuringsinstantie.Bedrijf
+        APKRaadplegen_ErkenningKI.DefaultValue = RDW_SoortErkenningKeuringsinstantie.AL
 
         APKRaadplegen_Soortkeuring.Properties.DataSource = "Goedkeur;Afkeur".Split(CChar(";"))
         APKRaadplegen_Soortkeuring.Properties.DropDownRows = 2
@@ -159,7 +159,7 @@ Partial Public Class ucDiensten
 
         OKR_Broncode.Properties.DataSource = [Enum].GetValues(GetType(RDW_OKRBroncode))
         OKR_Broncode.Properties.DropDownRows = [Enum].GetValues(GetType(RDW_OKRBroncode)).Length
-        OKR_Broncode.DefaultValue = RDW_OKRBroncode.Bestuurder
+        OKR_Broncode.DefaultValue = RDW_OKRBroncode.ROB
 
         OKR_Tellersoort.Properties.DataSource = "Kilometers;Miles".Split(CChar(";"))
         OKR_Tellersoort.Properties.DropDownRows = 2

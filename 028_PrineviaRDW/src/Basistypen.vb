@@ -42,7 +42,6 @@ Public Enum RDW_Brandstofcode
     W = 9
     X = 10
     Geen = 11
-    Benzine = B
 End Enum
 
 Public Structure RDW_Carrosserie
@@ -174,9 +173,6 @@ End Enum
 Public Enum RDW_OKRBroncode
     SCH = 0
     ROB = 1
-    schade = SCH
-    onderhoud = ROB
-    Bestuurder = ROB
 End Enum
 
 ''' <summary>
@@ -197,7 +193,6 @@ Public Enum RDW_RedenNietUitlezenVerbruik
     T = 1
     E = 2
     NVT = 3
-    CDeeffect = T
 End Enum
 
 Public Enum RDW_SoortBevoegdheidKeurmeester
@@ -221,9 +216,6 @@ Public Enum RDW_SoortErkenningKeuringsinstantie
     LP = 4
     RL = 5
     AT = 6
-    Bedrijf = AL
-    Onbekend = AL
-    Volledig_erkend_of_vrijstelling = AZ
 End Enum
 
 Public Enum RDW_SoortLegitimatie
@@ -253,7 +245,6 @@ Public Enum RDW_SoortMeldingKeuringsinstantie
     CU = 4
     CP = 5
     KL = 6
-    Eigen_KI = PC
 End Enum
 
 Public Enum RDW_SoortToegestaanObject
@@ -297,8 +288,6 @@ Public Enum RDW_TellerstandEenheid
     ''' </summary>
     Geen_Teller = -1
     Kilometers = Kilometer
-    Mijlen = Miles
-    Mijl = Miles
     GeenEenheid = Geen_Teller
     OnbekendEenheid = 3
 End Enum

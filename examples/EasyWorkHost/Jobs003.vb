@@ -66,8 +66,8 @@ Partial Public Class HostJobs
             Sub(f) Tab003("Groepen"),
             Sub(f) ClickRow003(Column003("Filters"), "Luchtfilter"),
             Sub(f) ClickRow003(Module003().Controls.Find("gcArtikelen", True)(0), "Luchtfilter", "colToevoegen"),
+            Sub(f) Tab003("Winkelwagen"),
             Sub(f)
-                Tab003("Winkelwagen")
                 If png IsNot Nothing Then ScreenUser.Shot(f, png)
                 ScreenUser.Key(CType(Module003(), Form), lastKey)
             End Sub)
@@ -87,6 +87,33 @@ Partial Public Class HostJobs
         For Each a In main.Winkelwagen
             Console.WriteLine("  [{0}] {1} {2} - {3} x{4}: bruto {5:0.00} netto {6:0.00}", a.InternArtikelnr, a.Artikelnr, a.Fabrikant, a.Omschrijving, a.BestelAantal, a.BrutoPrijs, a.NettoPrijs)
         Next
+    End Sub
+
+    ''' <summary>The user answers the dialog on top: picks row [row] in the choice list (and presses Enter), or clicks OK on a message.</summary>
+    Friend Shared Function Answer003(row As Integer) As Action(Of Form)
+        Return Sub(f)
+                   If TypeOf f Is FrmKeuzeScherm Then
+                       ScreenUser.SelectRow(f, "IlbKeuzes", row)
+                       ScreenUser.Key(f, Keys.Enter)
+                   Else
+                       ScreenUser.Click(f, "OK")
+                   End If
+               End Sub
+    End Function
+
+    ''' <summary>J003-2 [row]: an order list of two articles, the second without internal number, so the choice list shows and the user picks row [row] (0 = "Niet bestellen"); prints the order.</summary>
+    Public Shared Sub J003_2(args As String())
+        Dim ghs = GhsSettings()
+        Dim order As New Bestellen With {.URL = ghs.ApiUrl, .APIKey = ghs.ApiKey, .Username = ghs.Username, .Password = ghs.Password, .Referentie = "WO-2024-0815", .Opmerking = "J003-2", .LeverModus = Bestellen.LeverModi.Bezorgen}
+        Using New ScreenUser(Answer003(CInt(Arg(args, 0, "1"))), Answer003(CInt(Arg(args, 0, "1"))))
+            order.BestellijstAdd(New Artikel With {.ArtikelID = "1", .Artikelnr = "OC 593/4", .InternArtikelnr = "P1001", .Omschrijving = "Oliefilter", .BestelAantal = 2})
+            order.BestellijstAdd(New Artikel With {.ArtikelID = "2", .Artikelnr = "GDB1550", .InternArtikelnr = "", .Omschrijving = "Remblokken voor", .BestelAantal = 1})
+            For Each a In order.Bestellijst
+                Console.WriteLine("  to order: [{0}] {1} {2} x{3}", a.InternArtikelnr, a.Artikelnr, a.Omschrijving, a.BestelAantal)
+            Next
+            Dim res = order.BestellijstBestellen()
+            Console.WriteLine("BestellijstBestellen: IsOK={0} {1} {2}; Ordernr {3}", res.IsOK, res.ErrorCode, res.ErrorMessage, order.Ordernr)
+        End Using
     End Sub
 
 End Class

@@ -50,4 +50,46 @@ Partial Public Class HostJobs
         Console.WriteLine(IO.File.ReadAllText(file))
     End Sub
 
+    ''' <summary>J004-4 [plate] [car]: the GHS catalogue dialog from VB6 (the user fills the cart and presses F12), then the cart read line by line.</summary>
+    Public Shared Sub J004_4(args As String())
+        Dim ghs = GhsSettings()
+        Dim lio = CreateObject("Prinevia.EasyWork.VB6.IxveLioVb6")
+        Dim ok As Boolean
+        Using CatalogueUser003(Arg(args, 1, "2.0 TDI"), Keys.F12)
+            ok = lio.ShowDialog(ghs.ApiUrl, ghs.ApiKey, ghs.Username, ghs.Password, Arg(args, 0, "1-ABC-23"))
+        End Using
+        Console.WriteLine("ShowDialog -> {0}; GetCartItemsCount -> {1}", ok, lio.GetCartItemsCount())
+        Dim artikelnr = "", groep = "", intern = "", omschrijving = "", netto = 0.0, bruto = 0.0, aantal = 0.0
+        Dim i = 0
+        While lio.GetArtikel(i, artikelnr, groep, intern, omschrijving, netto, bruto, aantal)
+            Console.WriteLine("  {0}: [{1}] {2} - {3} x{4}: netto {5:0.00} bruto {6:0.00}", i, intern, artikelnr, omschrijving, aantal, netto, bruto)
+            i += 1
+        End While
+    End Sub
+
+    ''' <summary>J004-5 [row] [password]: two articles ordered from VB6, the second without internal number (choice list: the user picks row [row]); prints the order number (-1 on failure).</summary>
+    Public Shared Sub J004_5(args As String())
+        Dim ghs = GhsSettings()
+        Dim lio = CreateObject("Prinevia.EasyWork.VB6.IxveLioVb6")
+        lio.BestellijstSetup(ghs.ApiUrl, ghs.ApiKey, ghs.Username, Arg(args, 1, ghs.Password))
+        Using New ScreenUser(Answer003(CInt(Arg(args, 0, "1"))), Answer003(CInt(Arg(args, 0, "1"))))
+            For Each a In {("W 712/95", "P1003", 2.0), ("0 986 479 098", "", 1.0)}
+                Dim artikelnr = a.Item1, groep = "ONDERDELEN", id = a.Item1, intern = a.Item2, omschrijving = "werkorder 815", netto = 0.0, bruto = 0.0, aantal = a.Item3
+                lio.BestellijstAdd(artikelnr, groep, id, intern, omschrijving, netto, bruto, aantal)
+                Console.WriteLine("BestellijstAdd {0} [{1}] x{2}", artikelnr, intern, aantal)
+            Next
+            Console.WriteLine("BestellijstBestellen -> {0}", lio.BestellijstBestellen("WO-2024-0815", "spoed", 1, Date.Today.AddDays(1).ToString("ddMMyyyy"), True))
+        End Using
+    End Sub
+
+    ''' <summary>J004-6 [version...]: the update check from VB6 through the InteropForms proxy, per current version (default 5130, older than the page's, and 5140, equal); the user closes the dialog with F4.</summary>
+    Public Shared Sub J004_6(args As String())
+        For Each v In If(args.Length > 0, args, {"5130", "5140"})
+            Dim check = CreateObject("Prinevia.EasyWork.VB6.Interop.frmCheckUpdate")
+            Using New ScreenUser(Sub(f) ScreenUser.Key(f, Keys.F4))
+                Console.WriteLine("CheckVersion({0}) -> {1}", v, check.CheckVersion(CInt(v)))
+            End Using
+        Next
+    End Sub
+
 End Class

@@ -179,7 +179,7 @@ Partial Public Class HostJobs
         End Using
     End Sub
 
-    ''' <summary>J005-11 [item]: FrmAfbeeldingSelectie with three pictures; the user ticks one, asks to add it (F7), then OK (F12).</summary>
+    ''' <summary>J005-11 [item]: FrmAfbeeldingSelectie with three pictures, the first ticked; F7 asks to add it, the user ticks another instead and presses F12.</summary>
     Public Shared Sub J005_11(args As String())
         Dim fotos As New List(Of ucImageSelectorImage)
         For Each naam In {"voorzijde", "achterzijde", "interieur"}
@@ -187,7 +187,9 @@ Partial Public Class HostJobs
         Next
         Using selectie As New FrmAfbeeldingSelectie With {.Titel = "Foto's", .Omschrijving = "Kies een foto", .ToonToevoegen = True, .Afbeeldingen = fotos}
             AddHandler selectie.Toevoegen, Sub(id) Console.WriteLine("  Toevoegen raised for picture {0}", id)
-            Using New ScreenUser(Sub(f) ScreenUser.CheckImage(f, CInt(Arg(args, 0, "1"))), Sub(f) ScreenUser.Key(f, Keys.F7), Sub(f) ScreenUser.Key(f, Keys.F12))
+            selectie.GeselecteerdeAfbeelding = fotos(0)
+            Using New ScreenUser(Sub(f) ScreenUser.PrintKeys(f), Sub(f) ScreenUser.Key(f, Keys.F7),
+                                 Sub(f) ScreenUser.CheckImage(f, 0, False), Sub(f) ScreenUser.CheckImage(f, CInt(Arg(args, 0, "1")), True), Sub(f) ScreenUser.Key(f, Keys.F12))
                 Console.WriteLine("FrmAfbeeldingSelectie -> {0}: {1}", selectie.ShowDialog(), selectie.GeselecteerdeAfbeelding?.Caption)
             End Using
         End Using
@@ -204,7 +206,7 @@ Partial Public Class HostJobs
         End Using
         Using frm As New FrmOnderhoudEcFieldType With {.Context = New EcContext With {.ConnectionString = cs}}
             Using New ScreenUser(Sub(f) ScreenUser.SelectRow(f, "lstFieldTypes", 1), Sub(f) ScreenUser.Type(f, "TxtOmschrijving", Arg(args, 0, "Nederlands kenteken")),
-                                 Sub(f) ScreenUser.Key(f, Keys.F9), Sub(f) ScreenUser.Click(f, "OK"), Sub(f) ScreenUser.Key(f, Keys.F4))
+                                 Sub(f) ScreenUser.Key(f, Keys.F9), Sub(f) ScreenUser.Click(f, "OK"), Sub(f) ScreenUser.Focus(f, "TxtOmschrijving"), Sub(f) ScreenUser.Key(f, Keys.F4))
                 frm.ShowDialog()
             End Using
         End Using
@@ -457,16 +459,20 @@ Friend Class ScreenUser
         Return c.Name
     End Function
 
-    ''' <summary>Presses a key: key-down and key-up are posted to the focused window and go through the message loop as typed keys do (Mono's XplatUI).</summary>
+    ''' <summary>Presses a key: key-down and key-up are posted to the focused window and go through the message loop as typed keys do.</summary>
     Public Shared Sub Key(form As Form, key As Keys)
         Dim c = Focused(form)
         Console.WriteLine("  [{0}] key {1} on {2}", form.Text, key, ControlName(c))
+        Post(c, &H100, New IntPtr(key), IntPtr.Zero)
+        Post(c, &H101, New IntPtr(key), IntPtr.Zero)
+    End Sub
+
+    ''' <summary>Puts a window message in the queue of the control's window (Mono's XplatUI.PostMessage).</summary>
+    Private Shared Sub Post(c As Control, msg As Integer, wParam As IntPtr, lParam As IntPtr)
         Dim xplat = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
         Dim msgType = GetType(Control).Assembly.GetType("System.Windows.Forms.Msg")
         Dim post = xplat.GetMethod("PostMessage", BindingFlags.NonPublic Or BindingFlags.Static, Nothing, {GetType(IntPtr), msgType, GetType(IntPtr), GetType(IntPtr)}, Nothing)
-        For Each msg In {&H100, &H101}
-            post.Invoke(Nothing, {c.Handle, [Enum].ToObject(msgType, msg), New IntPtr(key), IntPtr.Zero})
-        Next
+        post.Invoke(Nothing, {c.Handle, [Enum].ToObject(msgType, msg), wParam, lParam})
     End Sub
 
     ''' <summary>Moves to a row of a list or grid, as the arrow keys or a click would.</summary>
@@ -505,11 +511,11 @@ Friend Class ScreenUser
     End Sub
 
     ''' <summary>Ticks the checkbox of a picture in the image selector.</summary>
-    Public Shared Sub CheckImage(form As Form, index As Integer)
+    Public Shared Sub CheckImage(form As Form, index As Integer, value As Boolean)
         Dim gallery = Find(Of DevExpress.XtraBars.Ribbon.GalleryControl)(form)
         Dim item = gallery.Gallery.GetAllItems()(index)
-        item.Checked = True
-        Console.WriteLine("  [{0}] ticked picture '{1}'", form.Text, item.Caption)
+        item.Checked = value
+        Console.WriteLine("  [{0}] picture '{1}' ticked: {2}", form.Text, item.Caption, value)
     End Sub
 
     ''' <summary>Prints the texts of the enabled F-key buttons.</summary>
@@ -535,18 +541,20 @@ Friend Class ScreenUser
         Next
     End Sub
 
-    ''' <summary>Clicks the button whose text (or name) is text.</summary>
+    ''' <summary>Clicks the button whose text (or name) is text: mouse down and up in its middle.</summary>
     Public Shared Sub Click(form As Form, text As String)
         Dim message = form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(form)
         Console.WriteLine("  [{0}] {1} -> click {2}", form.Text, CStr(message)?.Replace(vbCrLf, " / "), text)
         Dim button = FindButton(form, text)
         If button Is Nothing Then Throw New InvalidOperationException("no button " & text)
-        button.PerformClick()
+        Dim at = New IntPtr((button.Height \ 2) << 16 Or (button.Width \ 2))
+        Post(button, &H201, New IntPtr(1), at)
+        Post(button, &H202, IntPtr.Zero, at)
     End Sub
 
-    Private Shared Function FindButton(root As Control, text As String) As IButtonControl
+    Private Shared Function FindButton(root As Control, text As String) As Control
         For Each c As Control In root.Controls
-            If TypeOf c Is IButtonControl AndAlso (c.Text.Replace("&", "") = text OrElse c.Name = text) Then Return CType(c, IButtonControl)
+            If TypeOf c Is IButtonControl AndAlso (c.Text.Replace("&", "") = text OrElse c.Name = text) Then Return c
             Dim found = FindButton(c, text)
             If found IsNot Nothing Then Return found
         Next

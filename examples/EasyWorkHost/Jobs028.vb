@@ -4,7 +4,7 @@ Imports Prinevia.RDW
 
 Partial Public Class HostJobs
 
-    Private Shared ReadOnly RdwProviders As RDW_Provider() = {RDW_Provider.RDC, RDW_Provider.VWE, RDW_Provider.A2SP}
+    Private Shared ReadOnly RdwProviders As (Naam As String, P As RDW_Provider)() = {("RDC", RDW_Provider.RDC), ("VWE", RDW_Provider.VWE), ("A2SP", RDW_Provider.A2SP)}
     Private Const RdwUser As String = "garage", RdwPassword As String = "geheim", RdwKlant As String = "4711", RdwKi As String = "K1234"
 
     ''' <summary>Diensten in production mode (args contain "test": test mode), logging to the temp folder.</summary>
@@ -13,8 +13,8 @@ Partial Public Class HostJobs
     End Function
 
     ''' <summary>The providers named in args (RDC, VWE, A2SP), or all.</summary>
-    Private Shared Function RdwKeuze(args As String()) As RDW_Provider()
-        Dim gekozen = RdwProviders.Where(Function(p) args.Contains(p.ToString(), StringComparer.OrdinalIgnoreCase)).ToArray()
+    Private Shared Function RdwKeuze(args As String()) As (Naam As String, P As RDW_Provider)()
+        Dim gekozen = RdwProviders.Where(Function(p) args.Contains(p.Naam, StringComparer.OrdinalIgnoreCase)).ToArray()
         Return If(gekozen.Length > 0, gekozen, RdwProviders)
     End Function
 
@@ -41,7 +41,8 @@ Partial Public Class HostJobs
     ''' <summary>J028-1 [RDC|VWE|A2SP] [test]: per provider a rejection of VGK23B, its approval after repair and an approval of 61ZXN8; a sample drawn on an approval is confirmed.</summary>
     Public Shared Sub J028_1(args As String())
         Dim rdw = RdwDiensten(args)
-        For Each provider In RdwKeuze(args)
+        For Each k In RdwKeuze(args)
+            Dim provider = k.P
             Dim afkeur As New dataEKIAPK_MeldingAfkeuringAPK
             With afkeur.Aanvraag
                 .RDCNummer = RdwKlant : .Kenteken = "VGK23B" : .Meldcode = "7788" : .KINummerMelding = RdwKi : .IndicatieLichtZwaar = RDW_IndicatieLichtZwaar.Licht
@@ -50,7 +51,7 @@ Partial Public Class HostJobs
                 .VoertuigGebreken.Add(Gebrek("AFK", "205", 2, "remschijven voor"))
                 .VoertuigGebreken.Add(Gebrek("AFK", "410", 1, "band linksvoor"))
             End With
-            RdwToon($"{provider} afkeuring VGK23B", rdw.dienstEKIAPK_MeldingAfkeuringAPK(afkeur, provider, RdwUser, RdwPassword), afkeur.Antwoord, "TransactiecodeErkenning", "MeldingsdatumKeuringsinstantie", "RDWMelding")
+            RdwToon($"{k.Naam} afkeuring VGK23B", rdw.dienstEKIAPK_MeldingAfkeuringAPK(afkeur, provider, RdwUser, RdwPassword), afkeur.Antwoord, "TransactiecodeErkenning", "MeldingsdatumKeuringsinstantie", "RDWMelding")
 
             For Each goed In {("VGK23B", "7788", 160010, Gebrek("REP", "205", 2, "remschijven vervangen")), ("61ZXN8", "4321", 90000, Gebrek("ADV", "AC1"))}
                 Dim data As New dataEKIAPK_MeldingGoedkeuringAPK
@@ -60,16 +61,17 @@ Partial Public Class HostJobs
                     .Tellerstand = goed.Item3 : .TellerEenheid = RDW_TellerstandEenheid.Kilometer : .PasnummerKeurmeester = "123456" : .PincodeKeurmeester = "1234"
                     .Klantreferentie = "WO-" & goed.Item1 : .VoertuigGebreken.Add(goed.Item4)
                     .AdresSteekproef = New RDW_Adres With {.Straat = "Industrieweg", .Huisnummer = "5", .Postcode = "5678CD", .Woonplaats = "Werkdorp"}
+                    .SteekproefGegevens = New dataEKIAPK_MeldingGoedkeuringAPK.SteekproefGegevensClass With {.SteekproefKeuzeOmschrijving = "", .Letter = "", .Protocol = ""}
                 End With
                 Dim r = rdw.dienstEKIAPK_MeldingGoedkeuringAPK(data, provider, RdwUser, RdwPassword)
-                RdwToon($"{provider} goedkeuring {goed.Item1}", r, data.Antwoord, "TransactiecodeErkenning", "VervaldatumKeuring", "SteekproefKIIndicator", "EindeQuarantaineTijd", "RDWMelding")
-                If r.OK AndAlso data.Antwoord.SteekproefKIIndicator.GetValueOrDefault() Then
+                RdwToon($"{k.Naam} goedkeuring {goed.Item1}", r, data.Antwoord, "TransactiecodeErkenning", "VervaldatumKeuring", "SteekproefKIIndicator", "EindeQuarantaineTijd", "RDWMelding")
+                If r.OK AndAlso (data.Antwoord.SteekproefKIIndicator.GetValueOrDefault() OrElse data.Antwoord.EindeQuarantaineTijd <> Date.MinValue) Then
                     Dim steekproef As New dataEKIAPK_BevestigenSteekproef
                     With steekproef.Aanvraag
                         .RDCNummer = RdwKlant : .KINummerMelding = RdwKi : .Kenteken = goed.Item1 : .TransactieCodeErkenning = data.Antwoord.TransactiecodeErkenning
                         .BevestigingsDatum = Date.Today : .BevestigingsTijd = Date.Now
                     End With
-                    RdwToon($"{provider} steekproef bevestigen {goed.Item1}", rdw.dienstEKIAPK_BevestigenSteekproef(steekproef, provider, RdwUser, RdwPassword), steekproef.Antwoord, "SteekproefBevestigd")
+                    RdwToon($"{k.Naam} steekproef bevestigen {goed.Item1}", rdw.dienstEKIAPK_BevestigenSteekproef(steekproef, provider, RdwUser, RdwPassword), steekproef.Antwoord, "SteekproefBevestigd")
                 End If
             Next
         Next

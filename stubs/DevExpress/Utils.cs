@@ -61,7 +61,6 @@ namespace DevExpress.Utils
 		public AppearanceOptions Options { get; } = new AppearanceOptions();
 		public TextOptions TextOptions { get; } = new TextOptions();
 		public void Assign(AppearanceObject a) { font = a.font; back = a.back; fore = a.fore; BorderColor = a.BorderColor; Changed?.Invoke(this, EventArgs.Empty); }
-		public void Reset() => Assign(new AppearanceObject());
 	}
 	public class SerializableAppearanceObject : AppearanceObject { }
 	/// <summary>Named appearances, made on first use.</summary>
@@ -133,7 +132,6 @@ namespace DevExpress.Utils
 		public string Title { get; set; }
 		public SuperToolTip SuperTip { get; set; }
 		public ToolTipAnchor ToolTipAnchor { get; set; }
-		public bool Interval { get; set; }
 	}
 	public class ToolTipControllerShowEventArgs : EventArgs
 	{
@@ -233,7 +231,6 @@ namespace DevExpress.LookAndFeel
 		public bool UseWindowsXPTheme { get; set; }
 		public void SetSkinStyle(string s) => SkinName = s;
 		public void SetSkinStyle(SkinStyle s) => SetSkinStyle(s.ToString());
-		public void Assign(UserLookAndFeel l) { Style = l.Style; SkinName = l.SkinName; }
 	}
 	public class DefaultLookAndFeel : Component
 	{

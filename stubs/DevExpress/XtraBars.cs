@@ -30,7 +30,6 @@ namespace DevExpress.XtraTab
 		public Image Image { get => ImageOptions.Image; set { ImageOptions.Image = value; Owner?.Header(); } }
 		public ImageOptions ImageOptions { get; } = new ImageOptions();
 		public Appearances Appearance { get; } = new Appearances();
-		public string Tooltip { get; set; }
 		public SuperToolTip SuperTip { get; set; }
 		public XtraTabControl TabControl => Owner;
 	}
@@ -296,7 +295,6 @@ namespace DevExpress.XtraBars
 		public bool AllowMoveBarOnToolbar { get; set; } = true;
 		public bool AllowQuickCustomization { get; set; } = true;
 		public object Images { get; set; }
-		public BarAndDockingController Controller { get; set; }
 		public ToolTipController ToolTipController { get; set; }
 		public event ItemClickEventHandler ItemClick;
 		internal void RaiseItemClick(ItemClickEventArgs e) => ItemClick?.Invoke(this, e);
@@ -354,7 +352,6 @@ namespace DevExpress.XtraBars.Docking
 		public DockManager(IContainer c) { c?.Add(this); }
 		public ContainerControl Form { get; set; }
 		public DockPanelCollection RootPanels { get; } = new DockPanelCollection();
-		public BarAndDockingController Controller { get; set; }
 		public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
 		public void BeginInit() { }
 		public void EndInit() { }

@@ -187,7 +187,6 @@ namespace DevExpress.XtraEditors.Repository
 		public AppearanceObject AppearanceDisabled { get; } = new AppearanceObject();
 		public FormatInfo DisplayFormat { get; } = new FormatInfo();
 		public FormatInfo EditFormat { get; } = new FormatInfo();
-		public BaseEdit OwnerEdit => Owner;
 		public virtual string EditorTypeName => GetType().Name.Replace("RepositoryItem", "");
 		public event EventHandler EditValueChanged;
 		public event ChangingEventHandler EditValueChanging;
@@ -217,7 +216,6 @@ namespace DevExpress.XtraEditors.Repository
 		}
 		public string GetDisplayText(FormatInfo f, object value) => f?.FormatType != FormatType.None ? f.GetDisplayText(value) : GetDisplayText(value);
 		public virtual RepositoryItem Clone() => (RepositoryItem)MemberwiseClone();
-		public void Assign(RepositoryItem item) { }
 		public BaseEdit CreateEditor() { var t = Type.GetType("DevExpress.XtraEditors." + EditorTypeName); var e = (BaseEdit)Activator.CreateInstance(t); return e; }
 	}
 	public class RepositoryItemTextEdit : RepositoryItem
@@ -305,7 +303,6 @@ namespace DevExpress.XtraEditors.Repository
 	{
 		public LookUpColumnInfoCollection Columns { get; } = new LookUpColumnInfoCollection();
 		public void BestFit() { }
-		public void ForceInitialize() { }
 	}
 	public class RepositoryItemTreeListLookUpEdit : RepositoryItemLookUpEditBase { public XtraTreeList.TreeList TreeList { get; } = new XtraTreeList.TreeList(); }
 	public class RepositoryItemComboBox : RepositoryItemPopupBase
@@ -395,7 +392,7 @@ namespace DevExpress.XtraEditors.Repository
 	public enum PictureStoreMode { Default, Image, ByteArray }
 	public enum InterpolationMode { Default, Low, High, NearestNeighbor, HighQualityBicubic }
 	public class RepositoryItemBlobBaseEdit : RepositoryItemPopupBase { }
-	public class RepositoryItemImageEdit : RepositoryItemBlobBaseEdit { public PictureSizeMode SizeMode { get; set; } public bool ShowMenu { get; set; } = true; public override string GetDisplayText(object value) => ""; }
+	public class RepositoryItemImageEdit : RepositoryItemBlobBaseEdit { public PictureSizeMode SizeMode { get; set; } public override string GetDisplayText(object value) => ""; }
 	public class RepositoryItemMemoExEdit : RepositoryItemBlobBaseEdit { public ScrollBars ScrollBars { get; set; } = ScrollBars.Vertical; }
 	public class RepositoryItemPopupContainerEdit : RepositoryItemPopupBase
 	{
@@ -657,7 +654,6 @@ namespace DevExpress.XtraEditors
 		protected virtual void OnValidatingCore(CancelEventArgs e) { base.OnValidating(e); props.RaiseValidating(this, e); if (e.Cancel) { var a = new InvalidValueExceptionEventArgs("Invalid value", null, EditValue); InvalidValue?.Invoke(this, a); if (a.ExceptionMode == ExceptionMode.NoAction || a.ExceptionMode == ExceptionMode.Ignore) e.Cancel = false; } }
 		public bool DoValidate() { var e = new CancelEventArgs(); OnValidating(e); if (!e.Cancel) OnValidated(EventArgs.Empty); return !e.Cancel; }
 		public bool DoValidate(PopupCloseMode m) => DoValidate();
-		public void Reset() => EditValue = null;
 		public void SelectAll() { if (Box is TextBoxBase t) t.SelectAll(); else if (Box is ComboBox c) c.SelectAll(); }
 		public void RefreshEditValue() => UpdateBox();
 	}
@@ -721,7 +717,7 @@ namespace DevExpress.XtraEditors
 				if (!b.Visible || ShowsOwnButton(b)) continue;
 				var eb = b; var img = b.ImageOptions.Image;
 				var btn = new Button { Text = string.IsNullOrEmpty(b.Caption) ? (img != null ? "" : Glyph(b.Kind)) : b.Caption, Image = img, Enabled = b.Enabled && Enabled, Margin = Padding.Empty, FlatStyle = FlatStyle.Flat, TabStop = false, Tag = b, Height = Math.Max(18, Height) };
-				btn.Width = b.Width > 0 ? b.Width : Math.Max(20, TextRenderer.MeasureText(btn.Text, btn.Font).Width + 8);
+				btn.Padding = Padding.Empty; btn.Width = b.Width > 0 ? b.Width : Math.Max(22, TextRenderer.MeasureText(btn.Text, btn.Font).Width + 10);
 				btn.Click += (s, e) => { if (!Properties.ReadOnly || eb.Kind == ButtonPredefines.Glyph) OnClickButton(eb); };
 				bar.Controls.Add(btn);
 			}
@@ -1015,7 +1011,6 @@ namespace DevExpress.XtraEditors
 		protected override void WriteBox(string text) { Check.ThreeState = Properties.AllowGrayed; Check.CheckState = CheckState; Check.Text = Properties.Caption; }
 		internal override void OnPropertiesChanged() { if (Check != null) Check.Enabled = Enabled && !Properties.ReadOnly; base.OnPropertiesChanged(); }
 		public override string Text { get => Properties.Caption; set => Properties.Caption = value; }
-		public void Toggle() => Checked = !Checked;
 	}
 
 	public class RadioGroup : BaseEdit
@@ -1123,7 +1118,6 @@ namespace DevExpress.XtraEditors
 		public SimpleButton() { }
 		public ImageOptions ImageOptions { get; } = new ImageOptions();
 		public AppearanceObject Appearance { get; } = new AppearanceObject();
-		public AppearanceObject AppearanceDisabled { get; } = new AppearanceObject();
 		public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
 		public BorderStyles ButtonStyle { get; set; }
 		public bool AllowFocus { get => GetStyle(ControlStyles.Selectable); set => SetStyle(ControlStyles.Selectable, value); }
@@ -1289,7 +1283,6 @@ namespace DevExpress.XtraEditors
 		public new string DisplayMember { get => clb.DisplayMember; set => clb.DisplayMember = value; }
 		public new string ValueMember { get => clb.ValueMember; set => clb.ValueMember = value; }
 		public new int SelectedIndex { get => clb.SelectedIndex; set => clb.SelectedIndex = value; }
-		public new int ItemCount => clb.Items.Count;
 		public bool GetItemChecked(int i) => clb.GetItemChecked(i);
 		public void SetItemChecked(int i, bool v) => clb.SetItemChecked(i, v);
 		public event ItemCheckEventHandler ItemCheck;

@@ -24,7 +24,7 @@ namespace DevExpress.XtraGrid
 	public class GridLevelNode { public GridLevelNodeCollection Nodes { get; } = new GridLevelNodeCollection(); public BaseView LevelTemplate { get; set; } public string RelationName { get; set; } }
 	public class GridLevelNodeCollection : Collection<GridLevelNode> { public GridLevelNode Add(string relation, BaseView template) { var n = new GridLevelNode { RelationName = relation, LevelTemplate = template }; Add(n); return n; } }
 	public class GridControlNavigator { public NavigatorButtons Buttons { get; } = new NavigatorButtons(); public bool Visible { get; set; } public Padding Margin { get; set; } public AppearanceObject Appearance { get; } = new AppearanceObject(); }
-	public class NavigatorButtons { public NavigatorButton Remove { get; } = new NavigatorButton(); public NavigatorButton Edit { get; } = new NavigatorButton(); }
+	public class NavigatorButtons { public NavigatorButton Remove { get; } = new NavigatorButton(); }
 	public class NavigatorButton { public bool Visible { get; set; } = true; public bool Enabled { get; set; } = true; }
 
 	/// <summary>The grid control: shows its MainView's columns of DataSource in a DataGridView.</summary>
@@ -96,10 +96,8 @@ namespace DevExpress.XtraGrid.Columns
 	{
 		public bool AllowEdit { get; set; } = true; public bool ReadOnly { get; set; } public bool AllowFocus { get; set; } = true;
 		public DefaultBoolean AllowSort { get; set; }
-		public DefaultBoolean AllowGroup { get; set; } public bool TabStop { get; set; } = true;
-		public bool Printable { get; set; } = true;
+		public bool TabStop { get; set; } = true;
 	}
-	public class OptionsColumnFilter { public bool AllowFilter { get; set; } = true; }
 	public enum AutoFilterCondition { Default, Like, Equals, Contains, EndsWith }
 	public enum FilterPopupMode { Default, List, Date }
 	public class ColumnFilterInfo { public ColumnFilterInfo() { } public ColumnFilterInfo(string filter) { FilterString = filter; } public string FilterString { get; } = ""; public static readonly ColumnFilterInfo Empty = new ColumnFilterInfo(); }
@@ -128,7 +126,6 @@ namespace DevExpress.XtraGrid.Columns
 		public RepositoryItem RealColumnEdit => edit ?? view?.DefaultEdit(this);
 		public FormatInfo DisplayFormat { get; } = new FormatInfo();
 		public OptionsColumn OptionsColumn { get; } = new OptionsColumn();
-		public OptionsColumnFilter OptionsFilter { get; } = new OptionsColumnFilter();
 		public AppearanceObject AppearanceCell { get; } = new AppearanceObject();
 		public AppearanceObject AppearanceHeader { get; } = new AppearanceObject();
 		public ColumnSortOrder SortOrder { get => sort; set { sort = value; Changed(); } }
@@ -142,7 +139,6 @@ namespace DevExpress.XtraGrid.Columns
 		public ColumnView View => view;
 		public override string ToString() => Caption;
 	}
-	public enum ImageAlignment2 { Default }
 	public class GridColumnCollection : Collection<GridColumn>
 	{
 		readonly ColumnView view;
@@ -656,15 +652,14 @@ namespace DevExpress.XtraGrid.Views.Grid
 	{
 		public bool ShowIndicator { get; set; } = true; public bool ShowGroupPanel { get; set; } = true; public bool EnableAppearanceEvenRow { get; set; }
 		public ShowFilterPanelMode ShowFilterPanelMode { get; set; } public bool ShowColumnHeaders { get; set; } = true; public bool ColumnAutoWidth { get; set; } = true; public NewItemRowPosition NewItemRowPosition { get; set; }
-		public DefaultBoolean ShowVerticalLines { get; set; } public bool ShowHorzLines { get; set; } = true; public bool ShowVertLines { get; set; } = true;
-		public bool ShowFooter { get; set; } public bool RowAutoHeight { get; set; }
-		public int BestFitMaxRowCount { get; set; } = -1; public bool ShowHeaderPanel { get; set; } = true;
-		public bool ShowFocusedFrame { get; set; } = true; public bool EnableAppearanceFocusedRow { get; set; } = true;
+		public DefaultBoolean ShowVerticalLines { get; set; } 
+		public bool RowAutoHeight { get; set; }
+		public int BestFitMaxRowCount { get; set; } = -1; 
 	}
 	public class GridOptionsBehavior { public bool Editable { get; set; } = true; public bool ReadOnly { get; set; } public DefaultBoolean AllowAddRows { get; set; } public DefaultBoolean AllowDeleteRows { get; set; } public DefaultBoolean AllowPixelScrolling { get; set; } }
 	public class GridOptionsSelection { public bool EnableAppearanceFocusedCell { get; set; } = true; public bool EnableAppearanceFocusedRow { get; set; } = true; public bool MultiSelect { get; set; } public bool UseIndicatorForSelection { get; set; } = true; }
-	public class GridOptionsCustomization { public bool AllowFilter { get; set; } = true; public bool AllowGroup { get; set; } = true; public bool AllowSort { get; set; } = true; public bool AllowColumnMoving { get; set; } = true; public bool AllowQuickHideColumns { get; set; } = true; public bool ShowSaveLoadLayoutButtons { get; set; } }
-	public class GridOptionsMenu { public bool EnableColumnMenu { get; set; } = true; public bool EnableFooterMenu { get; set; } = true; public bool EnableGroupPanelMenu { get; set; } = true; public bool ShowAutoFilterRowItem { get; set; } = true; }
+	public class GridOptionsCustomization { public bool AllowFilter { get; set; } = true; public bool AllowGroup { get; set; } = true; public bool AllowSort { get; set; } = true; public bool AllowColumnMoving { get; set; } = true; }
+	public class GridOptionsMenu { public bool EnableColumnMenu { get; set; } = true; public bool EnableFooterMenu { get; set; } = true; public bool EnableGroupPanelMenu { get; set; } = true; }
 	public class GridOptionsFilter { public bool AllowColumnMRUFilterList { get; set; } = true; public bool AllowMRUFilterList { get; set; } = true; public bool AllowFilterEditor { get; set; } = true; public DevExpress.XtraGrid.ColumnFilterMode FilterMode { get; set; } }
 	public class GridOptionsNavigation { public bool UseTabKey { get; set; } = true; public bool EnterMoveNextColumn { get; set; } }
 	public class GridOptionsDetail { public bool ShowDetailTabs { get; set; } = true; public bool EnableMasterViewMode { get; set; } = true; public bool SmartDetailExpand { get; set; } = true; public bool AllowZoomDetail { get; set; } = true; }
@@ -675,7 +670,7 @@ namespace DevExpress.XtraGrid.Views.Grid
 	public class OptionsLayoutGrid { public OptionsLayoutColumns Columns { get; } = new OptionsLayoutColumns(); public bool AddNewColumns { get => Columns.AddNewColumns; set => Columns.AddNewColumns = value; } }
 	public class GridOptionsPrint { public bool PrintHeader { get; set; } = true; public bool PrintDetails { get; set; } public bool EnableAppearanceEvenRow { get; set; } }
 
-	public class RowClickEventArgs : MouseEventArgs { public RowClickEventArgs(MouseEventArgs e, int h) : base(e.Button, e.Clicks, e.X, e.Y, e.Delta) { RowHandle = h; } public int RowHandle { get; } public bool Handled { get; set; } public DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo HitInfo { get; internal set; } }
+	public class RowClickEventArgs : MouseEventArgs { public RowClickEventArgs(MouseEventArgs e, int h) : base(e.Button, e.Clicks, e.X, e.Y, e.Delta) { RowHandle = h; } public int RowHandle { get; } public bool Handled { get; set; } }
 	public delegate void RowClickEventHandler(object sender, RowClickEventArgs e);
 	public class RowCellClickEventArgs : MouseEventArgs { public RowCellClickEventArgs(MouseEventArgs e, int h, GridColumn c, object v) : base(e.Button, e.Clicks, e.X, e.Y, e.Delta) { RowHandle = h; Column = c; CellValue = v; } public int RowHandle { get; } public GridColumn Column { get; } public object CellValue { get; } public bool Handled { get; set; } }
 	public delegate void RowCellClickEventHandler(object sender, RowCellClickEventArgs e);
@@ -699,7 +694,6 @@ namespace DevExpress.XtraGrid.Views.Grid
 		public GridOptionsNavigation OptionsNavigation { get; } = new GridOptionsNavigation();
 		public GridOptionsDetail OptionsDetail { get; } = new GridOptionsDetail();
 		public GridOptionsFind OptionsFind { get; } = new GridOptionsFind();
-		public OptionsLayoutGrid OptionsLayout { get; } = new OptionsLayoutGrid();
 		public GridOptionsPrint OptionsPrint { get; } = new GridOptionsPrint();
 		public DrawFocusRectStyle FocusRectStyle { get; set; }
 		public GroupFooterShowMode GroupFooterShowMode { get; set; }
@@ -890,12 +884,11 @@ namespace DevExpress.XtraTreeList.Columns
 	public class TreeListColumn : Component
 	{
 		public string Name { get; set; } public string FieldName { get; set; } public string Caption { get; set; } public bool Visible { get; set; } public int VisibleIndex { get; set; } = -1; public int Width { get; set; } = 75; public int MinWidth { get; set; }
-		public RepositoryItem ColumnEdit { get; set; } public FormatInfo Format { get; } = new FormatInfo(); public AppearanceObject AppearanceCell { get; } = new AppearanceObject(); public AppearanceObject AppearanceHeader { get; } = new AppearanceObject();
-		public DevExpress.XtraTreeList.Columns.TreeListOptionsColumn OptionsColumn { get; } = new DevExpress.XtraTreeList.Columns.TreeListOptionsColumn(); public DevExpress.XtraTreeList.Columns.TreeListOptionsColumnFilter OptionsFilter { get; } = new DevExpress.XtraTreeList.Columns.TreeListOptionsColumnFilter();
-		public DevExpress.XtraTreeList.ShowButtonModeEnum ShowButtonMode { get; set; } public UnboundColumnType UnboundType { get; set; }
+		public RepositoryItem ColumnEdit { get; set; } public FormatInfo Format { get; } = new FormatInfo(); public AppearanceObject AppearanceCell { get; } = new AppearanceObject(); 
+		public DevExpress.XtraTreeList.Columns.TreeListOptionsColumn OptionsColumn { get; } = new DevExpress.XtraTreeList.Columns.TreeListOptionsColumn(); 
+		public UnboundColumnType UnboundType { get; set; }
 	}
 	public class TreeListOptionsColumn { public bool AllowEdit { get; set; } = true; public bool AllowFocus { get; set; } = true; public bool ReadOnly { get; set; } public bool AllowSort { get; set; } = true; }
-	public class TreeListOptionsColumnFilter { public bool AllowFilter { get; set; } = true; }
 	public class TreeListColumnCollection : Collection<TreeListColumn>
 	{
 		public void AddRange(TreeListColumn[] c) { foreach (var x in c) Add(x); }
@@ -917,15 +910,15 @@ namespace DevExpress.XtraTreeList
 		public Graphics Graphics { get; } public DevExpress.Utils.Drawing.GraphicsCache Cache { get; } public Rectangle Bounds { get; } public TreeListNode Node { get; } public TreeListColumn Column { get; } public string CellText { get; set; } public object CellValue => Node.GetValue(Column); public AppearanceObject Appearance { get; } = new AppearanceObject(); public bool Handled { get; set; }
 	}
 	public delegate void CustomDrawNodeCellEventHandler(object sender, CustomDrawNodeCellEventArgs e);
-	public class TreeListHitInfo { public TreeListNode Node { get; set; } public TreeListColumn Column { get; set; } public HitInfoType HitInfoType { get; set; } public bool InRow => Node != null; public bool InRowCell => HitInfoType == HitInfoType.Cell; }
+	public class TreeListHitInfo { public TreeListNode Node { get; set; } public TreeListColumn Column { get; set; } public HitInfoType HitInfoType { get; set; } }
 	public class TreeListOptionsBehavior { public bool Editable { get; set; } = true; public bool ReadOnly { get; set; } public bool AllowCopyToClipboard { get; set; } = true; public bool AllowQuickHideColumns { get; set; } = true; public bool ExpandNodeOnDrag { get; set; } = true; public bool ExpandNodesOnIncrementalSearch { get; set; } public bool ResizeNodes { get; set; } = true; }
 	public class TreeListOptionsView { public bool ShowIndicator { get; set; } = true; public bool ShowHorzLines { get; set; } = true; public bool ShowVertLines { get; set; } = true; public bool ShowFocusedFrame { get; set; } = true; public bool EnableAppearanceEvenRow { get; set; } public DevExpress.XtraTreeList.TreeListFocusRectStyle FocusRectStyle { get; set; } }
 	public enum TreeListFocusRectStyle { Default, None, Cell, Row, RowFocus, RowFullFocus }
 	public class TreeListOptionsFilter { public bool AllowColumnMRUFilterList { get; set; } = true; public bool AllowFilterEditor { get; set; } = true; public bool AllowMRUFilterList { get; set; } = true; public FilterMode FilterMode { get; set; } }
-	public class TreeListOptionsSelection { public bool EnableAppearanceFocusedCell { get; set; } = true; public bool EnableAppearanceFocusedRow { get; set; } = true; }
+	public class TreeListOptionsSelection { public bool EnableAppearanceFocusedCell { get; set; } = true; }
 	public class TreeListOptionsMenu { public bool EnableColumnMenu { get; set; } = true; public bool EnableFooterMenu { get; set; } = true; public bool ShowAutoFilterRowItem { get; set; } = true; }
-	public class TreeListOptionsCustomization { public bool AllowFilter { get; set; } = true; public bool AllowSort { get; set; } = true; public bool AllowQuickHideColumns { get; set; } = true; }
-	public class TreeListOptionsFind { public bool AllowFindPanel { get; set; } }
+	public class TreeListOptionsCustomization { public bool AllowSort { get; set; } = true; }
+	public class TreeListOptionsFind { }
 
 	/// <summary>A tree of the DataSource's rows (KeyFieldName/ParentFieldName) in a TreeView; node text from the visible columns.</summary>
 	public class TreeList : Control, ISupportInitialize
@@ -957,7 +950,6 @@ namespace DevExpress.XtraTreeList
 		public DevExpress.XtraGrid.Views.Grid.OptionsLayoutGrid OptionsLayout { get; } = new DevExpress.XtraGrid.Views.Grid.OptionsLayoutGrid();
 		public ShowButtonModeEnum ShowButtonMode { get; set; }
 		public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel();
-		public RepositoryItemCollection RepositoryItems { get; } = new RepositoryItemCollection();
 		public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
 		public string KeyFieldName { get; set; } = "ID";
 		public string ParentFieldName { get; set; } = "ParentID";

@@ -24,7 +24,7 @@ namespace DevExpress.XtraRichEdit
 	public class BehaviorOptions
 	{
 		public DocumentCapability Copy { get; set; } public DocumentCapability CreateNew { get; set; } public DocumentCapability Cut { get; set; } public DocumentCapability Drag { get; set; } public DocumentCapability Drop { get; set; }
-		public DocumentCapability Open { get; set; } public DocumentCapability Save { get; set; } public DocumentCapability Printing { get; set; }
+		public DocumentCapability Open { get; set; } public DocumentCapability Printing { get; set; }
 		public RichEditBaseValueSource FontSource { get; set; } public RichEditBaseValueSource ForeColorSource { get; set; }
 	}
 	public class FieldOptions { public bool UseCurrentCultureDateTimeFormat { get; set; } }
@@ -91,7 +91,7 @@ namespace DevExpress.XtraRichEdit.API.Native
 	public class DocumentPosition { public DocumentPosition(int p) { ToInt = p; } public int ToInt { get; } public override string ToString() => ToInt.ToString(); }
 	public class DocumentRange { public DocumentRange(int start, int length) { Start = new DocumentPosition(start); Length = length; } public DocumentPosition Start { get; } public int Length { get; } public DocumentPosition End => new DocumentPosition(Start.ToInt + Length); }
 	public class SectionMargins { public float Left { get; set; } public float Right { get; set; } public float Top { get; set; } public float Bottom { get; set; } }
-	public class SectionPage { public DevExpress.Drawing.Printing.DXPaperKind PaperKind { get; set; } public bool Landscape { get; set; } public float Width { get; set; } public float Height { get; set; } }
+	public class SectionPage { public DevExpress.Drawing.Printing.DXPaperKind PaperKind { get; set; } public float Width { get; set; } public float Height { get; set; } }
 	public class Section { public SectionMargins Margins { get; } = new SectionMargins(); public SectionPage Page { get; } = new SectionPage(); }
 	public class SyntaxHighlightProperties { public Color? ForeColor { get; set; } public Color? BackColor { get; set; } }
 	public class SyntaxHighlightToken

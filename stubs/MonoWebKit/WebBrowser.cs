@@ -2,6 +2,7 @@
 using System;
 using System.Collections.Generic;
 using System.Net;
+using System.Text.RegularExpressions;
 using System.Runtime.Remoting.Messaging;
 using System.Runtime.Remoting.Proxies;
 using System.Threading;
@@ -32,7 +33,7 @@ namespace Mono.WebKit
         public bool Offline { get; set; }
         public INavigation Navigation => this;
         public IDocument Document => Dom<IDocument>((name, args) =>
-            name == "get_Url" ? url : name == "get_DocumentElement" ? Dom<IElement>((n, a) =>
+            name == "get_Url" ? url : name == "GetElementById" ? Element((string)args[0]) : name == "get_DocumentElement" ? Dom<IElement>((n, a) =>
             {
                 if (n == "set_OuterHTML") html = (string)a[0];
                 return n == "get_OuterHTML" ? html : null;
@@ -87,6 +88,18 @@ namespace Mono.WebKit
             if (record) { history.RemoveRange(pos + 1, history.Count - pos - 1); history.Add(target); pos = history.Count - 1; }
             LoadCommited?.Invoke(this, new LoadCommitedEventArgs(target));
             LoadFinished?.Invoke(this, new LoadFinishedEventArgs(target));
+        }
+
+        /// <summary>The element with this id (null if none): its text is read from and written into the page.</summary>
+        IElement Element(string id)
+        {
+            var re = new Regex("(<[^>]*\\bid=[\"']?" + Regex.Escape(id) + "[\"'\\s>][^>]*>)(.*?)(</)", RegexOptions.Singleline | RegexOptions.IgnoreCase);
+            if (!re.IsMatch(html)) return null;
+            return Dom<IElement>((n, a) =>
+            {
+                if (n == "set_InnerText") html = re.Replace(html, m => m.Groups[1].Value + WebUtility.HtmlEncode((string)a[0]) + m.Groups[3].Value, 1);
+                return n == "get_InnerText" ? WebUtility.HtmlDecode(Regex.Replace(re.Match(html).Groups[2].Value, "<[^>]*>", "")) : null;
+            });
         }
 
         /// <summary>A DOM object answering only the members a function knows; others give their default.</summary>

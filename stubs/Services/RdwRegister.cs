@@ -48,7 +48,13 @@ public static class Rdw
                 Carrosserie = "AB", Categorie = "M1", Inrichting = "hatchback", Det = new(2020, 1, 10), ApkVervaldatum = new(2026, 11, 10), Bpm = 2000, Wok = true, MassaLeeg = 1300,
                 MassaRijklaar = 1400, MaxMassa = 1790, Cilinders = 4, Wielbasis = 270, MaxSnelheid = 180, Aslasten = new[] { 960, 880 },
                 Standen = { new() { Datum = new(2024, 1, 8), Waarde = 98000 } } },
-    };
+    }.Concat(Enumerable.Range(1, 24).Select(i => new Voertuig
+    {
+        Kenteken = $"KLM{i:000}", Meldcode = $"{5000 + i}", Vin = $"W0L0XCF0{i % 10}8{4000000 + i}", Merk = "OPEL", Model = "CORSA", Uitvoering = "1.2 ENJOY", Soort = "P", Brandstof = "B",
+        Carrosserie = "AB", Categorie = "M1", Inrichting = "hatchback", Det = new DateTime(2008, 5, 1).AddMonths(i), ApkVervaldatum = new(2027, 5, 1), Bpm = 3000, MassaLeeg = 1000,
+        MassaRijklaar = 1100, MaxMassa = 1550, Cilinders = 4, Wielbasis = 251, MaxSnelheid = 170, Aslasten = new[] { 800, 800 },
+        Standen = { new() { Datum = new(2025, 5, 1), Waarde = 150000 + i * 1000 } },
+    })).ToList();
     public static readonly List<Keurmeester> Keurmeesters = new()
     {
         new("123456", "J.", "de", "Vries", new[] { "AL" }, 12.5m) { Pin = "1234" },
@@ -73,6 +79,11 @@ public static class Rdw
     };
     public static readonly Dictionary<string, string> Niveaus = new() { ["01"] = "Remsysteem", ["01.01"] = "Bedrijfsrem", ["01.02"] = "Remvloeistof", ["02"] = "Wielen en banden", ["02.01"] = "Banden" };
     public static readonly List<Apk> Meldingen = new();
+    public static readonly (string Klant, int Nummer, string Naam, string Plaats)[] Bedrijven = { ("4711", 12345, "GARAGE DE VRIES B.V.", "Werkdorp"), ("4712", 67890, "AUTOBEDRIJF JANSEN", "Ergenshuizen") };
+
+    /// <summary>The RDW company number of a customer number or company number; the first company for an unknown one (a single-account login).</summary>
+    public static int Bedrijf(string klantOfNummer) =>
+        Bedrijven.FirstOrDefault(b => b.Klant == klantOfNummer || b.Nummer.ToString() == klantOfNummer, Bedrijven[0]).Nummer;
     static int s_transactie = 100000;
     public static int NieuweTransactie() => Interlocked.Increment(ref s_transactie);
 
@@ -185,7 +196,7 @@ public static class Rdw
             var v = Voertuigen.FirstOrDefault(x => x.Kenteken == kenteken?.Replace("-", "").ToUpperInvariant());
             if (v == null) return ("S02", null);
             if (km <= 0) return ("F02", null);
-            if (v.Standen.Any(s => s.Datum.Date == DateTime.Today)) return ("I04", null);
+            if (v.Standen.Any(s => s.Bron == "NAP" && s.Datum.Date == DateTime.Today)) return ("I04", null);
             var st = Registreer(v, km, "K", "NAP");
             return (st.Plausibel ? "F00" : "I02", st);
         }
@@ -304,6 +315,9 @@ public static class Rdw
     }
 }
 
+/// <summary>A value that builds its own element (e.g. a SOAP-encoded array).</summary>
+public interface IElement { XElement Maak(XName name); }
+
 /// <summary>XML helpers for the RDW stand-ins: elements from anonymous objects, request values by local name.</summary>
 public static class X
 {
@@ -321,6 +335,7 @@ public static class X
             if (v == null) continue;
             if (p.Name == "__") e.Add(Text(v));
             else if (p.Name.StartsWith('_')) e.SetAttributeValue(p.Name[1..], Text(v));
+            else if (v is IElement m) e.Add(m.Maak(ns + p.Name));
             else if (v is System.Collections.IEnumerable list && v is not string && v is not byte[])
                 foreach (var item in list) e.Add(Obj(ns + p.Name, item, ns));
             else e.Add(Obj(ns + p.Name, v, ns));
@@ -385,5 +400,5 @@ public static class X
 
     /// <summary>All elements with this local name below e (following href references).</summary>
     public static IEnumerable<XElement> All(XElement e, string name) =>
-        (Deref(e)?.Elements() ?? Enumerable.Empty<XElement>()).Select(Deref).SelectMany(c => c.Name.LocalName == name ? new[] { c } : All(c, name));
+        (Deref(e)?.Elements() ?? Enumerable.Empty<XElement>()).SelectMany(c => c.Name.LocalName == name ? new[] { Deref(c) } : All(c, name));
 }

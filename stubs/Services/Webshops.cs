@@ -323,6 +323,8 @@ public class Webshops : IService
     {
         var s = Shops["rijsbergen"];
         var tokens = new ConcurrentDictionary<string, string>();
+        var lineIds = new ConcurrentDictionary<string, Art>();   // exported cart-line ids stay known to the shop, also once their cart is cleared
+        string Remember(string id, Art a) { lineIds[id] = a; return id; }
         XElement Resp(bool ok, params object[] data) => new("Cartal_Rijsbergen_Webservice_response", new XElement("success", ok ? "1" : "0"), new XElement("data", data));
         app.MapGet("/rijsbergen/garagesystems", (string user, string pass, string sessionid, string kenteken) =>
         {
@@ -352,7 +354,7 @@ public class Webshops : IService
                     return Xml(Resp(true, new XElement("cartId", id)));
                 case "shoppingcart/exportCart":
                     return Xml(Resp(true, new XElement("items", Take(cart, false).Select(l => new XElement("item",
-                        new XElement("cartLineId", l.Id), new XElement("matchCode", l.A.Nr), new XElement("supplierArticleGroup", l.A.Groep), new XElement("supplierArticleNumber", l.A.Code),
+                        new XElement("cartLineId", Remember(P("cartId") + "-" + l.Id, l.A)), new XElement("matchCode", l.A.Nr), new XElement("supplierArticleGroup", l.A.Groep), new XElement("supplierArticleNumber", l.A.Code),
                         new XElement("description", l.A.Oms), new XElement("quantity", Q(l.Aantal)), new XElement("advicePrice", F(l.A.Bruto)), new XElement("salesPrice", F(l.A.Netto)),
                         l.A.Groep == 90 ? new XElement("tyreInfo", new XElement("environment", new XElement("fuelEfficiency", "C"), new XElement("grip", "A"), new XElement("noiceLevel", "69"), new XElement("noiceWave", "2"))) : null)))));
                 case "shoppingcart/clearCart":
@@ -362,7 +364,7 @@ public class Webshops : IService
                     var p = x.Element("params");
                     var adds = p.Descendants("matchCodeLine").Select(l => (Find(s, a => a.Nr == (string)l.Element("matchCode")), (string)l.Element("quantity")))
                         .Concat(p.Descendants("supplierArticleNumberLine").Select(l => (Find(s, a => a.Code == (string)l.Element("supplierArticleNumber") && a.Groep.ToString() == (string)l.Element("supplierArticleGroup")), (string)l.Element("quantity"))))
-                        .Concat(p.Descendants("cartLine").Select(l => (Take(cart, false).FirstOrDefault(c => c.Id == (string)l.Element("cartLineId"))?.A, (string)l.Element("quantity")))).ToList();
+                        .Concat(p.Descendants("cartLine").Select(l => (lineIds.GetValueOrDefault((string)l.Element("cartLineId")), (string)l.Element("quantity")))).ToList();
                     if (adds.Any(a => a.Item1 == null)) return Xml(Resp(false, new XElement("error", "Onbekend artikel")));
                     adds.ForEach(a => Add(cart, a.Item1, D(a.Item2)));
                     return Xml(Resp(true));
