@@ -20,7 +20,7 @@ CREATE TABLE RdcVast (
     Rdc_Password varchar(50) NULL,
     Rdc_BedrijfsnrOrb varchar(20) NULL,
     Rdc_CertificateName varchar(100) NULL,
-    Rdc_DatumWijzWachtw datetime NULL,
+    Rdc_DatumWijzWachtw datetime NOT NULL,
     Rdc_GebruikersId varchar(20) NULL,
     Rdc_KeuringsInstantienr varchar(20) NULL,
     Rdc_Klantnr varchar(20) NULL,
@@ -32,7 +32,7 @@ CREATE TABLE RdcVast (
     Rdc_A2SP_UserName varchar(50) NULL,
     Rdc_A2SP_UserNumber varchar(20) NULL,
     Rdc_A2SP_UserPassword varchar(50) NULL,
-    Rdc_DatumBijgewerkt datetime NULL,
+    Rdc_DatumBijgewerkt datetime NOT NULL,
     Rdc_ROB_Username varchar(50) NULL,
     Rdc_ROB_Password varchar(50) NULL,
     Rdc_ROB_Bearer varchar(max) NULL

@@ -124,7 +124,7 @@ Public Class mdlWebshop
 
         _session = WebshopSessionFactory.Instance.GetSession(webshopGegevens, webshopGegevensPerPC, kenteken, autoMerkType)
         ' Set even when no session is found.
-        AllowDirectBestellen = allowDirectBestellen
+        Me.AllowDirectBestellen = allowDirectBestellen
         If _session Is Nothing Then
             EcMsgBox.Show("Geen geschikte catalogusimplementatie gevonden.", MsgBoxStyle.Exclamation, "", Nothing, False)
             Return False

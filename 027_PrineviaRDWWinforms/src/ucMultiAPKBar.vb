@@ -687,7 +687,7 @@ Public Class ucMultiAPKBar
 
             'Save Item to DB
 
-            StoreInDB(sender(e.NewIndex), e)
+            StoreInDB((sender(e.NewIndex)), e)
             FixDBSortID()
 
         End If

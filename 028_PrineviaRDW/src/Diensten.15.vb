@@ -42,7 +42,7 @@ Partial Public Class Diensten
                         rdcExporteur.legitimatieLandVanHerkomst = .Exporteur.LandVanHerkomstLegitimatie.ToString
                         rdcExporteur.naamExporteur = .Exporteur.NaamExporteur
                         rdcExporteur.legitimatienummer = .Exporteur.NummerLegitimatie
-                        rdcExporteur.legitimatiesoort = .Exporteur.SoortLegitimatie.ToString
+                        rdcExporteur.legitimatiesoort = [Enum].Parse(GetType(Prinevia.RDW.RDC.ORX.Legitimatiesoort), .Exporteur.SoortLegitimatie.ToString)
                         mydata.exporteur = rdcExporteur
 
                         ' The counter is sent either as an empty GeenTeller element or as a

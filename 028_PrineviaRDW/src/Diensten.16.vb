@@ -41,7 +41,7 @@ Partial Public Class Diensten
                         exp.legitimatieLandVanHerkomst = .Exporteur.LandVanHerkomstLegitimatie.ToString
                         exp.naamExporteur = .Exporteur.NaamExporteur
                         exp.legitimatienummer = .Exporteur.NummerLegitimatie
-                        exp.legitimatiesoort = CType(.Exporteur.SoortLegitimatie.ToString, RDC.ORX.Legitimatiesoort)
+                        exp.legitimatiesoort = CType([Enum].Parse(GetType(RDC.ORX.Legitimatiesoort), .Exporteur.SoortLegitimatie.ToString), RDC.ORX.Legitimatiesoort)
                         vraag.exporteur = exp
 
                         ' Geen_Teller sends an empty GeenTeller element instead of a tellerstand.

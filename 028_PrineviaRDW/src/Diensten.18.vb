@@ -463,11 +463,8 @@ Partial Public Class Diensten
                             wsResponse = DirectCast(threadRunner.ThreadedFunctionBlocking(Function(x) wsService.opvragenStatusVrw(DirectCast(x, Prinevia.RDW.RDC.ORX.StatusVrwVraag)), New Object() {wsQuery}), Prinevia.RDW.RDC.ORX.StatusVrwAntwoord)
                             If Not (wsResponse Is Nothing) Then
                                 With data.Antwoord
-                                    ' statusVrw goes through Integer into RDW_Wokstatus, so the
-                                    ' enum's numbers must match the service's values. VB does not
-                                    ' check the cast, so a number with no enum member is kept as
-                                    ' that raw number.
-                                    .Wokstatus = CType(CInt(wsResponse.statusVrw), RDW_Wokstatus)
+                                    ' statusVrw True: the vehicle waits for inspection (J).
+                                    .Wokstatus = If(wsResponse.statusVrw, RDW_Wokstatus.J, RDW_Wokstatus.N)
                                     ' Kenteken is taken from the request, because the answer is
                                     ' read only for statusVrw.
                                     .Kenteken = wsQuery.kenteken

@@ -19,7 +19,7 @@ Partial Public Class Diensten
 		Try
 			Select Case provider
 				Case RDW_Provider.RDC
-					Dim vraagRDC As New RDC.ORX.invoerenVerkoopVraag
+					Dim vraagRDC As New RDC.ORX.invoerenVerkoopVraag With {.inVoorraadIdentificatie = New RDC.ORX.InVoorraadIdentificatie, .koper = New RDC.ORX.Bedrijf}
 					With data.Aanvraag
 						vraagRDC.inVoorraadIdentificatie.kenteken = .Kenteken
 						vraagRDC.inVoorraadIdentificatie.meldcode = .Meldcode
@@ -243,7 +243,7 @@ Partial Public Class Diensten
 				Case RDW_Provider.RDC
 					' Withdrawal only identifies the vehicle and the seller. No buyer or counter
 					' data is sent.
-					Dim vraagRDC As New RDC.ORX.intrekkenOpenstaandeVerkoopVraag
+					Dim vraagRDC As New RDC.ORX.intrekkenOpenstaandeVerkoopVraag With {.inVoorraadIdentificatie = New RDC.ORX.InVoorraadIdentificatie}
 					With data.Aanvraag
 						vraagRDC.rdwBedrijfsnummer = .BedrijfsnummerVerkoper
 						vraagRDC.inVoorraadIdentificatie.kenteken = .Kenteken

@@ -256,7 +256,7 @@ Partial Public Class Diensten
                         ' below.
                         Using t As New ThreaderV2(Of A2SP.APK.Backend_Apk_Result_OpvragenKeurmeesterGegevens)
                             Dim response = t.ThreadedFunctionBlocking(
-                                Function() service.opvragenKeurmeesterGegevens(da.RDCNummer))
+                                Function() service.opvragenKeurmeesterGegevens(da))
 
                             If Not response Is Nothing Then
 

@@ -64,6 +64,7 @@ Partial Public Class HostJobs
         Dim links = HostJobs.Links(New KeyValuePair(Of Uri, String)(b.Url, b.DocumentText), part)
         If links.Count <= n Then Return False
         Console.WriteLine("  [{0}] '{1}': click {2}", form.Text, Title(b.DocumentText), links(n).PathAndQuery)
+        b.Focus()
         If browse Then b.Navigate(links(n)) Else Fetch(links(n))
         Return True
     End Function
@@ -101,11 +102,17 @@ Friend Class ScreenSteps
     End Sub
 
     Private Sub Tick(sender As Object, e As EventArgs)
-        If m_busy OrElse m_steps.Count = 0 OrElse Application.OpenForms.Count = 0 Then Return
+        If m_busy OrElse Application.OpenForms.Count = 0 Then Return
         m_busy = True
         Dim form = Application.OpenForms(Application.OpenForms.Count - 1)
         Try
-            If m_steps.Peek()(form) Then m_steps.Dequeue()
+            If m_steps.Count > 0 AndAlso m_steps.Peek()(form) Then
+                m_steps.Dequeue()
+            ElseIf form.GetType().Name = "MessageBoxForm" Then
+                ' A message no step waits for: the user reads it and presses Enter.
+                Console.WriteLine("  [{0}] {1}", form.Text, form.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(form))
+                ScreenUser.Key(form, Keys.Enter)
+            End If
         Catch ex As Exception
             Console.WriteLine("  step on [{0}] failed: {1}", form.Text, ex.Message)
             m_steps.Dequeue()

@@ -171,7 +171,7 @@ namespace DevExpress.Utils
 	}
 
 	/// <summary>A list of images, as an ImageList that also keeps the Image objects.</summary>
-	public class ImageCollection : Component
+	public class ImageCollection : Component, ISupportInitialize
 	{
 		public ImageCollection() { }
 		public ImageCollection(IContainer c) { c?.Add(this); }

@@ -483,7 +483,7 @@ namespace DevExpress.XtraEditors
 
 	public interface IEditValue { object EditValue { get; set; } }
 	/// <summary>The text box inside a text editor.</summary>
-	public class TextBoxMaskBox : TextBox { }
+	public class TextBoxMaskBox : TextBox { protected override bool IsInputKey(Keys k) => (k & Keys.KeyCode) == Keys.Enter && Parent is BaseEdit b && b.EnterMoveNextControl || base.IsInputKey(k); }
 
 	public class ImageOptions { public Image Image { get; set; } public ImageLocation Location { get; set; } }
 	public enum ImageAlignToText { None, LeftTop, LeftCenter, LeftBottom, RightTop, RightCenter, RightBottom, TopLeft, TopCenter, TopRight, BottomLeft, BottomCenter, BottomRight }
@@ -577,7 +577,7 @@ namespace DevExpress.XtraEditors
 		{
 			props.RaiseKeyDown(this, e);
 			if (!e.Handled && e.KeyCode == Keys.Enter && !e.Shift && EnterMoveNextControl && !(Box is TextBox tb && tb.Multiline))
-			{ e.Handled = e.SuppressKeyPress = true; var f = FindForm(); f?.SelectNextControl(this, true, true, true, true); }
+			{ e.Handled = e.SuppressKeyPress = true; var f = FindForm(); f?.SelectNextControl(Box ?? this, true, true, true, true); }
 		}
 		public virtual bool EnterMoveNextControl { get; set; }
 		public bool IsModified { get; set; }

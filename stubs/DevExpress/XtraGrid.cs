@@ -33,7 +33,13 @@ namespace DevExpress.XtraGrid
 		public const int InvalidRowHandle = int.MinValue, NewItemRowHandle = int.MinValue + 1, AutoFilterRowHandle = int.MinValue + 2;
 		internal readonly GridBox Box;
 		BaseView main; object ds; string dm = "";
-		public GridControl() { Box = new GridBox(this) { Dock = DockStyle.Fill }; Controls.Add(Box); Size = new Size(400, 200); }
+		public GridControl()
+		{
+			Box = new GridBox(this) { Dock = DockStyle.Fill }; Controls.Add(Box); Size = new Size(400, 200);
+			Box.KeyDown += (s, e) => OnKeyDown(e); Box.KeyUp += (s, e) => OnKeyUp(e); Box.KeyPress += (s, e) => OnKeyPress(e);
+			Box.Click += (s, e) => OnClick(e); Box.DoubleClick += (s, e) => OnDoubleClick(e); Box.MouseDown += (s, e) => OnMouseDown(e); Box.MouseUp += (s, e) => OnMouseUp(e);
+			Box.GotFocus += (s, e) => OnGotFocus(e); Box.LostFocus += (s, e) => OnLostFocus(e);
+		}
 		public ViewRepositoryCollection ViewCollection { get; } = new ViewRepositoryCollection();
 		public RepositoryItemCollection RepositoryItems { get; } = new RepositoryItemCollection();
 		public GridLevelNode LevelTree { get; } = new GridLevelNode();
@@ -74,12 +80,16 @@ namespace DevExpress.XtraGrid
 			DoubleBuffered = true; StandardTab = true;
 		}
 		ColumnView View => grid.MainView as ColumnView;
+		/// <summary>Enter, Tab and Escape close or cancel an open cell editor; Enter or F2 opens one; otherwise Enter only raises KeyDown.</summary>
 		protected override bool ProcessDialogKey(Keys k)
 		{
-			var v = View;
-			if (v != null && (k == Keys.Enter || k == Keys.F2) && v.ActiveEditor == null && v.CanEditFocused) { v.ShowEditor(); return true; }
+			var v = View; var key = k & Keys.KeyCode;
+			if (v?.ActiveEditor != null && (key == Keys.Enter || key == Keys.Tab || key == Keys.Escape)) { v.EditorKey(k); return true; }
+			if (v != null && (key == Keys.Enter || key == Keys.F2) && v.CanEditFocused) { v.ShowEditor(); return true; }
+			if (key == Keys.Enter) { OnKeyDown(new KeyEventArgs(k)); return true; }
 			return base.ProcessDialogKey(k);
 		}
+		protected override bool ProcessDataGridViewKey(KeyEventArgs e) => e.KeyCode == Keys.Enter || base.ProcessDataGridViewKey(e);
 		protected override void OnKeyPress(KeyPressEventArgs e)
 		{
 			base.OnKeyPress(e);
@@ -599,11 +609,15 @@ namespace DevExpress.XtraGrid.Views.Base
 			if (typed != null && ed is TextEdit te && !(ed is ComboBoxEditBase)) { te.EditValue = ri is RepositoryItemTextEdit rt ? rt.ParseText(typed) : typed; te.IsModified = true; te.SelectionStart = typed.Length; }
 			ShownEditor?.Invoke(this, EventArgs.Empty);
 		}
+		internal void EditorKey(Keys k)
+		{
+			if ((k & Keys.KeyCode) == Keys.Escape) HideEditor();
+			else if (CloseEditor() && (k & Keys.KeyCode) == Keys.Tab) MoveColumn((k & Keys.Shift) != 0 ? -1 : 1);
+		}
 		void EditorKeyDown(object s, KeyEventArgs e)
 		{
 			if (e.Handled) return;
-			if (e.KeyCode == Keys.Escape) { e.Handled = true; HideEditor(); }
-			else if (e.KeyCode == Keys.Enter || e.KeyCode == Keys.Tab) { e.Handled = e.SuppressKeyPress = true; if (CloseEditor() && e.KeyCode == Keys.Tab) MoveColumn(e.Shift ? -1 : 1); }
+			if (e.KeyCode == Keys.Escape || e.KeyCode == Keys.Enter || e.KeyCode == Keys.Tab) { e.Handled = e.SuppressKeyPress = true; EditorKey(e.KeyData); }
 			else if ((e.KeyCode == Keys.Up || e.KeyCode == Keys.Down) && !(s is MemoEdit) && !(s is ComboBoxEditBase)) { e.Handled = true; if (CloseEditor()) MoveBy(e.KeyCode == Keys.Up ? -1 : 1); }
 		}
 		void MoveColumn(int d) { var cs = Box.CurrentCell; if (cs == null) return; int i = cs.ColumnIndex + d; if (i >= 0 && i < Box.Columns.Count) Box.CurrentCell = Box.Rows[cs.RowIndex].Cells[i]; }

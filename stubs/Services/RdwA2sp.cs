@@ -5,14 +5,24 @@ using static X;
 public class RdwA2sp : IService
 {
     static readonly XNamespace Xsi = "http://www.w3.org/2001/XMLSchema-instance", SoapEnc = "http://schemas.xmlsoap.org/soap/encoding/";
+    /// <summary>The namespaces the client's proxy gives some of its encoded types.</summary>
+    const string ApkTypen = "https://rdwapi.example/Apk", RvTypen = "https://vehicleapi.example/Rv";
+
+    /// <summary>Lists the client walks through without looking at the melding first: sent empty with a refusal.</summary>
+    static readonly Dictionary<string, (string, Lijst)> LegeLijst = new()
+    {
+        ["opvragenKeurmeesterGegevens"] = ("bevoegdheid", new("Cls_Backend_DataTypes_Rdw_Apk_Bevoegdheid", Array.Empty<object>(), ApkTypen)),
+        ["opvragenKeuringsinstantieGegevens"] = ("erkenningGegevens", new("Cls_Backend_DataTypes_Rdw_Apk_Erkenning", Array.Empty<object>(), ApkTypen)),
+    };
 
     /// <summary>A SOAP-encoded array of items of one type.</summary>
-    record Lijst(string Type, IEnumerable<object> Items) : IElement
+    record Lijst(string Type, IEnumerable<object> Items, string Ns = null) : IElement
     {
         public XElement Maak(XName name)
         {
             var items = Items.ToList();
-            return new XElement(name, new XAttribute(Xsi + "type", "soapenc:Array"), new XAttribute(SoapEnc + "arrayType", $"tns:{Type}[{items.Count}]"), items.Select(i => Obj("Item", i, XNamespace.None)));
+            return new XElement(name, Ns == null ? null : new XAttribute(XNamespace.Xmlns + "t", Ns), new XAttribute(Xsi + "type", "soapenc:Array"),
+                                new XAttribute(SoapEnc + "arrayType", $"{(Ns == null ? "tns" : "t")}:{Type}[{items.Count}]"), items.Select(i => Obj("Item", i, XNamespace.None)));
         }
     }
 
@@ -39,7 +49,7 @@ public class RdwA2sp : IService
                     naam = k.VolledigeNaam, adresregel1 = $"{k.Straat} {k.Huisnummer}", adresregel2 = $"{k.Postcode} {k.Woonplaats}", adresregel3 = k.Locatie, keurmeesterPasnummer = int.Parse(k.Pas),
                     keurmeesterEinddatum = "20301231", mobiel = k.Mobiel, email = k.Email,
                     bevoegdheid = new Lijst("Cls_Backend_DataTypes_Rdw_Apk_Bevoegdheid", k.Bevoegdheden.Select(b => (object)new { soortBevoegdheid = b, begindatumBevoegdheid = "20150101",
-                        einddatumBevoegdheid = "20301231", herorientatieDatumSoortErkenning = "20280101", cusumStand = k.Cusum })),
+                        einddatumBevoegdheid = "20301231", herorientatieDatumSoortErkenning = "20280101", cusumStand = k.Cusum }), ApkTypen),
                 };
             },
             ["opvragenKeuringsinstantieGegevens"] = q =>
@@ -49,7 +59,7 @@ public class RdwA2sp : IService
                 {
                     keuringsinstantieNummer = ki.Nummer, naam = ki.Naam, soort = 1, straat = ki.Straat, huisnummer = int.Parse(ki.Huisnummer), postcodeCijfers = int.Parse(ki.Postcode[..4]),
                     postcodeLetters = ki.Postcode[4..], woonplaats = ki.Woonplaats, telefoonnummer = ki.Telefoon,
-                    erkenningGegevens = new Lijst("Cls_Backend_DataTypes_Rdw_Apk_Erkenning", ki.Erkenningen.Select(e => (object)new { soortErkenning = e.Soort, statusErkenning = e.Status, cusumStand = e.Cusum, inGevarenzone = e.Cusum > 25 })),
+                    erkenningGegevens = new Lijst("Cls_Backend_DataTypes_Rdw_Apk_Erkenning", ki.Erkenningen.Select(e => (object)new { soortErkenning = e.Soort, statusErkenning = e.Status, cusumStand = e.Cusum, inGevarenzone = e.Cusum > 25 }), ApkTypen),
                 };
             },
             ["wijzigenKeurmeesterGegevens"] = q =>
@@ -95,12 +105,12 @@ public class RdwA2sp : IService
                 return new
                 {
                     kenteken = v.Kenteken, voertuigSoortAanduiding = v.Soort, merk = v.Merk, model = $"{v.Model} {v.Uitvoering}", voertuigIdentificatieNummer = v.Vin, plaatsVoertuigIdentificatieNummerVoluit = "Rechts in motorruimte",
-                    brandstofTypen = new Lijst("Backend_Rv_Result_RaadpleegVoertuig_BrandstofType", new object[] { new { type = v.Brandstof, geluidsniveau = "70", toerental = "3000", opgegevenMaximumsnelheid = v.MaxSnelheid } }),
+                    brandstofTypen = new Lijst("Backend_Rv_Result_RaadpleegVoertuig_BrandstofType", new object[] { new { type = v.Brandstof, geluidsniveau = "70", toerental = "3000", opgegevenMaximumsnelheid = v.MaxSnelheid } }, RvTypen),
                     samengesteldeVoertuigCategorie = v.Categorie, eegVoertuigCategorieOmschrijving = v.Categorie, datumEersteToelating = Rdw.Ymd(v.Det), technischeMaximumMassa = v.MaxMassa,
                     massaBedrijfsklaar = v.MassaRijklaar, massaLedig = v.MassaLeeg, roetfilterVerplicht = v.Brandstof == "D" ? "J" : "N", inrichtingOmschrijving = v.Inrichting, aantalCilinders = v.Cilinders.ToString(),
                     wielBasis = v.Wielbasis.ToString(), maxMassa = v.MaxMassa.ToString(), afstandVoorzijdeVoertuigHartKoppeling = "0", keuringType = "APK", vervalDatumKeuring = Rdw.Ymd(v.ApkVervaldatum),
-                    carrosserieTypen = new Lijst("Backend_Rv_Result_RaadpleegVoertuig_CarrosserieType", new object[] { new { volgnummer = 1, codering = v.Carrosserie } }),
-                    assen = new Lijst("Backend_Rv_Result_RaadpleegVoertuig_As", v.Aslasten.Select((l, i) => (object)new { nummer = i + 1, maximumLast = l })),
+                    carrosserieTypen = new Lijst("Backend_Rv_Result_RaadpleegVoertuig_CarrosserieType", new object[] { new { volgnummer = 1, codering = v.Carrosserie } }, RvTypen),
+                    assen = new Lijst("Backend_Rv_Result_RaadpleegVoertuig_As", v.Aslasten.Select((l, i) => (object)new { nummer = i + 1, maximumLast = l }), RvTypen),
                     meldingSoort = v.Wok ? "W" : null, meldingNummer = v.Wok ? 42 : (int?)null, melding = v.Wok ? "Voertuig wacht op keuren" : null,
                 };
             },
@@ -253,12 +263,22 @@ public class RdwA2sp : IService
         XNamespace ns = "https://rdwapi.cartalk.nl/" + dienst;
         Soap.Map(app, "/7.4/Soap/" + dienst, ns, ops.ToDictionary(o => o.Key, o => (Func<XElement, object>)(q =>
         {
-            object terug; Console.WriteLine("TMPLOG " + q.Document);
+            XElement terug;
             lock (Rdw.Sync)
-                try { terug = o.Value(q); }
-                catch (RdwFout f) { terug = new { kenteken = V(q, "kenteken"), meldcode = V(q, "meldcode"), erkenning = Erkenning(V(q, "erkenning")), meldingSoort = "F", meldingNummer = f.Nummer, melding = f.Message }; }
+                try { terug = Obj("return", o.Value(q), XNamespace.None); }
+                catch (RdwFout f)
+                {
+                    terug = Obj("return", new
+                    {
+                        kenteken = V(q, "kenteken"), meldcode = V(q, "meldcode"), erkenning = Erkenning(V(q, "erkenning")), keurmeesterPasnummer = I(q, "keurmeesterPasnummer"),
+                        teller = I(q, "teller", "stand") is int stand ? new { stand, eenheid = V(q, "teller", "eenheid") } : null, bedrijfsnummerVerkoper = I(q, "input", "bedrijfsnummerVerkoper"),
+                        bedrijfsnummer = El(q, "bedrijfsnummer") == null ? (int?)null : Rdw.Bedrijf(V(q, "bedrijfsnummer")),
+                        orvId = 0, meldingSoort = "F", meldingNummer = f.Nummer, melding = f.Message,
+                    }, XNamespace.None);
+                    if (LegeLijst.TryGetValue(o.Key, out var leeg)) terug.Add(leeg.Item2.Maak(leeg.Item1));
+                }
             return new XElement(ns + (q.Name.LocalName + "Response"), new XAttribute(XNamespace.Xmlns + "tns", ns), new XAttribute(XNamespace.Xmlns + "xsi", Xsi),
-                                new XAttribute(XNamespace.Xmlns + "soapenc", SoapEnc), Obj("return", terug, XNamespace.None));
+                                new XAttribute(XNamespace.Xmlns + "soapenc", SoapEnc), terug);
         })));
     }
 

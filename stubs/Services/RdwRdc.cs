@@ -160,7 +160,7 @@ public class RdwRdc : IService
             },
             ["opvragenVrijwaringsbewijs"] = q => Antwoord(Doc + "opvragenVrijwaringsbewijsAntwoord", "Vrijwaringsbewijs", new { document = Rdw.Vrijwaring(Rdw.Zoek(V(q, "kenteken"))) }),
             ["opvragenVoorraadbewijs"] = q => Antwoord(Doc + "opvragenVoorraadbewijsAntwoord", "Bedrijfsvoorraadbewijs", new { document = Rdw.Voorraadbewijs(Rdw.Zoek(V(q, "kenteken")), I(q, "rdwBedrijfsnummer")) }),
-            ["StatusVrwVraag"] = q => Obj(Vrw + "opvragenStatusVrwAntwoord", new { statusVrw = Rdw.Zoek(V(q, "kenteken")).Wok }),
+            ["opvragenStatusVrw"] = q => Obj(Vrw + "opvragenStatusVrwAntwoord", new { statusVrw = Rdw.Zoek(V(q, "kenteken")).Wok }),
             ["raadplegenVoorraadStatusVraag"] = q =>
             {
                 var v = Rdw.Zoek(V(q, "kenteken"));

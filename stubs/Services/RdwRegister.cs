@@ -34,7 +34,7 @@ public static class Rdw
     public record Controlepunt(string Code, string Omschrijving, string Artikel, string[] Acties, string Soorten, string Niveau, DateTime Gewijzigd);
 
     public static readonly object Sync = new();
-    public static readonly List<Voertuig> Voertuigen = new()
+    public static readonly List<Voertuig> Voertuigen = new List<Voertuig>
     {
         new() { Kenteken = "61ZXN8", Meldcode = "4321", Vin = "WVWZZZAUZJW214321", Merk = "VOLKSWAGEN", Model = "GOLF", Uitvoering = "1.4 TSI COMFORTLINE", Soort = "P", Brandstof = "B",
                 Carrosserie = "AB", Categorie = "M1", Inrichting = "hatchback", Det = new(2018, 3, 15), ApkVervaldatum = new(2027, 1, 20), Bpm = 4200, MassaLeeg = 1205, MassaRijklaar = 1305,
@@ -105,11 +105,10 @@ public static class Rdw
     public static Keuringsinstantie Instantie(string nummer) =>
         Instanties.FirstOrDefault(x => x.Nummer == (nummer ?? "").ToUpperInvariant()) ?? throw new RdwFout(6, "Keuringsinstantie onbekend");
 
-    /// <summary>Adds an odometer reading; a reading below the last one is kept but marked implausible.</summary>
+    /// <summary>Adds an odometer reading; a reading below an earlier one is kept but marked implausible.</summary>
     public static Stand Registreer(Voertuig v, int waarde, string eenheid, string bron, DateTime? datum = null)
     {
-        var laatste = v.Laatste;
-        var s = new Stand { Datum = datum ?? DateTime.Now, Waarde = waarde, Eenheid = string.IsNullOrEmpty(eenheid) ? "K" : eenheid, Bron = bron, Plausibel = laatste == null || waarde >= laatste.Waarde };
+        var s = new Stand { Datum = datum ?? DateTime.Now, Waarde = waarde, Eenheid = string.IsNullOrEmpty(eenheid) ? "K" : eenheid, Bron = bron, Plausibel = v.Standen.All(x => waarde >= x.Waarde) };
         v.Standen.Add(s);
         return s;
     }
@@ -287,8 +286,6 @@ public static class Rdw
 
     // ---- text ----
     public static readonly CultureInfo Inv = CultureInfo.InvariantCulture;
-    public static string Datum(DateTime d) => d.ToString("yyyy-MM-dd");
-    public static string Tijd(DateTime d) => d.ToString("HH:mm:ss");
     public static string DatumTijd(DateTime d) => d.ToString("yyyy-MM-ddTHH:mm:ss");
     public static string Ymd(DateTime? d) => d?.ToString("yyyyMMdd");
     public static string Hm(DateTime d) => d.ToString("HH:mm");
@@ -321,13 +318,13 @@ public interface IElement { XElement Maak(XName name); }
 /// <summary>XML helpers for the RDW stand-ins: elements from anonymous objects, request values by local name.</summary>
 public static class X
 {
-    /// <summary>An element from an object: properties become child elements in ns (arrays repeat), "_name" an attribute, "__" the text; nulls are left out.</summary>
+    /// <summary>An element from an object: properties become child elements in ns (arrays repeat, an XElement is taken over under the property's name), "_name" an attribute, "__" the text; nulls are left out.</summary>
     public static XElement Obj(XName name, object o, XNamespace ns = null)
     {
         ns ??= name.Namespace;
         var e = new XElement(name);
         if (o == null) return e;
-        if (o is XElement x) return x;
+        if (o is XElement x) return new XElement(name, x.Attributes().Where(a => !a.IsNamespaceDeclaration), x.Nodes());
         if (Leaf(o)) { e.Value = Text(o); return e; }
         foreach (var p in o.GetType().GetProperties())
         {
@@ -360,11 +357,9 @@ public static class X
     public static XElement Echo(XElement req, XName name, object extra)
     {
         var e = new XElement(name, req.Attributes().Where(a => !a.IsNamespaceDeclaration), req.Elements());
-        foreach (var c in Obj(name, extra).Elements().ToList())
-        {
-            e.Elements(c.Name).Remove();
-            e.Add(c);
-        }
+        var nieuw = Obj(name, extra).Elements().ToList();
+        e.Elements().Where(c => nieuw.Any(n => n.Name == c.Name)).Remove();
+        e.Add(nieuw);
         return e;
     }
 

@@ -120,7 +120,7 @@ public class RdwVwe : IService
 
         Vwe(app, "/wsOKR/wsOKR.asmx", new()
         {
-            ["VersturenTellerstandRDWv2"] = new("response", i =>
+            ["versturentellerstandrdwv2"] = new("response", i =>
             {
                 var d = El(i, "tellerstanddata");
                 var s = Rdw.Registreer(Rdw.Zoek(V(d, "kenteken")), I(d, "tellerstand") ?? 0, V(d, "afstandseenheidtellerstand"), V(d, "broncodetellerstand"));
@@ -221,7 +221,7 @@ public class RdwVwe : IService
             var uit = Obj(ns + o.Value.Uit, rest);
             uit.AddFirst(El(invoer, "client"), Obj(ns + "loginresult", new { code = ingelogd ? 0 : 2, melding = ingelogd ? "" : "Onbekende gebruiker of wachtwoord" }));
             return new XElement(ns + (q.Name.LocalName + "Response"), uit);
-        })));
+        }), StringComparer.OrdinalIgnoreCase));
 
     /// <summary>The defect catalogue in three levels: main group, a level 1 of its own, subgroups with their defects.</summary>
     static object Gebrekenlijst() => Rdw.Niveaus.Keys.Where(k => k.Length == 2).Select(n0 => new
@@ -231,7 +231,7 @@ public class RdwVwe : IService
         {
             coderdw = n2, omschrijving = Rdw.Niveaus[n2],
             gebreken = new { gebrek = Rdw.Punten(null).Where(c => c.Niveau == n2).Select(c => new { code = c.Code, coderdw = n2 + "." + c.Code, artikelnr = c.Artikel, omschrijving = c.Omschrijving,
-                soort = string.Join(",", c.Acties), datumingang = new DateTime(2020, 1, 1), datumexpiratie = new DateTime(2099, 12, 31), isvooraanhanger = c.Soorten.Contains('A'),
+                soort = c.Acties.Contains("REP") ? "reparatiepunt" : c.Acties.Contains("ADV") ? "adviespunt" : c.Acties.Contains("OPM") ? "opmerking" : c.Acties.Contains("RAP") ? "reparatieadviespunt" : "afkeurpunt", datumingang = new DateTime(2020, 1, 1), datumexpiratie = new DateTime(2099, 12, 31), isvooraanhanger = c.Soorten.Contains('A'),
                 isvoorbedrijfsvoertuig = c.Soorten.Contains('B'), isvoordriewieligvoertuig = false, isvoorpersonenauto = c.Soorten.Contains('P'), isvoorlandbosbouwvoertuig = false }) },
         }) } } } },
     }).ToList();
@@ -250,14 +250,14 @@ public class RdwVwe : IService
     /// <summary>An APK report in VWE form: transaction, vehicle and apk part (the request's, or rebuilt from the register).</summary>
     static object Apk(Rdw.Apk a, XElement apk = null)
     {
-        object Punten(string actie, bool metAantal) => a.Gebreken.Where(g => g.Actie == actie).Select(g => metAantal ? (object)new { code = g.Code, aantal = g.Aantal, toelichting = g.Toelichting } : new { code = g.Code, toelichting = g.Toelichting }).ToList();
+        object Punten(string actie, bool metAantal) => a.Gebreken.Where(g => g.Actie == actie || actie == "REP" && g.Actie == "AFK").Select(g => metAantal ? (object)new { code = g.Code, aantal = g.Aantal, toelichting = g.Toelichting } : new { code = g.Code, toelichting = g.Toelichting }).ToList();
         return new
         {
             transactie = Transactie(a, a.Melding),
             voertuig = new { kenteken = a.Kenteken, meldcode = a.Meldcode, statuscodetellerstand = a.Stand.HasValue ? "00" : "X", tellerstand = a.Stand, afstandseenheidtellerstand = a.Eenheid },
             apk = (object)apk ?? new { goedgekeurd = a.Goed, soorterkenning = a.Erkenning, keurmeesterpasnummer = a.Pas, adviespunten = new { adviespunt = Punten("ADV", false) },
                 opmerkingen = new { opmerking = Punten("OPM", false) }, reparatieadviespunten = new { reparatieadviespunt = Punten("RAP", false) },
-                reparatiepunten = new { reparatiepunt = Punten("REP", true) }, afkeurpunten = new { afkeurpunt = Punten("AFK", true) }, kinummerinrichting = a.Ki },
+                reparatiepunten = new { reparatiepunt = Punten("REP", true) }, kinummerinrichting = a.Ki },
         };
     }
 

@@ -42,8 +42,8 @@ Namespace A2SP.APK
             Return wijzigenKeurmeesterPincode("", "", "", "", CInt(pasnummer), "", pincodeNieuw)
         End Function
 
-        Public Function opvragenKeurmeesterGegevens(keurmeesterPasnummer As String) As Backend_Apk_Result_OpvragenKeurmeesterGegevens
-            Return opvragenKeurmeesterGegevens("", "", "", "", CInt(keurmeesterPasnummer), "", True)
+        Public Function opvragenKeurmeesterGegevens(aanvraag As dataEKIAPK_opvragenKeurmeester.aanvraagClass) As Backend_Apk_Result_OpvragenKeurmeesterGegevens
+            Return opvragenKeurmeesterGegevens(aanvraag.RDCNummer, "", "", "", CInt(aanvraag.PasnummerKeurmeester), aanvraag.PincodeKeurmeester, True)
         End Function
 
         Public Function opvragenKeuringsinstantieGegevens(keuringsinstantieNummer As String) As Backend_Apk_Result_OpvragenKeuringsinstantieGegevens

@@ -1,0 +1,24 @@
+/* Stand-in for user32.dll GetFocus under Mono: answers the window that has the keyboard focus in Mono's WinForms (XplatUI.GetFocus). */
+#define _GNU_SOURCE
+#include <dlfcn.h>
+#include <stddef.h>
+
+typedef void *P;
+
+P GetFocus(void)
+{
+    static P method;
+    P (*invoke)(P, P, P *, P *) = dlsym(RTLD_DEFAULT, "mono_runtime_invoke");
+    P (*unbox)(P) = dlsym(RTLD_DEFAULT, "mono_object_unbox");
+    if (!method) {
+        P (*image_loaded)(const char *) = dlsym(RTLD_DEFAULT, "mono_image_loaded");
+        P (*class_from_name)(P, const char *, const char *) = dlsym(RTLD_DEFAULT, "mono_class_from_name");
+        P (*method_from_name)(P, const char *, int) = dlsym(RTLD_DEFAULT, "mono_class_get_method_from_name");
+        P image = image_loaded("System.Windows.Forms");
+        P klass = image ? class_from_name(image, "System.Windows.Forms", "XplatUI") : NULL;
+        method = klass ? method_from_name(klass, "GetFocus", 0) : NULL;
+        if (!method) return NULL;
+    }
+    P result = invoke(method, NULL, NULL, NULL);
+    return result ? *(P *)unbox(result) : NULL;
+}
