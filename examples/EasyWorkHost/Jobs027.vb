@@ -53,10 +53,15 @@ Partial Public Class HostJobs
         Return uc
     End Function
 
+    ''' <summary>The last transaction reference the RDW gave, which the user types when the screen asks for it.</summary>
+    Private Shared Referentie027 As String = ""
+
     Private Shared Sub Transactie027(naam As String, t As ED_RDWTransactie)
         Dim apk = TryCast(t, ED_RDWTransactieAPK)
         Console.WriteLine("host: {0} {1} {2} transactie {3} {4:dd-MM-yyyy HH:mm} teller {5}{6} {7}{8}", naam, t.Dienst, t.Kenteken, t.Transactienummer, t.Transactiedatum, t.Tellerstand, t.Tellersoort,
                           If(t.Document Is Nothing, "", $"document {t.Document.Length} bytes "), If(apk Is Nothing, "", $"goedgekeurd {apk.APKGoedgekeurd} vervalt {apk.APKVervalDatum:dd-MM-yyyy}"))
+        Dim referentie = t.AntwoordVelden.FirstOrDefault(Function(p) p.Name.ToLower().Contains("referentie") AndAlso CStr(p.Value) <> "")
+        If referentie IsNot Nothing Then Referentie027 = CStr(referentie.Value)
         For Each p In t.AntwoordVelden.Take(6)
             Console.WriteLine("    {0}: {1}", p.Name, p.Value)
         Next
@@ -71,6 +76,11 @@ Partial Public Class HostJobs
                                         Dim text = CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f))
                                         Console.WriteLine("message box '{0}': {1} -> Yes", f.Text, text?.Replace(vbCrLf, " / "))
                                         f.DialogResult = DialogResult.Yes
+                                    ElseIf TypeOf f Is Prinevia.EasyCore.WinForms.FrmTekstInvoerScherm Then
+                                        Dim invoer = CType(f, Prinevia.EasyCore.WinForms.FrmTekstInvoerScherm)
+                                        ScreenUser.Find(Of DevExpress.XtraEditors.TextEdit)(f).EditValue = Referentie027
+                                        Console.WriteLine("prompt '{0}': {1} := {2} -> OK", f.Text, invoer.Veldomschrijving, invoer.Veldtekst)
+                                        f.DialogResult = DialogResult.OK
                                     ElseIf TypeOf f Is frmPDFDevX Then
                                         Snap015(f, Shot027(f.Text))
                                         f.Close()
@@ -96,17 +106,23 @@ Partial Public Class HostJobs
         Return CType(Field027(uc, "nbcDiensten"), DevExpress.XtraNavBar.NavBarControl).Groups.Cast(Of DevExpress.XtraNavBar.NavBarGroup)().SelectMany(Function(g) g.ItemLinks.Cast(Of DevExpress.XtraNavBar.NavBarItemLink)())
     End Function
 
-    ''' <summary>Clicks the service in the nav bar.</summary>
+
+    ''' <summary>Set while the picked service is not in the menu: the fields and F1 that follow are skipped, as the user cannot reach them.</summary>
+    Private Shared Overslaan027 As Boolean
+
     Friend Shared Sub Dienst027(uc As ucDiensten, item As String)
         Dim nbi = Field027(uc, item)
         Dim link = Nav027(uc).First(Function(l) l.Item Is nbi)
-        Console.WriteLine("service '{0}'{1}", link.Caption, If(link.Visible, "", " (not offered by this provider)"))
+        Console.WriteLine("service '{0}'{1}", link.Caption, If(link.Visible, "", ": not offered by this provider"))
+        Overslaan027 = Not link.Visible
+        If Overslaan027 Then Return
         link.PerformClick()
         Pump023()
     End Sub
 
     ''' <summary>Types into editors by name: a plate field is then left, so the screen looks the vehicle up.</summary>
     Friend Shared Sub Vul027(uc As ucDiensten, ParamArray velden As (Naam As String, Waarde As Object)())
+        If Overslaan027 Then Return
         For Each v In velden
             Dim c = Find027(uc, v.Naam)
             If TypeOf c Is DevExpress.XtraEditors.BaseEdit Then CType(c, DevExpress.XtraEditors.BaseEdit).EditValue = v.Waarde Else c.Text = CStr(v.Waarde)
@@ -131,6 +147,7 @@ Partial Public Class HostJobs
 
     ''' <summary>Presses F1 (send) as the host's key handler passes it on, then prints the answer grid of the page and takes a picture.</summary>
     Friend Shared Sub Verstuur027(uc As ucDiensten, Optional shot As String = Nothing)
+        If Overslaan027 Then Return
         uc.FunctionKeyPressed(Keys.F1)
         Pump023()
         Antwoord027(uc)
@@ -233,8 +250,11 @@ Partial Public Class HostJobs
         Sql015("INSERT INTO APKMulti (apkm_KentekenVerkort, apkm_SortID, apkm_Status, apkm_Automerk, apkm_Autotype, apkm_EigenaarNaam, apkm_KeurmeesterNaam, apkm_KeurmeesterPasnr, apkm_Tellerstand) VALUES ('61ZXN8', 0, 0, 'VOLKSWAGEN', 'GOLF', 'J. de Boer', 'J. de Vries', '123456', 84400)")
         bar.GetFromDB()
         Console.WriteLine("queue: {0} to report, pass numbers {1}, 61ZXN8 queued: {2}", bar.AantalNogTeMelden, String.Join(",", bar.PasnummersTeMeldenItems), bar.CheckItemExists("61ZXN8"))
-        bar.DeleteItem(bar.FindItem("61ZXN8"))
-        Rows015("APKMulti after delete", "SELECT apkm_KentekenVerkort FROM APKMulti")
+        uc.startAPKMelden("HX404T", "JTDKN3DU0A0051122", 98100, RDW_TellerstandEenheid.Kilometers, "", "", "")
+        Vul027(uc, ("APKMelden_Pasnummer", "123456"), ("APKMelden_Pincode", "1234"), ("APKMelding_Soortkeuring", "Goedkeur"))
+        uc.FunctionKeyPressed(Keys.F9)
+        Pump023()
+        Rows015("APKMulti after F9 on HX404T", "SELECT apkm_KentekenVerkort, apkm_Tellerstand FROM APKMulti")
         uc.FindForm().Close()
     End Sub
 
@@ -251,7 +271,7 @@ Partial Public Class HostJobs
                                    End Sub)
     End Sub
 
-    ''' <summary>J027-5 [vb6|net]: the stored APK report PDFs: an approval is reported, the list shows it with its PDF in the viewer, it is ticked and deleted (F5).</summary>
+    ''' <summary>J027-5 [vb6|net]: the stored APK report PDFs: an approval is reported, the list shows it with its PDF in the viewer, it is ticked and deleted with its button.</summary>
     Public Shared Sub J027_5(args As String())
         PerProvider027({"RDC"}.Concat(args).ToArray(), True, Sub(uc, p, i)
                                                                  Apk027(uc, "61ZXN8", "WVWZZZAUZJW214321", 84400, True)
@@ -263,7 +283,8 @@ Partial Public Class HostJobs
                                                                                    If(CType(Find027(uc, "APKFormulier_PdfViewer"), DevExpress.XtraPdfViewer.PdfViewer).IsDocumentOpened, "PDF open", "empty"))
                                                                  Snap015(uc.FindForm(), Shot027("J027-5-formulieren"))
                                                                  rij("verwijder") = True
-                                                                 uc.FunctionKeyPressed(Keys.F5)
+                                                                 Console.WriteLine("  click '{0}'", Find027(uc, "APKFormulier_Verwijderen").Text)
+                                                                 GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Find027(uc, "APKFormulier_Verwijderen"), {EventArgs.Empty})
                                                                  Pump023()
                                                                  Rows015("apkform after delete", "SELECT apkf_Kenteken FROM apkform")
                                                              End Sub)
@@ -317,8 +338,9 @@ Partial Public Class HostJobs
         Rows015("kenteken", "SELECT ken_Kenteken, ken_Kilometerstand, ken_Tellerstand FROM Kenteken WHERE ken_Kenteken = 'VGK23B'")
     End Sub
 
-    ''' <summary>J027-9 [vb6|net] [RDC|VWE|A2SP]: the vehicle register: 61ZXN8 taken into company stock, its stock and indemnity certificates, stock status, a sale entered and withdrawn, WOK status of HX404T, export declaration and export plate of VGK23B, and dismantling of HX404T.</summary>
+    ''' <summary>J027-9 [vb6|net] [RDC|VWE|A2SP] (one provider a run, RDC by default: the register keeps what each did): the vehicle register: 61ZXN8 taken into company stock, its stock and indemnity certificates, stock status, a sale entered and withdrawn, WOK status of HX404T, export declaration and export plate of VGK23B, and dismantling of HX404T.</summary>
     Public Shared Sub J027_9(args As String())
+        If Not Providers027.Any(Function(p) args.Contains(p.Naam, StringComparer.OrdinalIgnoreCase)) Then args = args.Concat({"RDC"}).ToArray()
         PerProvider027(args, False, Sub(uc, p, i)
                                         Dienst027(uc, "nbiORXInBedrijfsvoorraad")
                                         Vul027(uc, ("ORxInBedrijfsVrrd_Documenttype", "Kentekenbewijs"), ("ORxInBedrijfsVrrd_Kenteken", "61ZXN8"), ("ORxInBedrijfsVrrd_Meldcode", "4321"),

@@ -166,7 +166,7 @@ namespace DevExpress.Utils
 		public event ToolTipControllerGetActiveObjectInfoEventHandler GetActiveObjectInfo;
 		public event ToolTipControllerBeforeShowEventHandler BeforeShow;
 		public string GetToolTip(Control c) => tip.GetToolTip(c);
-		public void ShowHint(ToolTipControllerShowEventArgs a, Control c) { BeforeShow?.Invoke(this, a); if (a.Show && c != null) tip.Show(a.ToolTip ?? a.SuperTip?.ToString() ?? "", c, 0, c.Height, AutoPopDelay > 0 ? AutoPopDelay : 5000); }
+		public void ShowHint(ToolTipControllerShowEventArgs a, Control c) { BeforeShow?.Invoke(this, a); if (a.Show && c != null && c.IsHandleCreated && c.Visible && c.FindForm()?.Visible == true) tip.Show(a.ToolTip ?? a.SuperTip?.ToString() ?? "", c, 0, c.Height, AutoPopDelay > 0 ? AutoPopDelay : 5000); }
 		internal ToolTipControlInfo Ask(Control c, Point p) { var a = new ToolTipControllerGetActiveObjectInfoEventArgs(c, p); GetActiveObjectInfo?.Invoke(this, a); return a.Info; }
 	}
 

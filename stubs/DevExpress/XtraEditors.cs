@@ -645,7 +645,7 @@ namespace DevExpress.XtraEditors
 		public override string Text { get => Box != null ? Box.Text : DisplayText; set => EditValue = value; }
 		public new bool Focus() { if (Box != null && Box.CanFocus) return Box.Focus(); return base.Focus(); }
 		public new bool Focused => base.Focused || (Box != null && Box.Focused);
-		protected override void OnGotFocus(EventArgs e) { base.OnGotFocus(e); }
+		protected override void OnGotFocus(EventArgs e) { if (Box != null && !Box.Focused && Box.CanFocus) Box.Focus(); else base.OnGotFocus(e); }
 		protected override void OnTabStopChanged(EventArgs e) { base.OnTabStopChanged(e); if (Box != null) Box.TabStop = TabStop; }
 		protected override void OnEnabledChanged(EventArgs e) { base.OnEnabledChanged(e); if (Box != null) Box.Enabled = Enabled; }
 		protected override void OnFontChanged(EventArgs e) { base.OnFontChanged(e); if (Box != null) Box.Font = Font; }

@@ -313,9 +313,10 @@ namespace DevExpress.XtraGrid.Views.Base
 			{
 				HideEditor();
 				g.Box.DataSource = null;
-				if (Columns.Count == 0 && g.DataSource != null) PopulateColumns();
+				if (Columns.Count == 0 && (g.DataSource is IList || g.DataSource is IListSource)) PopulateColumns();
 				BuildColumns();
-				if (g.DataSource != null) { g.Box.DataMember = g.DataMember; g.Box.DataSource = g.DataSource; }
+				var src = g.DataSource is IList || g.DataSource is IListSource ? g.DataSource : g.DataSource is IEnumerable en && !(g.DataSource is string) ? en.Cast<object>().ToList() : null;
+				if (src != null) { g.Box.DataMember = g.DataMember; g.Box.DataSource = src; }
 				ApplyFilter(); ApplyStyles();
 			}
 			finally { binding = false; }
