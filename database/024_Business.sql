@@ -937,7 +937,12 @@ CREATE TABLE OrderDetail (
 )
 GO
 
-CREATE TABLE AutoverkoopDetail (avd_GUID uniqueidentifier NOT NULL PRIMARY KEY, avd_KentekenGUID uniqueidentifier NULL)
+CREATE TABLE AutoverkoopDetail (avd_GUID uniqueidentifier NOT NULL PRIMARY KEY, avd_HeaderGUID uniqueidentifier NULL, avd_KentekenGUID uniqueidentifier NULL,
+    avd_DatumToegevoegd datetime NULL, avd_TransactieSoort smallint NOT NULL DEFAULT 0, avd_Margesysteem bit NOT NULL DEFAULT 0, avd_BPM decimal(18,2) NOT NULL DEFAULT 0, avd_BPMDatumAangepast datetime NULL,
+    avd_Verkoopprijs decimal(18,2) NOT NULL DEFAULT 0, avd_VerkoopKorting decimal(18,2) NOT NULL DEFAULT 0, avd_VerkoopprijsNetto decimal(18,2) NOT NULL DEFAULT 0, avd_Inkoopprijs decimal(18,2) NOT NULL DEFAULT 0,
+    avd_BTWPercentage decimal(18,2) NOT NULL DEFAULT 0, avd_AutoBTWBedrag decimal(18,2) NOT NULL DEFAULT 0, avd_AutoMargeWinstExBTW decimal(18,2) NOT NULL DEFAULT 0, avd_AutoExBtwExBPM decimal(18,2) NOT NULL DEFAULT 0,
+    avd_AutoExBtwInclBPM decimal(18,2) NOT NULL DEFAULT 0, avd_AutoInBtwInBPM decimal(18,2) NOT NULL DEFAULT 0, avd_AutoInBtwExBPM decimal(18,2) NOT NULL DEFAULT 0, avd_Werkorder int NOT NULL DEFAULT 0,
+    avd_LijstLayoutRegels int NOT NULL DEFAULT 0, avd_LijstLayoutBijlage int NOT NULL DEFAULT 0, avd_EigenVoorraadVraagGesteld bit NOT NULL DEFAULT 0, avd_Tellerstand int NOT NULL DEFAULT 0)
 GO
 
 CREATE TABLE OrderPBHeader (opbh_Filiaalnr smallint NOT NULL, opbh_Klantnr int NOT NULL, opbh_TotaalbedragExclBtw decimal(18,2) NOT NULL DEFAULT 0)

@@ -42,7 +42,7 @@ GO
 
 -- The APK defect and repair codes (replaced as a whole by the defect-list update).
 CREATE TABLE Apkrep (
-    apkr_Kode varchar(20) NULL,
+    apkr_Kode varchar(20) NOT NULL PRIMARY KEY,
     apkr_Omschrijving varchar(255) NULL,
     apkr_ArtikelCode varchar(20) NULL,
     apkr_ActieCode varchar(10) NULL
@@ -71,6 +71,7 @@ GO
 
 -- Odometer history per plate, as the NAP gave it; several readings may share a date.
 CREATE TABLE NAPXML (
+    nap_ID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     nap_Kentekenverkort varchar(20) NOT NULL,
     nap_Datum datetime NOT NULL,
     nap_Kilometerstand int NOT NULL DEFAULT 0,

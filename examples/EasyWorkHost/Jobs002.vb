@@ -61,7 +61,7 @@ Partial Public Class HostJobs
     Private Shared Sub PrintOrder002(cs As String, filiaalnr As Integer, ordernr As Integer)
         Dim ctx As New ExtDbContext(cs)
         Dim h = ctx.GetFirstDataRow("SELECT * FROM OrderHeader WHERE oh_Filiaalnr = @p0 AND oh_Ordernr = @p1", filiaalnr, ordernr)
-        If h IsNot Nothing Then Console.WriteLine("order {0}/{1}: klant {2} {3}, status {4}, totaal excl. btw {5:0.00}", filiaalnr, ordernr, h("oh_Klantnr"), h("oh_Naam"), h("oh_Status"), h("oh_TotaalbedragExclBtw"))
+        If h IsNot Nothing Then Console.WriteLine("order {0}/{1}: klant {2} {3}, status {4}{5}", filiaalnr, ordernr, h("oh_Klantnr"), h("oh_Naam"), h("oh_Status"), If(IsDBNull(h("oh_TotaalbedragExclBtw")), "", String.Format(", totaal excl. btw {0:0.00}", h("oh_TotaalbedragExclBtw"))))
         Dim lines = ctx.GetDataTable("SELECT * FROM OrderDetail WHERE od_Filiaalnr = @p0 AND od_Ordernr = @p1 ORDER BY od_Regelnr", filiaalnr, ordernr)
         Dim subs = ctx.GetDataTable("SELECT * FROM OrderDetailSub WHERE ods_Filiaalnr = @p0 AND ods_Ordernr = @p1 ORDER BY ods_Regelnr", filiaalnr, ordernr)
         For Each l As DataRow In lines.Rows

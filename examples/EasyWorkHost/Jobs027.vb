@@ -13,7 +13,7 @@ Partial Public Class HostJobs
     Friend Shared Sub Seed027()
         Sql015("INSERT INTO RdcVast (Rdc_ProviderAllowed, Rdc_ProviderPreference, Rdc_Deelnemersnr, Rdc_APKDeelnemersnr, Rdc_BPMDeelnemersnr, Rdc_DVSDeelnemersnr, Rdc_NAPDeelnemersnr, Rdc_ORBDeelnemersnr, Rdc_OKRDeelnemersnr, Rdc_ROBDeelnemersnr, " &
                "Rdc_BedrijfsnrOrb, Rdc_KeuringsInstantienr, Rdc_Klantnr, Rdc_Gateway_Username, Rdc_Gateway_Password, Rdc_VWE_UserName, Rdc_VWE_UserNumber, Rdc_VWE_UserPassword, Rdc_A2SP_UserName, Rdc_A2SP_UserNumber, Rdc_A2SP_UserPassword, " &
-               "Rdc_DatumBijgewerkt, Rdc_DatumWijzWachtw, Rdc_ROB_Bearer) VALUES (11, 1, @p0, @p0, @p0, @p0, @p0, @p0, @p0, @p0, '12345', @p1, @p0, @p2, @p3, @p2, @p0, @p3, @p2, @p0, @p3, @p4, @p4, 'rob-token')",
+               "Rdc_DatumBijgewerkt, Rdc_DatumWijzWachtw, Rdc_ROB_Bearer) VALUES (11, 1, @p0, @p0, @p0, @p0, @p0, @p0, @p0, '12345', '12345', @p1, @p0, @p2, @p3, @p2, @p0, @p3, @p2, @p0, @p3, @p4, @p4, 'rob-token')",
                RdwKlant, RdwKi, RdwUser, RdwPassword, New Date(2000, 1, 1))
         For Each v In {"61ZXN8|VOLKSWAGEN|GOLF|WVWZZZAUZJW214321|4321|B|84350|2018-03-15|P|1001", "VGK23B|FORD|TRANSIT CUSTOM|WF0YXXTTGYKR57788|7788|D|151400|2019-06-01|B|1002", "HX404T|TOYOTA|PRIUS|JTDKN3DU0A0051122|1122|B|98000|2020-01-10|P|1001"}.Select(Function(x) x.Split("|"c))
             Sql015("INSERT INTO Kenteken (ken_GUID, ken_Kenteken, ken_KentekenVerkort, ken_Automerk, ken_Autotype, ken_Chasisnr, ken_RDW_kode, ken_Brandstof, ken_Brandstof1, ken_Kilometerstand, ken_Tellerstand, ken_TellerSoort, " &
@@ -60,7 +60,7 @@ Partial Public Class HostJobs
         Dim apk = TryCast(t, ED_RDWTransactieAPK)
         Console.WriteLine("host: {0} {1} {2} transactie {3} {4:dd-MM-yyyy HH:mm} teller {5}{6} {7}{8}", naam, t.Dienst, t.Kenteken, t.Transactienummer, t.Transactiedatum, t.Tellerstand, t.Tellersoort,
                           If(t.Document Is Nothing, "", $"document {t.Document.Length} bytes "), If(apk Is Nothing, "", $"goedgekeurd {apk.APKGoedgekeurd} vervalt {apk.APKVervalDatum:dd-MM-yyyy}"))
-        Dim referentie = t.AntwoordVelden.FirstOrDefault(Function(p) p.Name.ToLower().Contains("referentie") AndAlso CStr(p.Value) <> "")
+        Dim referentie = t.AntwoordVelden.FirstOrDefault(Function(p) (p.Name.ToLower().Contains("referentie") OrElse p.Name = "Orv Id") AndAlso CStr(p.Value) <> "")
         If referentie IsNot Nothing Then Referentie027 = CStr(referentie.Value)
         For Each p In t.AntwoordVelden.Take(6)
             Console.WriteLine("    {0}: {1}", p.Name, p.Value)
@@ -199,10 +199,10 @@ Partial Public Class HostJobs
         uc.FindForm().Close()
     End Sub
 
-    ''' <summary>J027-1 [vb6|net]: the screen set up (.NET, then VB6Modus); opened on APK melden for 61ZXN8 as the program does; the plate VGK23B typed on vehicle data is looked up and its technical data asked (F1) per provider.</summary>
+    ''' <summary>J027-1 [vb6|net]: the screen set up (VB6Modus, then .NET); opened on APK melden for 61ZXN8 as the program does; the plate VGK23B typed on vehicle data is looked up and its technical data asked (F1) per provider.</summary>
     Public Shared Sub J027_1(args As String())
         Seed027()
-        For Each zes In If(args.Contains("vb6"), {True}, If(args.Contains("net"), {False}, {False, True}))
+        For Each zes In If(args.Contains("vb6"), {True}, If(args.Contains("net"), {False}, {True, False}))
             Dim uc = Open027(zes)
             uc.startAPKMelden("61ZXN8", "", 84400, RDW_TellerstandEenheid.Kilometers, "", "", "")
             Velden027(uc)
@@ -338,7 +338,7 @@ Partial Public Class HostJobs
         Rows015("kenteken", "SELECT ken_Kenteken, ken_Kilometerstand, ken_Tellerstand FROM Kenteken WHERE ken_Kenteken = 'VGK23B'")
     End Sub
 
-    ''' <summary>J027-9 [vb6|net] [RDC|VWE|A2SP] (one provider a run, RDC by default: the register keeps what each did): the vehicle register: 61ZXN8 taken into company stock, its stock and indemnity certificates, stock status, a sale entered and withdrawn, WOK status of HX404T, export declaration and export plate of VGK23B, and dismantling of HX404T.</summary>
+    ''' <summary>J027-9 [vb6|net] [RDC|VWE|A2SP] (one provider a run, RDC by default: the register keeps what each did): the vehicle register: 61ZXN8 taken into company stock, its stock and indemnity certificates, stock status, a sale entered and withdrawn, WOK status of HX404T, export declaration of VGK23B, an export plate for 61ZXN8, and dismantling of HX404T.</summary>
     Public Shared Sub J027_9(args As String())
         If Not Providers027.Any(Function(p) args.Contains(p.Naam, StringComparer.OrdinalIgnoreCase)) Then args = args.Concat({"RDC"}).ToArray()
         PerProvider027(args, False, Sub(uc, p, i)
@@ -369,8 +369,8 @@ Partial Public Class HostJobs
                                                ("ORxEVerklaring_Meldcode", "7788"), ("ORxEVerklaring_Tellerstand", CStr(152500 + i * 10)), ("ORxEVerklaring_TellerSoort", "Kilometers")}).ToArray())
                                         Verstuur027(uc)
                                         Dienst027(uc, "nbiORXExportkenteken")
-                                        Vul027(uc, exporteur.Select(Function(e) ("ORxExportKnt_" & e.Item1, CObj(e.Item2))).Concat({("ORxExportKnt_Documenttype", CObj("Kentekenbewijs")), ("ORxExportKnt_Kenteken", "VGK23B"),
-                                               ("ORxExportKnt_Meldcode", "7788"), ("ORxExportKnt_Tellerstand", CStr(152600 + i * 10)), ("ORxExportKnt_Tellersoort", "Kilometers")}).ToArray())
+                                        Vul027(uc, exporteur.Select(Function(e) ("ORxExportKnt_" & e.Item1, CObj(e.Item2))).Concat({("ORxExportKnt_Documenttype", CObj("Kentekenbewijs")), ("ORxExportKnt_Kenteken", "61ZXN8"),
+                                               ("ORxExportKnt_Meldcode", "4321"), ("ORxExportKnt_Tellerstand", CStr(84600 + i * 10)), ("ORxExportKnt_Tellersoort", "Kilometers")}).ToArray())
                                         Verstuur027(uc)
                                         Dienst027(uc, "nbiORXAutodemontage")
                                         Vul027(uc, ("ORxDemontage_Documenttype", "Kentekenbewijs"), ("ORxDemontage_Kenteken", "HX404T"), ("ORxDemontage_Meldcode", "1122"), ("ORxDemontage_Tellerstand", CStr(98100 + i * 10)),
@@ -421,21 +421,20 @@ Partial Public Class HostJobs
     End Sub
 
     ''' <summary>Runs act on the search dialog of type T once it is shown.</summary>
-    Private Shared Sub Zoek027(Of T As Form)(zoek As String, rij As Integer)
+    Private Shared Sub Zoek027(Of T As Prinevia.EasyCore.WinForms.FrmZoekScherm)(zoek As String, rij As Integer)
         WhenShown015(Of T)(Sub(d)
-                               Dim tekst = ScreenUser.Find(Of DevExpress.XtraEditors.TextEdit)(d)
-                               tekst.EditValue = zoek
-                               d.GetType().GetMethod("Zoek", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.FlattenHierarchy, Nothing, Type.EmptyTypes, Nothing)?.Invoke(d, Nothing)
+                               Dim tekst = Find027(d, "TxtZoekterm")
+                               CType(tekst, DevExpress.XtraEditors.BaseEdit).EditValue = zoek
+                               GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tekst, {New KeyEventArgs(Keys.Enter)})
                                Pump023()
-                               Dim gc = ScreenUser.Find(Of DevExpress.XtraGrid.GridControl)(d)
-                               Dim dt = CType(gc.DataSource, DataTable)
-                               Console.WriteLine("  [{0}] '{1}': {2} rows", d.Text, zoek, dt.Rows.Count)
-                               For Each r As DataRow In dt.Rows
-                                   Console.WriteLine("    {0}", String.Join(" | ", r.ItemArray.Take(8)))
+                               Dim gv = CType(ScreenUser.Find(Of DevExpress.XtraGrid.GridControl)(d).MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                               Console.WriteLine("  [{0}] '{1}': {2} rows", d.Text, zoek, gv.RowCount)
+                               For r = 0 To gv.RowCount - 1
+                                   Console.WriteLine("    " & String.Join(" | ", gv.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Where(Function(c) c.Visible).Select(Function(c) gv.GetRowCellDisplayText(r, c))))
                                Next
                                Snap015(d, Shot027($"J027-12-{GetType(T).Name}"))
-                               CType(gc.MainView, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = rij
-                               d.DialogResult = DialogResult.OK
+                               gv.FocusedRowHandle = rij
+                               d.HandleFunctietoets(Prinevia.EasyCore.WinForms.UcFunctieToetsen.FunctionButton.FunctionKeys.F12_Verwerk, d)
                            End Sub)
     End Sub
 
@@ -472,7 +471,7 @@ Partial Public Class HostJobs
                        Pump023()
                        Dim tl = ScreenUser.Find(Of Prinevia.EasyCore.WinForms.TreeList)(keuze)
                        Dim blad = tl.Nodes.Cast(Of DevExpress.XtraTreeList.Nodes.TreeListNode)().SelectMany(Function(n) n.Nodes.Cast(Of DevExpress.XtraTreeList.Nodes.TreeListNode)()).SelectMany(Function(n) If(n.HasChildren, n.Nodes.Cast(Of DevExpress.XtraTreeList.Nodes.TreeListNode)(), {n})).First(Function(n) Not n.HasChildren)
-                       Console.WriteLine("  picker '{0}': {1} groups, picks {2}", keuze.SearchText, tl.Nodes.Count, blad.GetDisplayText(0))
+                       Console.WriteLine("  picker '{0}': {1} groups", keuze.SearchText, tl.Nodes.Count)
                        tl.SetFocusedNode(blad)
                        blad.Selected = True
                        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tl, {New KeyEventArgs(Keys.Enter)})

@@ -249,15 +249,15 @@ Public Class P005_EasyCoreWinForms
     <Fact>
     Public Sub ValidationClampsToTheLimitsAndRefusesAnEmptyMandatoryField()
         Using frm As New Form
-            Dim bedrag As New EasyControls.TextEdit With {.DisplayFormat = EcGlobals.EcDisplayFormat.EDFInteger, .UseMinMax = True, .MinValue = 0, .MaxValue = 100}
+            Dim bedrag As New EasyControls.TextEdit With {.DisplayFormat = EcGlobals.EcDisplayFormat.EDFInteger, .UseMinMax = True, .MinValue = 0, .MaxValue = 100, .EditValue = "150"}
             Dim naam As New EasyControls.TextEdit With {.MandatoryField = True, .Top = 30}
             frm.Controls.AddRange({bedrag, naam})
-            Dim valid As New List(Of Boolean)
-            Using New User(Sub(f) valid.Add(naam.DoValidate()), Sub(f) bedrag.EditValue = "150", Sub(f) valid.Add(bedrag.DoValidate()), Sub(f) User.Click(f, "OK"), Sub(f) frm.Close())
-                Application.Run(frm)
-            End Using
-            Assert.Equal({False, True}, valid)
+            frm.Show()
+            Assert.False(naam.DoValidate())
             Assert.Equal("Dit is een verplicht veld.", naam.ErrorText)
+            Using New User(Sub(f) User.Click(f, "OK"))
+                Assert.True(bedrag.DoValidate())
+            End Using
             Assert.Equal(100.0, CDbl(bedrag.EditValue))
         End Using
     End Sub
@@ -341,7 +341,7 @@ Public Class P005_EasyCoreWinForms
         Implements IDisposable
         Private ReadOnly m_timer As New Timer With {.Interval = 200}
         Private ReadOnly m_steps As Queue(Of Action(Of Form))
-        Private m_idle As Integer
+        Private m_idle As Integer, m_failure As Exception
 
         Public Sub New(ParamArray steps As Action(Of Form)())
             m_steps = New Queue(Of Action(Of Form))(steps)
@@ -353,7 +353,11 @@ Public Class P005_EasyCoreWinForms
             If Application.OpenForms.Count = 0 Then Return
             Dim form = Application.OpenForms(Application.OpenForms.Count - 1)
             If m_steps.Count > 0 Then
-                m_steps.Dequeue()(form)
+                Try
+                    m_steps.Dequeue()(form)
+                Catch ex As Exception
+                    m_failure = If(m_failure, ex)
+                End Try
             Else
                 m_idle += 1
                 If m_idle > 20 Then form.Close()
@@ -459,6 +463,7 @@ Public Class P005_EasyCoreWinForms
 
         Public Sub Dispose() Implements IDisposable.Dispose
             m_timer.Dispose()
+            If m_failure IsNot Nothing Then Throw New InvalidOperationException("step failed", m_failure)
         End Sub
     End Class
 

@@ -86,6 +86,7 @@ Public Class P011_Shopportal
         Dim message As String = Nothing, completed = False
         AddHandler portal.PortalCompleted, Sub() completed = True
         Screens.Run(Sub() portal.StartPortal(Nothing, "sp-vandijk-7", "garage", "fout", ""), Function(f) Screens.Answer(f, message))
+        Console.WriteLine("DBG " & portal.LastException?.ToString())
         Assert.Contains("geen geldige URL", message)
         Assert.Contains("Ongeldige", portal.LastException.Message)
         Assert.False(completed)
@@ -112,6 +113,7 @@ Friend Module Screens
             AddHandler t.Tick, Sub()
                                    Dim form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible)
                                    If busy OrElse queue.Count = 0 OrElse form Is Nothing Then Return
+                                   Console.WriteLine("TICK {0} {1} {2}", form?.GetType().Name, form?.Text, Application.OpenForms.Count)
                                    busy = True
                                    Try
                                        If queue.Peek()(form) Then queue.Dequeue()

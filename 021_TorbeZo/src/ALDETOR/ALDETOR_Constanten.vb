@@ -483,8 +483,8 @@ Public Class ALDETOR_Constanten
         ' Rows are only added, never updated. An existing entry keeps its values even if the
         ' column changed.
         If LocalConstantDS(0).Rows.Count < 1 Then
-            ' ohh_PDF never gets a constants row.
-            If pCol.ColumnName <> "ohh_PDF" Then
+            ' ohh_PDF, and any column whose type has no TypeCode of its own (Guid, Byte[]), gets no constants row.
+            If pCol.ColumnName <> "ohh_PDF" AndAlso Type.GetTypeCode(pCol.DataType) <> TypeCode.Object Then
 
                 LocalDataRow = LocalConstantDS(0).NewRow
 
@@ -498,9 +498,7 @@ Public Class ALDETOR_Constanten
                 ' Substring(7, 5) is "Int32".
                 strWaarde = strWaarde.Substring(InStrRev(strWaarde, ".", -1, CompareMethod.Binary), strWaarde.Length - InStrRev(strWaarde, ".", -1, CompareMethod.Binary))
 
-                ' enumValue only supplies the TypeCode type. A column type with no TypeCode member
-                ' of the same name (for example Guid or Byte[]) makes Enum.Parse raise. Int32 is
-                ' stored as 9.
+                ' enumValue only supplies the TypeCode type. Int32 is stored as 9.
                 LocalDataRow("cs_DataType") = CInt(System.Enum.Parse(enumValue.GetType(), strWaarde))
                 ' Converts the stored number back to its TypeCode name for the comparisons below.
                 strWaarde = System.Enum.GetName(enumValue.GetType(), LocalDataRow("cs_DataType"))
