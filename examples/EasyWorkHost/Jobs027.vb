@@ -457,12 +457,10 @@ Partial Public Class HostJobs
         uc.FindForm().Close()
     End Sub
 
-    ''' <summary>J027-13 [vb6|net]: the APK defect screens: for a rejection the defect picker (VB6: the search dialog, .NET: the drop-down list) is searched for "band" and defect 410 picked; the points list shows it.</summary>
+    ''' <summary>J027-13: the APK defect screens as VB6Modus shows them: for a rejection the defect search dialog (F6 on the points list) is searched for "band" and defect 410 picked; the points list shows it.</summary>
     Public Shared Sub J027_13(args As String())
         Seed027()
-        Dim zes = Zes027(args, True)
-        Dim uc = Open027(zes)
-        If Not zes Then uc.UpdateGebrekenlijst(True)
+        Dim uc = Open027(True)
         uc.startAPKMelden("VGK23B", "WF0YXXTTGYKR57788", 151500, RDW_TellerstandEenheid.Kilometers, "", "", "")
         Vul027(uc, ("APKMelding_Soortkeuring", "Afkeur"))
         Dim punten = CType(Find027(uc, "UcAPKMeldpunten1"), ucAPKMeldpunten)
@@ -480,17 +478,14 @@ Partial Public Class HostJobs
         punten.Reparatiepunten.Add(New RDW_VoertuigGebrek With {.GebrekAantal = 1})
         Dim gv = CType(punten.Controls.Find("gcAPKTCP", True)(0), DevExpress.XtraGrid.GridControl).MainView
         CType(gv, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
-        If zes Then
-            WhenShown015(Of Prinevia.EasyCore.WinForms.FrmShowUcFunctionKeys)(Sub(d)
-                                                            Snap015(d, Shot027("J027-13-zoekdialoog"))
-                                                            kies(ScreenUser.Find(Of ucAPKGebrekenKeuze)(d))
-                                                        End Sub)
-        End If
+        WhenShown015(Of Prinevia.EasyCore.WinForms.FrmShowUcFunctionKeys)(Sub(d)
+                                                                               Snap015(d, Shot027("J027-13-zoekdialoog"))
+                                                                               kies(ScreenUser.Find(Of ucAPKGebrekenKeuze)(d))
+                                                                           End Sub)
         punten.ShowPopup()
-        If Not zes Then kies(Application.OpenForms.Cast(Of Form).SelectMany(Function(f) Grids027(f)).OfType(Of ucAPKGebrekenKeuze)().First())
         Pump023()
         Console.WriteLine("  points: {0}", String.Join(", ", punten.Reparatiepunten.Select(Function(g) $"{g.GebrekIdentificatie} {g.GebrekActie} x{g.GebrekAantal}")))
-        Snap015(uc.FindForm(), Shot027($"J027-13-{If(zes, "vb6", "net")}"))
+        Snap015(uc.FindForm(), Shot027("J027-13"))
         uc.FindForm().Close()
     End Sub
 

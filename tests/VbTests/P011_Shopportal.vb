@@ -85,8 +85,10 @@ Public Class P011_Shopportal
         Dim portal As New ShopPortal
         Dim message As String = Nothing, completed = False
         AddHandler portal.PortalCompleted, Sub() completed = True
-        Screens.Run(Sub() portal.StartPortal(Nothing, "sp-vandijk-7", "garage", "fout", ""), Function(f) Screens.Answer(f, message))
-        Console.WriteLine("DBG " & portal.LastException?.ToString())
+        Screens.Run(Sub()
+                        portal.StartPortal(Nothing, "sp-vandijk-7", "garage", "fout", "")
+                        Console.WriteLine("DBG " & portal.LastException?.ToString())
+                    End Sub, Function(f) Screens.Answer(f, message))
         Assert.Contains("geen geldige URL", message)
         Assert.Contains("Ongeldige", portal.LastException.Message)
         Assert.False(completed)
