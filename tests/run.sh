@@ -6,8 +6,9 @@ dotnet build Prinevia.sln -nologo -v q -clp:ErrorsOnly || { echo "0 passed, 1 fa
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 pass=0; fail=0
 for dll in tests/VbTests/bin/Debug/net48/VbTests.dll tests/CsTests/bin/Debug/net48/CsTests.dll; do
-  out=$(xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" "$dll" -noshadow -parallel none "$@" 2>&1)
-  echo "$out" | grep -vE '^\s*$' | tail -n 40
+  log=$(mktemp)
+  timeout 3000 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" "$dll" -noshadow -parallel none "$@" 2>&1 | tee "$log" | grep -E -A4 '\[FAIL\]|Finished|Total:'
+  out=$(cat "$log"); rm -f "$log"
   line=$(echo "$out" | grep -E 'Total: [0-9]+' | tail -1)
   if [ -z "$line" ]; then fail=$((fail+1)); continue; fi
   t=$(echo "$line" | sed -E 's/.*Total: ([0-9]+).*/\1/'); e=$(echo "$line" | sed -E 's/.*Errors: ([0-9]+).*/\1/')

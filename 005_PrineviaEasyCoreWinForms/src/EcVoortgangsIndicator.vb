@@ -65,7 +65,7 @@ Public Class EcVoortgangsIndicator
 
     Public Sub New(basecontrol As Control,
                    autoDisableBaseControl As Boolean)
-        BaseControl = basecontrol
+        Me.BaseControl = basecontrol
         Me.AutoDisableBaseControl = autoDisableBaseControl
     End Sub
 

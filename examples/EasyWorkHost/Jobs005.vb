@@ -81,7 +81,7 @@ Partial Public Class HostJobs
             End Using
         End Using
         Using datum As New FrmDatumInvoerScherm With {.Titel = "Datum", .Veldomschrijving = "Afleverdatum", .MinDatum = #1/1/2026#, .MaxDatum = #12/31/2027#}
-            Using New ScreenUser(Sub(f) ScreenUser.Type(f, "deWaarde", Arg(args, 1, "15-03-2027")), Sub(f) ScreenUser.Key(f, Keys.Enter))
+            Using New ScreenUser(Sub(f) ScreenUser.Type(f, "deWaarde", Arg(args, 1, #3/15/2027#.ToShortDateString)), Sub(f) ScreenUser.Key(f, Keys.Enter))
                 Console.WriteLine("FrmDatumInvoerScherm -> {0} {1:yyyy-MM-dd}", datum.ShowDialog(), datum.Veldwaarde)
             End Using
         End Using
@@ -128,11 +128,13 @@ Partial Public Class HostJobs
         End Using
     End Sub
 
-    ''' <summary>J005-9 [steps]: EcVoortgangsIndicator over a host window, two bars; the user presses Escape halfway, the work loop sees Cancel.</summary>
+    ''' <summary>J005-9 [steps]: EcVoortgangsIndicator over a host window, two bars; the user starts the work with a button and presses Escape halfway, the work loop sees Cancel.</summary>
     Public Shared Sub J005_9(args As String())
         Dim stappen = CInt(Arg(args, 0, "20"))
-        Using werk As New Form With {.Text = "Facturen aanmaken", .Size = New Size(500, 300)}
-            AddHandler werk.Shown,
+        Using werk As New Form With {.Text = "Facturen", .Size = New Size(500, 300)}
+            Dim start As New Button With {.Text = "Facturen aanmaken", .Dock = DockStyle.Bottom}
+            werk.Controls.Add(start)
+            AddHandler start.Click,
                 Sub()
                     Using vi As New EcVoortgangsIndicator(werk, False)
                         vi.Melding = "Facturen worden aangemaakt"
@@ -156,7 +158,7 @@ Partial Public Class HostJobs
                     End Using
                     werk.Close()
                 End Sub
-            Using New ScreenUser(Sub(f) Console.WriteLine("  [{0}] shows '{1}'", f.Text, ScreenUser.Find(Of UcVoortgangsIndicator)(f)?.Melding), Sub(f) ScreenUser.Key(f, Keys.Escape))
+            Using New ScreenUser(Sub(f) ScreenUser.Click(f, "Facturen aanmaken"), Sub(f) Console.WriteLine("  [{0}] shows '{1}'", f.Text, ScreenUser.Find(Of UcVoortgangsIndicator)(f)?.Melding), Sub(f) ScreenUser.Key(f, Keys.Escape))
                 Application.Run(werk)
             End Using
         End Using
@@ -225,12 +227,13 @@ Partial Public Class HostJobs
             Dim groep As New DevExpress.XtraEditors.TileGroup
             tegels.Groups.Add(groep)
             TileMenuFunctions.AddTile(groep, "Klanten_beheer", Color.SteelBlue, DevExpress.XtraEditors.TileItemSize.Wide, New Bitmap(64, 64), False, New TileItemTag With {.ModuleName = "Klanten"})
+            tegels.EndInit()
             AddHandler tegels.ItemClick, Sub(s, e)
                                              Dim tag = CType(e.Item.Tag, TileItemTag)
                                              Console.WriteLine("  tile {0} -> start module {1}", e.Item.Text.Replace(vbCrLf, " "), tag.ModuleName)
                                              container.ActiefProgramma = New UcBaseDevX With {.Name = tag.ModuleName}
                                          End Sub
-            Dim omzet As New ucInfoPanelSmall With {.Dock = DockStyle.Right, .Title = "Omzet", .TitleLeft = "Deze maand", .Result1Left = "€ 12.400", .PercentageLeft = 8.5D, .IconType = ucInfoPanelSmall.IconTypes.Money}
+            Dim omzet As New ucInfoPanelSmall With {.Dock = DockStyle.Right, .Title = "Omzet", .TitleLeft = "Deze maand", .Line1Left = "Facturen", .Result1Left = "€ 12.400", .IconType = ucInfoPanelSmall.IconTypes.Money}
             Dim taart As New ucInfoPanelChart With {.Dock = DockStyle.Right, .Title = "Werk", .SubTitle = "per soort"}
             taart.WedgeSets = New BindingList(Of ucInfoPanelChart.WedgeSet) From {New ucInfoPanelChart.WedgeSet With {.Name = "Uren", .Wedges = New BindingList(Of ucInfoPanelChart.Wedge) From {
                 New ucInfoPanelChart.Wedge With {.Name = "APK", .Percentage = 40}, New ucInfoPanelChart.Wedge With {.Name = "Onderhoud", .Percentage = 60}}}}
@@ -247,7 +250,7 @@ Partial Public Class HostJobs
                                  Sub(f) shell.Close())
                 Application.Run(shell)
             End Using
-            Console.WriteLine("shell: {0} / {1}, {2} notifications shown, active module {3}, KPI {4} {5} ({6}%), pie {7}", kop.Sessie, kop.Filiaalnaam, kop.Meldingen.Count, container.ActiefProgramma?.Name, omzet.Title, omzet.Result1Left, omzet.PercentageLeft, String.Join(", ", taart.WedgeSets(0).Wedges.Select(Function(w) w.Name & " " & w.Percentage & "%")))
+            Console.WriteLine("shell: {0} / {1}, {2} notifications shown, active module {3}, KPI {4} {5} {6}, pie {7}", kop.Sessie, kop.Filiaalnaam, kop.Meldingen.Count, container.ActiefProgramma?.Name, omzet.Title, omzet.Line1Left, omzet.Result1Left, String.Join(", ", taart.WedgeSets(0).Wedges.Select(Function(w) w.Name & " " & w.Percentage & "%")))
         End Using
     End Sub
 
@@ -393,11 +396,15 @@ Friend Class ScreenUser
     Private Sub Tick(sender As Object, e As EventArgs)
         If m_steps.Count = 0 OrElse Application.OpenForms.Count = 0 Then Return
         Dim form = Application.OpenForms(Application.OpenForms.Count - 1)
-        Try
-            m_steps.Dequeue()(form)
-        Catch ex As Exception
-            Console.WriteLine("  step on [{0}] failed: {1}", form.Text, ex)
-        End Try
+        Dim [step] = m_steps.Dequeue()
+        ' Run from the message queue, not inside the tick: a step that opens a modal dialog would otherwise hold the timer.
+        form.BeginInvoke(Sub()
+                             Try
+                                 [step](form)
+                             Catch ex As Exception
+                                 Console.WriteLine("  step on [{0}] failed: {1}", form.Text, ex)
+                             End Try
+                         End Sub)
     End Sub
 
     ''' <summary>The control named name (or the first of type T) below root.</summary>
@@ -544,7 +551,7 @@ Friend Class ScreenUser
     ''' <summary>Clicks the button whose text (or name) is text: mouse down and up in its middle.</summary>
     Public Shared Sub Click(form As Form, text As String)
         Dim message = form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(form)
-        Console.WriteLine("  [{0}] {1} -> click {2}", form.Text, CStr(message)?.Replace(vbCrLf, " / "), text)
+        Console.WriteLine("  [{0}] {1} -> click {2}", form.Text, CStr(message)?.Replace(vbCrLf, " / "), text.Replace(vbCrLf, " "))
         Dim button = FindButton(form, text)
         If button Is Nothing Then Throw New InvalidOperationException("no button " & text)
         Dim at = New IntPtr((button.Height \ 2) << 16 Or (button.Width \ 2))

@@ -11,7 +11,7 @@ Partial Public Class HostJobs
         Dim portal As New ShopPortal
         Dim takeOver As Func(Of Form, Boolean) = If(Arg(args, 3, "F12") = "link", Function(f) ClickLink(f, "bestel/", 0, True), Function(f) Press(f, Keys.F12))
         Using host = HostWindow(), steps = New ScreenSteps(Function(f) ClickLink(f, "/add?", 0), Function(f) ClickLink(f, "/add?", 1), Function(f) ClickLink(f, "/add?", 1), takeOver)
-            portal.StartPortal(Nothing, Arg(args, 0, "sp-vandijk-7"), Arg(args, 1, "garage"), Arg(args, 2, "portal1"), "12-ABC-3")
+            portal.StartPortal(host, Arg(args, 0, "sp-vandijk-7"), Arg(args, 1, "garage"), Arg(args, 2, "portal1"), "12-ABC-3")
         End Using
         PrintPortal(portal)
     End Sub
@@ -31,7 +31,7 @@ Partial Public Class HostJobs
         Dim portal As New ShopPortal
         Dim apiKey = Arg(args, 0, "sp-noord-12"), user = Arg(args, 1, "garage"), pwd = Arg(args, 2, "portal2")
         Using host = HostWindow(), steps = New ScreenSteps(Function(f) ClickLink(f, "/add?", 0), Function(f) Press(f, Keys.F11), Function(f) Choose(f, 2))
-            portal.StartPortal(Nothing, apiKey, user, pwd, "12-ABC-3", "Bestellen bij de leverancier")
+            portal.StartPortal(host, apiKey, user, pwd, "12-ABC-3", "Bestellen bij de leverancier")
         End Using
         PrintPortal(portal)
         Console.WriteLine("ordered with F11 ({0}): supplier order {1}", portal.DirectBesteldLevermethode?.DisplayText, portal.OrderResponse?.OrdernrLeverancier)

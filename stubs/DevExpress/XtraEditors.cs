@@ -548,9 +548,21 @@ namespace DevExpress.XtraEditors
 			props = CreateRepositoryItem(); props.Owner = this;
 			Box = CreateBox();
 			if (Box != null) { Box.Dock = DockStyle.Fill; Controls.Add(Box); Hook(Box); }
-			SetStyle(ControlStyles.Selectable, Box == null);
+			if (Box is ProgressBar) SetStyle(ControlStyles.Selectable, false);
 			Size = new Size(100, 20);
+			DataBindings.CollectionChanged += (s, e) => { if (e.Action == CollectionChangeAction.Add && e.Element is Binding b && b.PropertyName == "EditValue") Track(b); };
 		}
+		/// <summary>An EditValue binding: DBNull goes as null into a reference-type member; re-read when the bound item reports its member changed by others.</summary>
+		void Track(Binding b)
+		{
+			b.Parse += (s, e) => { if (e.Value is DBNull && !e.DesiredType.IsValueType) e.Value = null; };
+			if (!(b.DataSource is BindingSource bs)) return;
+			INotifyPropertyChanged item = null;
+			PropertyChangedEventHandler changed = (s, e) => { if (!raising && (string.IsNullOrEmpty(e.PropertyName) || e.PropertyName == b.BindingMemberInfo.BindingField)) b.ReadValue(); };
+			EventHandler hook = (s, e) => { if (item != null) item.PropertyChanged -= changed; item = bs.Current as INotifyPropertyChanged; if (item != null) item.PropertyChanged += changed; };
+			bs.CurrentChanged += hook; hook(null, null);
+		}
+		bool raising;
 		protected virtual RepositoryItem CreateRepositoryItem() => new RepositoryItem();
 		protected virtual Control CreateBox() => null;
 		public RepositoryItem Properties => props;
@@ -606,7 +618,7 @@ namespace DevExpress.XtraEditors
 			OnEditValueChanged();
 		}
 		protected virtual void OnEditValueChanging(ChangingEventArgs e) { EditValueChanging?.Invoke(this, e); props.RaiseEditValueChanging(this, e); }
-		protected virtual void OnEditValueChanged() { EditValueChanged?.Invoke(this, EventArgs.Empty); props.RaiseEditValueChanged(this, EventArgs.Empty); }
+		protected virtual void OnEditValueChanged() { raising = true; try { EditValueChanged?.Invoke(this, EventArgs.Empty); } finally { raising = false; } props.RaiseEditValueChanged(this, EventArgs.Empty); }
 		/// <summary>The text shown for the current value.</summary>
 		protected virtual string FormatValue(object v, bool focused)
 		{
@@ -785,6 +797,7 @@ namespace DevExpress.XtraEditors
 		protected override RepositoryItem CreateRepositoryItem() => new RepositoryItemDateEdit { DisplayFormat = { FormatType = FormatType.DateTime, FormatString = "d" } };
 		public new RepositoryItemDateEdit Properties => (RepositoryItemDateEdit)base.Properties;
 		public DateTime DateTime { get => EditValue is DateTime d ? d : DateTime.MinValue; set => EditValue = value; }
+		public override string Text { get => base.Text; set => EditValue = Properties.ParseText(value); }
 		protected override Control PopupControl()
 		{
 			cal = new MonthCalendar { MaxSelectionCount = 1, FirstDayOfWeek = Day.Monday };
@@ -1113,9 +1126,10 @@ namespace DevExpress.XtraEditors
 		}
 	}
 
-	public class SimpleButton : Button, ISupportInitialize
+	public class SimpleButton : Button, ISupportInitialize, IButtonControl
 	{
 		public SimpleButton() { }
+		public new void PerformClick() { if (Enabled && Visible) OnClick(EventArgs.Empty); }
 		public ImageOptions ImageOptions { get; } = new ImageOptions();
 		public AppearanceObject Appearance { get; } = new AppearanceObject();
 		public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
@@ -1311,12 +1325,12 @@ namespace DevExpress.XtraEditors
 		public int Id { get; set; }
 		internal void RaiseClick(TileControl c) => c.RaiseItemClick(this);
 	}
-	public class TileGroup : Component { public string Name { get; set; } public string Text { get; set; } public Collection<TileItem> Items { get; } = new Collection<TileItem>(); }
+	public class TileGroup : Component { public string Name { get; set; } public string Text { get; set; } public ListItems<TileItem> Items { get; } = new ListItems<TileItem>(); }
 	/// <summary>Tiles as buttons in a flow panel.</summary>
 	public class TileControl : FlowLayoutPanel, ISupportInitialize
 	{
-		public TileControl() { AutoScroll = true; }
-		public Collection<TileGroup> Groups { get; } = new Collection<TileGroup>();
+		public TileControl() { AutoScroll = true; Groups.Changed = () => { foreach (var g in Groups) g.Items.Changed = Rebuild; Rebuild(); }; }
+		public ListItems<TileGroup> Groups { get; } = new ListItems<TileGroup>();
 		protected bool AnimateArrival { get; set; }
 		public new Padding Padding { get => base.Padding; set => base.Padding = value; }
 		public event TileItemClickEventHandler ItemClick;

@@ -216,7 +216,7 @@ namespace DevExpress.XtraGrid.Views.Base
 		public Appearances Appearance { get; } = new Appearances();
 		public Appearances AppearancePrint { get; } = new Appearances();
 		public DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
-		public object DataSource => GridControl?.DataSource;
+		public object DataSource => GridControl?.DataSource is IListSource ? DataHelper.List(GridControl.DataSource, GridControl.DataMember) : GridControl?.DataSource;
 		public bool IsEditing => false;
 		public event EventHandler Click;
 		public event EventHandler DoubleClick;

@@ -40,6 +40,9 @@ namespace DevExpress.XtraRichEdit
 	{
 		internal readonly RichTextBox Box = new RichTextBox { Dock = DockStyle.Fill, BorderStyle = System.Windows.Forms.BorderStyle.None, AcceptsTab = true };
 		readonly Dictionary<Type, object> services = new Dictionary<Type, object>();
+		/// <summary>Mono's text layout adds a font to its kerning table twice when a line's first run changes while measuring (runs of other fonts); a table that takes the repeat keeps it from throwing.</summary>
+		static RichEditControl() { var f = typeof(RichTextBox).Assembly.GetType("System.Windows.Forms.Line")?.GetField("kerning_fonts", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Static); if (f?.GetValue(null) is System.Collections.Hashtable h) f.SetValue(null, new KerningTable(h)); }
+		sealed class KerningTable : System.Collections.Hashtable { public KerningTable(System.Collections.IDictionary d) : base(d) { } public override void Add(object key, object value) => this[key] = value; }
 		public RichEditControl()
 		{
 			Controls.Add(Box); Document = new API.Native.Document(this); ActiveView = new RichEditView(this);
@@ -64,7 +67,8 @@ namespace DevExpress.XtraRichEdit
 		public bool Modified { get; set; }
 		public bool IsPrintingAvailable => false;
 		public override string Text { get => Box.Text; set { Box.Text = value ?? ""; Modified = false; } }
-		public string RtfText { get => Box.Rtf; set { if (string.IsNullOrEmpty(value)) Box.Clear(); else if (value.TrimStart().StartsWith("{\\rtf")) Box.Rtf = value; else Box.Text = value; Modified = false; } }
+		// The handle first: Mono puts a font change made before it over the whole text when it makes the handle.
+		public string RtfText { get => Box.Rtf; set { if (string.IsNullOrEmpty(value)) Box.Clear(); else if (value.TrimStart().StartsWith("{\\rtf")) { _ = Box.Handle; Box.Rtf = value; } else Box.Text = value; Modified = false; } }
 		public event EventHandler ContentChanged;
 		public event EventHandler DocumentLoaded;
 		public new bool Focus() => Box.Focus();

@@ -117,8 +117,9 @@ Public Class P005_EasyCoreWinForms
     <Fact>
     Public Sub J005_9_ProgressIndicatorSetsCancelOnEscape()
         Dim gedaan = 0, cancel = False
-        Using werk As New Form, u As New User(Sub(f) User.Key(f, Keys.Escape))
-            AddHandler werk.Shown, Sub()
+        Using werk As New Form, u As New User(Sub(f) User.Click(f, "Start"), Sub(f) User.Key(f, Keys.Escape))
+            werk.Controls.Add(New Button With {.Text = "Start"})
+            AddHandler werk.Controls(0).Click, Sub()
                                        Using vi As New EcVoortgangsIndicator(werk, False) With {.P1Max = 50}
                                            vi.Show(EcVoortgangStyle.VoorgrondenAchtergrond)
                                            Do While gedaan < 50 AndAlso Not vi.Cancel
@@ -143,10 +144,11 @@ Public Class P005_EasyCoreWinForms
         Dim mail As New TestMail
         Dim viewer As New UcDocumentViewer With {.Filename = "wo.txt", .MailComponent = mail}
         Assert.True(viewer.ShowDocument(System.Text.Encoding.UTF8.GetBytes("Werkorder 1042"), "txt", "Werkorder"))
-        Using New User(Sub(f) User.Key(f, Keys.F10), Sub(f) User.Key(f, Keys.F7), Sub(f) User.Key(f, Keys.F4))
+        Dim zoom As Single
+        Using New User(Sub(f) User.Key(f, Keys.F10), Sub(f) zoom = CType(viewer.DocumentControl, DevExpress.XtraRichEdit.RichEditControl).ActiveView.ZoomFactor, Sub(f) User.Key(f, Keys.F7), Sub(f) User.Key(f, Keys.F4))
             FrmShowUcFunctionKeys.ShowModuleDialog(viewer)
         End Using
-        Assert.Equal(1.1F, CType(viewer.DocumentControl, DevExpress.XtraRichEdit.RichEditControl).ActiveView.ZoomFactor, 3)
+        Assert.Equal(1.1F, zoom, 3)
         Assert.Equal("wo.txt: Werkorder 1042", mail.Sent.Trim)
     End Sub
 
@@ -231,7 +233,7 @@ Public Class P005_EasyCoreWinForms
         For Each k In {Keys.F9, Keys.Escape, Keys.F2}
             bar.Parent_KeyDown(bar, New KeyEventArgs(k))
         Next
-        Assert.Equal({FunctionKeys.F9_Opslaan}, pressed)
+        Assert.Equal(New FunctionKeys() {FunctionKeys.F9_Opslaan}, pressed.ToArray())
     End Sub
 
     <Fact>
@@ -336,7 +338,7 @@ Public Class P005_EasyCoreWinForms
         End Sub
     End Class
 
-    ''' <summary>Runs one step a timer tick on the topmost form; closes a screen left open 4 s after the last step, so a test fails instead of hanging.</summary>
+    ''' <summary>Runs one step a timer tick on the topmost form (from its message queue, so a step may open a modal dialog); closes a screen left open 4 s after the last step, so a test fails instead of hanging.</summary>
     Private Class User
         Implements IDisposable
         Private ReadOnly m_timer As New Timer With {.Interval = 200}
@@ -353,11 +355,14 @@ Public Class P005_EasyCoreWinForms
             If Application.OpenForms.Count = 0 Then Return
             Dim form = Application.OpenForms(Application.OpenForms.Count - 1)
             If m_steps.Count > 0 Then
-                Try
-                    m_steps.Dequeue()(form)
-                Catch ex As Exception
-                    m_failure = If(m_failure, ex)
-                End Try
+                Dim [step] = m_steps.Dequeue()
+                form.BeginInvoke(Sub()
+                                     Try
+                                         [step](form)
+                                     Catch ex As Exception
+                                         m_failure = If(m_failure, ex)
+                                     End Try
+                                 End Sub)
             Else
                 m_idle += 1
                 If m_idle > 20 Then form.Close()

@@ -24,7 +24,7 @@ Public Class P011_Shopportal
     <Fact>
     Public Sub J011_1_PortalCartIsTakenOverWithTheOrderButton()
         Dim portal As New ShopPortal
-        Screens.Run(Sub() portal.StartPortal(Nothing, "sp-vandijk-7", "garage", "portal1", "12-ABC-3"),
+        Screens.Run(Sub(host) portal.StartPortal(host, "sp-vandijk-7", "garage", "portal1", "12-ABC-3"),
                     Function(f) Screens.Add(f, 0), Function(f) Screens.Add(f, 0), Function(f) Screens.Browse(f, "http://bestel/"))
         Assert.Equal(ShopPortalResult.Processed, portal.Result)
         Dim item = portal.ShoppingCartItems.Single()
@@ -35,14 +35,14 @@ Public Class P011_Shopportal
     <Fact>
     Public Sub J011_2_SupplierIsChosenFromTheMembers()
         Dim grossier As ShopPortalGrossier = Nothing
-        Screens.Run(Sub() grossier = New ShopPortal().SelectLeverancier(), Function(f) Screens.Choose(f, 1))
+        Screens.Run(Sub(host) grossier = New ShopPortal().SelectLeverancier(), Function(f) Screens.Choose(f, 1))
         Assert.Equal({"12", "Autoparts Noord", "sp-noord-12"}, {CStr(grossier.GrossierID), grossier.Naam, grossier.ApiKey})
     End Sub
 
     <Fact>
     Public Sub J011_3_F11OrdersThePortalCartThenAChangedLineIsOrdered()
         Dim portal As New ShopPortal
-        Screens.Run(Sub() portal.StartPortal(Nothing, "sp-noord-12", "garage", "portal2", ""),
+        Screens.Run(Sub(host) portal.StartPortal(host, "sp-noord-12", "garage", "portal2", ""),
                     Function(f) Screens.Add(f, 1), Function(f) Screens.Key(f, Keys.F11), Function(f) Screens.Choose(f, 0))
         Assert.True(portal.DirectBesteldLevermethode.Afhalen)
         Assert.InRange(portal.OrderResponse.OrdernrLeverancier, 1200001L, 1200099L)
@@ -57,7 +57,7 @@ Public Class P011_Shopportal
     <Fact>
     Public Sub ClosingWithF4WithoutTakingOverCancels()
         Dim portal As New ShopPortal
-        Screens.Run(Sub() portal.StartPortal(Nothing, "sp-vandijk-7", "garage", "portal1", ""), Function(f) Screens.Key(f, Keys.F4))
+        Screens.Run(Sub(host) portal.StartPortal(host, "sp-vandijk-7", "garage", "portal1", ""), Function(f) Screens.Key(f, Keys.F4))
         Assert.Equal(ShopPortalResult.Cancelled, portal.Result)
         Assert.Empty(portal.ShoppingCartItems)
     End Sub
@@ -66,7 +66,7 @@ Public Class P011_Shopportal
     Public Sub OrderingAnEmptyCartIsAProblemAndKeepsThePortalOpen()
         Dim portal As New ShopPortal
         Dim message As String = Nothing
-        Screens.Run(Sub() portal.StartPortal(Nothing, "sp-noord-12", "garage", "portal2", ""),
+        Screens.Run(Sub(host) portal.StartPortal(host, "sp-noord-12", "garage", "portal2", ""),
                     Function(f) Screens.Key(f, Keys.F11), Function(f) Screens.Choose(f, 1), Function(f) Screens.Answer(f, message), Function(f) Screens.Key(f, Keys.F4))
         Assert.Contains("De winkelwagen is leeg", message)
         Assert.Equal(ShopPortalResult.Problem, portal.Result)
@@ -75,7 +75,7 @@ Public Class P011_Shopportal
     <Fact>
     Public Sub MaintenanceRequestFillsTheCartWithTheGenericArticles()
         Dim portal As New ShopPortal
-        Screens.Run(Sub() portal.StartPortal(Nothing, "sp-vandijk-7", "garage", "portal1", "", 12345, New List(Of ShopPortalGenArtAantal) From {New ShopPortalGenArtAantal(7, 2), New ShopPortalGenArtAantal(82, 1)}),
+        Screens.Run(Sub(host) portal.StartPortal(host, "sp-vandijk-7", "garage", "portal1", "", 12345, New List(Of ShopPortalGenArtAantal) From {New ShopPortalGenArtAantal(7, 2), New ShopPortalGenArtAantal(82, 1)}),
                     Function(f) Screens.Key(f, Keys.F12))
         Assert.Equal({"00500101 OC 593/4 000012 (2)", "00500103 0 986 479 098 000030 (1)"}, portal.ShoppingCartItems.Select(Function(i) i.ToString()))
     End Sub
@@ -85,10 +85,7 @@ Public Class P011_Shopportal
         Dim portal As New ShopPortal
         Dim message As String = Nothing, completed = False
         AddHandler portal.PortalCompleted, Sub() completed = True
-        Screens.Run(Sub()
-                        portal.StartPortal(Nothing, "sp-vandijk-7", "garage", "fout", "")
-                        Console.WriteLine("DBG " & portal.LastException?.ToString())
-                    End Sub, Function(f) Screens.Answer(f, message))
+        Screens.Run(Sub(host) portal.StartPortal(host, "sp-vandijk-7", "garage", "fout", ""), Function(f) Screens.Answer(f, message))
         Assert.Contains("geen geldige URL", message)
         Assert.Contains("Ongeldige", portal.LastException.Message)
         Assert.False(completed)
@@ -106,8 +103,19 @@ Friend Module Screens
         CType(settings.GetProperty("Default").GetValue(Nothing), Global.System.Configuration.ApplicationSettingsBase)(name) = value
     End Sub
 
-    Public Sub Run(call_ As Action, ParamArray steps As Func(Of Form, Boolean)())
+    ''' <summary>Makes the call with the caller's window open (it is handed to the call) and the steps acting on the screens the call opens.</summary>
+    Public Sub Run(call_ As Action(Of Form), ParamArray steps As Func(Of Form, Boolean)())
+        ' Forms left by earlier tests go (the host runs one job a process). The host has one UI thread; xunit runs tests on several. Mono's WinForms context posts to one static control: it is made here,
+        ' so background work started by the call comes back to this thread.
+        For Each leftOver In Application.OpenForms.Cast(Of Form)().ToList()
+            leftOver.Dispose()
+        Next
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Dim context = Threading.SynchronizationContext.Current
+        Dim invoker As New Control
+        invoker.CreateControl()
+        GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, invoker)
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Dim queue As New Queue(Of Func(Of Form, Boolean))(steps)
         Dim busy = False
@@ -115,7 +123,6 @@ Friend Module Screens
             AddHandler t.Tick, Sub()
                                    Dim form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible)
                                    If busy OrElse queue.Count = 0 OrElse form Is Nothing Then Return
-                                   Console.WriteLine("TICK {0} {1} {2}", form?.GetType().Name, form?.Text, Application.OpenForms.Count)
                                    busy = True
                                    Try
                                        If queue.Peek()(form) Then queue.Dequeue()
@@ -124,7 +131,10 @@ Friend Module Screens
                                    End Try
                                End Sub
             t.Start()
-            call_()
+            Using host As New Form With {.Text = "EasyWork", .ShowInTaskbar = False}
+                host.Show()
+                call_(host)
+            End Using
         End Using
         Threading.SynchronizationContext.SetSynchronizationContext(context)
         Assert.Empty(queue)
@@ -162,7 +172,7 @@ Friend Module Screens
     Public Function Key(form As Form, k As Keys) As Boolean
         Dim b = Find(Of Prinevia.MultiBrowser.MultiBrowser)(form)
         If TypeOf form IsNot FrmShowUcFunctionKeys OrElse (b IsNot Nothing AndAlso b.DocumentText = "") Then Return False
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {New KeyEventArgs(k)})
+        Press(form, k)
         Return True
     End Function
 
@@ -171,9 +181,14 @@ Friend Module Screens
         If TypeOf form IsNot FrmKeuzeScherm Then Return False
         Dim list = form.Controls.Find("IlbKeuzes", True)(0)
         CallByName(list, "SelectedIndex", CallType.Let, n)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {New KeyEventArgs(Keys.Enter)})
+        Press(list, Keys.Enter)
         Return True
     End Function
+
+    ''' <summary>The key goes through the control's KeyDown once this step has returned, as a typed key would.</summary>
+    Private Sub Press(c As Control, k As Keys)
+        c.BeginInvoke(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)}))
+    End Sub
 
     ''' <summary>Reads a message box and answers it with its first button.</summary>
     Public Function Answer(form As Form, ByRef message As String) As Boolean
