@@ -2,6 +2,7 @@
 # Starts the stand-ins (SQL Server, web services, SMTP) on this machine, then EasyWorkHost <job> [args] under Xvfb.
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit
+cert-sync --user stubs/Services/localhost.crt >/dev/null 2>&1  # trust the web-service stand-in's own TLS certificate
 dotnet build Prinevia.sln -nologo -v q -clp:ErrorsOnly >/dev/null || { echo "build failed"; exit 1; }
 DATA=$(mktemp -d); pids=()
 trap 'kill ${pids[@]} 2>/dev/null; wait 2>/dev/null; rm -rf "$DATA"' EXIT

@@ -2,6 +2,7 @@
 # Builds everything and runs all tests under Mono; ends with "N passed, N failed".
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit
+cert-sync --user stubs/Services/localhost.crt >/dev/null 2>&1  # trust the web-service stand-in's own TLS certificate
 dotnet build Prinevia.sln -nologo -v q -clp:ErrorsOnly || { echo "0 passed, 1 failed (build)"; exit 1; }
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 pass=0; fail=0

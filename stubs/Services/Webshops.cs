@@ -417,19 +417,12 @@ public class Webshops : IService
         });
     }
 
-    /// <summary>A second listener on 127.0.0.1:TlsPort with a self-signed certificate made at start.</summary>
+    /// <summary>A second listener on 127.0.0.1:TlsPort with the stand-in's own certificate (localhost.pfx; run scripts trust localhost.crt).</summary>
     static void StartTls(Action<WebApplication> map)
     {
         try
         {
-            using var rsa = RSA.Create(2048);
-            var req = new CertificateRequest("CN=127.0.0.1", rsa, HashAlgorithmName.SHA256, RSASignaturePadding.Pkcs1);
-            var san = new SubjectAlternativeNameBuilder();
-            san.AddIpAddress(IPAddress.Loopback);
-            san.AddDnsName("localhost");
-            req.CertificateExtensions.Add(san.Build());
-            using var made = req.CreateSelfSigned(DateTimeOffset.Now.AddDays(-1), DateTimeOffset.Now.AddYears(1));
-            var cert = X509CertificateLoader.LoadPkcs12(made.Export(X509ContentType.Pfx), null);
+            var cert = X509CertificateLoader.LoadPkcs12FromFile(Path.Combine(AppContext.BaseDirectory, "localhost.pfx"), null);
             var b = WebApplication.CreateBuilder();
             b.WebHost.ConfigureKestrel(k => k.Listen(IPAddress.Loopback, TlsPort, l => l.UseHttps(cert)));
             var tls = b.Build();
