@@ -203,7 +203,7 @@ Public Class dataEKIAPK_MeldingGoedkeuringAPK
     End Class
 
     Public Class SteekproefGegevensClass
-        Public Property SteekproefKeuzeOmschrijving As String
+        Public Property SteekproefKeuzeOmschrijving As String = ""
         Public Property GeringdAantal As Integer
         Public Property OnderzochtAantal As Integer
         Public Property Letter As String

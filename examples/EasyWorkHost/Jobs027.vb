@@ -178,9 +178,9 @@ Partial Public Class HostJobs
         Return If(gekozen.Length > 0, gekozen, Providers027.Take(If(vb6, 2, 3)).ToArray())
     End Function
 
-    ''' <summary>VB6Modus from args ("vb6" on, "net" off), else the job's default.</summary>
+    ''' <summary>VB6Modus from args ("vb6" on, "net" or A2SP, which VB6Modus does not offer, off), else the job's default.</summary>
     Private Shared Function Zes027(args As String(), standaard As Boolean) As Boolean
-        Return If(args.Contains("vb6"), True, If(args.Contains("net"), False, standaard))
+        Return If(args.Contains("vb6"), True, If(args.Contains("net") OrElse args.Contains("A2SP", StringComparer.OrdinalIgnoreCase), False, standaard))
     End Function
 
     ''' <summary>Opens the screen and runs act once per provider, picking the provider as the user does.</summary>

@@ -32,7 +32,6 @@ Public Class P028_RDW
         With data.Aanvraag
             .RDCNummer = Klant : .Kenteken = kenteken : .Meldcode = meldcode : .KINummerMelding = Ki : .PasnummerKeurmeester = "123456" : .PincodeKeurmeester = "1234"
             .Tellerstand = stand : .Klantreferentie = "WO" : .AdresSteekproef = New RDW_Adres With {.Straat = "Industrieweg", .Huisnummer = "5", .Postcode = "5678CD", .Woonplaats = "Werkdorp"}
-            .SteekproefGegevens = New dataEKIAPK_MeldingGoedkeuringAPK.SteekproefGegevensClass With {.SteekproefKeuzeOmschrijving = "", .Letter = "", .Protocol = ""}
             .VoertuigGebreken.Add(New RDW_VoertuigGebrek With {.GebrekActie = "ADV", .GebrekIdentificatie = "AC1", .GebrekAantal = 1})
         End With
         Return m_rdw.dienstEKIAPK_MeldingGoedkeuringAPK(data, provider, "garage", "geheim")
