@@ -1,5 +1,6 @@
 // Stand-in for the Hbase parts catalogue SOAP services: WsHbase (makes, models, types, groups, articles as DataSets) and Kenteken (plate -> car ids).
 using System.Data;
+using static Soap;
 using System.Xml.Linq;
 
 public class Hbase : IService
@@ -86,26 +87,5 @@ public class Hbase : IService
             ("Artgrp", typeof(string)), ("Qty", typeof(int)), ("leverancier", typeof(string)), ("ShortRef", typeof(string)), ("ArticleCode", typeof(int)), ("SurchargeCode", typeof(string)),
             ("SurchargePrice", typeof(decimal)), ("LocationID", typeof(int)), ("pop", typeof(string)), ("Artikelgroep", typeof(int)), ("ImageName", typeof(string)), ("InternNr", typeof(decimal)),
             ("GrossPrice", typeof(decimal)), ("RetailPrice", typeof(decimal)), ("NettPrice", typeof(decimal)), ("PriceCode", typeof(int)), ("CatalogueCode", typeof(int)));
-    }
-
-    static DataTable Table(string name, IEnumerable<object[]> rows, params (string Name, Type Type)[] cols)
-    {
-        var t = new DataTable(name);
-        foreach (var c in cols) t.Columns.Add(c.Name, c.Type);
-        foreach (var r in rows) t.Rows.Add(r);
-        return t;
-    }
-
-    /// <summary>A DataSet holding the table, as .NET SOAP writes one: its schema followed by a diffgram.</summary>
-    static object[] Set(DataTable t)
-    {
-        var ds = new DataSet("NewDataSet");
-        ds.Tables.Add(t);
-        ds.AcceptChanges();
-        var schema = new StringWriter();
-        ds.WriteXmlSchema(schema);
-        var diff = new StringWriter();
-        ds.WriteXml(diff, XmlWriteMode.DiffGram);
-        return new object[] { XElement.Parse(schema.ToString()), XElement.Parse(diff.ToString()) };
     }
 }

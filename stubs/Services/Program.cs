@@ -1,4 +1,5 @@
 // Stand-in for the outside SOAP/REST services: every class implementing IService maps its own routes.
+using System.Data;
 using System.Xml.Linq;
 
 var app = WebApplication.CreateBuilder(args).Build();
@@ -44,4 +45,25 @@ public static class Soap
 
     /// <summary>Text of a request child element (by local name), or null.</summary>
     public static string Arg(XElement req, string name) => req.Elements().FirstOrDefault(e => e.Name.LocalName == name)?.Value;
+
+    public static DataTable Table(string name, IEnumerable<object[]> rows, params (string Name, Type Type)[] cols)
+    {
+        var t = new DataTable(name);
+        foreach (var c in cols) t.Columns.Add(c.Name, c.Type);
+        foreach (var r in rows) t.Rows.Add(r);
+        return t;
+    }
+
+    /// <summary>A DataSet holding the table, as .NET SOAP writes one: its schema followed by a diffgram.</summary>
+    public static object[] Set(DataTable t)
+    {
+        var ds = new DataSet("NewDataSet");
+        ds.Tables.Add(t);
+        ds.AcceptChanges();
+        var schema = new StringWriter();
+        ds.WriteXmlSchema(schema);
+        var diff = new StringWriter();
+        ds.WriteXml(diff, XmlWriteMode.DiffGram);
+        return new object[] { XElement.Parse(schema.ToString()), XElement.Parse(diff.ToString()) };
+    }
 }

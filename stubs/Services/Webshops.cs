@@ -110,21 +110,8 @@ public class Webshops : IService
         return list.Take(3).ToArray();
     }
 
-    /// <summary>A DataSet holding one table, as .NET SOAP writes one: its schema followed by a diffgram.</summary>
-    public static object[] Set(string table, IEnumerable<object[]> rows, params (string Name, Type Type)[] cols)
-    {
-        var t = new DataTable(table);
-        foreach (var c in cols) t.Columns.Add(c.Name, c.Type);
-        foreach (var r in rows) t.Rows.Add(r);
-        var ds = new DataSet("NewDataSet");
-        ds.Tables.Add(t);
-        ds.AcceptChanges();
-        var schema = new StringWriter();
-        ds.WriteXmlSchema(schema);
-        var diff = new StringWriter();
-        ds.WriteXml(diff, XmlWriteMode.DiffGram);
-        return new object[] { XElement.Parse(schema.ToString()), XElement.Parse(diff.ToString()) };
-    }
+    /// <summary>A DataSet holding one table, as .NET SOAP writes one.</summary>
+    public static object[] Set(string table, IEnumerable<object[]> rows, params (string Name, Type Type)[] cols) => Soap.Set(Soap.Table(table, rows, cols));
 
     public void Map(WebApplication app)
     {
