@@ -53,7 +53,7 @@ Public Class EwBand
         ' The RunFlatTyre column decides how Categorie is read: as text into CategorieTekst,
         ' leaving Categorie at 0, or as a number into Categorie.
         If dr.Table.Columns.Contains("RunFlatTyre") Then
-            RunFlatTyre = Val(dr("RunFlatTyre"))
+            RunFlatTyre = Conversion.Val(dr("RunFlatTyre"))
             CategorieTekst = dr("Categorie")
         Else
             Categorie = dr("Categorie")

@@ -438,7 +438,7 @@ Public Class EwBanden
             ' Val reads the leading number and skips blanks, and a non-numeric word becomes 0. For
             ' example, "1, 2,x" gives {1, 2, 0}, and an empty string gives {0}. A Nothing argument
             ' fails at Split.
-            filialenLng(i) = Val(words(i))
+            filialenLng(i) = Conversion.Val(words(i))
         Next
 
         Me.Filialen = filialenLng
@@ -448,7 +448,7 @@ Public Class EwBanden
         Dim words = leveranciers.Split(New Char() {","c})
         Dim leverLng = New Integer(words.Length - 1) {}
         For i As Integer = 0 To leverLng.Length - 1
-            leverLng(i) = Val(words(i))
+            leverLng(i) = Conversion.Val(words(i))
         Next
 
         ' This writes the field directly and skips the property setter, so IsDirty is not set by

@@ -327,7 +327,7 @@ Public Class EwBanden_old
         Dim s As String() = filialen.Split(",")
         ReDim result(s.Length - 1)
         For i = 0 To result.Length - 1
-            result(i) = Val(s(i))
+            result(i) = Conversion.Val(s(i))
         Next
         m_filialen = result
     End Sub
@@ -337,7 +337,7 @@ Public Class EwBanden_old
         Dim s As String() = leveranciers.Split(",")
         ReDim result(s.Length - 1)
         For i = 0 To result.Length - 1
-            result(i) = Val(s(i))
+            result(i) = Conversion.Val(s(i))
         Next
         m_voorraadLeveranciers = result
     End Sub
