@@ -1,9 +1,6 @@
 using System;
 using System.Diagnostics;
 using System.IO;
-using System.Net;
-using System.Net.Sockets;
-using System.Threading;
 
 namespace CsTests
 {
@@ -20,25 +17,14 @@ namespace CsTests
 
         public ServicesFixture()
         {
-            var root = Path.GetDirectoryName(typeof(ServicesFixture).Assembly.Location);
-            while (root != null && !File.Exists(Path.Combine(root, "Prinevia.sln"))) root = Path.GetDirectoryName(root);
-            if (root == null) throw new InvalidOperationException("Prinevia.sln not found above the test assembly.");
-            var dll = Path.Combine(root, "stubs", "Services", "bin", "Debug", "net10.0", "Services.dll");
-            var listener = new TcpListener(IPAddress.Loopback, 0);
-            listener.Start();
-            int port = ((IPEndPoint)listener.LocalEndpoint).Port;
-            listener.Stop();
+            var dll = Path.Combine(StandIn.RepoRoot(), "stubs", "Services", "bin", "Debug", "net10.0", "Services.dll");
+            int port = StandIn.FreePort();
             BaseUrl = "http://127.0.0.1:" + port;
             process = Process.Start(new ProcessStartInfo("dotnet", $"\"{dll}\" --urls {BaseUrl}")
             { UseShellExecute = false, RedirectStandardOutput = true, RedirectStandardError = true, CreateNoWindow = true });
             process.BeginOutputReadLine();
             process.BeginErrorReadLine();
-            for (var until = DateTime.Now.AddSeconds(30); ; Thread.Sleep(100))
-            {
-                if (process.HasExited) throw new InvalidOperationException("The Services stand-in stopped: " + dll);
-                try { using (var probe = new TcpClient()) { probe.Connect(IPAddress.Loopback, port); return; } }
-                catch (SocketException) { if (DateTime.Now > until) throw new TimeoutException("The Services stand-in did not answer on port " + port); }
-            }
+            StandIn.WaitForPort(process, port, 30, "The Services stand-in " + dll);
         }
 
         public void Dispose()

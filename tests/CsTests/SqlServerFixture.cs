@@ -26,14 +26,9 @@ namespace CsTests
 
         public SqlServerFixture()
         {
-            var root = Path.GetDirectoryName(typeof(SqlServerFixture).Assembly.Location);
-            while (root != null && !File.Exists(Path.Combine(root, "Prinevia.sln"))) root = Path.GetDirectoryName(root);
-            if (root == null) throw new InvalidOperationException("Prinevia.sln not found above the test assembly.");
+            var root = StandIn.RepoRoot();
             var dll = Path.Combine(root, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll");
-            var listener = new TcpListener(IPAddress.Loopback, 0);
-            listener.Start();
-            Port = ((IPEndPoint)listener.LocalEndpoint).Port;
-            listener.Stop();
+            Port = StandIn.FreePort();
             data = Path.Combine(Path.GetTempPath(), "sqlstandin-" + Guid.NewGuid().ToString("N"));
             Directory.CreateDirectory(data);
             process = Process.Start(new ProcessStartInfo("dotnet", $"\"{dll}\" --port {Port} --data \"{data}\" --schema \"{Path.Combine(root, "database")}\"")
@@ -43,17 +38,7 @@ namespace CsTests
             process.BeginOutputReadLine();
             process.BeginErrorReadLine();
             ConnectionString = $"Data Source=127.0.0.1,{Port};Initial Catalog=EasyWork;User ID=sa;Password=EasyWork1";
-            var until = DateTime.Now.AddSeconds(30);
-            while (true)
-            {
-                if (process.HasExited) throw new InvalidOperationException("The SQL Server stand-in stopped: " + Log);
-                try { using (var probe = new TcpClient()) { probe.Connect(IPAddress.Loopback, Port); break; } }
-                catch (SocketException)
-                {
-                    if (DateTime.Now > until) throw new TimeoutException("The SQL Server stand-in did not answer on port " + Port);
-                    Thread.Sleep(100);
-                }
-            }
+            StandIn.WaitForPort(process, Port, 30, "The SQL Server stand-in", () => Log);
         }
 
         private void OnOutput(object sender, DataReceivedEventArgs e)
@@ -72,6 +57,38 @@ namespace CsTests
             catch (InvalidOperationException) { }
             process.Dispose();
             try { Directory.Delete(data, true); } catch (IOException) { }
+        }
+    }
+
+    /// <summary>What the fixtures share to start a stand-in process on a free 127.0.0.1 port.</summary>
+    internal static class StandIn
+    {
+        /// <summary>The checkout's root: the folder above the test assembly that holds Prinevia.sln.</summary>
+        public static string RepoRoot()
+        {
+            var root = Path.GetDirectoryName(typeof(StandIn).Assembly.Location);
+            while (root != null && !File.Exists(Path.Combine(root, "Prinevia.sln"))) root = Path.GetDirectoryName(root);
+            return root ?? throw new InvalidOperationException("Prinevia.sln not found above the test assembly.");
+        }
+
+        public static int FreePort()
+        {
+            var listener = new TcpListener(IPAddress.Loopback, 0);
+            listener.Start();
+            int port = ((IPEndPoint)listener.LocalEndpoint).Port;
+            listener.Stop();
+            return port;
+        }
+
+        /// <summary>Waits until the process answers on port; throws when it stops first or after seconds.</summary>
+        public static void WaitForPort(Process process, int port, int seconds, string what, Func<string> log = null)
+        {
+            for (var until = DateTime.Now.AddSeconds(seconds); ; Thread.Sleep(100))
+            {
+                if (process.HasExited) throw new InvalidOperationException(what + " stopped: " + log?.Invoke());
+                try { using (var probe = new TcpClient()) { probe.Connect(IPAddress.Loopback, port); return; } }
+                catch (SocketException) { if (DateTime.Now > until) throw new TimeoutException(what + " did not answer on port " + port); }
+            }
         }
     }
 }

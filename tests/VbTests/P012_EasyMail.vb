@@ -1,6 +1,5 @@
 ' Tests of part 012 PrineviaEasyMail, sending to Debian's aiosmtpd (started on a free port, storing mail in a maildir).
 Imports System.Net
-Imports System.Net.Sockets
 Imports Prinevia.EasyMail
 Imports Xunit
 
@@ -12,21 +11,9 @@ Public Class SmtpFixture
     Public ReadOnly MailDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "smtp-" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
-        Dim listener As New TcpListener(IPAddress.Loopback, 0)
-        listener.Start()
-        Port = CType(listener.LocalEndpoint, IPEndPoint).Port
-        listener.Stop()
+        Port = StandIn.FreePort()
         m_process = Process.Start(New ProcessStartInfo("/usr/bin/python3", $"-m aiosmtpd -n -l 127.0.0.1:{Port} -c aiosmtpd.handlers.Mailbox ""{MailDir}""") With {.UseShellExecute = False})
-        For i = 1 To 100
-            Try
-                Using c As New TcpClient("127.0.0.1", Port)
-                    Return
-                End Using
-            Catch ex As SocketException
-                Threading.Thread.Sleep(100)
-            End Try
-        Next
-        Throw New InvalidOperationException("aiosmtpd did not start")
+        StandIn.WaitForPort(m_process, Port, 10, "aiosmtpd")
     End Sub
 
     ''' <summary>Waits for the next stored message and returns its text (and removes it).</summary>

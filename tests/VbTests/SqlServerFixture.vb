@@ -27,16 +27,9 @@ Public Class SqlServerFixture
   End Property
 
   Public Sub New()
-    Dim root As String = Path.GetDirectoryName(GetType(SqlServerFixture).Assembly.Location)
-    While root IsNot Nothing AndAlso Not File.Exists(Path.Combine(root, "Prinevia.sln"))
-      root = Path.GetDirectoryName(root)
-    End While
-    If root Is Nothing Then Throw New InvalidOperationException("Prinevia.sln not found above the test assembly.")
+    Dim root As String = StandIn.RepoRoot()
     Dim dll As String = Path.Combine(root, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll")
-    Dim listener As New TcpListener(IPAddress.Loopback, 0)
-    listener.Start()
-    Port = CType(listener.LocalEndpoint, IPEndPoint).Port
-    listener.Stop()
+    Port = StandIn.FreePort()
     fData = Path.Combine(Path.GetTempPath(), "sqlstandin-" & Guid.NewGuid().ToString("N"))
     Directory.CreateDirectory(fData)
     Dim psi As New ProcessStartInfo("dotnet", $"""{dll}"" --port {Port} --data ""{fData}"" --schema ""{Path.Combine(root, "database")}""") With {
@@ -47,19 +40,7 @@ Public Class SqlServerFixture
     fProcess.BeginOutputReadLine()
     fProcess.BeginErrorReadLine()
     ConnectionString = $"Data Source=127.0.0.1,{Port};Initial Catalog=EasyWork;User ID=sa;Password=EasyWork1"
-    Dim until As Date = Date.Now.AddSeconds(30)
-    Do
-      If fProcess.HasExited Then Throw New InvalidOperationException("The SQL Server stand-in stopped: " & Log)
-      Try
-        Using probe As New TcpClient()
-          probe.Connect(IPAddress.Loopback, Port)
-          Exit Do
-        End Using
-      Catch ex As SocketException
-        If Date.Now > until Then Throw New TimeoutException("The SQL Server stand-in did not answer on port " & Port)
-        Threading.Thread.Sleep(100)
-      End Try
-    Loop
+    StandIn.WaitForPort(fProcess, Port, 30, "The SQL Server stand-in", Function() Log)
   End Sub
 
   Private Sub OnOutput(sender As Object, e As DataReceivedEventArgs)
@@ -83,3 +64,42 @@ Public Class SqlServerFixture
   End Sub
 
 End Class
+
+''' <summary>What the fixtures share to start a stand-in process on a free 127.0.0.1 port.</summary>
+Friend Module StandIn
+
+  ''' <summary>The checkout's root: the folder above the test assembly that holds Prinevia.sln.</summary>
+  Function RepoRoot() As String
+    Dim root As String = Path.GetDirectoryName(GetType(StandIn).Assembly.Location)
+    While root IsNot Nothing AndAlso Not File.Exists(Path.Combine(root, "Prinevia.sln"))
+      root = Path.GetDirectoryName(root)
+    End While
+    If root Is Nothing Then Throw New InvalidOperationException("Prinevia.sln not found above the test assembly.")
+    Return root
+  End Function
+
+  Function FreePort() As Integer
+    Dim listener As New TcpListener(IPAddress.Loopback, 0)
+    listener.Start()
+    FreePort = CType(listener.LocalEndpoint, IPEndPoint).Port
+    listener.Stop()
+  End Function
+
+  ''' <summary>Waits until the process answers on port; raises when it stops first or after seconds.</summary>
+  Sub WaitForPort(process As Process, port As Integer, seconds As Integer, what As String, Optional log As Func(Of String) = Nothing)
+    Dim until As Date = Date.Now.AddSeconds(seconds)
+    Do
+      If process.HasExited Then Throw New InvalidOperationException(what & " stopped: " & log?.Invoke())
+      Try
+        Using probe As New TcpClient()
+          probe.Connect(IPAddress.Loopback, port)
+          Exit Do
+        End Using
+      Catch ex As SocketException
+        If Date.Now > until Then Throw New TimeoutException(what & " did not answer on port " & port)
+        Threading.Thread.Sleep(100)
+      End Try
+    Loop
+  End Sub
+
+End Module
