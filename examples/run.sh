@@ -17,6 +17,6 @@ for port in 14330 15080 2525; do
   for i in $(seq 1 50); do (echo >/dev/tcp/127.0.0.1/$port) 2>/dev/null && break; sleep 0.2; done
 done
 cd examples/EasyWorkHost/bin/Debug/net48
-xvfb-run -a -s "-screen 0 1280x1024x24" mono EasyWorkHost.exe "$@"; rc=$?
+xvfb-run -a -s "-screen 0 1920x1200x24" mono EasyWorkHost.exe "$@"; rc=$?
 [ -s "$DATA/smtp.log" ] && { echo "--- SMTP server received:"; cat "$DATA/smtp.log"; }
 exit $rc

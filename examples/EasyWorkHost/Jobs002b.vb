@@ -76,6 +76,7 @@ Partial Public Class HostJobs
             msg.AddAttachmentFromBytes("factuur.txt", Text.Encoding.UTF8.GetBytes("Factuur, totaal 121,00"))
             Dim result As EwMailResult = cfg.CreateMailClient(cs, filiaal).Send(msg)
             Console.WriteLine("  Send: ResultCode {0}, {1}", result.ResultCode, result.Message.Split({vbCr, vbLf, "   at "}, StringSplitOptions.RemoveEmptyEntries)(0).Trim())
+            If filiaal = 1 AndAlso result.ResultCode <> 0 Then Return ' the SMTP branch refused the message: the host sends no more
         Next
         Dim leeg As New EwMailMessage With {.FromSummary = "noord@garage.example", .Subject = "zonder ontvanger"}
         Dim r = New EwMailClient(cs, 1).Send(leeg)

@@ -26,9 +26,13 @@ Partial Public Class HostJobs
             {12, {"GHS", "ghs-demo-key", "garage", "welkom01", services & "/ghs/shop", services & "/ghs/shop/web"}}}
     End Function
 
-    ''' <summary>Stores the webshop with this id (branch 0) in WebshopVastGeg, as the garage sets it up.</summary>
-    Friend Shared Sub StoreWebshop(conn As String, services As String, id As Integer)
-        Dim w = Webshops(services)(id)
+    ''' <summary>Stores the webshop with this id (branch 0) in WebshopVastGeg, as the garage sets it up; False (and says so) for an id not set up here.</summary>
+    Friend Shared Function StoreWebshop(conn As String, services As String, id As Integer) As Boolean
+        Dim w As String() = Nothing
+        If Not Webshops(services).TryGetValue(id, w) Then
+            Console.WriteLine("webshop {0} is not set up here (known: {1})", id, String.Join(", ", Webshops(services).Keys))
+            Return False
+        End If
         Using c As New SqlConnection(conn)
             c.Open()
             Dim cmd As New SqlCommand("DELETE FROM WebshopVastGeg WHERE wsv_Filiaalnr = 0 AND wsv_WebshopID = @id; " &
@@ -40,14 +44,15 @@ Partial Public Class HostJobs
             Next
             cmd.ExecuteNonQuery()
         End Using
-    End Sub
+        Return True
+    End Function
 
     ''' <summary>J002-1 [webshopID...]: per configured webshop (all by default): its driver, log in, shop and cart URLs, a part put in the cart
     ''' through the shop page's add link, the cart read, and the order (direct through the driver, or in the webshop).</summary>
     Public Shared Sub J002_1(args As String())
         Dim conn = Setting("EasyWork"), services = Setting("ServicesUrl")
         For Each id In If(args.Length > 0, args.Select(Function(a) CInt(a)), Webshops(services).Keys)
-            StoreWebshop(conn, services, id)
+            If Not StoreWebshop(conn, services, id) Then Continue For
             Dim row = DboWebshopVastGegRow.GetWebshopById(conn, 0, id)
             Dim session = WebshopSessionFactory.Instance.GetSession(row, Nothing, "12-ABC-3")
             Console.WriteLine("webshop {0} '{1}' (wsv_Type {2}): {3}", id, row.wsv_Omschrijving, row.wsv_Type, session.GetShopNaam())

@@ -386,6 +386,7 @@ Friend Class ScreenUser
 
     Private ReadOnly m_timer As New Timer With {.Interval = 400}
     Private ReadOnly m_steps As Queue(Of Action(Of Form))
+    Private m_idle As Integer
 
     Public Sub New(ParamArray steps As Action(Of Form)())
         m_steps = New Queue(Of Action(Of Form))(steps)
@@ -394,15 +395,19 @@ Friend Class ScreenUser
     End Sub
 
     Private Sub Tick(sender As Object, e As EventArgs)
-        If m_steps.Count = 0 OrElse Application.OpenForms.Count = 0 Then Return
+        If Application.OpenForms.Count = 0 Then Return
         Dim form = Application.OpenForms(Application.OpenForms.Count - 1)
+        m_idle += 1
+        If m_steps.Count = 0 AndAlso m_idle * m_timer.Interval > 30000 Then HostJobs.StepFailed(form, "the screen stayed open 30 s after the last step")
+        If m_steps.Count = 0 Then Return
+        m_idle = 0
         Dim [step] = m_steps.Dequeue()
         ' Run from the message queue, not inside the tick: a step that opens a modal dialog would otherwise hold the timer.
         form.BeginInvoke(Sub()
                              Try
                                  [step](form)
                              Catch ex As Exception
-                                 Console.WriteLine("  step on [{0}] failed: {1}", form.Text, ex)
+                                 HostJobs.StepFailed(form, ex.Message)
                              End Try
                          End Sub)
     End Sub

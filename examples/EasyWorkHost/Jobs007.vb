@@ -116,7 +116,12 @@ Partial Public Class HostJobs
         Next
         Dim name = Arg(args, 0, "EasyWorkJ007")
         Console.WriteLine("database {0} before: {1}", name, If(SqlDatabase.Find(cs, name)?.Name, "(none)"))
-        SqlDatabase.Create(cs, name)
+        Try
+            SqlDatabase.Create(cs, name)
+        Catch ex As SqlException
+            Console.WriteLine("SQL error {0}: {1}", ex.Number, ex.Errors(0).Message)
+            Return
+        End Try
         Console.WriteLine("database {0} after create: {1}", name, If(SqlDatabase.Find(cs, name)?.Name, "(none)"))
     End Sub
 

@@ -46,8 +46,9 @@ Partial Public Class HostJobs
     ''' <summary>Sends an order the cloud doesn't know yet, and keeps the cloud id the close hands back in woh_AlvitecID.</summary>
     Public Shared Function SendWerkorder(bc As Object, cs As String, ordernr As Integer) As Integer
         bc.vb6_OpenWorkorder(ordernr, 1)
-        bc.vb6_UpdateCloud()
+        Dim sent As Boolean = bc.vb6_UpdateCloud()
         Dim id As Integer = bc.vb6_CloseWorkorder()
+        If id = 0 Then Console.WriteLine("order {0} not sent: vb6_UpdateCloud {1}, vb6_CloseWorkorder 0", ordernr, sent) : Return 0
         Call New ExtDbContext(cs).ExecuteNonQuery("UPDATE WerkOrderHeader SET woh_AlvitecID = @p0 WHERE woh_Filiaalnr = 1 AND woh_Ordernr = @p1", id, ordernr)
         Return id
     End Function
@@ -92,6 +93,7 @@ Partial Public Class HostJobs
         Dim bc = AlviTecBase(cs, url), cloud = AlviTecCloud(url)
         InsertWerkorder(cs, ordernr)
         Dim id = SendWerkorder(bc, cs, ordernr)
+        If id = 0 Then Return
         Dim wo = cloud.GetWorkOrder(id, Mechanic)
         cloud.CreateWorkOrderPart(id, New WorkOrderPart With {.ArticleNumber = "WB-600", .ArticleGroup = "12", .Brand = "Bosch", .Description = "Ruitenwisserblad", .Amount = 2, .Price = 12.5D, .internalReference = ""}, Mechanic)
         cloud.CreateWorkOrderLabour(id, New WorkOrderLabour With {.description = "Arbeid ruitenwissers", .timeUnits = 30, .price = 25, .internalReference = ""}, Mechanic)
@@ -126,6 +128,7 @@ Partial Public Class HostJobs
         Console.WriteLine("vb6_UpdateCloud: {0}", bc.vb6_UpdateCloud())
         Dim id As Integer = bc.vb6_CloseWorkorder()
         Console.WriteLine("vb6_CloseWorkorder: cloud id {0}", id)
+        If id = 0 Then Return
         Call New ExtDbContext(cs).ExecuteNonQuery("UPDATE WerkOrderHeader SET woh_AlvitecID = @p0 WHERE woh_Filiaalnr = 1 AND woh_Ordernr = @p1", id, ordernr)
         PrintWerkorder("database after", cs, ordernr)
         PrintCloud("cloud", cloud, id)
@@ -148,6 +151,7 @@ Partial Public Class HostJobs
         Dim bc = AlviTecBase(cs, url), cloud = AlviTecCloud(url)
         InsertWerkorder(cs, ordernr)
         Dim id = SendWerkorder(bc, cs, ordernr)
+        If id = 0 Then Return
         PrintWerkorder("database", cs, ordernr)
         Dim mechanicAdds =
             Sub()

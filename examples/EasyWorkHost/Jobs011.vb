@@ -34,6 +34,7 @@ Partial Public Class HostJobs
             portal.StartPortal(host, apiKey, user, pwd, "12-ABC-3", "Bestellen bij de leverancier")
         End Using
         PrintPortal(portal)
+        If portal.ShoppingCartItemCount = 0 Then Return
         Console.WriteLine("ordered with F11 ({0}): supplier order {1}", portal.DirectBesteldLevermethode?.DisplayText, portal.OrderResponse?.OrdernrLeverancier)
         Dim item = portal.GetShoppingCartItem(0)
         item.Aantal = 3
@@ -94,6 +95,7 @@ Friend Class ScreenSteps
     Private ReadOnly m_timer As New Timer With {.Interval = 300}
     Private ReadOnly m_steps As Queue(Of Func(Of Form, Boolean))
     Private m_busy As Boolean
+    Private m_idle As Integer
 
     Public Sub New(ParamArray steps As Func(Of Form, Boolean)())
         m_steps = New Queue(Of Func(Of Form, Boolean))(steps)
@@ -102,20 +104,23 @@ Friend Class ScreenSteps
     End Sub
 
     Private Sub Tick(sender As Object, e As EventArgs)
-        If m_busy OrElse Application.OpenForms.Count = 0 Then Return
-        m_busy = True
+        If Application.OpenForms.Count = 0 Then Return
         Dim form = Application.OpenForms(Application.OpenForms.Count - 1)
+        m_idle += 1
+        If m_idle * m_timer.Interval > 30000 Then HostJobs.StepFailed(form, If(m_steps.Count > 0, "its screen did not come within 30 s", "the screen stayed open 30 s after the last step"))
+        If m_busy Then Return
+        m_busy = True
         Try
             If m_steps.Count > 0 AndAlso m_steps.Peek()(form) Then
                 m_steps.Dequeue()
+                m_idle = 0
             ElseIf form.GetType().Name = "MessageBoxForm" Then
                 ' A message no step waits for: the user reads it and presses Enter.
                 Console.WriteLine("  [{0}] {1}", form.Text, form.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(form))
                 ScreenUser.Key(form, Keys.Enter)
             End If
         Catch ex As Exception
-            Console.WriteLine("  step on [{0}] failed: {1}", form.Text, ex.Message)
-            m_steps.Dequeue()
+            HostJobs.StepFailed(form, ex.Message)
         Finally
             m_busy = False
         End Try

@@ -101,7 +101,7 @@ Partial Public Class HostJobs
                 Console.WriteLine("  {0} {1:HH:mm}-{2:HH:mm} {3} {4} {5}{6}", a.vpa_AfspraakID, a.vpa_StartTijd, a.vpa_EindTijd, a.vpa_MonteurNaam, a.vpa_Kenteken, a.vpa_ActiviteitNaam, If(a.vpa_HerhalingID > 0, " (herhaling)", ""))
             Next
         Next
-        Console.WriteLine("GetViewPlanningAfspraak({0:yyyy-MM-dd}): {1}", dag, String.Join(", ", dc.GetViewPlanningAfspraak(dag).Select(Function(v) $"{v.vpa_AfspraakID} {v.vpa_StartTijd:HH:mm} {v.vpa_MonteurNaam}")))
+        Console.WriteLine("GetViewPlanningAfspraak({0:yyyy-MM-dd}): {1}", dag, String.Join(", ", If(dc.GetViewPlanningAfspraak(dag)?.Select(Function(v) $"{v.vpa_AfspraakID} {v.vpa_StartTijd:HH:mm} {v.vpa_MonteurNaam}"), {"(none)"})))
         Console.WriteLine("GetViewPlanningAfspraak({0:yyyy-MM-dd}, Piet): {1}", dag.AddDays(1), If(dc.GetViewPlanningAfspraak(dag.AddDays(1), 2)?.Count(), 0))
     End Sub
 

@@ -20,7 +20,7 @@ Partial Public Class HostJobs
 
     Private Shared Sub ShowWebshop(id As Integer, ParamArray steps As Func(Of Form, Boolean)())
         Dim conn = Setting("EasyWork")
-        StoreWebshop(conn, Setting("ServicesUrl"), id)
+        If Not StoreWebshop(conn, Setting("ServicesUrl"), id) Then Return
         Using host = HostWindow(), shop = New mdlWebshop(), user = New ScreenSteps(steps)
             Console.WriteLine("Init -> {0}", shop.Init(DboWebshopVastGegRow.GetWebshopById(conn, 0, id), True, "12-ABC-3"))
             Console.WriteLine("{0} -> {1}", shop.Caption, FrmShowUcFunctionKeys.ShowModuleDialog(shop, FormBorderStyle.Sizable, False, FormStartPosition.CenterParent, Enums.WindowSizeMode.Maximized, host, False))

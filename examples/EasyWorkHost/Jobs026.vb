@@ -18,7 +18,12 @@ Partial Public Class HostJobs
         Console.WriteLine("GetArtikel({0}) -> {1}", portal.GetCartItemsCount(), portal.GetArtikel(portal.GetCartItemsCount(), "", "", 0, "", 0.0, 0.0, 0.0))
     End Sub
 
-    ''' <summary>J026-2 [row] [user] [password]: SelectLeverancier (the user picks row [row]), UpdateCartItem puts a part in that supplier's cart and changes it
+    ''' <summary>Per supplier of the Shop Portal (its API key): the garage's portal password and a part from that supplier's range.</summary>
+    Private Shared ReadOnly s_portal026 As New Dictionary(Of String, (Wachtwoord As String, Artikelnr As String, Groep As String, Intern As Integer, Omschrijving As String, Netto As Double, Bruto As Double)) From {
+        {"sp-vandijk-7", ("portal1", "OC 593/4", "12", 500101, "Oliefilter Mahle", 9.07, 12.95)},
+        {"sp-noord-12", ("portal2", "HU 7020 z", "12", 600201, "Oliefilter element Mann", 10.15, 14.5)}}
+
+    ''' <summary>J026-2 [row] [user] [password]: SelectLeverancier (the user picks row [row]), UpdateCartItem puts a part of that supplier in its cart and changes it
     ''' to 3 pieces, OrderShoppingCart orders it for delivery tomorrow.</summary>
     Public Shared Sub J026_2(args As String())
         Dim portal = CreateObject("Prinevia.Webshops.VB6.ShopPortalVb6")
@@ -26,9 +31,11 @@ Partial Public Class HostJobs
         Using host = HostWindow(), steps = New ScreenSteps(Function(f) Choose(f, CInt(Arg(args, 0, "1"))))
             Console.WriteLine("SelectLeverancier -> {0}: {1} '{2}' {3}", portal.SelectLeverancier(id, naam, apiKey), id, naam, apiKey)
         End Using
-        Dim user = Arg(args, 1, "garage"), pwd = Arg(args, 2, "portal2")
-        Console.WriteLine("UpdateCartItem HU 7020 z x 1 -> {0} lines", portal.UpdateCartItem(apiKey, user, pwd, "HU 7020 z", "12", 600201, "Oliefilter element Mann", 10.15, 14.5, 1.0))
-        Console.WriteLine("UpdateCartItem HU 7020 z x 3 -> {0} lines", portal.UpdateCartItem(apiKey, user, pwd, "HU 7020 z", "12", 600201, "Oliefilter element Mann", 10.15, 14.5, 3.0))
+        If Not s_portal026.ContainsKey(apiKey) Then Console.WriteLine("no supplier the host has an account with") : Return
+        Dim a = s_portal026(apiKey), user = Arg(args, 1, "garage"), pwd = Arg(args, 2, a.Wachtwoord)
+        For Each aantal In {1.0, 3.0}
+            Console.WriteLine("UpdateCartItem {0} x {1} -> {2} lines", a.Artikelnr, aantal, portal.UpdateCartItem(apiKey, user, pwd, a.Artikelnr, a.Groep, a.Intern, a.Omschrijving, a.Netto, a.Bruto, aantal))
+        Next
         Console.WriteLine("OrderShoppingCart -> supplier order {0}", portal.OrderShoppingCart(apiKey, user, pwd, "WO-4711", "J026-2", 1, Format(Today.AddDays(1), "ddMMyyyy"), True))
     End Sub
 
@@ -36,7 +43,7 @@ Partial Public Class HostJobs
     ''' GetArtikelAantal and GetArtikelInfoRegel per line.</summary>
     Public Shared Sub J026_3(args As String())
         Dim conn = Setting("EasyWork"), id = CInt(Arg(args, 0, "17"))
-        StoreWebshop(conn, Setting("ServicesUrl"), id)
+        If Not StoreWebshop(conn, Setting("ServicesUrl"), id) Then Return
         Dim shop = CreateObject("Prinevia.Webshops.VB6.WebShop")
         Using host = HostWindow(), steps = New ScreenSteps(Function(f) ClickLink(f, "/add?", 0), Function(f) ClickLink(f, "/add?", 1), Function(f) Press(f, Keys.F11))
             Console.WriteLine("StartWebshop -> {0}", If(args.Length > 1, shop.StartWebshopMultiBrowser(conn, id, "12-ABC-3", args(1) = "Chromium"), shop.StartWebshop(conn, id, "12-ABC-3")))

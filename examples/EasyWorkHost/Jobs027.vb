@@ -247,14 +247,20 @@ Partial Public Class HostJobs
         Dienst027(uc, "nbiAPKMelding")
         Console.WriteLine("batch panel shown: {0}", Find027(uc, "gcAPKMelding_Automatisch").Visible)
         Dim bar = CType(Find027(uc, "UcMultiAPKBar1"), ucMultiAPKBar)
-        Sql015("INSERT INTO APKMulti (apkm_KentekenVerkort, apkm_SortID, apkm_Status, apkm_Automerk, apkm_Autotype, apkm_EigenaarNaam, apkm_KeurmeesterNaam, apkm_KeurmeesterPasnr, apkm_Tellerstand) VALUES ('61ZXN8', 0, 0, 'VOLKSWAGEN', 'GOLF', 'J. de Boer', 'J. de Vries', '123456', 84400)")
-        bar.GetFromDB()
+        Dim melding As New dataEKIAPK_MeldingGoedkeuringAPK
+        With melding.Aanvraag
+            .RDCNummer = RdwKlant : .KINummerMelding = RdwKi : .Kenteken = "61ZXN8" : .Meldcode = "4321" : .PasnummerKeurmeester = "123456" : .PincodeKeurmeester = "1234" : .Tellerstand = 84400
+            .AdresSteekproef = New RDW_Adres With {.Straat = "Industrieweg", .Huisnummer = "5", .Postcode = "5678CD", .Woonplaats = "Werkdorp"}
+        End With
+        Console.WriteLine("AddAPKGoedkeur 61ZXN8 -> {0}", bar.AddAPKGoedkeur(melding, "J. de Boer", "J. de Vries", "VOLKSWAGEN", "GOLF"))
         Console.WriteLine("queue: {0} to report, pass numbers {1}, 61ZXN8 queued: {2}", bar.AantalNogTeMelden, String.Join(",", bar.PasnummersTeMeldenItems), bar.CheckItemExists("61ZXN8"))
         uc.startAPKMelden("HX404T", "JTDKN3DU0A0051122", 98100, RDW_TellerstandEenheid.Kilometers, "", "", "")
         Vul027(uc, ("APKMelden_Pasnummer", "123456"), ("APKMelden_Pincode", "1234"), ("APKMelding_Soortkeuring", "Goedkeur"))
         uc.FunctionKeyPressed(Keys.F9)
         Pump023()
         Rows015("APKMulti after F9 on HX404T", "SELECT apkm_KentekenVerkort, apkm_Tellerstand FROM APKMulti")
+        bar.DeleteItem(bar.FindItem("61ZXN8"))
+        Rows015("APKMulti after DeleteItem(61ZXN8)", "SELECT apkm_KentekenVerkort, apkm_Tellerstand FROM APKMulti")
         uc.FindForm().Close()
     End Sub
 

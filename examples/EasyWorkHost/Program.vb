@@ -17,6 +17,7 @@ Module Program
             Console.Error.WriteLine("Unknown job: " & args(0))
             Return 2
         End If
+        AddHandler Application.ThreadException, Sub(sender, e) HostJobs.StepFailed(Form.ActiveForm, e.Exception.Message)
         Try
             job.Invoke(Nothing, New Object() {args.Skip(1).ToArray()})
             Return 0
@@ -36,6 +37,13 @@ Partial Public Class HostJobs
         If cs IsNot Nothing Then Return cs.ConnectionString
         Return ConfigurationManager.AppSettings(name)
     End Function
+
+    ''' <summary>A step on a screen failed, or the screen waits for none: prints it and ends the job with exit code 1, which closes its screens.</summary>
+    Public Shared Sub StepFailed(form As Form, message As String)
+        Console.WriteLine("  step on [{0}] failed: {1}", form?.Text, message)
+        Console.Out.Flush()
+        Environment.Exit(1)
+    End Sub
 
     Public Shared Function Arg(args As String(), index As Integer, defaultValue As String) As String
         Return If(args.Length > index, args(index), defaultValue)
