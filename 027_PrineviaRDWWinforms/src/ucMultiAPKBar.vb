@@ -660,7 +660,7 @@ Public Class ucMultiAPKBar
     ''' </summary>
     Private Sub m_aPKItems_BeforeRemove(ByVal sender As Object, ByVal e As ListChangedEventArgs) Handles m_aPKItems.BeforeRemove
         'Remove Item from DB
-        StoreInDB(sender(e.NewIndex), e)
+        StoreInDB((sender(e.NewIndex)), e)
         FixDBSortID()
     End Sub
 

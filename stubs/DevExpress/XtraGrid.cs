@@ -355,6 +355,8 @@ namespace DevExpress.XtraGrid.Views.Base
 				b.Columns.Add(dc); map[c] = dc;
 			}
 			if (b.Columns.Count > 0 && b.Columns.Cast<DataGridViewColumn>().All(x => x.Width < 40) == false && AutoWidth) b.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill;
+			// Mono's DataGridView adds no row for an item while it has no column, yet removes one for each removed item: a hidden column keeps a row an item.
+			if (b.Columns.Count == 0) b.Columns.Add(new DataGridViewTextBoxColumn { Visible = false });
 			ApplyStyles();
 			if (cur >= 0 && cur < b.Rows.Count) FocusedRowHandle = cur;
 		}
