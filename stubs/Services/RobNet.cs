@@ -101,7 +101,7 @@ public class RobNet : IService
 
     static Verzoek Zoek(string id) => Verzoeken.FirstOrDefault(v => v.Id == id || v.Nummer.ToString() == id) ?? throw new RobFout(404, "NOT_FOUND", $"Serviceaanvraag {id} bestaat niet");
 
-    static object Facturatie(Verzoek v) => new { status = v.Facturen.Count == 0 ? "NotInvoiced" : v.Gefactureerd >= v.Goedgekeurd ? "Invoiced" : "PartiallyInvoiced",
+    static object Facturatie(Verzoek v) => new { status = v.Status == "invoiced" ? "Invoiced" : v.Status == "approved" ? "ReadyForInvoicing" : "NotReadyForInvoicing",
         totalAmountApproved = v.Goedgekeurd, totalAmountToInvoice = v.Goedgekeurd - v.Gefactureerd, totalAmountInvoiced = v.Gefactureerd };
 
     static object Gegevens(Verzoek v) => new
