@@ -806,6 +806,12 @@ namespace DevExpress.XtraEditors
 			return cal;
 		}
 		protected override object PopupValue() => cal?.SelectionStart.Date;
+		/// <summary>A typed date outside MinValue..MaxValue is brought to the nearest limit when the editor validates; DateTime.MinValue is the null date.</summary>
+		protected override void OnValidatingCore(CancelEventArgs e)
+		{
+			if (EditValue is DateTime d && d != DateTime.MinValue && (d < Properties.MinValue || d > Properties.MaxValue)) EditValue = d < Properties.MinValue ? Properties.MinValue : Properties.MaxValue;
+			base.OnValidatingCore(e);
+		}
 		public event SpinEventHandler Spin;
 		protected override void OnKeyDown(KeyEventArgs e)
 		{
