@@ -22,6 +22,7 @@ class Db
 
     public static Db Get(string name, bool mustBeNew = false)
     {
+        if (name.Length == 0) throw new SqlError(1038, "An object or column name is missing or empty. For SELECT INTO statements, verify each column has a name. For other statements, look for empty alias names. Aliases defined as \"\" or [] are not allowed. Change the alias to a valid name.", 15);
         lock (All)
         {
             var file = Path.Combine(DataDir, name + ".sqlite");
