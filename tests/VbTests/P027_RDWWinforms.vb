@@ -189,6 +189,20 @@ Public Class P027_RDWWinforms
     End Sub
 
     <Fact>
+    Public Sub J027_3_QueueBarRemovesItsEntryFromTheTable()
+        Dim bar = CType(Open().Controls.Find("UcMultiAPKBar1", True)(0), ucMultiAPKBar)
+        Dim melding As New dataEKIAPK_MeldingGoedkeuringAPK
+        With melding.Aanvraag
+            .RDCNummer = "4711" : .KINummerMelding = "K1234" : .Kenteken = "61ZXN8" : .Meldcode = "4321" : .PasnummerKeurmeester = "123456" : .PincodeKeurmeester = "1234"
+            .AdresSteekproef = New RDW_Adres With {.Straat = "Industrieweg"}
+        End With
+        Assert.True(bar.AddAPKGoedkeur(melding, "J. de Boer", "J. de Vries", "VOLKSWAGEN", "GOLF"))
+        Assert.True(bar.CheckItemExists("61ZXN8"))
+        bar.DeleteItem(bar.FindItem("61ZXN8"))
+        Assert.False(bar.CheckItemExists("61ZXN8"))
+    End Sub
+
+    <Fact>
     Public Sub J027_4_ReportedApprovalCanBeLookedUpAgain()
         Dim uc = Open()
         m.Apk(uc, "61ZXN8", "WVWZZZAUZJW214321", True)
