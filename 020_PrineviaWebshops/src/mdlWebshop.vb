@@ -4,6 +4,7 @@ Imports System.Security.Permissions
 Imports Prinevia.MultiBrowser.MultiBrowser
 Imports Prinevia.Common.IO.Interfaces
 Imports System.Text
+Imports System.Text.RegularExpressions
 Imports Prinevia.EasyWork.Core.Webshop
 Imports Prinevia.Common
 Imports Prinevia.Common.Diagnostics
@@ -192,7 +193,8 @@ Public Class mdlWebshop
     ''' <summary>
     ''' After a POST login the returned page is read once to take the session ID, then the shop
     ''' opens. The HTML is copied before DocumentText is blanked, and _IsLoggingIn is cleared before
-    ''' the next Navigate, so the shop page's own completion does not extract again.
+    ''' the next Navigate, so the shop page's own completion does not extract again. Other pages give
+    ''' the value of the element the session names, when they hold it.
     ''' </summary>
     Private Sub WebBrowserMG_DocumentCompleted(sender As Object, e As WebBrowserDocumentCompletedEventArgs) Handles WebBrowserMG.DocumentCompleted
         If _session.UseRedirectAfterLogin AndAlso _IsLoggingIn Then
@@ -201,6 +203,10 @@ Public Class mdlWebshop
             _IsLoggingIn = False
             _session.SessionID = _session.GetSessionIdFromDocument(htmlDoc)
             WebBrowserMG.Navigate(_session.GetShopUri())
+        ElseIf Not String.IsNullOrEmpty(_session.GetSessionElementId()) Then
+            Dim element As String = Regex.Match(WebBrowserMG.DocumentText, "<[^>]*\sid=[""']?" & Regex.Escape(_session.GetSessionElementId()) & "[""'\s>][^>]*").Value
+            Dim value As Match = Regex.Match(element, "\svalue=[""']?([^""'\s>]*)")
+            If value.Success Then _session.SessionID = Net.WebUtility.HtmlDecode(value.Groups(1).Value)
         End If
     End Sub
 

@@ -146,7 +146,7 @@ public class Webshops : IService
         });
     }
 
-    // Hbase (catalog HBASE) and IWO (catalog PARTSBASE): CatalogInterface gives a catalogue URL with a basket id (ubid); MGv3: UserInterface keeps a basket per user.
+    // Hbase (catalog HBASE) and IWO (catalog PARTSBASE): CatalogInterface gives a catalogue URL with a basket id (ubid), which its page carries in element _UID_; MGv3: UserInterface keeps a basket per user.
     static void MapTradeportal(WebApplication app)
     {
         var catalogs = new Dictionary<string, Shop> { ["HBASE"] = Shops["hbase"], ["PARTSBASE"] = Shops["iwo"] };
@@ -178,7 +178,7 @@ public class Webshops : IService
             ["ClearBasket"] = r => { Take(Basket(r).Item2, true); return new XElement(Cat + "ClearBasketResponse"); },
         });
         app.MapGet("/tradeportal/catalog/{name}", (string name, string ubid, string car) =>
-            Shops.TryGetValue(name, out var s) ? Page(s, ubid, $"{s.Name} catalogus" + (car == null ? "" : " - " + car)) : Results.NotFound());
+            Shops.TryGetValue(name, out var s) ? Page(s, ubid, $"{s.Name} catalogus" + (car == null ? "" : " - " + car), $"<input type=\"hidden\" id=\"_UID_\" value=\"{WebUtility.HtmlEncode(ubid)}\">") : Results.NotFound());
 
         var mg = Shops["mgv3"];
         List<Line> User(XElement r) => Login(mg, null, Soap.Arg(r, "userLogin"), Soap.Arg(r, "userPassword"))

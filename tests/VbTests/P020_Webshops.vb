@@ -43,6 +43,12 @@ Public Class P020_Webshops
         Assert.Empty(again.GetArtikelen(False))
     End Sub
 
+    <Fact>
+    Public Sub F11ImportsTheBasketWhoseIdTheCataloguePageHolds()
+        Dim shop = Show(2, Function(f) Screens.Add(f, 0), Function(f) Screens.Key(f, Keys.F11))
+        Assert.Equal("OC 593/4", shop.Artikelen.Single().Artikelnr)
+    End Sub
+
     Private Shared Function OrderDialog(form As Form) As Boolean
         Return form.Controls.Find("gcBestelregels", True).Any() AndAlso Screens.Key(form, Keys.F10)
     End Function
