@@ -118,14 +118,17 @@ Friend Module Screens
         GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, invoker)
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Dim queue As New Queue(Of Func(Of Form, Boolean))(steps)
-        Dim busy = False
+        Dim busy = False, idle = 0
         Using t As New Timer With {.Interval = 250}
             AddHandler t.Tick, Sub()
                                    Dim form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible)
+                                   ' A screen that no step moves on for 30 s is closed, so the test fails instead of waiting.
+                                   idle += 1
+                                   If idle > 120 AndAlso form IsNot Nothing Then form.Close() : idle = 0
                                    If busy OrElse queue.Count = 0 OrElse form Is Nothing Then Return
                                    busy = True
                                    Try
-                                       If queue.Peek()(form) Then queue.Dequeue()
+                                       If queue.Peek()(form) Then queue.Dequeue() : idle = 0
                                    Finally
                                        busy = False
                                    End Try
