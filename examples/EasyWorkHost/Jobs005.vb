@@ -397,10 +397,11 @@ Friend Class ScreenUser
     Private Sub Tick(sender As Object, e As EventArgs)
         If Application.OpenForms.Count = 0 Then Return
         Dim form = Application.OpenForms(Application.OpenForms.Count - 1)
-        m_idle += 1
-        If m_steps.Count = 0 AndAlso m_idle * m_timer.Interval > 30000 Then HostJobs.StepFailed(form, "the screen stayed open 30 s after the last step")
-        If m_steps.Count = 0 Then Return
-        m_idle = 0
+        If m_steps.Count = 0 Then
+            m_idle += 1
+            If m_idle * m_timer.Interval > 30000 Then HostJobs.StepFailed(form, "the screen stayed open 30 s after the last step")
+            Return
+        End If
         Dim [step] = m_steps.Dequeue()
         ' Run from the message queue, not inside the tick: a step that opens a modal dialog would otherwise hold the timer.
         form.BeginInvoke(Sub()
