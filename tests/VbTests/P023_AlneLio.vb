@@ -17,6 +17,8 @@ Public Class P023_AlneLio
         m_db = db
         dc = Planning015.Connect(db)
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("nl-NL")
+        ' The pointer rests in a corner, so that no tile of a board an earlier test closed takes a MouseEnter.
+        Cursor.Position = New Drawing.Point(Screen.PrimaryScreen.Bounds.Right - 1, Screen.PrimaryScreen.Bounds.Bottom - 1)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
