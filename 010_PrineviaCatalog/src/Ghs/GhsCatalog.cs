@@ -619,9 +619,8 @@ namespace Prinevia.Catalog.Ghs
             request.RequestFormat = DataFormat.Json;
             request.AddBody(updateCartItem);
             AddOrUpdateCartItemResponse itemResponse = _client.Execute<AddOrUpdateCartItemResponse>(request).Data;
-            // Unlike CreateCartItem, a response without a CartItem is still passed to the mapper,
-            // which throws on null.
-            if (itemResponse != null)
+            // As in CreateCartItem, only a response with a CartItem is passed to the mapper.
+            if (itemResponse != null && itemResponse.CartItem != null)
             {
                 CartItemResponseModel result = new CartItemResponseModel
                 {
@@ -629,6 +628,11 @@ namespace Prinevia.Catalog.Ghs
                     CartItem = GhsCartItem2CatalogCartItem(itemResponse.CartItem)
                 };
                 return result;
+            }
+            Error.ErrorCode = ErrorKind.CreateCartItemFailed;
+            if (itemResponse != null && itemResponse.ResponseStatus != null)
+            {
+                Error.ErrorMessage = itemResponse.ResponseStatus.Message;
             }
             return null;
         }
