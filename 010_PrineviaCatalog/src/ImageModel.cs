@@ -30,8 +30,14 @@ namespace Prinevia.Catalog
 					try
 					{
 						// Blocking web request on the caller's thread.
-						var stream = WebRequest.Create(this.ImageUrl).GetResponse().GetResponseStream();
-						_imageBitmap = new Bitmap(stream);
+						using (var response = WebRequest.Create(this.ImageUrl).GetResponse())
+						using (var stream = response.GetResponseStream())
+						{
+							var buffer = new System.IO.MemoryStream();
+							stream.CopyTo(buffer);
+							buffer.Position = 0;
+							_imageBitmap = new Bitmap(buffer);
+						}
 						return _imageBitmap;
 					}
 					catch (System.Exception exception)
