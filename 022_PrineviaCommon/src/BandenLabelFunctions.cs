@@ -86,13 +86,23 @@ namespace Prinevia.Common
             }
 
             g.DrawImage(imgRoll, 294, 740);
+            imgRoll.Dispose();
             float left = 0;
             Font fnt = new Font("Arial", 50, FontStyle.Bold);
             left = g.MeasureString(rollNoiseValue.ToString(), fnt).Width;
-            g.DrawString(rollNoiseValue.ToString(), fnt, new SolidBrush(color), 400, 770);
-            fnt = new Font("Arial", 33, FontStyle.Bold);
-            g.DrawString("dB", fnt, new SolidBrush(color), 387 + left, 784);
+            using (SolidBrush brush = new SolidBrush(color))
+            {
+                g.DrawString(rollNoiseValue.ToString(), fnt, brush, 400, 770);
+                fnt.Dispose();
+                fnt = new Font("Arial", 33, FontStyle.Bold);
+                g.DrawString("dB", fnt, brush, 387 + left, 784);
+            }
+            fnt.Dispose();
+            g.Dispose();
+            Bitmap imgSource = imgLabel;
             imgLabel = ImageFunctions.ResizeImage(imgLabel, width);
+            if (!ReferenceEquals(imgLabel, imgSource))
+                imgSource.Dispose();
             return imgLabel;
         }
     }
