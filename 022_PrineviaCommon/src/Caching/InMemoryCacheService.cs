@@ -102,14 +102,12 @@ namespace Prinevia.Common.Caching
 
 		private static void WriteObjectToCache<T>(string key, T data)
 		{
-			// Checked again under the lock so two writers racing on one key cannot both Add; the
-			// first value stays.
-			if (!_cache.ContainsKey(key))
-				lock (_cache)
-				{
-					if (!_cache.ContainsKey(key))
-						_cache.Add(key, data);
-				}
+			// Written under the lock so two writers racing on one key cannot corrupt the store; the
+			// last value stays, which also lets a refresh replace a cached value.
+			lock (_cache)
+			{
+				_cache[key] = data;
+			}
 		}
 	}
 }
