@@ -384,7 +384,7 @@ namespace Prinevia.Common
                 {
                     isNullOrEmpty = true;
                 }
-                else if (IsNumericType(value.GetType()) && Convert.ToInt32(value) == 0)
+                else if (IsNumericType(value.GetType()) && Convert.ToDouble(value) == 0)
                 {
                     isNullOrEmpty = true;
                 }
