@@ -84,7 +84,7 @@ namespace Prinevia.Common.Data
         parameter.SqlDbType = SqlDbType.UniqueIdentifier;
         parameter.Size = 16;
       }
-      parameter.Value = value;
+      parameter.Value = value ?? System.DBNull.Value;
       return parameter;
     }
   }
