@@ -55,11 +55,11 @@ namespace Prinevia.Common.Diagnostics
         public void WriteLineWithCaller(string format, params object[] args)
         {
             string message = String.Format(format, args);
-            // Skips three frames to reach the code that called WriteLineWithCaller.
-            string caller = String.Format("{0} from {1}", message, GetCallingMethod(3));
-            // The message is already formatted, so it goes to WriteLine as a format string and is
-            // formatted a second time. Braces in the text or args then throw FormatException.
-            WriteLine(caller);
+            // Skips two frames to reach the code that called WriteLineWithCaller.
+            string caller = String.Format("{0} from {1}", message, GetCallingMethod(2));
+            // The message is already formatted, so it goes to WriteLine as an argument and is
+            // not formatted a second time.
+            WriteLine("{0}", caller);
         }
 
         /// <summary>
