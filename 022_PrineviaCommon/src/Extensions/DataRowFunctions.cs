@@ -153,12 +153,10 @@ namespace Prinevia.Common.Extensions
             else
             {
                 byte[] byteArray = (byte[])dr[columnName];
-                // With validation off, GDI+ may read the stream lazily while it is disposed here,
-                // so later use of the image can fail.
-                using (MemoryStream ms = new MemoryStream(byteArray))
-                {
-                    return Image.FromStream(ms, false);
-                }
+                // With validation off, GDI+ may read the stream lazily, so the stream is left
+                // open for the lifetime of the image.
+                MemoryStream ms = new MemoryStream(byteArray);
+                return Image.FromStream(ms, false);
             }
         }
 
