@@ -91,15 +91,14 @@ namespace Prinevia.Common.Extensions
             if (String.IsNullOrEmpty(s))
                 return defaultValue;
 
-            // Both comma and dot become the decimal separator of the current UI culture, so "1,5"
+            // Both comma and dot become the decimal separator of the current culture, so "1,5"
             // and "1.5" both parse as 1.5. A thousands separator turns into a second decimal
             // separator, so "1.234,5" fails and returns the default.
-            string separator = CultureInfo.CurrentUICulture.NumberFormat.NumberDecimalSeparator;
+            string separator = CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator;
             string s1 = s.Replace(",", separator).Replace(".", separator);
 
             decimal d;
-            // TryParse uses the current culture, not the UI culture, so the two must agree on the
-            // separator.
+            // TryParse uses the current culture, the same culture the separator is taken from.
             if (Decimal.TryParse(s1, out d))
                 return d;
             else
