@@ -29,7 +29,16 @@ namespace Prinevia.Common
         /// </summary>
         public static bool ValidateSignature(string content, string secret, string signature)
 		{
-			return string.Equals(GetSignature(content, secret), signature);
+			return FixedTimeEquals(GetSignature(content, secret), signature);
+		}
+
+        private static bool FixedTimeEquals(string expected, string actual)
+		{
+			if (expected == null || actual == null) return expected == actual;
+			var diff = expected.Length ^ actual.Length;
+			for (var i = 0; i < expected.Length && i < actual.Length; i++)
+				diff |= expected[i] ^ actual[i];
+			return diff == 0;
 		}
 
 	}
