@@ -99,13 +99,18 @@ namespace Prinevia.Common
 						request.Timeout = timeout;
 					}
 					to?.AddTiming($"request.GetResponse()");
-					var response = request.GetResponse();
-					to?.AddTiming($"response.GetResponseStream()");
-					var responseStream = response.GetResponseStream();
-					to?.AddTiming($"return new Bitmap(responseStream)");
-					// GDI+ needs the stream to stay open for as long as the Bitmap lives, so it is
-					// not closed here.
-					bmResult = new Bitmap(responseStream);
+					using (var response = request.GetResponse())
+					{
+						to?.AddTiming($"response.GetResponseStream()");
+						var responseStream = response.GetResponseStream();
+						var memoryStream = new MemoryStream();
+						responseStream.CopyTo(memoryStream);
+						memoryStream.Position = 0;
+						to?.AddTiming($"return new Bitmap(responseStream)");
+						// GDI+ needs the stream to stay open for as long as the Bitmap lives, so the
+						// data is copied to a memory stream that is not closed here.
+						bmResult = new Bitmap(memoryStream);
+					}
 				}
                 catch (Exception ex)
                 {
@@ -198,9 +203,10 @@ namespace Prinevia.Common
 				if (bgColor != Color.Transparent)
 					g.Clear(bgColor);
 
-				// SourceCopy copies source alpha as it is, instead of blending it over the cleared
-				// background.
-				g.CompositingMode = CompositingMode.SourceCopy;
+				// Without a background colour, SourceCopy copies source alpha as it is, instead of
+				// blending it over the cleared background.
+				if (bgColor == Color.Transparent)
+					g.CompositingMode = CompositingMode.SourceCopy;
 				g.DrawImage(bm, dest, source, GraphicsUnit.Pixel);
 				g.Dispose();
 				return newBitMap;
