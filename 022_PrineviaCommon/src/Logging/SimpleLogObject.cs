@@ -55,9 +55,9 @@ namespace Prinevia.Common.Logging
 
         public string ToJavaScriptString()
         {
-            // Escapes newlines and single quotes so the text can sit inside a single-quoted
+            // Escapes backslashes, newlines and single quotes so the text can sit inside a single-quoted
             // JavaScript literal.
-            return _log.ToString().Replace(Environment.NewLine, @"\n").Replace("'", @"\'");
+            return _log.ToString().Replace(@"\", @"\\").Replace(Environment.NewLine, @"\n").Replace("'", @"\'");
         }
 
         public string ToHtmlString()
