@@ -24,7 +24,7 @@ namespace Prinevia.Common {
 
             stream.Position = 0;
 
-            return new StreamReader(stream).ReadToEnd();
+            return new StreamReader(stream, enc).ReadToEnd();
         }
 
 
