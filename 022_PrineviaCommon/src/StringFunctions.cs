@@ -97,7 +97,8 @@ namespace Prinevia.Common
         {
             string result = string.Empty;
 
-            int pos = paramstring.ToLower().IndexOf(param.ToLower());
+            Match m = Regex.Match(paramstring, @"(^|;)\s*" + Regex.Escape(param) + @"\s*=", RegexOptions.IgnoreCase);
+            int pos = m.Success ? m.Index : -1;
             if (pos >= 0)
             {
                 result = paramstring.Substring(pos);
@@ -190,7 +191,7 @@ namespace Prinevia.Common
                                 if (restTekst.Length > maxTekens)
                                 {
                                     result.Add(restTekst.Substring(0, maxTekens));
-                                    restTekst = restTekst.Substring(maxTekens + 1);
+                                    restTekst = restTekst.Substring(spacePos == maxTekens ? maxTekens + 1 : maxTekens);
                                 }
                                 else
                                 {
