@@ -143,8 +143,8 @@ namespace Prinevia.Common.Timing
                     flatTimings[i].TimeStamp += deltaTimestamp;
                     // A duration is only filled in when the next timestamp is later, so it never
                     // becomes negative.
-                    if (flatTimings[i].Duration == 0 && flatTimings[i + 1].TimeStamp > flatTimings[i].TimeStamp)
-                        flatTimings[i].Duration = flatTimings[i + 1].TimeStamp - flatTimings[i].TimeStamp;
+                    if (flatTimings[i].Duration == 0 && flatTimings[i + 1].TimeStamp + deltaTimestamp > flatTimings[i].TimeStamp)
+                        flatTimings[i].Duration = flatTimings[i + 1].TimeStamp + deltaTimestamp - flatTimings[i].TimeStamp;
                 }
                 // The last item is handled on its own because the loop stops one short; it is
                 // shifted but gets no duration.
