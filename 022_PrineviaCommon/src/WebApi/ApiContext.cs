@@ -128,7 +128,8 @@ namespace Prinevia.Common.WebApi
 
         public void ServerError(Exception ex)
         {
-            this.ServerError("Fout tijdens verwerking", string.Format("{0} {1}", ex.Message, ex.StackTrace));
+            System.Diagnostics.Trace.TraceError(ex.ToString());
+            this.ServerError("Fout tijdens verwerking");
         }
 
         public void Ok(string message)
