@@ -14,7 +14,7 @@ namespace Prinevia.Common
 		{
 
 			string data = ds.GetXml();
-			byte[] input = System.Text.Encoding.ASCII.GetBytes(data);
+			byte[] input = System.Text.Encoding.UTF8.GetBytes(data);
 
 			try 
 			{
@@ -90,7 +90,7 @@ namespace Prinevia.Common
                 byte[] b = null;
                 b = ExtractBytesFromStream(cs, data.Length);
 
-                ds.ReadXml(new StringReader(System.Text.Encoding.ASCII.GetString(b)));
+                ds.ReadXml(new StringReader(System.Text.Encoding.UTF8.GetString(b)));
                 return ds;
 
             }
