@@ -74,7 +74,7 @@ SELECT @@ROWCOUNT AS Affected
 
                 // Opgelegde setting bijwerken
 
-                var dr = dbSession.GetFirstDataRow(sql, userID, filiaal, deviceNaam, setting, value);
+                var dr = dbSession.GetFirstDataRow(sql, userID == -1 ? 0 : userID, filiaal == -1 ? 0 : filiaal, deviceNaam, setting, value);
 
                 // Ander setting toevoegen
 
@@ -90,7 +90,7 @@ INSERT INTO OptieSettings
 VALUES
   (@p0, @p1, @p2, @p3, @p4)
 ";
-                    dbSession.ExecuteNonQuery(sql, userID, filiaal, deviceNaam, setting, value);
+                    dbSession.ExecuteNonQuery(sql, userID == -1 ? 0 : userID, filiaal == -1 ? 0 : filiaal, deviceNaam, setting, value);
                 }
 
                 return SettingsSetKind.Inserted;
