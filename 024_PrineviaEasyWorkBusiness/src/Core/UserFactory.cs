@@ -116,6 +116,7 @@ WHERE   (gebr_Naam = @p0)
             OpstartFiliaal = Convert.ToInt16(dr["gebr_OpstartFiliaal"]);
             ToegestaneFilialen = getShortListFromString(dr["gebr_ToegestaneFilialen"].ToString());
             ToonPopupBijAwijkendFiliaal = Convert.ToBoolean(dr["gebr_ToonPopupBijAwijkendFiliaal"]);
+            SuperUser = false;
         }
 
         
