@@ -81,8 +81,8 @@ namespace Prinevia.EasyWork.Business.Services {
         }
 
         /// <summary>
-        /// On any failure the error is only traced and rolled back, and the unsaved object is still
-        /// returned, so callers cannot tell success from failure by the result.
+        /// On any failure the error is traced, the transaction is rolled back and the exception is
+        /// rethrown to the caller.
         /// </summary>
         public ArtikelVrrdGeg CreateArtikelVoorraad( short filiaalnr, int internArtikelnr ) {
 
@@ -103,6 +103,7 @@ namespace Prinevia.EasyWork.Business.Services {
                 Trace.WriteLine( ex.Message );
                 if ( trans != null )
                     trans.Rollback();
+                throw;
             } finally {
                 if ( session != null)
                     session.Close();
@@ -125,7 +126,7 @@ namespace Prinevia.EasyWork.Business.Services {
 
         /// <summary>
         /// Same error handling as CreateArtikelVoorraad: failures are traced and rolled back, and
-        /// the unsaved object is still returned.
+        /// the exception is rethrown.
         /// </summary>
         public ArtikelInkoop CreateArtikelInkoop( int internArtikelnr, int levnr, string artikelnr, int artikelgroep )
         {
@@ -146,6 +147,7 @@ namespace Prinevia.EasyWork.Business.Services {
                 Trace.WriteLine( ex.Message );
                 if ( trans != null )
                     trans.Rollback();
+                throw;
             } finally {
                 if ( session != null )
                     session.Close();
@@ -224,10 +226,11 @@ WHERE        (ArtikelInkoop.arti_InternArtikelnr = @p0)
                 trans.Commit();
 
             } catch ( Exception ex ) {
-                // Errors are traced only; the article object is returned even after a rollback.
+                // Errors are traced, rolled back and rethrown to the caller.
                 Trace.WriteLine( ex.Message );
                 if ( trans != null )
                     trans.Rollback();
+                throw;
             } finally {
                 if ( session != null )
                     session.Close();
