@@ -72,7 +72,8 @@ Public Class MainLib
 
     Public Shared Function HaalParameter(param As String, paramstring As String) As String
         Dim result As String = String.Empty
-        Dim index As Integer = paramstring.ToLower.IndexOf(param.ToLower)  'Parameter positie
+        Dim m As RegularExpressions.Match = RegularExpressions.Regex.Match(paramstring, "(^|;)\s*" & RegularExpressions.Regex.Escape(param) & "\s*=", RegularExpressions.RegexOptions.IgnoreCase)
+        Dim index As Integer = If(m.Success, m.Index, -1)  'Parameter positie
         If index >= 0 Then 'Parameter gevonden?
             result = paramstring.Substring(index)
             index = result.IndexOf("=")  'Positie waarde van parameter
@@ -326,7 +327,7 @@ Public Class MainLib
                 result = True
             Else
                 If IsNumericType(value.GetType) Then
-                    If CInt(value) = 0 Then result = True
+                    If CDbl(value) = 0 Then result = True
                 ElseIf TypeOf value Is String Then
                     If String.IsNullOrEmpty(value) Then result = True
                 End If
