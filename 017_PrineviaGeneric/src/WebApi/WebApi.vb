@@ -124,8 +124,9 @@ Namespace WebApi
         End Sub
 
         Public Sub ServerError(ex As Exception)
-            ' The client gets a fixed message, and the exception text and stack trace go in Tag.
-            ServerError("Fout tijdens verwerking", String.Format("{0} {1}", ex.Message, ex.StackTrace))
+            ' The client gets a fixed message; the exception text and stack trace go to the trace.
+            System.Diagnostics.Trace.TraceError(ex.ToString())
+            ServerError("Fout tijdens verwerking")
         End Sub
 
         Public Sub Ok(message As String)
