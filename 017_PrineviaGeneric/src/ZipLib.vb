@@ -18,9 +18,8 @@ Public Class ZipLib
         Dim uncompBytes() As Byte
 
         Dim uncompressed As String = (New System.Xml.XmlDataDocument(ds)).InnerXml
-        ' ASCII turns characters outside ASCII into "?". DecompressDataset decodes as ASCII as
-        ' well.
-        uncompBytes = System.Text.Encoding.ASCII.GetBytes(uncompressed)
+        ' UTF-8 here matches the decoding in DecompressDataset.
+        uncompBytes = System.Text.Encoding.UTF8.GetBytes(uncompressed)
         Try
             Dim mstrm As System.IO.MemoryStream = New IO.MemoryStream()
             ' leaveOpen True keeps mstrm usable after Close, which writes the final gzip
@@ -80,7 +79,7 @@ Public Class ZipLib
             Dim ms As New MemoryStream(data)
             ' Invalid gzip data or XML makes the function return Nothing.
             Dim unzippedBytes As Byte() = ExtractBytesFromStream(New GZipStream(ms, CompressionMode.Decompress), data.Length)
-            Dim s As String = System.Text.Encoding.ASCII.GetString(unzippedBytes)
+            Dim s As String = System.Text.Encoding.UTF8.GetString(unzippedBytes)
 
             Dim reader As System.IO.StringReader = New System.IO.StringReader(s)
             new_ds.ReadXml(reader)
