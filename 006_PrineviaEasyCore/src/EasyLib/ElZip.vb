@@ -3,8 +3,7 @@ Imports System.IO.Compression
 
 Namespace EasyLib
   ''' <summary>
-  ''' These are GZip helpers. Datasets travel as ASCII-encoded XML, so any non-ASCII character
-  ''' becomes "?" and does not survive a round trip.
+  ''' These are GZip helpers. Datasets travel as UTF-8-encoded XML.
   ''' </summary>
   Public Class elZip
 
@@ -19,7 +18,7 @@ Namespace EasyLib
       Dim str As String = New XmlDataDocument(ds).InnerXml
 
       'convert the string to a byte array
-      Dim dsoByte As Byte() = System.Text.Encoding.ASCII.GetBytes(str)
+      Dim dsoByte As Byte() = System.Text.Encoding.UTF8.GetBytes(str)
 
       'create a stream that's writable and put the bytes in it
       Try
@@ -95,7 +94,7 @@ Namespace EasyLib
         Dim bytes As Byte() = ExtractBytesFromStream(New GZipStream(New System.IO.MemoryStream(data), CompressionMode.Decompress), data.Length)
 
         'convert the bytes to a string
-        Dim zeString As String = System.Text.Encoding.ASCII.GetString(bytes)
+        Dim zeString As String = System.Text.Encoding.UTF8.GetString(bytes)
 
         'fill the dataset with the data from the string
         ds.ReadXml(New System.IO.StringReader(zeString))
