@@ -38,12 +38,12 @@ Public Class P006_EasyCore_Webshop
     End Sub
 
     <Fact>
-    Public Sub ZipRoundTripIsAsciiAndBadDataGivesNothing()
+    Public Sub ZipRoundTripKeepsTextAndBadDataGivesNothing()
         Dim ds As New DataSet
         ds.Tables.Add("T").Columns.Add("Naam")
         ds.Tables(0).Rows.Add("Café")
         Dim back = elZip.DecompressDataset(elZip.CompressDataset(ds))
-        Assert.Equal("Caf?", back.Tables("T").Rows(0)(0))
+        Assert.Equal("Café", back.Tables("T").Rows(0)(0))
         Assert.Null(elZip.DecompressDataset(New Byte() {1, 2, 3}))
     End Sub
 
