@@ -130,6 +130,11 @@ namespace CsTests
             Assert.True(HmacFunctions.ValidateSignature(text, "geheim", sig));
             Assert.False(HmacFunctions.ValidateSignature(text, "anders", sig));
             Assert.Equal("4", StringFunctions.HaalParameter("aantal", "artikel=A1;aantal=4;"));
+            Assert.Equal("4", StringFunctions.HaalParameter("nummer", "artikelnummer=A1;nummer=4;"));
+            var ds = new DataSet();
+            ds.Tables.Add("T").Columns.Add("Merk");
+            ds.Tables[0].Rows.Add("Citroën");
+            Assert.Equal("Citroën", ZipFunctions.DecompressDataset(ZipFunctions.CompressDataset(ds)).Tables["T"].Rows[0][0]);
         }
 
         [Fact]
@@ -142,6 +147,9 @@ namespace CsTests
                 DebugWriter.Instance.WriteLine("order {0}", 1001);
                 listener.Flush();
                 Assert.EndsWith("order 1001", listener.Writer.ToString().Trim());
+                DebugWriter.Instance.WriteLineWithCaller("klant {0}", "{x}");
+                listener.Flush();
+                Assert.Contains("klant {x} from J022_7_DebugLogGoesToTraceListenersAndMailFailureIsSwallowed", listener.Writer.ToString());
             }
             finally { Trace.Listeners.Remove(listener); }
             MailWriter.Instance.Host = "127.0.0.1";
