@@ -81,6 +81,10 @@ namespace CsTests
             st.SetSettingByDevice("KASSA1", "T2.Lade", "open");
             Assert.Equal("open", st.GetSettingByDevice("KASSA1", "T2.Lade"));
             Assert.Null(st.GetSettingByDevice("KASSA2", "T2.Lade"));
+            var general = new UserFactory(dbsf).Settings;
+            Assert.Equal(SettingsSetKind.Inserted, general.SetSetting("T2.Taal", "nl"));
+            Assert.Equal(SettingsSetKind.Updated, general.SetSetting("T2.Taal", "en"));
+            Assert.Equal("en", general.GetSetting("T2.Taal"));
         }
 
         [Fact]
@@ -110,6 +114,7 @@ namespace CsTests
             Assert.NotNull(svc.GetArtikelVoorraad(2, id));
             art.art_Artikelnr = "T3-OLIE";
             svc.CreateArtikelInkoop(id, 77, "L-1", 31);
+            Assert.ThrowsAny<Exception>(() => svc.CreateArtikelInkoop(id, 77, "L-1", 31));
             var inkoop = svc.GetArtikelInkoop(id, 77);
             inkoop.arti_InkoopPrijs = 7.4m;
             var vrd = svc.GetArtikelVoorraad(1, id);
