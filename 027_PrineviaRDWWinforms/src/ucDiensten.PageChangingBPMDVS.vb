@@ -7,7 +7,7 @@ Partial Public Class ucDiensten
   Inherits Prinevia.EasyCore.WinForms.UcBaseFunctionkeysDevX
 
 
-#Region " Id = 8091 "
+#Region " Kentekengegevens overnemen bij tabwissel "
 
   ''' <summary>
   ''' Offers to carry the plate and code over only between the two APK tabs, only when the page
