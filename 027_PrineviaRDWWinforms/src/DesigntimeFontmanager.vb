@@ -67,7 +67,7 @@ Friend Class DesigntimeFontmanager
                 ' or is not a Font, all four fall back to Tahoma 9.75.
                 Try
                     ' Font uit settings lezen:
-                    AppearanceObject.DefaultFont = CType(CType(My.Settings("DefaultFont"), Font), Font)
+                    AppearanceObject.DefaultFont = CType(My.Settings("DefaultFont"), Font)
                 Catch ex As Exception
                     ' Fout? Dan defaultFont maken en toewijzen:
                     Dim defFont As Font = New Font("Tahoma", 9.75F)
@@ -90,7 +90,7 @@ Friend Class DesigntimeFontmanager
                 ' font.
                 Try
                     ' Font uit settings lezen:
-                    Dim sFont As Font = CType(CType(My.Settings("DefaultFont"), Font), Font)
+                    Dim sFont As Font = CType(My.Settings("DefaultFont"), Font)
 
                     ' Instellen:
                     AppearanceObject.DefaultFont = sFont

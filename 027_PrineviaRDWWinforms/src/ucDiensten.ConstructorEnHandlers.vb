@@ -109,17 +109,17 @@ Partial Public Class ucDiensten
         ElseIf sender Is ORxInBedrijfsVrrd_Documenttype Then
             ' With no selection (ItemIndex -1) the enabled state of the fields is left as it is.
             If ORxInBedrijfsVrrd_Documenttype.ItemIndex >= 0 Then
-                If CType(Me.ORxInBedrijfsVrrd_Documenttype.EditValue, Object).ToString = "Kentekenbewijs" Then
+                If Me.ORxInBedrijfsVrrd_Documenttype.EditValue.ToString = "Kentekenbewijs" Then
                     ORxInBedrijfsVrrd_CGCKenteken.Enabled = True
                     ORxInBedrijfsVrrd_CGCKentekenCard.Enabled = False
-                ElseIf CType(Me.ORxInBedrijfsVrrd_Documenttype.EditValue, Object).ToString = "Kentekencard" Then
+                ElseIf Me.ORxInBedrijfsVrrd_Documenttype.EditValue.ToString = "Kentekencard" Then
                     ORxInBedrijfsVrrd_CGCKentekenCard.Enabled = True
                     ORxInBedrijfsVrrd_CGCKenteken.Enabled = False
-                ElseIf CType(Me.ORxInBedrijfsVrrd_Documenttype.EditValue, Object).ToString = "Overdracht" Then
+                ElseIf Me.ORxInBedrijfsVrrd_Documenttype.EditValue.ToString = "Overdracht" Then
                     ORxInBedrijfsVrrd_CGCKentekenCard.Enabled = False
                     ORxInBedrijfsVrrd_Meldcode.Enabled = False
                     ORxInBedrijfsVrrd_CGCKenteken.Enabled = False
-                ElseIf CType(Me.ORxInBedrijfsVrrd_Documenttype.EditValue, Object).ToString = "Eigen voertuig" Then
+                ElseIf Me.ORxInBedrijfsVrrd_Documenttype.EditValue.ToString = "Eigen voertuig" Then
                     ORxInBedrijfsVrrd_CGCKentekenCard.Enabled = False
                     ORxInBedrijfsVrrd_CGCKenteken.Enabled = False
                     ORxInBedrijfsVrrd_Meldcode.Enabled = True

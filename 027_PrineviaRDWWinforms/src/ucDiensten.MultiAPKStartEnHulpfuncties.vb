@@ -331,7 +331,7 @@ Partial Public Class ucDiensten
 
     Private Sub APKMelding_lblSteekproef_TextChanged(sender As Object, e As EventArgs) Handles APKMelding_lblSteekproef.TextChanged
         ' The label is shown only when its text differs from its default, ignoring case.
-        APKMelding_lblSteekproef.Visible = CBool(Not (APKMelding_lblSteekproef.Text.ToUpper = APKMelding_lblSteekproef.DefaultValue.ToUpper))
+        APKMelding_lblSteekproef.Visible = Not (APKMelding_lblSteekproef.Text.ToUpper = APKMelding_lblSteekproef.DefaultValue.ToUpper)
     End Sub
 
     Private Function FixSQLDate(datetime As Date) As Object

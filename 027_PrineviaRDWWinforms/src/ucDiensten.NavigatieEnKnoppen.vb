@@ -201,7 +201,7 @@ Partial Public Class ucDiensten
             Else
                 ' The PDF shown is taken from the focused row, not from the row in the hit info.
                 Dim pdfBytes As Byte() = CType(CType(gvAPKFormulieren.GetRow(gvAPKFormulieren.FocusedRowHandle), DataRowView)("apkf_pdf"), Byte())
-                ShowPDF(pdfBytes, CType(CType(gvAPKFormulieren.GetRow(gvAPKFormulieren.FocusedRowHandle), DataRowView)("apkf_kenteken").ToString(), String))
+                ShowPDF(pdfBytes, CType(gvAPKFormulieren.GetRow(gvAPKFormulieren.FocusedRowHandle), DataRowView)("apkf_kenteken").ToString())
             End If
         End If
 
@@ -264,7 +264,7 @@ Partial Public Class ucDiensten
                 gvAPKFormulieren.MoveFirst()
                 If gvAPKFormulieren.FocusedRowHandle >= 0 Then
                     Dim pdfBytes As Byte() = CType(CType(gvAPKFormulieren.GetRow(gvAPKFormulieren.FocusedRowHandle), DataRowView)("apkf_pdf"), Byte())
-                    ShowPDF(pdfBytes, CType(CType(gvAPKFormulieren.GetRow(gvAPKFormulieren.FocusedRowHandle), DataRowView)("apkf_kenteken").ToString(), String))
+                    ShowPDF(pdfBytes, CType(gvAPKFormulieren.GetRow(gvAPKFormulieren.FocusedRowHandle), DataRowView)("apkf_kenteken").ToString())
                 End If
             End If
         End If
@@ -299,7 +299,7 @@ Partial Public Class ucDiensten
             gvAPKFormulieren.MoveFirst()
             If gvAPKFormulieren.FocusedRowHandle >= 0 Then
                 Dim pdfBytes As Byte() = CType(CType(gvAPKFormulieren.GetRow(gvAPKFormulieren.FocusedRowHandle), DataRowView)("apkf_pdf"), Byte())
-                ShowPDF(pdfBytes, CType(CType(gvAPKFormulieren.GetRow(gvAPKFormulieren.FocusedRowHandle), DataRowView)("apkf_kenteken").ToString(), String))
+                ShowPDF(pdfBytes, CType(gvAPKFormulieren.GetRow(gvAPKFormulieren.FocusedRowHandle), DataRowView)("apkf_kenteken").ToString())
             End If
 
         ElseIf sender Is nbiAPKVoertuiggegevens Then
