@@ -504,11 +504,11 @@ Public Class DienstenDirect
             RDW_Provider = provider
         End If
         Select Case RDW_Provider
-            Case 1 ' Direct
+            Case Global.Prinevia.RDW.RDW_Provider.RDC ' Direct
                 RDW_Username = m_RDW_Vast.RDC_Gateway_Username
                 RDW_Password = m_RDW_Vast.RDC_Gateway_Password
                 RDW_Klantnummer = m_RDW_Vast.RDC_NAPDeelnemersnr
-            Case 2 ' VWE
+            Case Global.Prinevia.RDW.RDW_Provider.VWE ' VWE
                 RDW_Username = m_RDW_Vast.VWE_UserName
                 RDW_Password = m_RDW_Vast.VWE_UserPassword
                 RDW_Klantnummer = m_RDW_Vast.VWE_UserNumber
@@ -574,11 +574,11 @@ Public Class DienstenDirect
             RDW_Provider = provider
         End If
         Select Case RDW_Provider
-            Case 1 ' Direct
+            Case Global.Prinevia.RDW.RDW_Provider.RDC ' Direct
                 RDW_Username = m_RDW_Vast.RDC_Gateway_Username
                 RDW_Password = m_RDW_Vast.RDC_Gateway_Password
                 RDW_Klantnummer = m_RDW_Vast.RDC_OKRDeelnemersnr
-            Case 2 ' VWE
+            Case Global.Prinevia.RDW.RDW_Provider.VWE ' VWE
                 RDW_Username = m_RDW_Vast.VWE_UserName
                 RDW_Password = m_RDW_Vast.VWE_UserPassword
                 RDW_Klantnummer = m_RDW_Vast.VWE_UserNumber

@@ -321,7 +321,7 @@ Partial Public Class ucDiensten
             ' The reference ID prompt appears only for provider 2 or 8, and only when the caller
             ' passed no ID. Cancelling it leaves the ID empty, and the request is still sent.
             If Not rgProvider.EditValue Is Nothing AndAlso String.IsNullOrEmpty(Referentieidhen) Then
-                If (CUInt(rgProvider.EditValue) = 2 OrElse CUInt(rgProvider.EditValue) = 8) Then
+                If (CUInt(rgProvider.EditValue) = RDW_Provider.VWE OrElse CUInt(rgProvider.EditValue) = RDW_Provider.A2SP) Then
                     Using x As New EasyCore.WinForms.FrmTekstInvoerScherm With {
                         .Titel = "Referentie ID...",
                         .Omschrijving = "Geef het referentie ID op wat bij de transactie hoort waarop deze vrijwaring is uitgevoerd.",

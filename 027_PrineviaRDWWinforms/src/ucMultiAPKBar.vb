@@ -250,7 +250,7 @@ Public Class ucMultiAPKBar
     ''' </summary>
     Private WithEvents m_aPKItems As New Prinevia.EasyCore.EcBindinglist(Of APKBarItem)
     ''' <summary>
-    ''' These numbers are stored in apkm_Status and compared as the literals 1 and 99 in the view
+    ''' These numbers are stored in apkm_Status and compared with the stored values in the view
     ''' handlers. Changing a value breaks both the stored rows and those checks.
     ''' </summary>
     Public Enum MultiAPKStatus
@@ -639,9 +639,9 @@ Public Class ucMultiAPKBar
         ' 99 is Fout_Bij_Versturen and 1 is Verstuurd. A failed send shows red, a sent item with a
         ' random-check hold orange, and other sent items dark green. All other statuses keep the
         ' default colour.
-        If CInt(view.GetRowCellValue(e.RowHandle, "Status")) = 99 Then
+        If CInt(view.GetRowCellValue(e.RowHandle, "Status")) = MultiAPKStatus.Fout_Bij_Versturen Then
             e.Appearance.ForeColor = Color.Red
-        ElseIf CInt(view.GetRowCellValue(e.RowHandle, "Status")) = 1 Then
+        ElseIf CInt(view.GetRowCellValue(e.RowHandle, "Status")) = MultiAPKStatus.Verstuurd Then
             If view.GetRowCellValue(e.RowHandle, "Steekproef") Then
                 e.Appearance.ForeColor = Color.Orange
             Else
@@ -676,9 +676,9 @@ Public Class ucMultiAPKBar
             ' e.NewIndex serves as a row handle, which holds because the view allows no sorting or
             ' filtering. Error cards and sent cards with a random-check hold stay expanded; all
             ' others collapse to their caption.
-            If CInt(LayoutView1.GetRowCellValue(e.NewIndex, "Status")) = 99 Then
+            If CInt(LayoutView1.GetRowCellValue(e.NewIndex, "Status")) = MultiAPKStatus.Fout_Bij_Versturen Then
                 collapsed = False
-            ElseIf CInt(LayoutView1.GetRowCellValue(e.NewIndex, "Status")) = 1 AndAlso LayoutView1.GetRowCellValue(e.NewIndex, "Steekproef") Then
+            ElseIf CInt(LayoutView1.GetRowCellValue(e.NewIndex, "Status")) = MultiAPKStatus.Verstuurd AndAlso LayoutView1.GetRowCellValue(e.NewIndex, "Steekproef") Then
                 collapsed = False
             End If
 
@@ -988,7 +988,7 @@ Public Class ucMultiAPKBar
         End If
 
         If e.Column.FieldName = "StatusText" Then
-            If CInt(view.GetRowCellValue(e.RowHandle, "Status")) = 99 Then
+            If CInt(view.GetRowCellValue(e.RowHandle, "Status")) = MultiAPKStatus.Fout_Bij_Versturen Then
                 e.Appearance.ForeColor = Color.Red
             End If
         End If
@@ -1044,7 +1044,7 @@ Public Class ucMultiAPKBar
                                  & "Status: " & LayoutView1.GetRowCellValue(info.HitCard.RowHandle, "StatusText").ToString
 
             ' Only failed sends add the stored error message to the tooltip.
-            If CInt(LayoutView1.GetRowCellValue(info.HitCard.RowHandle, "Status")) = 99 Then
+            If CInt(LayoutView1.GetRowCellValue(info.HitCard.RowHandle, "Status")) = MultiAPKStatus.Fout_Bij_Versturen Then
                 Dim errText As String = ""
                 If LayoutView1.GetRowCellValue(info.HitCard.RowHandle, "LastErrorMessage") Is Nothing Then
                     errText = ""
