@@ -192,7 +192,7 @@ Partial Public Class ucDiensten
     ''' </summary>
     Private Sub gvAPKFormulieren_Click(sender As Object, e As System.EventArgs) Handles gvAPKFormulieren.Click
         Dim view As GridView = CType(sender, GridView)
-        Dim pt As System.Drawing.Point = CType(view.GridControl, System.Windows.Forms.Control).PointToClient(System.Windows.Forms.Control.MousePosition)
+        Dim pt As System.Drawing.Point = view.GridControl.PointToClient(System.Windows.Forms.Control.MousePosition)
         Dim Info As GridHitInfo = view.CalcHitInfo(pt)
 
         If Info.InRow OrElse Info.InRowCell Then

@@ -201,7 +201,7 @@ Partial Public Class ucDiensten
                     If EcMsgBox.Show("Wilt u direct het vrijwaringsbewijs ophalen?", MsgBoxStyle.Information + MsgBoxStyle.YesNo) Then verwerkORxOpvragenVrijwaringsbewijs(.Kenteken, .Referentieidhen)
                 End If
                 'EKV-337 
-                If CUInt(rgProvider.EditValue) <> 8 Then If (EcMsgBox.Show("Wilt u direct het bedrijfsvoorraadbewijs ophalen?", MsgBoxStyle.Information + MsgBoxStyle.YesNo)) Then verwerkORxOpvragenVoorraadbewijs(.Kenteken, .Referentieidhen)
+                If CUInt(rgProvider.EditValue) <> RDW_Provider.A2SP Then If (EcMsgBox.Show("Wilt u direct het bedrijfsvoorraadbewijs ophalen?", MsgBoxStyle.Information + MsgBoxStyle.YesNo)) Then verwerkORxOpvragenVoorraadbewijs(.Kenteken, .Referentieidhen)
             End With
         Else
             gcORxDemontage.DataSource = Nothing
