@@ -41,8 +41,7 @@ Partial Public Class Diensten
                     If result.ToBoolean Then
                         Try
                             Dim mThreader As New Threader
-                            Dim loRes As Object = mThreader.ThreadedFunctionBlocking(AddressOf service.opvragenMeldingGoedkeuring, dataIn)
-                            Dim dataOut = CType(loRes, RDC.EKIAPK.opvragenMeldingGoedkeuringAntw)
+                            Dim dataOut = CType(mThreader.ThreadedFunctionBlocking(AddressOf service.opvragenMeldingGoedkeuring, dataIn), RDC.EKIAPK.opvragenMeldingGoedkeuringAntw)
 
                             If dataOut IsNot Nothing Then
                                 With data.Antwoord
@@ -165,9 +164,7 @@ Partial Public Class Diensten
                             If data.Aanvraag.Chassisnummer.Trim = "" Then Throw New Exception("Bij het VWE is het chassisnummer verplicht.")
 
                             Dim mThreader As New Threader
-                            Dim loRes As Object
-                            loRes = mThreader.ThreadedFunctionBlocking(AddressOf service.EKIAPK_opvragen_APK_RDW_V5, vweIn)
-                            Dim vweOut = CType(loRes, VWE.EKIAPK.cAPK_XMLOutOpvragenRDWV5)
+                            Dim vweOut = CType(mThreader.ThreadedFunctionBlocking(AddressOf service.EKIAPK_opvragen_APK_RDW_V5, vweIn), VWE.EKIAPK.cAPK_XMLOutOpvragenRDWV5)
 
                             ' If the response exists but CheckVWEAntwoordEKIAPK rejects it, the
                             ' result still reports "Geen antwoord ontvangen." with code SOAP.

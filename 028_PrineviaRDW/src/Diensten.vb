@@ -260,8 +260,7 @@ Partial Public Class Diensten
             ' This timeout applies to every provider and replaces any value set on the proxy
             ' earlier.
             proxy.Timeout = 60000
-            Dim myProvider = provider
-            Select myProvider
+            Select provider
                 Case RDW_Provider.RDC
                     Dim myProxy As Microsoft.Web.Services3.WebServicesClientProtocol = Nothing
                     If TypeOf proxy Is WebServicesClientProtocol Then
@@ -427,8 +426,7 @@ Partial Public Class Diensten
         Try
             SetRDWProvider(provider)
             proxy.Timeout = 60000
-            Dim myProvider = provider
-            Select myProvider
+            Select provider
                 Case RDW_Provider.RDC
                     If endpointUrl <> Nothing Then
                         proxy.Url = endpointUrl
