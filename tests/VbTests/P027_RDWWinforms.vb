@@ -130,16 +130,16 @@ End Class
 Public Class P027_RDWWinforms
     Implements IClassFixture(Of Rdw027Fixture), IDisposable
 
-    Private ReadOnly m As Rdw027Fixture
+    Private ReadOnly m_fixture As Rdw027Fixture
     Private ReadOnly m_events As New List(Of ED_RDWTransactie)
     Private m_uc As ucDiensten
 
     Public Sub New(fixture As Rdw027Fixture)
-        m = fixture
+        m_fixture = fixture
     End Sub
 
     Private Function Open(Optional vb6 As Boolean = True, Optional provider As RDW_Provider = RDW_Provider.RDC) As ucDiensten
-        m_uc = m.Open(vb6, m_events, provider)
+        m_uc = m_fixture.Open(vb6, m_events, provider)
         Return m_uc
     End Function
 
@@ -161,20 +161,20 @@ Public Class P027_RDWWinforms
     <Fact>
     Public Sub J027_2_ApprovalIsReportedStoredWithItsReportAndPassedToTheHost()
         Dim uc = Open()
-        Dim km = m.Apk(uc, "61ZXN8", "WVWZZZAUZJW214321", True)
+        Dim km = m_fixture.Apk(uc, "61ZXN8", "WVWZZZAUZJW214321", True)
         Dim t = CType(m_events.Single(), ED_RDWTransactieAPK)
         Assert.True(t.APKGoedgekeurd)
         Assert.Equal(km, t.Tellerstand)
         Assert.True(t.APKVervalDatum > Date.Today)
-        Assert.Equal(t.Document.Length, CInt(m.Scalar("SELECT DATALENGTH(apkf_PDF) FROM apkform WHERE apkf_Kenteken = '61ZXN8'")))
+        Assert.Equal(t.Document.Length, CInt(m_fixture.Scalar("SELECT DATALENGTH(apkf_PDF) FROM apkform WHERE apkf_Kenteken = '61ZXN8'")))
     End Sub
 
     <Fact>
     Public Sub J027_2_RejectionNeedsARejectionPoint()
         Dim uc = Open()
-        m.Apk(uc, "VGK23B", "WF0YXXTTGYKR57788", False)
+        m_fixture.Apk(uc, "VGK23B", "WF0YXXTTGYKR57788", False)
         Assert.Empty(m_events)
-        m.Apk(uc, "VGK23B", "WF0YXXTTGYKR57788", False, "205")
+        m_fixture.Apk(uc, "VGK23B", "WF0YXXTTGYKR57788", False, "205")
         Assert.False(CType(m_events.Single(), ED_RDWTransactieAPK).APKGoedgekeurd)
     End Sub
 
@@ -183,9 +183,9 @@ Public Class P027_RDWWinforms
         Dim uc = Open()
         Rdw027Fixture.Dienst(uc, "nbiAPKMelding")
         Assert.False(uc.Controls.Find("gcAPKMelding_Automatisch", True)(0).Visible)
-        uc.startAPKMelden("HX404T", "JTDKN3DU0A0051122", m.Km(), RDW_TellerstandEenheid.Kilometers, "", "", "")
+        uc.startAPKMelden("HX404T", "JTDKN3DU0A0051122", m_fixture.Km(), RDW_TellerstandEenheid.Kilometers, "", "", "")
         uc.FunctionKeyPressed(Keys.F9)
-        Assert.Equal(0, CInt(m.Scalar("SELECT COUNT(*) FROM APKMulti")))
+        Assert.Equal(0, CInt(m_fixture.Scalar("SELECT COUNT(*) FROM APKMulti")))
     End Sub
 
     <Fact>
@@ -205,7 +205,7 @@ Public Class P027_RDWWinforms
     <Fact>
     Public Sub J027_4_ReportedApprovalCanBeLookedUpAgain()
         Dim uc = Open()
-        m.Apk(uc, "61ZXN8", "WVWZZZAUZJW214321", True)
+        m_fixture.Apk(uc, "61ZXN8", "WVWZZZAUZJW214321", True)
         Dim transactie = m_events.Single().Transactienummer
         Rdw027Fixture.Dienst(uc, "nbiAPKRaadplegen")
         Rdw027Fixture.Vul(uc, ("APKRaadplegen_Kenteken", "61ZXN8"), ("APKRaadplegen_Soortkeuring", "Goedkeur"))
@@ -217,7 +217,7 @@ Public Class P027_RDWWinforms
     <Fact>
     Public Sub J027_5_StoredReportsAreListedWithTheirPdf()
         Dim uc = Open()
-        m.Apk(uc, "61ZXN8", "WVWZZZAUZJW214321", True)
+        m_fixture.Apk(uc, "61ZXN8", "WVWZZZAUZJW214321", True)
         uc.startAPKFormulieren()
         Assert.True(CType(Rdw027Fixture.Field(uc, "gvAPKFormulieren"), DevExpress.XtraGrid.Views.Grid.GridView).RowCount >= 1)
         Assert.True(CType(uc.Controls.Find("APKFormulier_PdfViewer", True)(0), DevExpress.XtraPdfViewer.PdfViewer).IsDocumentOpened)
@@ -226,7 +226,7 @@ Public Class P027_RDWWinforms
     <Fact>
     Public Sub J027_6_DefectListIsFetchedOnceADay()
         Dim uc = Open()
-        Assert.True(CInt(m.Scalar("SELECT COUNT(*) FROM ApkGebrekInfo")) > 0)
+        Assert.True(CInt(m_fixture.Scalar("SELECT COUNT(*) FROM ApkGebrekInfo")) > 0)
         Dim t = uc.UpdateGebrekenlijst(True)
         Assert.True(t.Result.OK)
         Assert.Equal("Gegevens zijn vandaag al bijgewerkt.", t.Result.Message)
@@ -247,12 +247,12 @@ Public Class P027_RDWWinforms
     <Fact>
     Public Sub J027_8_OkrReadingIsRegisteredAndStored()
         Dim uc = Open()
-        Dim km = m.Km()
+        Dim km = m_fixture.Km()
         uc.startOKRTellerstand("VGK23B", "WF0YXXTTGYKR57788", km, RDW_TellerstandEenheid.Kilometers, "", "", "")
         Rdw027Fixture.Vul(uc, ("OKR_Tellerstand", CStr(km)))
         uc.FunctionKeyPressed(Keys.F1)
         Assert.Equal(ED_RDWTransactie.RDW_Diensten.OKR_TellerstandOnderhoud, m_events.Single().Dienst)
-        Assert.Equal(km, CInt(m.Scalar("SELECT ken_Kilometerstand FROM Kenteken WHERE ken_KentekenVerkort = 'VGK23B'")))
+        Assert.Equal(km, CInt(m_fixture.Scalar("SELECT ken_Kilometerstand FROM Kenteken WHERE ken_KentekenVerkort = 'VGK23B'")))
     End Sub
 
     <Fact>
@@ -260,10 +260,10 @@ Public Class P027_RDWWinforms
         Dim uc = Open(False)
         Rdw027Fixture.Dienst(uc, "nbiORXInBedrijfsvoorraad")
         Rdw027Fixture.Vul(uc, ("ORxInBedrijfsVrrd_Documenttype", "Kentekenbewijs"), ("ORxInBedrijfsVrrd_Kenteken", "61ZXN8"), ("ORxInBedrijfsVrrd_Meldcode", "4321"),
-                          ("ORxInBedrijfsVrrd_Tellerstand", CStr(m.Km())), ("ORxInBedrijfsVrrd_Tellersoort", "Kilometers"))
+                          ("ORxInBedrijfsVrrd_Tellerstand", CStr(m_fixture.Km())), ("ORxInBedrijfsVrrd_Tellersoort", "Kilometers"))
         uc.FunctionKeyPressed(Keys.F1)
         Assert.Contains(m_events, Function(t) t.Dienst = ED_RDWTransactie.RDW_Diensten.ORX_OpnemenInBedrijfsvoorraad)
-        Assert.Equal(1003, CInt(m.Scalar("SELECT ken_Eigenaar FROM Kenteken WHERE ken_Kenteken = '61ZXN8'")))
+        Assert.Equal(1003, CInt(m_fixture.Scalar("SELECT ken_Eigenaar FROM Kenteken WHERE ken_Kenteken = '61ZXN8'")))
     End Sub
 
     <Theory>
@@ -318,7 +318,7 @@ Public Class P027_RDWWinforms
                                     f.DialogResult = DialogResult.Cancel
                                 End Sub
             tm.Start()
-            f.ShowDialog(m.Sql.ConnectionString, "", False, vb6)
+            f.ShowDialog(m_fixture.Sql.ConnectionString, "", False, vb6)
             Assert.Equal(1, rijen)
         End Using
     End Sub
@@ -326,7 +326,7 @@ Public Class P027_RDWWinforms
     <Fact>
     Public Sub J027_13_DefectPickedInTheSearchDialogBecomesARejectionPoint()
         Dim uc = Open()
-        uc.startAPKMelden("VGK23B", "WF0YXXTTGYKR57788", m.Km(), RDW_TellerstandEenheid.Kilometers, "", "", "")
+        uc.startAPKMelden("VGK23B", "WF0YXXTTGYKR57788", m_fixture.Km(), RDW_TellerstandEenheid.Kilometers, "", "", "")
         Rdw027Fixture.Vul(uc, ("APKMelding_Soortkeuring", "Afkeur"))
         Dim punten = CType(uc.Controls.Find("UcAPKMeldpunten1", True)(0), ucAPKMeldpunten)
         punten.Reparatiepunten.Add(New RDW_VoertuigGebrek With {.GebrekAantal = 1})
