@@ -179,17 +179,17 @@ Partial Public Class HostJobs
     End Function
 
     ''' <summary>VB6Modus from args ("vb6" on, "net" or A2SP, which VB6Modus does not offer, off), else the job's default.</summary>
-    Private Shared Function Zes027(args As String(), standaard As Boolean) As Boolean
+    Private Shared Function Vb6Modus027(args As String(), standaard As Boolean) As Boolean
         Return If(args.Contains("vb6"), True, If(args.Contains("net") OrElse args.Contains("A2SP", StringComparer.OrdinalIgnoreCase), False, standaard))
     End Function
 
     ''' <summary>Opens the screen and runs act once per provider, picking the provider as the user does.</summary>
     Private Shared Sub PerProvider027(args As String(), standaard As Boolean, act As Action(Of ucDiensten, String, Integer))
         Seed027()
-        Dim zes = Zes027(args, standaard)
-        Dim uc = Open027(zes)
+        Dim vb6Modus = Vb6Modus027(args, standaard)
+        Dim uc = Open027(vb6Modus)
         Dim i = 0
-        For Each p In Keuze027(args, zes)
+        For Each p In Keuze027(args, vb6Modus)
             Console.WriteLine("=== provider {0}", p.Naam)
             CType(Find027(uc, "rgProvider"), DevExpress.XtraEditors.RadioGroup).EditValue = p.P
             Pump023()
@@ -202,17 +202,17 @@ Partial Public Class HostJobs
     ''' <summary>J027-1 [vb6|net]: the screen set up (VB6Modus, then .NET); opened on APK melden for 61ZXN8 as the program does; the plate VGK23B typed on vehicle data is looked up and its technical data asked (F1) per provider.</summary>
     Public Shared Sub J027_1(args As String())
         Seed027()
-        For Each zes In If(args.Contains("vb6"), {True}, If(args.Contains("net"), {False}, {True, False}))
-            Dim uc = Open027(zes)
+        For Each vb6Modus In If(args.Contains("vb6"), {True}, If(args.Contains("net"), {False}, {True, False}))
+            Dim uc = Open027(vb6Modus)
             uc.startAPKMelden("61ZXN8", "", 84400, RDW_TellerstandEenheid.Kilometers, "", "", "")
             Velden027(uc)
-            For Each p In Keuze027(args, zes)
+            For Each p In Keuze027(args, vb6Modus)
                 Console.WriteLine("=== provider {0}", p.Naam)
                 CType(Find027(uc, "rgProvider"), DevExpress.XtraEditors.RadioGroup).EditValue = p.P
                 Dienst027(uc, "nbiAPKVoertuiggegevens")
                 Vul027(uc, ("APKVoertuiggeg_Kenteken", "VGK23B"))
                 Velden027(uc)
-                Verstuur027(uc, $"J027-1-{If(zes, "vb6", "net")}-{p.Naam}")
+                Verstuur027(uc, $"J027-1-{If(vb6Modus, "vb6", "net")}-{p.Naam}")
             Next
             uc.FindForm().Close()
         Next
@@ -243,7 +243,7 @@ Partial Public Class HostJobs
     ''' <summary>J027-3 [vb6|net]: the batch APK queue: after 1 January 2025 the screen hides it and offers no F9; the queue bar itself lists, adds and removes entries of APKMulti.</summary>
     Public Shared Sub J027_3(args As String())
         Seed027()
-        Dim uc = Open027(Zes027(args, True))
+        Dim uc = Open027(Vb6Modus027(args, True))
         Dienst027(uc, "nbiAPKMelding")
         Console.WriteLine("batch panel shown: {0}", Find027(uc, "gcAPKMelding_Automatisch").Visible)
         Dim bar = CType(Find027(uc, "UcMultiAPKBar1"), ucMultiAPKBar)
@@ -299,7 +299,7 @@ Partial Public Class HostJobs
     ''' <summary>J027-6 [vb6|net]: the APK defect list is fetched again (as the program asks it) and stored, then shown on 'Lijst Controlepunten'.</summary>
     Public Shared Sub J027_6(args As String())
         Seed027()
-        Dim uc = Open027(Zes027(args, False))
+        Dim uc = Open027(Vb6Modus027(args, False))
         Rows015("ApkGebrekInfo (fetched when the screen opened)", "SELECT agi_Code, agi_Omschrijving, agi_Voertuigsoorten, agi_ActieBijGoedkeur, agi_ActieBijAfkeur FROM ApkGebrekInfo ORDER BY agi_Code")
         Rows015("RdcVast", "SELECT Rdc_DatumBijgewerkt FROM RdcVast")
         For Each datumCheck In {True, False}
@@ -447,7 +447,7 @@ Partial Public Class HostJobs
     ''' <summary>J027-12 [vb6|net]: the plate search (F6 on the plate field) finds the Fords, the inspector search (F6 on the inspector number) finds Jan; the choices fill the screen.</summary>
     Public Shared Sub J027_12(args As String())
         Seed027()
-        Dim uc = Open027(Zes027(args, True))
+        Dim uc = Open027(Vb6Modus027(args, True))
         Dienst027(uc, "nbiAPKMelding")
         Dim zoekVeld = Sub(naam As String)
                            Dim c = Find027(uc, naam)
