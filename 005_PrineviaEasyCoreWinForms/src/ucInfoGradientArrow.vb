@@ -151,7 +151,7 @@ Public Class ucInfoGradientArrow
             bitmap1 = CType(My.Resources.IP_Circular.Clone, Bitmap)
         End If
 
-        bitmap1 = Common.ImageFunctions.ResizeImage(DirectCast(bitmap1, Bitmap), width, height, False, "", False)
+        bitmap1 = Common.ImageFunctions.ResizeImage(bitmap1, width, height, False, "", False)
 
         'Transparant as black
 #Disable Warning BC40000 ' Type or member is obsolete

@@ -244,7 +244,7 @@ Public Class GridControl
     Public Sub SetDefault() Implements ucDefaultInterface.SetDefault
         ' Rebinds to the stored default; with no default set the grid is left without a data
         ' source.
-        CType(Me, DevExpress.XtraGrid.GridControl).DataSource = m_defaultDatasourceValue
+        Me.DataSource = m_defaultDatasourceValue
     End Sub
 
     ''' <summary>

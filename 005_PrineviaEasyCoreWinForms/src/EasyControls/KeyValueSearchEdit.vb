@@ -223,7 +223,7 @@ Public Class KeyValueSearchEdit
 
         If Me.DoValidate() Then
             ' Requires the control to sit on a form, since TopLevelControl is Nothing otherwise.
-            CType(Me, Control).TopLevelControl.SelectNextControl(Me, True, True, True, True)
+            Me.TopLevelControl.SelectNextControl(Me, True, True, True, True)
         End If
     End Sub
 
