@@ -141,9 +141,9 @@ Partial Public Class FrmKladblokRtf
 	End Sub
 
 	Private Sub reText_KeyDown(sender As Object, e As KeyEventArgs) Handles reText.KeyDown
-		' Key code 13 is Enter. Handled stops the editor from adding its own paragraph break, so
+		' Handled stops the editor from adding its own paragraph break, so
 		' only Shift+Enter inserts a line break at the caret.
-		If e.KeyCode = 13 Then
+		If e.KeyCode = Keys.Enter Then
 			e.Handled = True
 			If e.Shift Then
 				'newline
