@@ -89,8 +89,7 @@ Public Class ALDETOR_DataSet
             Throw New Exception("Error: Recordpointer is set on non-existing row or eof or bof is True")
         End If
 
-        Dim oDr As DataRow = m_Ds.Tables(0).Rows(iRowPointer - 1)
-        Return oDr
+        Return m_Ds.Tables(0).Rows(iRowPointer - 1)
     End Function
 
     Public Function NewRow() As DataRow
@@ -99,8 +98,7 @@ Public Class ALDETOR_DataSet
             Throw New Exception("Error: NewRow is not accessible. There are multi or no tables existing in the dataset.")
         End If
 
-        Dim oDr As DataRow = m_Ds.Tables(0).NewRow
-        Return oDr
+        Return m_Ds.Tables(0).NewRow
     End Function
 
     Public Sub MoveNext()
@@ -177,8 +175,7 @@ Public Class ALDETOR_DataSet
             Throw New Exception("Error: No Count information available. There are multi or no tables existing in the dataset.")
         End If
 
-        Dim iCnt As Integer = m_Ds.Tables(0).Rows.Count
-        Return iCnt
+        Return m_Ds.Tables(0).Rows.Count
     End Function
 
     Public Property RowPointer() As Integer
