@@ -219,8 +219,7 @@ Public Class ExtSqlCommand
 				_InternalCommand.Transaction = _Connection.Transaction
 			End If
 
-			Dim retInt = _InternalCommand.ExecuteNonQuery()
-			Return retInt
+			Return _InternalCommand.ExecuteNonQuery()
 		Finally
 		End Try
 
@@ -240,8 +239,7 @@ Public Class ExtSqlCommand
 			_InternalCommand = GetSqlCommand()
 			_InternalCommand.Connection = con
 
-			Dim retInt = _InternalCommand.ExecuteNonQuery()
-			Return retInt
+			Return _InternalCommand.ExecuteNonQuery()
 		Finally
 			con.Close()
 			con.Dispose()

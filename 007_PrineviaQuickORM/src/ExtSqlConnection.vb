@@ -63,8 +63,7 @@ Public Class ExtSqlConnection
 		If String.IsNullOrEmpty(databaseName) Then Throw New Exception("The databasename is not filled in.")
 		If String.IsNullOrEmpty(serverName) Then Throw New Exception("The servername is not filled in.")
 
-		Dim ret As String = "Data Source=" & serverName & ";User ID=" & userName & ";Password=" & password & ";Initial Catalog=" & databaseName
-		Return ret
+		Return "Data Source=" & serverName & ";User ID=" & userName & ";Password=" & password & ";Initial Catalog=" & databaseName
 	End Function
 
 	Private Sub OpenConnection()

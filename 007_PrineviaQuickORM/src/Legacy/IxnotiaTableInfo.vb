@@ -323,8 +323,7 @@ Public Class IxnotiaTableInfo
                 If key.IncludeWithInsert Then
                     ' A key included this way is always mapped as SqlDbType.Int, whatever its
                     ' KeyType says.
-                    Dim map As New IxnotiaFieldMapping(key.KeyName, SqlDbType.Int)
-                    Return map
+                    Return New IxnotiaFieldMapping(key.KeyName, SqlDbType.Int)
                 End If
             End If
         Next
