@@ -222,7 +222,6 @@ Namespace Components
 
 
                     If activeFunctionKeysItem Is Nothing Then
-                        'Dev-70673
                         If FunctionKeysGlobals.LogActivity Then
                         End If
 
@@ -246,7 +245,6 @@ Namespace Components
                                         CType(controlWithFunctionKeys, UcBaseFunctionkeysDevX).RaiseSetFunctietoetsenVoorControl(activeInputControl)
 
                                         If FunctionKeysGlobals.LogActivity And FunctionKeysGlobals.LogLevel >= 1 Then
-                                            'DOI:29809 03/05/2021
 
 
                                         End If
@@ -271,10 +269,10 @@ Namespace Components
                         functionKeysItem.Functietoetsen = functietoetsen
 
                         ' Forms that use the global keys have KeyPreview set to true, the active functionkeys should not implement this to prevent conficts
-                        '42781 zolang globale keys overblijven kan dit niet uit
+                        'zolang globale keys overblijven kan dit niet uit
                         parentForm.KeyPreview = True
 
-                        ' 31205 Was hier nodig, omdat in de Winkel het event anders mislukt
+                        ' Was hier nodig, omdat in de Winkel het event anders mislukt
                         AddHandler functietoetsen.Functietoets_Ingedrukt, AddressOf Me.ActiveFunctionKeys_Functietoets_Ingedrukt
                         ' KeyPreview was set just above, so the form raises KeyDown and KeyUp for
                         ' keys pressed in any child. These handlers are detached again in the
@@ -293,7 +291,6 @@ Namespace Components
                         If (TypeOf (controlWithFunctionKeys) Is UcBaseFunctionkeysDevX) Then
                             CType(controlWithFunctionKeys, UcBaseFunctionkeysDevX).RaiseSetFunctietoetsenVoorControl(activeInputControl)
                             If FunctionKeysGlobals.LogActivity And FunctionKeysGlobals.LogLevel >= 1 Then
-                                ' DOI:29809 03/05/2021
 
 
                             End If
@@ -337,13 +334,12 @@ Namespace Components
                                 CType(activeFunctionKeysItem.ActiveControl, UcBaseFunctionkeysDevX).RaiseSetFunctietoetsenVoorControl(activeInputControl)
 
                                 If FunctionKeysGlobals.LogActivity And FunctionKeysGlobals.LogLevel >= 1 Then
-                                    ' DOI:29809 03/05/2021
 
 
                                 End If
 
                             End If
-                        ElseIf (TypeOf (activeFunctionKeysItem.ActiveControl) Is UcBaseFunctionkeysDevX) AndAlso (activeInputControl Is Nothing) Then        ' DOI:29326 02/03/2021, delegate is not raised  while no input control receives focus
+                        ElseIf (TypeOf (activeFunctionKeysItem.ActiveControl) Is UcBaseFunctionkeysDevX) AndAlso (activeInputControl Is Nothing) Then        ' delegate is not raised  while no input control receives focus
                             ' With no input control focused, a UcBaseFunctionkeysDevX still gets
                             ' its setup call, with Nothing as the input control.
                             activeFunctionKeysItem.ActiveInputControl = activeInputControl
@@ -352,7 +348,6 @@ Namespace Components
                             If (TypeOf (activeFunctionKeysItem.ActiveControl) Is UcBaseFunctionkeysDevX) Then
                                 CType(activeFunctionKeysItem.ActiveControl, UcBaseFunctionkeysDevX).RaiseSetFunctietoetsenVoorControl(activeInputControl)
                                 If FunctionKeysGlobals.LogActivity And FunctionKeysGlobals.LogLevel >= 1 Then
-                                    ' DOI:29809 03/05/2021
 
 
 
@@ -362,7 +357,6 @@ Namespace Components
                         End If
 
                         If FunctionKeysGlobals.LogActivity And FunctionKeysGlobals.LogLevel >= 1 Then
-                            ' DOI:29809 03/05/2021
                             If activeFunctionKeysItem.ActiveInputControl IsNot Nothing Then
                                 Dim test = activeFunctionKeysItem.ActiveInputControl.Name
                             End If

@@ -117,7 +117,7 @@ Public Class GridControl
         End Set
     End Property
     ''' <summary>
-    ''' Zkn-0066- Return the main gridview from this grid (gets the first gridview)
+    ''' Return the main gridview from this grid (gets the first gridview)
     ''' </summary>
     ''' <value></value>
     ''' <returns></returns>
@@ -218,7 +218,7 @@ Public Class GridControl
     End Sub
 
     ''' <summary>
-    ''' Zkn-0066 Find the rowhandle of the given rowobject
+    ''' Find the rowhandle of the given rowobject
     ''' </summary>
     ''' <param name="gridView"></param>
     ''' <param name="rowObject"></param>

@@ -22,7 +22,7 @@ Public Class GridView
     End Sub
 
     ''' <summary>
-    ''' Zkn-0000 o.m. Added overload for direct cell access
+    ''' o.m. Added overload for direct cell access
     ''' </summary>
     ''' <param name="fieldName"></param>
     ''' <value></value>
@@ -52,7 +52,7 @@ Public Class GridView
     End Property
 
     ''' <summary>
-    ''' Zkn-0110 Added column-property
+    ''' Added column-property
     ''' </summary>
     ''' <value></value>
     ''' <returns></returns>
@@ -73,7 +73,7 @@ Public Class GridView
     End Property
 
     ''' <summary>
-    ''' Zkn-0110 Added row-property
+    ''' Added row-property
     ''' </summary>
     ''' <value></value>
     ''' <returns></returns>
@@ -97,7 +97,7 @@ Public Class GridView
     End Sub
 
     ''' <summary>
-    ''' Zkn-0233 get or set a cells value
+    ''' get or set a cells value
     ''' </summary>
     ''' <remarks></remarks>
     Public Class RowCell
@@ -130,7 +130,7 @@ Public Class GridView
     End Class
 
     ''' <summary>
-    ''' Zkn-0233 use this to easy access the value of the focused row / gridcolumn
+    ''' use this to easy access the value of the focused row / gridcolumn
     ''' Pass the fieldname, the column index or the gridcolumn
     ''' Example1: 
     '''     focusedRowCell(myBoundFieldName).value = "10"

@@ -183,7 +183,7 @@ Namespace EasyControls
                         Me.Properties.AppearanceReadOnly.Font = New System.Drawing.Font(Me.Properties.AppearanceReadOnly.Font, FontStyle.Bold)
                         Me.BackColor = Color.Transparent
                         Me.Properties.ReadOnly = True
-                        Me.Properties.AppearanceFocused.Options.UseBackColor = False '10890
+                        Me.Properties.AppearanceFocused.Options.UseBackColor = False
                         Me.Properties.ScrollBars = System.Windows.Forms.ScrollBars.None
                         Me.TabStop = False
                     Else
@@ -194,7 +194,7 @@ Namespace EasyControls
                         Me.Properties.AppearanceReadOnly.Assign(New AppearanceObject(AppearanceDefault.Empty))
                         Me.Properties.BorderStyle = amBorderStyle
                         ' Focused back color is used again only if one has been set.
-                        Me.Properties.AppearanceFocused.Options.UseBackColor = (Me.Properties.AppearanceFocused.BackColor <> Nothing) '10890
+                        Me.Properties.AppearanceFocused.Options.UseBackColor = (Me.Properties.AppearanceFocused.BackColor <> Nothing)
 
                         Me.TabStop = amTabStop
                         Me.Properties.ScrollBars = amScrollbars

@@ -79,7 +79,7 @@ Namespace EasyControls
                         Me.Properties.ReadOnly = True
                         ' Stops the focused back color from showing through the transparent label
                         ' look.
-                        Me.Properties.AppearanceFocused.Options.UseBackColor = False '10890
+                        Me.Properties.AppearanceFocused.Options.UseBackColor = False
 
                         Me.TabStop = False
                     Else
@@ -90,7 +90,7 @@ Namespace EasyControls
                         Me.Properties.AppearanceReadOnly.Assign(New AppearanceObject(AppearanceDefault.Empty))
                         Me.Properties.BorderStyle = amBorderStyle
                         ' Focused back color is used again only if one has been set.
-                        Me.Properties.AppearanceFocused.Options.UseBackColor = (Me.Properties.AppearanceFocused.BackColor <> Nothing) '10890
+                        Me.Properties.AppearanceFocused.Options.UseBackColor = (Me.Properties.AppearanceFocused.BackColor <> Nothing)
                         Me.TabStop = amTabStop
 
                         ' Color.Empty lets BackColor follow the parent again.

@@ -28,7 +28,7 @@ Public Class WebBrowser
         Me.AllowWebBrowserDrop = False
         Me.IsWebBrowserContextMenuEnabled = False
 
-        'Toch aanzetten naar ONWEB-2400
+        'Toch aanzetten
         '28-02-2011
         Me.ScriptErrorsSuppressed = True
         Me.WebBrowserShortcutsEnabled = False
