@@ -410,10 +410,10 @@ Public Class ExtDataSet
             ' doubled to keep the name inside the string literal.
             Dim cmd As New ExtSqlCommand(m_connection, _
                                          "SELECT IDENT_CURRENT ('" & Replace(tableName, "'", "''") & "') AS Current_Identity")
-            Dim dummy As DataRow = cmd.GetFirstDataRow
-            If Not dummy Is Nothing Then
-                If Not DBNull.Value.Equals(dummy("Current_Identity")) Then
-                    lastIdentity = CInt(dummy("Current_Identity"))
+            Dim identityRow As DataRow = cmd.GetFirstDataRow
+            If Not identityRow Is Nothing Then
+                If Not DBNull.Value.Equals(identityRow("Current_Identity")) Then
+                    lastIdentity = CInt(identityRow("Current_Identity"))
                 End If
             End If
         End If

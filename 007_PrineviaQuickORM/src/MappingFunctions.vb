@@ -12,18 +12,18 @@ Public Class MappingFunctions
         Dim pis() As System.Reflection.PropertyInfo = obj.GetType().GetProperties()
         ' A throwaway table gives the row a schema: one column per public property, named and
         ' typed after it.
-        Dim tpz As New DataTable
+        Dim table As New DataTable
         For Each pi As System.Reflection.PropertyInfo In pis
             Dim col As New DataColumn(pi.Name)
             col.DataType = pi.PropertyType
-            tpz.Columns.Add(col)
+            table.Columns.Add(col)
         Next
-        Dim dr As DataRow = tpz.NewRow
+        Dim dr As DataRow = table.NewRow
         For Each pi As System.Reflection.PropertyInfo In pis
             dr(pi.Name) = pi.GetValue(obj, Nothing)
         Next
         ' The row is added before returning, so its Table is set and its RowState is Added.
-        tpz.Rows.Add(dr)
+        table.Rows.Add(dr)
         Return dr
     End Function
 
