@@ -94,10 +94,10 @@ Namespace EasyLib
         Dim bytes As Byte() = ExtractBytesFromStream(New GZipStream(New System.IO.MemoryStream(data), CompressionMode.Decompress), data.Length)
 
         'convert the bytes to a string
-        Dim zeString As String = System.Text.Encoding.UTF8.GetString(bytes)
+        Dim xmlText As String = System.Text.Encoding.UTF8.GetString(bytes)
 
         'fill the dataset with the data from the string
-        ds.ReadXml(New System.IO.StringReader(zeString))
+        ds.ReadXml(New System.IO.StringReader(xmlText))
 
         Return ds
       Catch ex As Exception
