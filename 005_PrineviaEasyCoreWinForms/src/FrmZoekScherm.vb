@@ -247,8 +247,8 @@ Public Class FrmZoekScherm
         ' Zorg er voor dat de datasource gevuld is, anders is de kolom niet zichtbaar.
         ' U kunt als datasource een query gebruiken die 1 record oplevert.
         If Me.GvZoekresultaten?.Columns IsNot Nothing Then
-            Dim acitefColumn = Me.GvZoekresultaten.Columns.FirstOrDefault(Function(x) x.FieldName = "actief")
-            If Not acitefColumn Is Nothing Then
+            Dim actiefColumn = Me.GvZoekresultaten.Columns.FirstOrDefault(Function(x) x.FieldName = "actief")
+            If Not actiefColumn Is Nothing Then
                 ' Actieve kolom gevonden. Toon actief gereedschap.
                 Me.ceAlleenActief.Checked = AlleenActiefGeselecteerd
                 Me.ceAlleenActief.Visible = True

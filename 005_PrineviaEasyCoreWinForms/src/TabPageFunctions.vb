@@ -52,16 +52,16 @@ Public Class TabPageFunctions
         If ctrl Is Nothing Then
             Return Nothing
         End If
-        Dim TheForm As XtraTabPage = Nothing
+        Dim foundTabPage As XtraTabPage = Nothing
         ' The check starts at the parent, so ctrl itself is never tested. Pages that belong to
         ' other tab controls are passed over.
-        While ctrl.Parent IsNot Nothing AndAlso TheForm Is Nothing
+        While ctrl.Parent IsNot Nothing AndAlso foundTabPage Is Nothing
             ctrl = ctrl.Parent
             If TypeOf ctrl Is XtraTabPage AndAlso CType(ctrl, XtraTabPage).TabControl Is tabControl Then
-                TheForm = CType(ctrl, XtraTabPage)
+                foundTabPage = CType(ctrl, XtraTabPage)
             End If
         End While
-        Return TheForm
+        Return foundTabPage
     End Function
 
 End Class

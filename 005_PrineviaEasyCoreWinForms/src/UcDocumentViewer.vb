@@ -280,8 +280,8 @@ Public Class UcDocumentViewer
     ''' this call.
     ''' </summary>
     Public Overloads Function ShowDocument(ByRef data() As Byte, ByVal fileExtension As String, ByVal title As String) As Boolean
-        Dim foo As Object = Nothing
-        Return ShowDocument(data, fileExtension, title, foo)
+        Dim id As Object = Nothing
+        Return ShowDocument(data, fileExtension, title, id)
     End Function
     ''' <summary>
     ''' ClearDocument must run before m_id is overwritten. A pending save of the previous document

@@ -200,13 +200,13 @@ Namespace EasyControls
             Dim index As Integer = hi.GalleryItem.GalleryGroup.Items.IndexOf(gi)
             ' Read before the removal. In A B C D, dropping A on C gives index 2, so A lands after
             ' C: B C A D. Dropping D on B gives index 1, so D lands before B: A D B C.
-            Dim index2 As Integer = hi.GalleryItem.GalleryGroup.Items.IndexOf(hi.GalleryItem)
+            Dim targetIndex As Integer = hi.GalleryItem.GalleryGroup.Items.IndexOf(hi.GalleryItem)
             ' Removing the item from its own group lets it move into the target's group as well.
             gi.GalleryGroup.Items.Remove(gi)
             Dim rightPos = ii.Bounds.X + ii.Bounds.Width
             Dim leftPos = mp.X
 
-            hi.GalleryItem.GalleryGroup.Items.Insert(index2, gi)
+            hi.GalleryItem.GalleryGroup.Items.Insert(targetIndex, gi)
             m_Dragged = True
             RaiseEvent ItemOrderChanged()
             ' Resets downPoint. Because m_Dragged is already set, it raises no GalleryItemClicked
