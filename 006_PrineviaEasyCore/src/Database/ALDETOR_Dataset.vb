@@ -250,7 +250,7 @@ Public Class ALDETOR_DataSet
                                     "Uw wijzigingen worden niet bewaard.")
             Catch ex As SqlException
                 ' Sometimes connectionstring has a timeout
-                If m_Connection.SqlConnection.State = 0 Then
+                If m_Connection.SqlConnection.State = ConnectionState.Closed Then
                     ' no longer connection open
                     m_Connection.SqlConnection.Open()
 
@@ -525,7 +525,7 @@ Public Class ALDETOR_DataSet
             Return CInt(oParameter.Value())
         Catch ex As SqlException
             ' Sometimes connectionstring has a timeout
-            If m_Connection.SqlConnection.State = 0 Then
+            If m_Connection.SqlConnection.State = ConnectionState.Closed Then
                 ' no longer connection open
                 m_Connection.SqlConnection.Open()
 
@@ -557,7 +557,7 @@ Public Class ALDETOR_DataSet
             Throw New Exception("Error in ALDETOR_DataSet during fill.", ex)
         Catch ex As SqlException
             ' Sometimes connectionstring has a timeout
-            If m_Connection.SqlConnection.State = 0 Then
+            If m_Connection.SqlConnection.State = ConnectionState.Closed Then
                 ' no longer connection open
                 m_Connection.SqlConnection.Open()
 
@@ -697,7 +697,7 @@ Public Class ALDETOR_DataSet
                 Throw New Exception("Error in ALDETOR_DataSet during fill." + vbCrLf + vbCrLf + ex.Message, ex)
             Catch ex As SqlException
                 ' Sometimes connectionstring has a timeout
-                If m_Connection.SqlConnection.State = 0 Then
+                If m_Connection.SqlConnection.State = ConnectionState.Closed Then
                     ' no longer connection open
                     m_Connection.SqlConnection.Open()
 

@@ -219,7 +219,7 @@ Namespace Database
             Catch ex As SqlClient.SqlException
                 ' State 0 is ConnectionState.Closed. A connection left closed by the error is
                 ' reopened and the same statement run again with the same transaction argument.
-                If Me.SqlConnection.State = 0 Then
+                If Me.SqlConnection.State = ConnectionState.Closed Then
                     Me.SqlConnection.Open()
                     Return Execute(pSql, pTransaction)
                 End If

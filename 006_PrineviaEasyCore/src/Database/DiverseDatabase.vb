@@ -48,7 +48,7 @@ Namespace Database
             Catch ex As SqlClient.SqlException
                 ' State 0 is ConnectionState.Closed. The connection is opened and the whole load
                 ' repeated with the same arguments, including pMultipleRowsFound.
-                If connection.State = 0 Then
+                If connection.State = ConnectionState.Closed Then
                     connection.Open()
                     Return BuildDataRow(pSql, pConnection, pMultipleRowsFound)
                 End If
@@ -102,7 +102,7 @@ Namespace Database
             Catch ex As SqlException
                 ' State 0 is ConnectionState.Closed. The connection is opened and the query
                 ' repeated.
-                If connection.State = 0 Then
+                If connection.State = ConnectionState.Closed Then
                     connection.Open()
                     Return BuildALDETOR_DataTable(pSql, pConnection, pGiveEmptyDataTable)
                 End If
@@ -154,7 +154,7 @@ Namespace Database
             Catch ex As InvalidOperationException
                 Throw New Exception("Error in ALDETOR_DataSet during fill.", ex)
             Catch ex As SqlException
-                If connection.State = 0 Then
+                If connection.State = ConnectionState.Closed Then
                     connection.Open()
                     Return BuildDataTable(pSql, pConnection, pGiveEmptyDataTable)
                 End If
@@ -198,7 +198,7 @@ Namespace Database
             Catch ex As InvalidOperationException
                 Throw New Exception("Error in ALDETOR_DataSet during fill.", ex)
             Catch ex As SqlException
-                If connection.State = 0 Then
+                If connection.State = ConnectionState.Closed Then
                     connection.Open()
                     Return BuildDataView(pSql, pConnection)
                 End If
