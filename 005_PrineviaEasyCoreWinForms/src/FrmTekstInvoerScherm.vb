@@ -23,7 +23,7 @@ Public Class FrmTekstInvoerScherm
         Set(ByVal value As String)
             ' The literal two characters \n and every underscore become a line break, so an
             ' underscore can never appear in the description. value must not be Nothing.
-            Me.LblOmschrijving.Text = value.Replace("\n", ChrW(13) & ChrW(10)).Replace("_", ChrW(13) & ChrW(10))
+            Me.LblOmschrijving.Text = value.Replace("\n", vbCrLf).Replace("_", vbCrLf)
             ' The label is hidden for a whitespace-only value, judged on the value before
             ' replacement.
             Me.LblOmschrijving.Visible = (value.Trim <> "")

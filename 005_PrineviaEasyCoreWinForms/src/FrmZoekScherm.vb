@@ -41,7 +41,7 @@ Public Class FrmZoekScherm
         Set(ByVal value As String)
             ' A literal backslash-n or an underscore becomes a line break, so "Regel1_Regel2"
             ' shows on two lines.
-            Me.LblOmschrijving.Text = value.Replace("\n", Chr(13) & Chr(10)).Replace("_", Chr(13) & Chr(10))
+            Me.LblOmschrijving.Text = value.Replace("\n", vbCrLf).Replace("_", vbCrLf)
             ' The label is hidden for blank or whitespace-only text.
             Me.LblOmschrijving.Visible = (value.Trim() <> "")
         End Set
