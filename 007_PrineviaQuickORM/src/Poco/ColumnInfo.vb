@@ -50,8 +50,8 @@ Public Class ColumnInfo
             End If
 
             ' Ignore only sets a flag. The column still gets a name, a type and the key flags.
-            Dim da As Attribute = Attribute.GetCustomAttribute(m_pi, GetType(IgnoreAttribute))
-            If da IsNot Nothing Then
+            Dim ia As Attribute = Attribute.GetCustomAttribute(m_pi, GetType(IgnoreAttribute))
+            If ia IsNot Nothing Then
                 m_ignore = True
             End If
 
