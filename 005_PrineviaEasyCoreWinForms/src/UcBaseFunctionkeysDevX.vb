@@ -444,13 +444,13 @@ Public Class UcBaseFunctionkeysDevX
         AddHandler control.Enter, AddressOf Control_Enter
 
         'Early detection of an editor control
-        Dim f As Boolean = TypeOf control Is BaseEdit
-        If Not f Then
+        Dim isEditor As Boolean = TypeOf control Is BaseEdit
+        If Not isEditor Then
           ' Controls that are not a BaseEdit count as editors when they expose a property named
           ' IsEditor that is True.
           Dim p As PropertyInfo = control.GetType.GetProperty("IsEditor")
           If p IsNot Nothing Then
-            f = CBool(p.GetValue(control, Nothing))
+            isEditor = CBool(p.GetValue(control, Nothing))
           End If
         End If
 
@@ -461,7 +461,7 @@ Public Class UcBaseFunctionkeysDevX
           AddHandler control.GotFocus, AddressOf Control_GotFocus
         End If
 
-        If f Then
+        If isEditor Then
           RemoveHandler control.Validating, AddressOf Control_Validating
           AddHandler control.Validating, AddressOf Control_Validating
           RemoveHandler control.Validated, AddressOf Control_Validated
