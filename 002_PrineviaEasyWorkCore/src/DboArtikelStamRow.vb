@@ -63,8 +63,7 @@ Public Class DboArtikelStamRow
         cmd.AddSqlParameter("value", artikelGroep)
         ' Each row of this table can be wrapped with New DboArtikelStamRow(row) to get typed
         ' access.
-        Dim dt = cmd.GetDataTable()
-        Return dt
+        Return cmd.GetDataTable()
     End Function
 
     ''' <summary>

@@ -273,8 +273,7 @@ Public Class EwMailMessage
   ''' </summary>
   Public Shared Function IsValidEmailAddress(ByVal input As String) As Boolean
     Dim pattern As String = "^[A-Z0-9._%+-]+@[A-Z0-9.-]+\.[A-Z]+$"
-    Dim result As Boolean = Regex.IsMatch(input, pattern, RegexOptions.IgnoreCase)
-    Return result
+    Return Regex.IsMatch(input, pattern, RegexOptions.IgnoreCase)
   End Function
 
   ''' <summary>
@@ -374,8 +373,7 @@ Public Class EwMailMessage
   End Function
 
   Public Shared Function ToXml(ByVal mailMessage As EwMailMessage) As String
-    Dim result As String = IxnotiaXmlConvertor.ToXml(mailMessage)
-    Return result
+    Return IxnotiaXmlConvertor.ToXml(mailMessage)
   End Function
 
   ''' <summary>

@@ -37,8 +37,7 @@ Public Class DboBPMRow
 
     Public Shared Function GetBPMDS(connectionString As String) As ExtDataSet
         Dim bpmSql As ExtSqlCommand = New ExtSqlCommand("SELECT * FROM BPM ORDER BY bpm_motortype", False, connectionString)
-        Dim ds As ExtDataSet = bpmSql.GetExtDataSet()
-        Return ds
+        Return bpmSql.GetExtDataSet()
     End Function
 
     ''' <summary>

@@ -345,8 +345,7 @@ Public Class RijsbergenCartalWebshopSession
         Using response As Net.WebResponse = Me.GetWebResponse(uri, "POST", xmlData)
             Using dataStream As Stream = response.GetResponseStream()
                 Using sr As New StreamReader(dataStream)
-                    Dim responseContent As String = sr.ReadToEnd()
-                    Return responseContent
+                    Return sr.ReadToEnd()
                 End Using
             End Using
         End Using
