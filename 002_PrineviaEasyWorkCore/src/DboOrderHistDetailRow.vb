@@ -712,7 +712,7 @@ Public Class DboOrderHistDetailRow
     ''' </summary>
     Public Property ohd_KostprijsArbeid As System.Nullable(Of Decimal)
         Set(ByVal value As System.Nullable(Of Decimal))
-            If ((Me.GetDecimalValue("ohd_KostprijsArbeid") <> CType(value, System.Nullable(Of System.Decimal))) _
+            If ((Me.GetDecimalValue("ohd_KostprijsArbeid") <> value) _
                         Or Me.OverwriteMode) Then
                 ' This setter writes the DataRow indexer directly instead of going through a
                 ' typed setter. The Nullable value arrives boxed, either as a Decimal or as

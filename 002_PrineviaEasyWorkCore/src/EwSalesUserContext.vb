@@ -277,7 +277,7 @@ Public Class EwDataField
 
     Public Shared Function Create(connectionString As String, fieldName As String) As EwDataField
         Using db As New Prinevia.QuickORM.ExtDbContext(connectionString)
-            Return EwDataField.Create(CType(db, Prinevia.QuickORM.IDbContext), fieldName)
+            Return EwDataField.Create(db, fieldName)
         End Using
     End Function
 

@@ -176,7 +176,7 @@ Namespace Data.WebCatalog
             sc.AddSqlParameter("@itemGroup", itemGroup)
             sc.AddSqlParameter("@itemNumber", itemNumber)
 
-            Dim au() As DboBasket = CType(New BriroZoContext(connectionString), BriroZoContext).GetFromExtSqlCommand(Of DboBasket)(sc)
+            Dim au() As DboBasket = New BriroZoContext(connectionString).GetFromExtSqlCommand(Of DboBasket)(sc)
             Dim cnt As Integer = au.Count
             If cnt = 0 Then Return Nothing
             Return au(0)

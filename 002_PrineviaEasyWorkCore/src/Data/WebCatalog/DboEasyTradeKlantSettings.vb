@@ -66,7 +66,7 @@ Namespace Data.WebCatalog
             sc.AddSqlParameter("@EasyTradeKlantID", EasyTradeKlantID)
             sc.AddSqlParameter("@setting", setting)
 
-            Dim au() As DboEasyTradeKlantSettings = CType(New BriroZoContext(connectionString), BriroZoContext).GetFromExtSqlCommand(Of DboEasyTradeKlantSettings)(sc)
+            Dim au() As DboEasyTradeKlantSettings = New BriroZoContext(connectionString).GetFromExtSqlCommand(Of DboEasyTradeKlantSettings)(sc)
             Dim cnt As Integer = au.Count
             If cnt = 0 Then Return Nothing
             Return au(0)

@@ -64,7 +64,7 @@ Namespace Data.WebCatalog
             sc.ConnectionString = connectionString
             sc.AddSqlParameter("@vendor", vendorCode)
 
-            Dim au() As DboTireVendor = CType(New BriroZoContext(connectionString), BriroZoContext).GetFromExtSqlCommand(Of DboTireVendor)(sc)
+            Dim au() As DboTireVendor = New BriroZoContext(connectionString).GetFromExtSqlCommand(Of DboTireVendor)(sc)
             Dim cnt As Integer = au.Count
             If cnt = 0 Then Return String.Empty
             Return au(0).VendorName.ToString

@@ -142,7 +142,7 @@ Namespace Data.WebCatalog
             sc.AddSqlParameter("@EasyTradeKlantID", EasyTradeKlantID)
             sc.AddSqlParameter("@EasyTradeDebiteur", EasyTradeDebiteur)
 
-            Dim au() As DboUser = CType(New BriroZoContext(connectionString), BriroZoContext).GetFromExtSqlCommand(Of DboUser)(sc)
+            Dim au() As DboUser = New BriroZoContext(connectionString).GetFromExtSqlCommand(Of DboUser)(sc)
             Dim cnt As Integer = au.Count
             If cnt = 0 Then Return Nothing
             Return au(0)
