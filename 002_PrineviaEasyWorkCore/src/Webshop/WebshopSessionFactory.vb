@@ -32,40 +32,40 @@ Public Class WebshopSessionFactory
         ' Maps the wsv_Type code stored on the webshop row to its session class. Any code not
         ' listed here yields Nothing, so callers must check the result before use.
         Select Case webshopGegevens.wsv_Type
-            Case 2
+            Case Enums.WebshopTypes.Hbase
                 'HBASE
                 webshopSession = New HbaseWebShopSession(webshopGegevens, kenteken)
-            Case 6
+            Case Enums.WebshopTypes.Iwo
                 'IWO
                 webshopSession = New IwoWebshopSession(webshopGegevens, kenteken)
-            Case 3
+            Case Enums.WebshopTypes.Aldoc
                 'Aldoc
                 webshopSession = New AldocWebshopSession(webshopGegevens, webshopGegevensPerPC, kenteken)
-            Case 11
+            Case Enums.WebshopTypes.PartsCat
                 'PartsCat.net (BWH)
                 webshopSession = New PartsCatWebshopSession(webshopGegevens, kenteken)
-            Case 7
+            Case Enums.WebshopTypes.Lorlavo
                 'LorlavoWebshopSession
                 webshopSession = New LorlavoWebshopSession(webshopGegevens, kenteken)
-            Case 10
+            Case Enums.WebshopTypes.MGv3
                 'MGv3
                 webshopSession = New MGv3WebShopSession(webshopGegevens, kenteken)
-            Case 12
+            Case Enums.WebshopTypes.GHS
                 'GHSWebshopSession
                 webshopSession = New GHSWebshopSession(webshopGegevens, kenteken)
-            Case 13
+            Case Enums.WebshopTypes.RijsbergenCartal
                 'Rijsbergen Cartal
                 webshopSession = New RijsbergenCartalWebshopSession(webshopGegevens, kenteken)
-            Case 14
+            Case Enums.WebshopTypes.Gamo
                 'Gamo
                 webshopSession = New GamoWebshopSession(webshopGegevens, kenteken)
-            Case 15
+            Case Enums.WebshopTypes.GrossierNu
                 'Grossier Nu
                 webshopSession = New GrossierNuWebshopSession(webshopGegevens, kenteken, autoMerkType)
-            Case 16
+            Case Enums.WebshopTypes.WMCat
                 'WMC@T
                 webshopSession = New WMCatWebshopSession(webshopGegevens, webshopGegevensPerPC, kenteken)
-            Case 17
+            Case Enums.WebshopTypes.Vrooam
                 'Vrooam
                 webshopSession = New VrooamWebshopSession(webshopGegevens, webshopGegevensPerPC, kenteken)
             Case Else
