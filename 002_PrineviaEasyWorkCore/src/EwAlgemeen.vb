@@ -44,7 +44,7 @@ Public Class EwAlgemeen
   ''' gives "AB123X". Input with no such characters gives "".
   ''' </summary>
   Public Shared Function GenereerVerkortNummer(Value As String) As String
-    Const GelDate As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789"
+    Const GeldigeTekens As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789"
     Dim i As Integer
     Dim Temp As String
     Dim retStr As String
@@ -53,7 +53,7 @@ Public Class EwAlgemeen
     retStr = ""
 
     For i = 1 To Len(Temp)
-      If InStr(1, GelDate, Mid(Temp, i, 1)) > 0 Then
+      If InStr(1, GeldigeTekens, Mid(Temp, i, 1)) > 0 Then
         retStr = retStr & Mid(Temp, i, 1)
       End If
     Next
