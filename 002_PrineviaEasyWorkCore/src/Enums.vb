@@ -63,7 +63,7 @@ Namespace Enums
     End Enum
 
     ' The webshop types whose session can order (KanDirectBestellen or KanInDirectBestellen).
-    Public Enum WebshopBestelTypes
+    Public Enum WebshopBestelTypes As Short
         Aldoc = 3
         Lorlavo = 7
         MGv3 = 10
