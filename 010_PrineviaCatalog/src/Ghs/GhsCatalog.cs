@@ -270,7 +270,7 @@ namespace Prinevia.Catalog.Ghs
             return placedOrder;
         }
 
-        private OrderResponseModel GhsOrderRespose2CatalogOrderResponse(PlaceOrderResponse order)
+        private OrderResponseModel GhsOrderResponse2CatalogOrderResponse(PlaceOrderResponse order)
         {
             return new OrderResponseModel
             {
@@ -495,11 +495,11 @@ namespace Prinevia.Catalog.Ghs
 
         public List<Catalog.ProductModel> GetProducts(string carTypeId, string subgroepId)
         {
-            var carRequest = new RestRequest("products/car/{carId}", Method.GET);
-            carRequest.AddParameter("carId", carTypeId, ParameterType.UrlSegment);
-            carRequest.AddParameter("CategoryId", subgroepId, ParameterType.QueryString);
+            var request = new RestRequest("products/car/{carId}", Method.GET);
+            request.AddParameter("carId", carTypeId, ParameterType.UrlSegment);
+            request.AddParameter("CategoryId", subgroepId, ParameterType.QueryString);
 
-            GetProductsResponse productsResponse = _client.Execute<GetProductsResponse>(carRequest).Data;
+            GetProductsResponse productsResponse = _client.Execute<GetProductsResponse>(request).Data;
 
             if (productsResponse != null && productsResponse.Products != null && productsResponse.Products.Count > 0)
             {
@@ -510,10 +510,10 @@ namespace Prinevia.Catalog.Ghs
 
         public List<Catalog.ProductModel> SearchProducts(ProductSearchParametersModel searchParams)
         {
-            var carRequest = new RestRequest("products", Method.GET);
-            carRequest.AddParameter("SearchTerm", searchParams.SearchTerm, ParameterType.QueryString);
+            var request = new RestRequest("products", Method.GET);
+            request.AddParameter("SearchTerm", searchParams.SearchTerm, ParameterType.QueryString);
 
-            GetProductsResponse productsResponse = _client.Execute<GetProductsResponse>(carRequest).Data;
+            GetProductsResponse productsResponse = _client.Execute<GetProductsResponse>(request).Data;
 
             if (productsResponse != null && productsResponse.Products != null && productsResponse.Products.Count > 0)
             {
@@ -641,11 +641,11 @@ namespace Prinevia.Catalog.Ghs
         {
             var request = new RestRequest("cart/routes", Method.GET);
 
-            GetCartRoutesResponse cartRoutesReponse = _client.Execute<GetCartRoutesResponse>(request).Data;
-            if (cartRoutesReponse != null && cartRoutesReponse.Routes != null && cartRoutesReponse.Routes.Count > 0)
+            GetCartRoutesResponse cartRoutesResponse = _client.Execute<GetCartRoutesResponse>(request).Data;
+            if (cartRoutesResponse != null && cartRoutesResponse.Routes != null && cartRoutesResponse.Routes.Count > 0)
             {
                 List<Catalog.RouteModel> routes = new List<Catalog.RouteModel>();
-                foreach (var route in cartRoutesReponse.Routes)
+                foreach (var route in cartRoutesResponse.Routes)
                 {
                     routes.Add(GhsRoute2CatalogRoute(route));
                 }
@@ -683,7 +683,7 @@ namespace Prinevia.Catalog.Ghs
             PlaceOrderResponse order = _client.Execute<PlaceOrderResponse>(request).Data;
             if (order != null && order.PlacedOrder != null)
             {
-                return GhsOrderRespose2CatalogOrderResponse(order);
+                return GhsOrderResponse2CatalogOrderResponse(order);
             }
             // The error message is set only when the service explains the failure; the code is
             // always OrderFailed.
@@ -741,10 +741,10 @@ namespace Prinevia.Catalog.Ghs
             // or hyphen would make the joined value ambiguous.
             string productIdsString = string.Join(",", productsRequest.Select(p => $"{p.ProductNr}-{p.ProductGroup}"));
 
-            var carRequest = new RestRequest("valnevik/products", Method.GET);
-            carRequest.AddParameter("productIds", productIdsString, ParameterType.QueryString);
+            var request = new RestRequest("valnevik/products", Method.GET);
+            request.AddParameter("productIds", productIdsString, ParameterType.QueryString);
 
-            GetProductsResponse productsResponse = _client.Execute<GetProductsResponse>(carRequest).Data;
+            GetProductsResponse productsResponse = _client.Execute<GetProductsResponse>(request).Data;
 
             if (productsResponse != null && productsResponse.Products != null && productsResponse.Products.Count > 0)
             {
