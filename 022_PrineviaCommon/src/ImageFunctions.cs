@@ -427,7 +427,7 @@ namespace Prinevia.Common
 
 				// The sextant is taken from the original hue. A hue of 360 gives 6, which falls to
 				// the default case, the same as hue 0.
-				iSextant = Convert.ToInt32(Math.Floor((double)(h / 60f)));
+				iSextant = Convert.ToInt32(Math.Floor(h / 60f));
 
 				// Hues from 300 up are shifted negative so the fraction works inside the last
 				// sextant. For example, 330 becomes -0.5 after dividing by 60.
@@ -439,7 +439,7 @@ namespace Prinevia.Common
 				// This removes whole pairs of sextants so h becomes the position inside the
 				// current one. For example, h=120 gives sextant 2, and 2 - 2*1 leaves 0. With s=1
 				// and b=0.5 the result is (0,255,0).
-				h -= 2f * Convert.ToSingle(Math.Floor((double)(((iSextant + 1f) % 6f) / 2f)));
+				h -= 2f * Convert.ToSingle(Math.Floor(((iSextant + 1f) % 6f) / 2f));
 				if (iSextant % 2 == 0)
 				{
 					fMid = h * (fMax - fMin) + fMin;
