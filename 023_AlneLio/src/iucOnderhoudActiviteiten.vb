@@ -150,11 +150,11 @@ Public Class iucOnderhoudActiviteiten
         System.Security.Permissions.SecurityAction.LinkDemand, _
         Flags:=System.Security.Permissions.SecurityPermissionFlag.UnmanagedCode)> _
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
-        ' &H7 is WM_SETFOCUS; &H210 is WM_PARENTNOTIFY, where a WParam of &H201 or &H204 means a
+        ' For WM_PARENTNOTIFY a WParam of &H201 or &H204 means a
         ' left or right mouse button went down on a child window.
-        If m.Msg = &H7 Then
+        If m.Msg = ActiveXControlHelpers.WM_SETFOCUS Then
             Call OnEnter(New EventArgs)
-        ElseIf m.Msg = &H210 Then
+        ElseIf m.Msg = ActiveXControlHelpers.WM_PARENTNOTIFY Then
             If m.WParam.ToInt32 = &H201 OrElse m.WParam.ToInt32 = &H204 Then
                 If Not Me.ContainsFocus Then
                     Call OnEnter(New EventArgs)
@@ -163,8 +163,8 @@ Public Class iucOnderhoudActiviteiten
                 End If
             End If
             ' Fix to prevent visual editor crashing when interop control placed in a Panel
-        ElseIf m.Msg = &H2 Then
-            ' &H2 is WM_DESTROY; the control disposes itself here unless disposal is already under
+        ElseIf m.Msg = ActiveXControlHelpers.WM_DESTROY Then
+            ' On WM_DESTROY the control disposes itself here unless disposal is already under
             ' way.
             If Me.IsDisposed = False AndAlso Me.Disposing = False Then Call Dispose()
         End If

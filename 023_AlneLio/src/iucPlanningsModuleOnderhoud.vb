@@ -142,10 +142,10 @@ Partial Public Class iucPlanningsModuleOnderhoud
 
     <SecurityPermission(SecurityAction.LinkDemand, Flags:=SecurityPermissionFlag.UnmanagedCode)>
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
-        If m.Msg = &H7 Then
+        If m.Msg = ActiveXControlHelpers.WM_SETFOCUS Then
             ' WM_SETFOCUS
             OnEnter(New EventArgs())
-        ElseIf m.Msg = &H210 Then
+        ElseIf m.Msg = ActiveXControlHelpers.WM_PARENTNOTIFY Then
             ' WM_PARENTNOTIFY
             If m.WParam.ToInt32() = &H201 OrElse m.WParam.ToInt32() = &H204 Then
                 ' WM_LBUTTONDOWN || WM_RBUTTONDOWN
@@ -153,7 +153,7 @@ Partial Public Class iucPlanningsModuleOnderhoud
                     OnEnter(New EventArgs())
                 End If
             End If
-        ElseIf 2 = m.Msg AndAlso Not Me.IsDisposed AndAlso Not Me.Disposing Then
+        ElseIf ActiveXControlHelpers.WM_DESTROY = m.Msg AndAlso Not Me.IsDisposed AndAlso Not Me.Disposing Then
 
             Dispose()
         End If
