@@ -33,8 +33,7 @@ namespace Prinevia.Common.Caching
         {
             var lambdaParameter = Expression.Lambda(parameter);
             var l = lambdaParameter.Compile();
-            var result = l.DynamicInvoke();
-            return result;
+            return l.DynamicInvoke();
         }
     }
 }

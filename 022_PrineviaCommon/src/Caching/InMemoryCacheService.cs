@@ -31,8 +31,7 @@ namespace Prinevia.Common.Caching
 				timingTxt = " -> not found!" + timingTxt;
 			timing?.AddTiming(timingTxt, false);
 			var method = dataGetter.Compile();
-			var data = method.Invoke();
-			return data;
+			return method.Invoke();
 		}
 
 		public T GetObjectFromCache<T>(Expression<Func<T>> dataGetter, string extraDescription = "",
@@ -86,8 +85,7 @@ namespace Prinevia.Common.Caching
 		{
 			var lambdaParameter = Expression.Lambda(parameter);
 			var l = lambdaParameter.Compile();
-			var result = l.DynamicInvoke();
-			return result;
+			return l.DynamicInvoke();
 		}
 
 		private static T GetObjectFromCache<T>(string key)

@@ -101,8 +101,7 @@ namespace Prinevia.Common.Data
             adapter.InsertCommand = builder.GetInsertCommand();
             adapter.DeleteCommand = builder.GetDeleteCommand();
 
-            UpdatableDataSet ds = new UpdatableDataSet(adapter);
-            return ds;
+            return new UpdatableDataSet(adapter);
         }
 
         // Executes an SQL query and returns the data in an UpdatableDataSet.

@@ -181,8 +181,7 @@ namespace Prinevia.Common.Data
       da.InsertCommand = builder.GetInsertCommand();
       da.DeleteCommand = builder.GetDeleteCommand();
       // The constructor calls Fill, so the query runs inside this Reconnect.
-      UpdatableDataSet uds = new UpdatableDataSet(da);
-      return uds;
+      return new UpdatableDataSet(da);
       });
     }
         

@@ -27,8 +27,7 @@ namespace Prinevia.Common.Data.Poco
     public IDbConnection CreateConnection(string connectionString)
     {
       // The connection is returned unopened; the caller opens and disposes it.
-      SqlConnection conn = new SqlConnection(connectionString);
-      return conn;
+      return new SqlConnection(connectionString);
     }
   }
 }
