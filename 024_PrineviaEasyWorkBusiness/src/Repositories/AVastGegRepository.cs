@@ -19,8 +19,7 @@ namespace Prinevia.EasyWork.Business.Repositories
         /// </summary>
         public AVastGeg GetVasteGegevens()
         {
-            AVastGeg vastegeg = Session.CreateCriteria<AVastGeg>().SetMaxResults(1).List<AVastGeg>().FirstOrDefault();
-            return vastegeg;
+            return Session.CreateCriteria<AVastGeg>().SetMaxResults(1).List<AVastGeg>().FirstOrDefault();
         }
     }
 }
