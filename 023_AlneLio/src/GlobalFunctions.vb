@@ -2,7 +2,7 @@ Public Class GlobalFunctions
 
     Public Function FixBitmapResolution(ByVal source As Bitmap) As Bitmap
 
-        Return New Bitmap(CType(source, Image))
+        Return New Bitmap(source)
 
     End Function
     Public Function FixBitmapResolution(ByVal source As Image) As Bitmap
