@@ -171,16 +171,16 @@ namespace Prinevia.Common
             {
                 if (KentekenPlaatCache.ContainsKey(soort)) return KentekenPlaatCache[soort];
 
-                var propertie = KentekenPlaatProperties.GetProperties(soort);
-                var image = new Bitmap(propertie.Breedte, propertie.Hoogte);
+                var plaatProperties = KentekenPlaatProperties.GetProperties(soort);
+                var image = new Bitmap(plaatProperties.Breedte, plaatProperties.Hoogte);
 
                 var g = Graphics.FromImage(image);
 
-                var bN = new SolidBrush(propertie.TekstKleur);
+                var bN = new SolidBrush(plaatProperties.TekstKleur);
 
-                var bb = new SolidBrush(ControlPaint.Light(propertie.Kleur, 0.6f));
-                var bD = new SolidBrush(ControlPaint.Dark(propertie.Kleur, 0.4f));
-                var fontCollection = GetFontCollection(propertie.Formaat);
+                var bb = new SolidBrush(ControlPaint.Light(plaatProperties.Kleur, 0.6f));
+                var bD = new SolidBrush(ControlPaint.Dark(plaatProperties.Kleur, 0.4f));
+                var fontCollection = GetFontCollection(plaatProperties.Formaat);
 
                 // High quality
                 g.InterpolationMode = InterpolationMode.High;
@@ -190,8 +190,8 @@ namespace Prinevia.Common
 
 
 
-                DrawRoundedRectangle(g, new Rectangle(0, 0, propertie.Breedte, propertie.Hoogte), 30f, new SolidBrush(propertie.Kleur), null);
-                if (propertie.MetEuSymbool)
+                DrawRoundedRectangle(g, new Rectangle(0, 0, plaatProperties.Breedte, plaatProperties.Hoogte), 30f, new SolidBrush(plaatProperties.Kleur), null);
+                if (plaatProperties.MetEuSymbool)
                 {
                     //Draw EU part
                     Color u1 = ColorTranslator.FromHtml("#1d4dc2");
@@ -199,24 +199,24 @@ namespace Prinevia.Common
                     int h = 0;
                     float scale = 1f; // scaling factor for motorcycle
                     var eu = new Bitmap(Resources.eu);
-                    if (propertie.Formaat == KentekenPlaatProperties.PlaatFormaat.Motor)
+                    if (plaatProperties.Formaat == KentekenPlaatProperties.PlaatFormaat.Motor)
                     {
                         // Motorcycle plates are smaller. The EU band is scaled by how much lower
                         // this plate is than the square Euro plate that the band's pixel offsets
                         // were laid out for.
-                        scale = (float)propertie.Hoogte / KentekenPlaatProperties.GetProperties(KentekenPlaatProperties.KentekenSoort.Euro_Rechthoekig).Hoogte;
+                        scale = (float)plaatProperties.Hoogte / KentekenPlaatProperties.GetProperties(KentekenPlaatProperties.KentekenSoort.Euro_Rechthoekig).Hoogte;
                     }
 
-                    if (propertie.Formaat == KentekenPlaatProperties.PlaatFormaat.Lang)
+                    if (plaatProperties.Formaat == KentekenPlaatProperties.PlaatFormaat.Lang)
                     {
                         // On a long plate the blue band runs almost the full height, leaving a 5
                         // px margin at the top and bottom. On other formats it covers only the top
                         // half.
-                        h = propertie.Hoogte - 10;
+                        h = plaatProperties.Hoogte - 10;
                     }
                     else
                     {
-                        h = propertie.Hoogte / 2;
+                        h = plaatProperties.Hoogte / 2;
                     }
 
                     DrawRoundedRectangle(g, new Rectangle(5, 5, Convert.ToInt32(100f * scale), h), 30f, new SolidBrush(u1), null);
@@ -225,23 +225,23 @@ namespace Prinevia.Common
                     g.FillRectangle(new SolidBrush(u1), 90f * scale, 5f, 19f * scale, h);
                     // This fills the lower-left rounded corner of the half-height band on the
                     // square and motorcycle plates.
-                    if (propertie.Formaat == KentekenPlaatProperties.PlaatFormaat.Rechthoekig | propertie.Formaat == KentekenPlaatProperties.PlaatFormaat.Motor)
+                    if (plaatProperties.Formaat == KentekenPlaatProperties.PlaatFormaat.Rechthoekig | plaatProperties.Formaat == KentekenPlaatProperties.PlaatFormaat.Motor)
                         g.FillRectangle(new SolidBrush(u1), 5, h - 5, 14, 10);
                     g.DrawImage(eu, 20f * scale, 30f * scale, eu.Width * scale, eu.Height * scale);
                     eu.Dispose();
                 }
 
-                if (propertie.Rand == KentekenPlaatProperties.RandSoort.Buitenkant)
+                if (plaatProperties.Rand == KentekenPlaatProperties.RandSoort.Buitenkant)
                 {
                     // The rectangle is inset by 3 px and a 7 px pen is used, so the stroke runs
                     // along the outer edge of the plate.
-                    DrawRoundedRectangle(g, new Rectangle(3, 3, propertie.Breedte - 7, propertie.Hoogte - 7), 30f, null, new Pen(new SolidBrush(propertie.RandKleur), 7f));
+                    DrawRoundedRectangle(g, new Rectangle(3, 3, plaatProperties.Breedte - 7, plaatProperties.Hoogte - 7), 30f, null, new Pen(new SolidBrush(plaatProperties.RandKleur), 7f));
                 }
-                else if (propertie.Rand == KentekenPlaatProperties.RandSoort.NaarBinnen)
+                else if (plaatProperties.Rand == KentekenPlaatProperties.RandSoort.NaarBinnen)
                 {
                     // The rectangle is inset by 8 px, so the same 7 px pen draws a border that
                     // sits inside the plate edge.
-                    DrawRoundedRectangle(g, new Rectangle(8, 8, propertie.Breedte - 17, propertie.Hoogte - 16), 30f, null, new Pen(new SolidBrush(propertie.RandKleur), 7f));
+                    DrawRoundedRectangle(g, new Rectangle(8, 8, plaatProperties.Breedte - 17, plaatProperties.Hoogte - 16), 30f, null, new Pen(new SolidBrush(plaatProperties.RandKleur), 7f));
                 }
 
                 g.Dispose();
@@ -275,17 +275,17 @@ namespace Prinevia.Common
             // matter, so any two calls wait for each other.
             lock (LockObject)
             {
-                var propertie = KentekenPlaatProperties.GetProperties(soort);
-                var image = new Bitmap(propertie.Breedte, propertie.Hoogte);
+                var plaatProperties = KentekenPlaatProperties.GetProperties(soort);
+                var image = new Bitmap(plaatProperties.Breedte, plaatProperties.Hoogte);
                 // When the kenteken is null or empty, a transparent bitmap of the plate size is
                 // returned without any background. Only the resize is applied.
                 if (!string.IsNullOrEmpty(kenteken))
                 {
                     var g = Graphics.FromImage(image);
-                    var bN = new SolidBrush(propertie.TekstKleur);
+                    var bN = new SolidBrush(plaatProperties.TekstKleur);
 
-                    var bb = new SolidBrush(ControlPaint.Light(propertie.Kleur, 0.6f));
-                    var bD = new SolidBrush(ControlPaint.Dark(propertie.Kleur, 0.4f));
+                    var bb = new SolidBrush(ControlPaint.Light(plaatProperties.Kleur, 0.6f));
+                    var bD = new SolidBrush(ControlPaint.Dark(plaatProperties.Kleur, 0.4f));
                     string kentekenGeformat = Format(kenteken);
                     float textScale = 1;
 
@@ -308,7 +308,7 @@ namespace Prinevia.Common
 
  
                     var fontCollection = kPlaat.FontCollection;
-                    if (propertie.Formaat == KentekenPlaatProperties.PlaatFormaat.Lang)
+                    if (plaatProperties.Formaat == KentekenPlaatProperties.PlaatFormaat.Lang)
                     {
                         Font F;
                         Font F2;
@@ -320,7 +320,7 @@ namespace Prinevia.Common
                         dx = 110;
                         startX = 188;
                         y = 20;
-                        if (!propertie.MetEuSymbool)
+                        if (!plaatProperties.MetEuSymbool)
                         {
                             // Without the EU band the characters move 55 px to the left, into the
                             // space the band would take.
@@ -335,7 +335,7 @@ namespace Prinevia.Common
                             DrawKar(g, ophoogCode.ToString(), F2, bN, bD, bb, startX + kentekenGeformat.IndexOf("-") * dx, y);
                         }
                     }
-                    else if (propertie.Formaat == KentekenPlaatProperties.PlaatFormaat.Rechthoekig)
+                    else if (plaatProperties.Formaat == KentekenPlaatProperties.PlaatFormaat.Rechthoekig)
                     {
                         Font F;
                         Font F2;
@@ -352,7 +352,7 @@ namespace Prinevia.Common
                         startX2 = 400;
                         y = 20;
                         y2 = 225;
-                        if (!propertie.MetEuSymbool)
+                        if (!plaatProperties.MetEuSymbool)
                         {
                             startX = startX2;
                         }
@@ -373,7 +373,7 @@ namespace Prinevia.Common
                             DrawKar(g, ophoogCode.ToString(), F2, bN, bD, bb, startX - kentekenEerste.Length * dx / 2 - dx, y);
                         }
                     }
-                    else if (propertie.Formaat == KentekenPlaatProperties.PlaatFormaat.Motor)
+                    else if (plaatProperties.Formaat == KentekenPlaatProperties.PlaatFormaat.Motor)
                     {
                         Font F;
                         Font F2;
@@ -390,7 +390,7 @@ namespace Prinevia.Common
                         startX2 = 247;
                         y = 14;
                         y2 = 154;
-                        if (!propertie.MetEuSymbool)
+                        if (!plaatProperties.MetEuSymbool)
                         {
                             startX = startX2;
                         }
@@ -404,7 +404,7 @@ namespace Prinevia.Common
                             DrawKar(g, ophoogCode.ToString(), F2, bN, bD, bb, startX - kentekenEerste.Length * dx / 2 - dx, y);
                         }
                     }
-                    else if (propertie.Formaat == KentekenPlaatProperties.PlaatFormaat.Amerikaans)
+                    else if (plaatProperties.Formaat == KentekenPlaatProperties.PlaatFormaat.Amerikaans)
                     {
                         Font F;
                         Font F2;
@@ -425,7 +425,7 @@ namespace Prinevia.Common
                             DrawKar(g, ophoogCode.ToString(), F2, bN, bD, bb, start + kentekenGeformat.IndexOf("-") * dx, y + 20);
                         }
                     }
-                    else if (propertie.Formaat == KentekenPlaatProperties.PlaatFormaat.BromfietsLiggend)
+                    else if (plaatProperties.Formaat == KentekenPlaatProperties.PlaatFormaat.BromfietsLiggend)
                     {
                         // Moped plates skip Format. They split the bare text into groups of three,
                         // and the padding of six spaces stops Substring from throwing on short
@@ -458,7 +458,7 @@ namespace Prinevia.Common
                         }
                         g.DrawImage(new Bitmap(Resources.brommerhologram), 40, 170, 30, 30);
                     }
-                    else if (propertie.Formaat == KentekenPlaatProperties.PlaatFormaat.BromfietsStaand)
+                    else if (plaatProperties.Formaat == KentekenPlaatProperties.PlaatFormaat.BromfietsStaand)
                     {
                         kentekenGeformat = BareFormat(kenteken) + new string(' ', 6);
                         Font F;

@@ -122,22 +122,22 @@ namespace Prinevia.Common
             bool res = defaultWaarde;
             if (!string.IsNullOrEmpty(tekst))
             {
-                var tekstslow = tekst.Trim().ToLower();
-                if (tekstslow == "1")
+                var tekstLower = tekst.Trim().ToLower();
+                if (tekstLower == "1")
                     res = true;
-                if (tekstslow == "true")
+                if (tekstLower == "true")
                     res = true;
-                if (tekstslow == "ja")
+                if (tekstLower == "ja")
                     res = true;
-                if (tekstslow == "aan")
+                if (tekstLower == "aan")
                     res = true;
-                if (tekstslow == "0")
+                if (tekstLower == "0")
                     res = false;
-                if (tekstslow == "false")
+                if (tekstLower == "false")
                     res = false;
-                if (tekstslow == "nee")
+                if (tekstLower == "nee")
                     res = false;
-                if (tekstslow == "uit")
+                if (tekstLower == "uit")
                     res = false;
             }
             return res;
