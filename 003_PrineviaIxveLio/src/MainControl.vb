@@ -720,9 +720,9 @@ Public Class MainControl
         If Not e.Argument Is Nothing AndAlso
            TypeOf e.Argument Is BindingList(Of Artikel) Then
 
-            Dim arlen As BindingList(Of Artikel) = DirectCast(e.Argument, BindingList(Of Artikel))
+            Dim artikelen As BindingList(Of Artikel) = DirectCast(e.Argument, BindingList(Of Artikel))
 
-            For Each art As Artikel In arlen
+            For Each art As Artikel In artikelen
 
                 ' Checked before each article, so a cancel takes effect before the next download
                 ' rather than after the whole list.
