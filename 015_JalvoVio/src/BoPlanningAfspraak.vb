@@ -585,7 +585,7 @@ Public Class BoPlanningAfspraak
                 ' including -1 from a null column, leaves addZaak False, so the recurring
                 ' appointment is not shown.
                 Select Case a.her_PerPeriode
-                    Case 1
+                    Case ReoccurrenceMode.Day
                         Dim daysDelta = deltadatum.TotalDays
                         ' Ceiling counts a partly passed day as a whole day, because datum usually
                         ' carries no time while StartTijd does. Example: a start of 3 Jan 09:00
@@ -597,7 +597,7 @@ Public Class BoPlanningAfspraak
                         If remainder = 0 Then
                             addZaak = True
                         End If
-                    Case 2
+                    Case ReoccurrenceMode.Week
                         ' Counts whole weeks since the start, after rounding the days up as in the
                         ' daily case. Example: 10 days give Floor(10 / 7) = 1. With her_Periode 2
                         ' the remainder is 1 and that week is skipped, while 14 to 20 days give
@@ -626,7 +626,7 @@ Public Class BoPlanningAfspraak
 
                             End Select
                         End If
-                    Case 3
+                    Case ReoccurrenceMode.Month
                         ' The monthly interval is taken from the difference between the start
                         ' month and datum's month. Example: a start in March, a datum in July and
                         ' her_Periode 2 give 4 Mod 2 = 0.
@@ -709,11 +709,11 @@ Public Class BoPlanningAfspraak
 
                             End If
                         End If
-                    Case 4
+                    Case ReoccurrenceMode.Year
                         ' Zero repeats on the start's day and month. Other values use the
                         ' nth-weekday rule within the start's month.
                         Select Case a.her_IedereZoveelste
-                            Case 0
+                            Case RecoccurenceIndicator.ByNumber
                                 If datum.Day = a.vpa_StartTijd.Day AndAlso datum.Month = a.vpa_StartTijd.Month Then
                                     addZaak = True
                                 End If
