@@ -182,13 +182,13 @@ Public Class A_DatumHerhaalSelector
                     If Not ByTabChange Then TabControl.SelectedTab = TabPageMonth
                     ' EveryNth 0 has no row in the Zoveelste list, so the month tab shows it as
                     ' First. This also writes First back into pr_Settings.
-                    If .EveryNth = 0 Then .EveryNth = EveryNths.First
+                    If .EveryNth = EveryNths.PerPeriod Then .EveryNth = EveryNths.First
                     cbMaand_Zoveelste.Value = .EveryNth
                     cbMaand_Dag.Value = PickDay(pr_Settings)
                     tbMaand_Maanden2.Value = .Period
                 Case PerPeriods.Jaar
                     If Not ByTabChange Then TabControl.SelectedTab = TabPageYear
-                    If .EveryNth = 0 Then
+                    If .EveryNth = EveryNths.PerPeriod Then
                         'Op
                         RBJaar1.Checked = True
                         RBJaar2.Checked = Not RBJaar1.Checked
