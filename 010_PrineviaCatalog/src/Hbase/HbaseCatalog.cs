@@ -114,25 +114,25 @@ namespace Prinevia.Catalog.Hbase
             System.Data.DataSet ds = GetWsWsHbase().CarModel(manufacturerId);
             if (ds != null && ds.Tables != null && ds.Tables.Count > 0)
             {
-                List<CarModelModel> cm = new List<CarModelModel>();
+                List<CarModelModel> models = new List<CarModelModel>();
                 foreach (DataRow r in ds.Tables[0].Rows)
                 {
-                    CarModel cb = CarModel.fromDataRow(r);
-                    if (cb != null)
+                    CarModel carModel = CarModel.fromDataRow(r);
+                    if (carModel != null)
                     {
-                        cm.Add(new CarModelModel
+                        models.Add(new CarModelModel
                         {
-                            ModelId = cb.Tussenmenu.ToString(),
-                            Description = cb.Omschrijving,
-                            Remark = cb.Opmerking,
-                            ProductionFromMonth = cb.LooptijdVanMaand,
-                            ProductionFromYear = cb.LooptijdVanJaar,
-                            ProductionToMonth = cb.LooptijdTotMaand,
-                            ProductionToYear = cb.LooptijdTotJaar,
+                            ModelId = carModel.Tussenmenu.ToString(),
+                            Description = carModel.Omschrijving,
+                            Remark = carModel.Opmerking,
+                            ProductionFromMonth = carModel.LooptijdVanMaand,
+                            ProductionFromYear = carModel.LooptijdVanJaar,
+                            ProductionToMonth = carModel.LooptijdTotMaand,
+                            ProductionToYear = carModel.LooptijdTotJaar,
                         });
                     }
                 }
-                return cm;
+                return models;
             }
             return null;
         }
@@ -146,13 +146,13 @@ namespace Prinevia.Catalog.Hbase
             System.Data.DataSet ds = GetWsWsHbase().CarType(manufacturerId, Convert.ToInt32(modelId));
             if (ds != null && ds.Tables != null && ds.Tables.Count > 0)
             {
-                List<CarTypeModel> cm = new List<CarTypeModel>();
+                List<CarTypeModel> types = new List<CarTypeModel>();
                 foreach (DataRow r in ds.Tables[0].Rows)
                 {
                     CarType ct = CarType.fromDataRow(r);
                     if (ct != null)
                     {
-                        cm.Add(new CarTypeModel
+                        types.Add(new CarTypeModel
                         {
                             TypeId = string.Format("{0} {1}", ct.CarId.MerkKode, ct.CarId.TypeKode),
                             Description = ct.Omschrijving,
@@ -164,7 +164,7 @@ namespace Prinevia.Catalog.Hbase
                         });
                     }
                 }
-                return cm;
+                return types;
             }
             return null;
         }
@@ -213,7 +213,7 @@ namespace Prinevia.Catalog.Hbase
             string s = GetWsKenteken().ReturnHbaseKode(licenseplate);
             if (!string.IsNullOrEmpty(s))
             {
-                List<CarTypeCompleteModel> ctycm = new List<CarTypeCompleteModel>();
+                List<CarTypeCompleteModel> carTypes = new List<CarTypeCompleteModel>();
 
                 string[] ss = s.Split(';');
                 foreach (string c in ss)
@@ -224,11 +224,11 @@ namespace Prinevia.Catalog.Hbase
                         CarTypeCompleteModel ctcm = GetCarTypeFromCarId(cid);
                         if (ctcm != null)
                         {
-                            ctycm.Add(ctcm);
+                            carTypes.Add(ctcm);
                         }
                     }
                 }
-                return ctycm;
+                return carTypes;
             }
             return null;
         }
