@@ -421,12 +421,12 @@ Public Class Incasso
     ''' <SUMMARY>
     ''' Vul de header voor het SEPA bestand.
     ''' <PARAM NAME="batchID">Groeps-ID voor de SEPA.</PARAM>
-    ''' <PARAM NAME="debiteurnaam">Naam van de initiërende partij.</PARAM>
+    ''' <PARAM NAME="initiatornaam">Naam van de initiërende partij.</PARAM>
     ''' <PARAM NAME="transacties">Lijst met betaalinformatie.</PARAM>
     ''' <PARAM NAME="errorMsg">Foutbericht, wordt standaard geleegd aan het begin van de functie en gevuld bij het tegenkomen van een error.</PARAM>
     ''' <RETURNS>De SEPA header.</RETURNS>
     ''' </SUMMARY>
-    Private Shared Function FillGroupHeader(batchID As String, debiteurnaam As String, transacties As List(Of pain_008_001_02.PaymentInstructionInformation4), ByRef errorMsg As ErrorMessage) As pain_008_001_02.GroupHeader39
+    Private Shared Function FillGroupHeader(batchID As String, initiatornaam As String, transacties As List(Of pain_008_001_02.PaymentInstructionInformation4), ByRef errorMsg As ErrorMessage) As pain_008_001_02.GroupHeader39
         FillGroupHeader = New pain_008_001_02.GroupHeader39
         Dim ctrlSum = New Decimal
         Dim nbOfTxs = 0
@@ -471,7 +471,7 @@ Public Class Incasso
         ' Without this flag the control sum would be left out of the XML.
         FillGroupHeader.CtrlSumSpecified = True
         FillGroupHeader.InitgPty = New pain_008_001_02.PartyIdentification32
-        FillGroupHeader.InitgPty.Nm = FixMaxLength(debiteurnaam, 70)
+        FillGroupHeader.InitgPty.Nm = FixMaxLength(initiatornaam, 70)
     End Function
 
     ''' <SUMMARY>
