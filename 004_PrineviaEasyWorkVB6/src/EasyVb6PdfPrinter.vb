@@ -398,7 +398,7 @@ Public Class EasyVb6PdfPrinter
     ''' The initial scale mode 1 is resolved by the Select Case in the conversion functions. Any
     ''' code that does not match there passes dots through unchanged.
     ''' </summary>
-    Private m_scaleMode As Short = 1
+    Private m_scaleMode As Short = EasyScaleModeConstants.vbTwips
     Public Property Vb6ScaleMode() As Short
         Get
             Return m_scaleMode
