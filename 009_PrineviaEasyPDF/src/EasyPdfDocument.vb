@@ -402,7 +402,7 @@ Public Class EasyPdfDocument
         Dim result As String = ""
         Dim newResult As String = ""
         Dim newPos As Integer = 0
-        Dim loop1 As Integer = 0
+        Dim passCount As Integer = 0
         ' This is the right edge in whole points. A line is accepted only while CurrentX plus
         ' its width stays strictly below this edge.
         Dim x As Integer = CInt(Me.CurrentX + maxWidth)
@@ -411,7 +411,7 @@ Public Class EasyPdfDocument
 
         ' Each pass draws at most one line. After 50 passes the text is cut off and a
         ' #LOOP-OVERFLOW# marker line is drawn.
-        While posList < list.Count And loop1 < 50
+        While posList < list.Count And passCount < 50
             result = ""
             ' p is 1-based, so list(p - 1) is the current word. Setting newPos = p makes the
             ' next line start after that word or [RETURN] token.
@@ -441,10 +441,10 @@ Public Class EasyPdfDocument
             End If
 
             posList = newPos
-            loop1 += 1
+            passCount += 1
         End While
 
-        If loop1 >= 50 Then
+        If passCount >= 50 Then
             If includeCR Then DrawStringCRLF("#LOOP-OVERFLOW#") Else DrawStringLF("#LOOP-OVERFLOW#")
         End If
 
