@@ -488,8 +488,7 @@ Public Class ShopPortal
             Next row
 
             If dlg.ShowDialog(GlobalFunctions.GetGlobalParentForm, -1) = DialogResult.OK Then
-                Dim founditem As ShopPortalGrossier = dlg.GetResultaat.Object
-                Return founditem
+                Return dlg.GetResultaat.Object
             Else
                 Return Nothing
             End If
