@@ -83,8 +83,7 @@ Namespace ALDETOR
                 End If
             End If
 
-            Dim r As DataRow = m_Ds.Tables(0).Rows(iRowPointer - 1)
-            Return r
+            Return m_Ds.Tables(0).Rows(iRowPointer - 1)
 
         End Function
 
@@ -94,8 +93,7 @@ Namespace ALDETOR
                 Throw New Exception("Error: NewRow is not accessible. There are multi or no tables existing in the dataset.")
             End If
 
-            Dim r As DataRow = m_Ds.Tables(0).NewRow
-            Return r
+            Return m_Ds.Tables(0).NewRow
 
         End Function
 
