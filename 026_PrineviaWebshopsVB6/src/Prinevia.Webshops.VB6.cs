@@ -113,7 +113,6 @@ namespace Prinevia.Webshops.VB6
 
         public int OrderShoppingCart(string apiKey, string username, string password, string referentie, string opmerking, int afhalenOfBezorgen, string levertijd, bool compleetLeveren)
         {
-            int ret = default;
             DateTime dt_levertijd = default;
             // If levertijd is not exactly eight digits in day-month-year order, TryParseExact
             // fails and dt_levertijd stays DateTime.MinValue, which is still passed on; no error
@@ -122,8 +121,7 @@ namespace Prinevia.Webshops.VB6
             DateTime.TryParseExact(levertijd, "ddMMyyyy", System.Globalization.CultureInfo.InvariantCulture, System.Globalization.DateTimeStyles.None, out dt_levertijd);
             // The checked cast throws OverflowException if the portal's result does not fit in an
             // int, instead of silently wrapping.
-            ret = checked((int)m_shopPortal.OrderShoppingCart(apiKey, username, password, referentie, opmerking, afhalenOfBezorgen, dt_levertijd, compleetLeveren));
-            return ret;
+            return checked((int)m_shopPortal.OrderShoppingCart(apiKey, username, password, referentie, opmerking, afhalenOfBezorgen, dt_levertijd, compleetLeveren));
         }
 
         /// <summary>
@@ -175,7 +173,6 @@ namespace Prinevia.Webshops.VB6
         }
         public bool StartWebshopMultiBrowser(string connectionString, int webshopID, string kenteken, bool useChromium)
         {
-            bool ret = default;
             bool OK = default;
             DboWebshopVastGegRow webshopGegevens = DboWebshopVastGegRow.GetWebshopById(connectionString, 0, webshopID);
             mdlWebshop.Browsers browser = mdlWebshop.Browsers.DotNet;
@@ -206,18 +203,14 @@ namespace Prinevia.Webshops.VB6
 
             frmWebshop.Dispose();
             frmWebshop = null;
-            ret = OK;
-            return ret;
+            return OK;
         }
 
         public int GetArtikelAantal()
         {
-            int ret = default;
-
             if (m_artikelen is null)
                 return 0;
-            ret = m_artikelen.Count;
-            return ret;
+            return m_artikelen.Count;
         }
         public void GetArtikelInfoRegel(int regelnr, ref string Artikelnr, ref int Artikelgroep, ref int InternArtikelnrEW, ref string InternArtikelnrLeverancier, ref string Omschrijving, ref double Nettoprijs, ref double Brutoprijs, ref double Aantal, ref string Merk, ref bool Importeren, ref bool Bestellen, ref double AantalBesteld)
         {
