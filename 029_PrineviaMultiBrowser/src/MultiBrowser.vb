@@ -101,11 +101,11 @@ Partial Public Class MultiBrowser
         End Get
     End Property
 
-    Private Sub ucMultiWebbrowser_HandleCreated(sender As Object, e As EventArgs) Handles Me.HandleCreated
+    Private Sub MultiBrowser_HandleCreated(sender As Object, e As EventArgs) Handles Me.HandleCreated
 
     End Sub
 
-    Private Sub ucMultiWebbrowser_ParentChanged(sender As Object, e As EventArgs) Handles Me.ParentChanged
+    Private Sub MultiBrowser_ParentChanged(sender As Object, e As EventArgs) Handles Me.ParentChanged
         ' Creating the browser here is harmless if it already exists, because
         ' InitializeBrowserComponent checks for an existing child control.
         If Me.Parent IsNot Nothing Then
@@ -490,7 +490,7 @@ Partial Public Class MultiBrowser
         RaiseEvent DocumentCompleted(sender, New WebBrowserDocumentCompletedEventArgs(_webview2.Source))
     End Sub
 
-    Private Sub ucMultiWebbrowser_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
+    Private Sub MultiBrowser_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
         ' Unhooks DOMContentLoaded before disposing WebView2. The handler was added by hand, not
         ' through WithEvents.
         If BrowserMode = BrowserModes.WebView2 Then
