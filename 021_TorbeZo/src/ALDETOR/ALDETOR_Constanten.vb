@@ -168,18 +168,14 @@ Public Class ALDETOR_Constanten
     Public ReadOnly Property DatabaseNaam() As String
 
         Get
-            Dim Res As String
-            Res = m_Connection.DatabaseName
-            Return Res
+            Return m_Connection.DatabaseName
         End Get
     End Property
 
 
     Public ReadOnly Property TabelNaam() As String
         Get
-            Dim Result As String
-            Result = m_TabelNaam
-            Return Result
+            Return m_TabelNaam
         End Get
     End Property
 
