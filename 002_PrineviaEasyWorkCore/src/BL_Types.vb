@@ -137,9 +137,9 @@ Public Class DboAfbeeldingKentekenRow
         ' DBNull test is what filters out empty thumbnails. A plate with no rows also returns
         ' Nothing.
         If dRow IsNot Nothing AndAlso dRow("afbken_Thumbnail") IsNot Nothing AndAlso Not DBNull.Value.Equals(dRow("afbken_Thumbnail")) Then
-            Using ms As New System.IO.MemoryStream(CType(dRow("afbken_Thumbnail"), Byte()))
-                Return New Bitmap(ms)
-            End Using
+            ' The stream stays open because the bitmap reads from it for its whole lifetime.
+            Dim ms As New System.IO.MemoryStream(CType(dRow("afbken_Thumbnail"), Byte()))
+            Return New Bitmap(ms)
         Else
             Return Nothing
         End If        
@@ -148,9 +148,9 @@ Public Class DboAfbeeldingKentekenRow
     Public Property afbken_Thumbnail() As Bitmap
         Get
             If LinkedDataRow IsNot Nothing AndAlso LinkedDataRow("afbken_Thumbnail") IsNot Nothing AndAlso Not IsDBNull("afbken_Thumbnail") Then
-                Using ms As New System.IO.MemoryStream(CType(LinkedDataRow("afbken_Thumbnail"), Byte()))
-                    Return New Bitmap(ms)
-                End Using
+                ' The stream stays open because the bitmap reads from it for its whole lifetime.
+                Dim ms As New System.IO.MemoryStream(CType(LinkedDataRow("afbken_Thumbnail"), Byte()))
+                Return New Bitmap(ms)
             Else
                 Return Nothing
             End If
@@ -172,9 +172,9 @@ Public Class DboAfbeeldingKentekenRow
     Public Property afbken_Image() As Bitmap
         Get
             If LinkedDataRow IsNot Nothing AndAlso LinkedDataRow("afbken_Image") IsNot Nothing AndAlso Not IsDBNull("afbken_Image") Then
-                Using ms As New System.IO.MemoryStream(CType(LinkedDataRow("afbken_Image"), Byte()))
-                    Return New Bitmap(ms)
-                End Using
+                ' The stream stays open because the bitmap reads from it for its whole lifetime.
+                Dim ms As New System.IO.MemoryStream(CType(LinkedDataRow("afbken_Image"), Byte()))
+                Return New Bitmap(ms)
             Else
                 Return Nothing
             End If
@@ -183,8 +183,10 @@ Public Class DboAfbeeldingKentekenRow
             If value IsNot Nothing AndAlso LinkedDataRow IsNot Nothing Then
                 Using ms As New System.IO.MemoryStream
                     ' Keeps the source encoding, so the stored bytes use the format the bitmap
-                    ' was loaded from.
-                    value.Save(ms, value.RawFormat)
+                    ' was loaded from. A bitmap built in memory is stored as PNG.
+                    Dim fmt As System.Drawing.Imaging.ImageFormat = value.RawFormat
+                    If fmt.Guid = System.Drawing.Imaging.ImageFormat.MemoryBmp.Guid Then fmt = System.Drawing.Imaging.ImageFormat.Png
+                    value.Save(ms, fmt)
                     LinkedDataRow("afbken_Image") = ms.ToArray
                 End Using
             End If
