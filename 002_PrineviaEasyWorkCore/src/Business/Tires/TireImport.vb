@@ -337,7 +337,7 @@ Public Class TireImport
 
                 ' Applies only to numbers like "B215." with a dot at index 4, so the width group
                 ' is three characters.
-                If m_artikelnummer.Substring(0, 1).ToUpper = "B" And m_artikelnummer.Substring(4, 1) = "." Then
+                If m_artikelnummer.Length > 4 AndAlso m_artikelnummer.Substring(0, 1).ToUpper = "B" AndAlso m_artikelnummer.Substring(4, 1) = "." Then
 
                     'BV. B215.4518.Y.50.A-XL-BR
                     Dim subtekst As String = m_artikelnummer.Substring(1)
