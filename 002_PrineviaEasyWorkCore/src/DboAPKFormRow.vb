@@ -93,7 +93,7 @@ Public Class DboAPKFormRow
                     row.ActiveDataSet = ds
                     ' A new row takes the caller's ID rather than a generated one.
                     row.apkf_ID = id
-                Else
+                ElseIf ds.Tables(0).Rows.Count > 0 Then
                     row = New DboAPKFormRow(ds.Tables(0).Rows(0))
                     row.ActiveDataSet = ds
                 End If
