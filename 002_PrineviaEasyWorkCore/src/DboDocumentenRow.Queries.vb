@@ -87,8 +87,7 @@ Partial Public Class DboDocumentenRow
         ' The dataset is kept on the row so that UpdateActiveRecord can later save through it.
         Dim ds As ExtDataSet = db.GetExtDataSet("SELECT TOP (1) * FROM Documenten WHERE (doc_LinkID = @p0) and (doc_ID = @p1)", linkId, documentId)
         If ds IsNot Nothing AndAlso ds.Tables(0) IsNot Nothing Then
-            ' With an empty Guid, no row is returned in this branch, even when allowCreateNew is
-            ' set.
+            ' With an empty Guid and allowCreateNew, the new row gets a fresh link id.
             If linkId <> Guid.Empty Then
                 ExtSqlGlobalFunctions.FillDefaultSQLValues(ds.Tables(0), "Documenten", db)
                 If ds.Tables(0).Rows.Count = 0 AndAlso allowCreateNew Then
@@ -102,12 +101,12 @@ Partial Public Class DboDocumentenRow
                     result = New DboDocumentenRow(ds.Tables(0).Rows(0))
                     result.ActiveDataSet = ds
                 End If
+            ElseIf allowCreateNew Then
+                result = New DboDocumentenRow(ds.Tables(0).NewRow())
+                result.ActiveDataSet = ds
+                result.doc_LinkID = Guid.NewGuid
+                result.doc_ID = EwVolgnummer.GetVolgnummer(db, "DocumentBeheernr")
             End If
-        ElseIf allowCreateNew Then
-            result = New DboDocumentenRow(ds.Tables(0).NewRow())
-            result.ActiveDataSet = ds
-            result.doc_LinkID = Guid.NewGuid
-            result.doc_ID = EwVolgnummer.GetVolgnummer(db, "DocumentBeheernr")
         End If
         Return result
     End Function
