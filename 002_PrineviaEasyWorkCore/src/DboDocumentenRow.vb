@@ -79,8 +79,10 @@ Public Partial Class DboDocumentenRow
         End Get
 
         Set(ByVal Value As Integer)
+            If Me.GetIntegerValue("doc_Categorie") <> Value Then
                 Me.SetIntegerValue("doc_Categorie", Value)
                 Me.NotifyPropertyChanged("doc_Categorie")
+            End If
         End Set
     End Property
 
@@ -166,10 +168,9 @@ Public Partial Class DboDocumentenRow
         End Get
 
         Set(ByVal Value As Boolean)
-            If Me.GetBooleanValue("doc_AlleenLezen") <> Value Then
-                Me.NotifyPropertyChanged("doc_AlleenLezen")
-            End If
+            Dim changed As Boolean = Me.GetBooleanValue("doc_AlleenLezen") <> Value
             Me.SetBooleanValue("doc_AlleenLezen", Value)
+            If changed Then Me.NotifyPropertyChanged("doc_AlleenLezen")
         End Set
     End Property
 
@@ -182,10 +183,9 @@ Public Partial Class DboDocumentenRow
         End Get
 
         Set(ByVal Value As Boolean)
-            If Me.GetBooleanValue("doc_NietVerwijderen") <> Value Then
-                Me.NotifyPropertyChanged("doc_NietVerwijderen")
-            End If
+            Dim changed As Boolean = Me.GetBooleanValue("doc_NietVerwijderen") <> Value
             Me.SetBooleanValue("doc_NietVerwijderen", Value)
+            If changed Then Me.NotifyPropertyChanged("doc_NietVerwijderen")
         End Set
     End Property
 
@@ -198,10 +198,9 @@ Public Partial Class DboDocumentenRow
         End Get
 
         Set(ByVal Value As Boolean)
-            If Me.GetBooleanValue("doc_HoofdDocument") <> Value Then
-                Me.NotifyPropertyChanged("doc_HoofdDocument")
-            End If
+            Dim changed As Boolean = Me.GetBooleanValue("doc_HoofdDocument") <> Value
             Me.SetBooleanValue("doc_HoofdDocument", Value)
+            If changed Then Me.NotifyPropertyChanged("doc_HoofdDocument")
         End Set
     End Property
 #End Region
