@@ -272,7 +272,7 @@ Public Class DboFaktInSerieSelectieRow
     Set(value As Decimal)
       If Me.GetDecimalValue("TotaalBedrag") <> value Then
         Me.SetDecimalValue("TotaalBedrag", value)
-        NotifyPropertyChanged("TotaalBedrag")
+        NotifyPropertyChanged("oh_TotaalbedragExclBtw")
       End If
     End Set
   End Property
