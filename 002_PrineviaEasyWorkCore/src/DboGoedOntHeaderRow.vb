@@ -22,7 +22,7 @@ Public Class DboGoedOntHeaderRow
     ''' Callers get the data set as returned and must check the row count themselves.
     ''' </summary>
     Public Shared Function GetGoederenOntvangstenDS(connectionstring As String, filiaalnr As Integer) As ExtDataSet
-        Dim db As New ExtSqlCommand("SELECT * FROM GoedOntHeader WHERE vch_Filiaalnr = @filiaalnr", False, connectionstring)
+        Dim db As New ExtSqlCommand("SELECT * FROM GoedOntHeader WHERE goe_Filiaalnr = @filiaalnr", False, connectionstring)
         db.AddSqlParameter("@filiaalnr", filiaalnr)
         Return db.GetExtDataSet
     End Function
