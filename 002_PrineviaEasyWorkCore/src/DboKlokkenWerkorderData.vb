@@ -216,7 +216,9 @@ Public Class DboKlokkenWerkorderData
       ' no linked row or the column is DBNull.
       If (LinkedDataRow IsNot Nothing AndAlso LinkedDataRow.Item("KentekenAfbeelding") IsNot Nothing AndAlso Not IsDBNull("KentekenAfbeelding")) Then
         Using ms As New System.IO.MemoryStream(DirectCast(LinkedDataRow.Item("KentekenAfbeelding"), Byte()))
-          Return New System.Drawing.Bitmap(ms)
+          Using bmp As New System.Drawing.Bitmap(ms)
+            Return New System.Drawing.Bitmap(bmp)
+          End Using
         End Using
       End If
       Return Nothing
@@ -229,7 +231,7 @@ Public Class DboKlokkenWerkorderData
           value.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
           LinkedDataRow.Item("KentekenAfbeelding") = ms.ToArray
         End Using
-      Else
+      ElseIf (LinkedDataRow IsNot Nothing) Then
         LinkedDataRow.Item("KentekenAfbeelding") = System.DBNull.Value
       End If
     End Set
