@@ -151,7 +151,7 @@ Public Class DboLeenautoTransactieRow
             Return GetNDateTimeValue("lat_Starttijd")
         End Get
         Set(ByVal Value As Nullable(Of DateTime))
-            If (Value.HasValue OrElse GetNDateTimeValue("lat_Starttijd").HasValue OrElse GetNDateTimeValue("lat_Starttijd") <> Value) OrElse OverwriteMode Then
+            If (Value.HasValue <> GetNDateTimeValue("lat_Starttijd").HasValue OrElse GetNDateTimeValue("lat_Starttijd") <> Value) OrElse OverwriteMode Then
                 SetNDateTimeValue("lat_Starttijd", Value)
                 NotifyPropertyChanged("lat_Starttijd")
             End If
@@ -163,7 +163,7 @@ Public Class DboLeenautoTransactieRow
             Return GetNDateTimeValue("lat_Eindtijd")
         End Get
         Set(ByVal Value As Nullable(Of DateTime))
-            If (Value.HasValue OrElse GetNDateTimeValue("lat_Eindtijd").HasValue OrElse GetNDateTimeValue("lat_Eindtijd") <> Value) OrElse OverwriteMode Then
+            If (Value.HasValue <> GetNDateTimeValue("lat_Eindtijd").HasValue OrElse GetNDateTimeValue("lat_Eindtijd") <> Value) OrElse OverwriteMode Then
                 SetNDateTimeValue("lat_Eindtijd", Value)
                 NotifyPropertyChanged("lat_Eindtijd")
             End If
