@@ -19,23 +19,21 @@ Public Class DboLijstLayArtikelMutatiesRow
     Public Shared Function GetVoorraadMutaties(connectionstring As String, filiaalnr As Integer, internArtikelnr As Integer,
                                                datumVan As DateTime, datumTot As DateTime, mutatiecodes As List(Of SoortMutatie)) As BindingList(Of DboLijstLayArtikelMutatiesRow)
         Dim res As New BindingList(Of DboLijstLayArtikelMutatiesRow)
-        ' The name cache is filled only on the first call in the process and is never
-        ' refreshed. Later calls reuse it, even with another connection string, so users added
-        ' afterwards show an empty name.
-        If m_Gebruikersnamen Is Nothing Then
-            m_Gebruikersnamen = New Dictionary(Of Integer, String)
-            Dim dt = New ExtSqlCommand("SELECT gebr_UserId, gebr_Naam FROM OptieGebruikers", False, connectionstring).GetDataTable
-            ' If the query returns Nothing, the dictionary stays empty but is no longer
-            ' Nothing, so the load is not retried on later calls.
-            If dt IsNot Nothing Then
-                For Each dr As DataRow In dt.Rows
-                    ' Dictionary.Add throws on a duplicate key, so two users with the same
-                    ' gebr_UserId make this call fail. Every user with a NULL id is stored
-                    ' under -1, so a second such user also throws.
-                    m_Gebruikersnamen.Add(ConvertFunctions.FixDBNullInt(dr.Item("gebr_UserId"), -1), ConvertFunctions.FixDBNullString(dr.Item("gebr_Naam"), ""))
-                Next
-            End If
+        ' The name cache is reloaded on every call from the given connection string, so
+        ' users added afterwards are shown as well.
+        Dim gebruikersnamen = New Dictionary(Of Integer, String)
+        Dim dt = New ExtSqlCommand("SELECT gebr_UserId, gebr_Naam FROM OptieGebruikers", False, connectionstring).GetDataTable
+        ' If the query returns Nothing, the dictionary stays empty and the load is tried
+        ' again on the next call.
+        If dt IsNot Nothing Then
+            For Each dr As DataRow In dt.Rows
+                ' Dictionary.Add throws on a duplicate key, so two users with the same
+                ' gebr_UserId make this call fail. Every user with a NULL id is stored
+                ' under -1, so a second such user also throws.
+                gebruikersnamen.Add(ConvertFunctions.FixDBNullInt(dr.Item("gebr_UserId"), -1), ConvertFunctions.FixDBNullString(dr.Item("gebr_Naam"), ""))
+            Next
         End If
+        m_Gebruikersnamen = gebruikersnamen
 
         Dim cmd = New ExtSqlCommand("", False, connectionstring)
         ' BETWEEN includes both bounds. A datumTot with a time part excludes movements later
@@ -85,7 +83,7 @@ Public Class DboLijstLayArtikelMutatiesRow
     End Function
 
     ''' <summary>
-    ''' Shared by all rows, so each row's Gebruikersnaam reads the names loaded by the first
+    ''' Shared by all rows, so each row's Gebruikersnaam reads the names loaded by the latest
     ''' GetVoorraadMutaties call.
     ''' </summary>
     Public Shared m_Gebruikersnamen As Dictionary(Of Integer, String)
