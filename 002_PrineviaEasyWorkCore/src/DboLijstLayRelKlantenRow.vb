@@ -30,7 +30,7 @@ Public Class DboLijstLayRelKlantenRow
       ' inserts it.
       Return New DboLijstLayRelKlantenRow(dt.NewRow)
     Else
-      Return EmptyType()
+      Return Nothing
     End If
   End Function
 
