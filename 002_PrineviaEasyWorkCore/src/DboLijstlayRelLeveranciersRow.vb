@@ -49,7 +49,7 @@ Public Class DboLijstlayRelLeveranciersRow
         cmd.AddSqlParameter("@levnr", levnr)
         Dim dr As DataRow = cmd.GetFirstDataRow
         If dr Is Nothing Then
-            Return DirectCast(GetEmptyRow(connectionString), DboLijstlayRelLeveranciersRow)
+            Return If(TryCast(GetEmptyRow(connectionString), DboLijstlayRelLeveranciersRow), New DboLijstlayRelLeveranciersRow())
         Else
             Return New DboLijstlayRelLeveranciersRow(dr)
         End If
