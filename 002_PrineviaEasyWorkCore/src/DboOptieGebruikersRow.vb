@@ -416,9 +416,9 @@ Public Class DboOptieGebruikersRow
 			' two separate objects, and the caller owns each one.
 			If LinkedDataRow IsNot Nothing AndAlso LinkedDataRow("gebr_Foto") IsNot Nothing AndAlso Not IsDBNull("gebr_Foto") Then
 				Dim bytes As Byte() = DirectCast(LinkedDataRow("gebr_Foto"), Byte())
-				Using ms As New IO.MemoryStream(bytes)
-					Return New Drawing.Bitmap(ms)
-				End Using
+				' The stream stays open for the lifetime of the Bitmap, as GDI+ requires.
+				Dim ms As New IO.MemoryStream(bytes)
+				Return New Drawing.Bitmap(ms)
 			Else
 				Return Nothing
 			End If
