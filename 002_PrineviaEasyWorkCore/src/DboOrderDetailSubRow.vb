@@ -554,6 +554,7 @@
     ''' </summary>
     Public Property ods_KostprijsArbeid As Decimal?
         Get
+            If m_linkedDataRow.IsNull("ods_KostprijsArbeid") Then Return Nothing
             Return GetDecimalValue("ods_KostprijsArbeid")
         End Get
         Set(value As Decimal?)
