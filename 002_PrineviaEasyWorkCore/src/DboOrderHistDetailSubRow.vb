@@ -591,10 +591,10 @@ Public Class DboOrderHistDetailSubRow
 		Set(value As Decimal?)
 			' OrElse short-circuits, unlike the Or in the other setters. With plain Boolean
 			' operands the result is the same.
-			If GetDecimalValue("ohds_KostprijsArbeid") <> value OrElse OverwriteMode Then
+			If Not Nullable.Equals(Of Decimal)(GetDecimalValue("ohds_KostprijsArbeid"), value) OrElse OverwriteMode Then
 				' Unlike the other setters, this assigns the linked row's column directly by name
 				' instead of through a typed Set helper.
-				m_linkedDataRow("ohds_KostprijsArbeid") = value
+				m_linkedDataRow("ohds_KostprijsArbeid") = If(value.HasValue, CObj(value.Value), DBNull.Value)
 				NotifyPropertyChanged("ohds_KostprijsArbeid")
 			End If
 		End Set
