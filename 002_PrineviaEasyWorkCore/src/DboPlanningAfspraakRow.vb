@@ -319,6 +319,7 @@ Public Class DboPlanningAfspraakRow
         NotifyPropertyChanged("pa_Activiteitnr")
         NotifyPropertyChanged("IsKlantEnabled")
         NotifyPropertyChanged("IsKentekenEnabled")
+        NotifyPropertyChanged("IsWerkorderEnabled")
         ' A non-standard activity cannot have a customer, plate or work order. Setting the plate
         ' to "" also empties the cached plate. Setting the work order to 0 triggers no lookup.
         If value > 0 Then
