@@ -508,10 +508,10 @@ Public Class DboPlanningHerhalingRow : Inherits Prinevia.QuickORM.ExtDataRowMapp
 
         Case PerPeriods.Maand
 
-          ' Compares month numbers only, without the year. Example: start March, check December,
-          ' her_Periode 3 gives Abs(3 - 12) = 9, and 9 Mod 3 = 0. This is Integer Mod, so
+          ' Counts calendar months from the start month, across years. Example: start March,
+          ' check December, her_Periode 3 gives 9 months, and 9 Mod 3 = 0. This is Integer Mod, so
           ' her_Periode must not be zero.
-          If Math.Abs(startDatum.Month - controleDatum.Month) _
+          If ((controleDatum.Year - startDatum.Year) * 12 + controleDatum.Month - startDatum.Month) _
                                   Mod herhaling.her_Periode = 0 Then
 
             ' Value 0 (EveryNths.PerPeriod) means the same day number as the start date. Months
@@ -553,30 +553,30 @@ Public Class DboPlanningHerhalingRow : Inherits Prinevia.QuickORM.ExtDataRowMapp
                       bVals = True
                     End If
                   Case EveryNths.Second
-                    ' id starts at the 1st of the month and moves by (its DayOfWeek - 1) days.
-                    ' Example: the 1st is a Wednesday (3), so id is the 3rd, and Second matches
-                    ' days 11 to 17 (a difference of 8 to 14).
+                    ' id starts at the 1st of the month and moves to the first day with the chosen
+                    ' weekday. Example: the 1st is a Wednesday and the weekday is Friday, so id is
+                    ' the 3rd, and Second matches the 10th (a difference of 7).
                     Dim id As Date = controleDatum.AddDays(-controleDatum.Day + 1)
-                    id = id.AddDays(id.DayOfWeek - 1)
-                    If controleDatum.Day - id.Day > 7 AndAlso controleDatum.Day - id.Day <= 14 Then
+                    id = id.AddDays((weekDay - id.DayOfWeek + 7) Mod 7)
+                    If controleDatum.Day - id.Day >= 7 AndAlso controleDatum.Day - id.Day < 14 Then
                       bVals = True
                     End If
                   Case EveryNths.Third
                     Dim id As Date = controleDatum.AddDays(-controleDatum.Day + 1)
-                    id = id.AddDays(id.DayOfWeek - 1)
-                    If controleDatum.Day - id.Day > 14 AndAlso controleDatum.Day - id.Day <= 21 Then
+                    id = id.AddDays((weekDay - id.DayOfWeek + 7) Mod 7)
+                    If controleDatum.Day - id.Day >= 14 AndAlso controleDatum.Day - id.Day < 21 Then
                       bVals = True
                     End If
                   Case EveryNths.Fourth
                     Dim id As Date = controleDatum.AddDays(-controleDatum.Day + 1)
-                    id = id.AddDays(id.DayOfWeek - 1)
-                    If controleDatum.Day - id.Day > 21 AndAlso controleDatum.Day - id.Day <= 28 Then
+                    id = id.AddDays((weekDay - id.DayOfWeek + 7) Mod 7)
+                    If controleDatum.Day - id.Day >= 21 AndAlso controleDatum.Day - id.Day < 28 Then
                       bVals = True
                     End If
                   Case EveryNths.Last
-                    ' Matches when at most 7 days of the month remain. Example: in a 30-day
-                    ' month, day 23 gives 30 - 23 = 7, so it matches.
-                    If Date.DaysInMonth(controleDatum.Year, controleDatum.Month) - controleDatum.Day <= 7 Then
+                    ' Matches when fewer than 7 days of the month remain. Example: in a 30-day
+                    ' month, day 24 gives 30 - 24 = 6, so it matches; day 23 gives 7 and does not.
+                    If Date.DaysInMonth(controleDatum.Year, controleDatum.Month) - controleDatum.Day < 7 Then
                       bVals = True
                     End If
                 End Select
@@ -634,24 +634,24 @@ Public Class DboPlanningHerhalingRow : Inherits Prinevia.QuickORM.ExtDataRowMapp
                     End If
                   Case EveryNths.Second
                     Dim id As Date = controleDatum.AddDays(-controleDatum.Day + 1)
-                    id = id.AddDays(id.DayOfWeek - 1)
-                    If controleDatum.Day - id.Day > 7 AndAlso controleDatum.Day - id.Day <= 14 Then
+                    id = id.AddDays((weekDay - id.DayOfWeek + 7) Mod 7)
+                    If controleDatum.Day - id.Day >= 7 AndAlso controleDatum.Day - id.Day < 14 Then
                       bVals = True
                     End If
                   Case EveryNths.Third
                     Dim id As Date = controleDatum.AddDays(-controleDatum.Day + 1)
-                    id = id.AddDays(id.DayOfWeek - 1)
-                    If controleDatum.Day - id.Day > 14 AndAlso controleDatum.Day - id.Day <= 21 Then
+                    id = id.AddDays((weekDay - id.DayOfWeek + 7) Mod 7)
+                    If controleDatum.Day - id.Day >= 14 AndAlso controleDatum.Day - id.Day < 21 Then
                       bVals = True
                     End If
                   Case EveryNths.Fourth
                     Dim id As Date = controleDatum.AddDays(-controleDatum.Day + 1)
-                    id = id.AddDays(id.DayOfWeek - 1)
-                    If controleDatum.Day - id.Day > 21 AndAlso controleDatum.Day - id.Day <= 28 Then
+                    id = id.AddDays((weekDay - id.DayOfWeek + 7) Mod 7)
+                    If controleDatum.Day - id.Day >= 21 AndAlso controleDatum.Day - id.Day < 28 Then
                       bVals = True
                     End If
                   Case EveryNths.Last
-                    If Date.DaysInMonth(controleDatum.Year, controleDatum.Month) - controleDatum.Day <= 7 Then
+                    If Date.DaysInMonth(controleDatum.Year, controleDatum.Month) - controleDatum.Day < 7 Then
                       bVals = True
                     End If
                 End Select
