@@ -284,11 +284,11 @@ Public Class DboRoosterRow
     End Function
 
     Public Shared Function CheckOverlap(ByVal dbSession As IDbSession, ByVal gebruiker As Integer, ByVal startDate As DateTime, ByVal endDate As DateTime, ByVal isException As Boolean, ByVal id As Guid) As DboRoosterRow
-        ' Only an entry whose start or end lies strictly between startDate and endDate counts, so
+        ' An entry counts when it starts before endDate and ends after startDate, so
         ' entries that merely touch a boundary do not overlap. Only entries of the same kind
         ' (regular or exception) are compared. The row with rstr_ID = id is skipped so that an
         ' entry being edited does not clash with itself.
-        Dim sql As String = "SELECT TOP 1 * FROM Rooster WHERE rstr_Gebruiker=@p0 AND (((rstr_StartTijd > @p1 AND rstr_StartTijd < @p2) OR (rstr_EindTijd > @p1 AND rstr_EindTijd < @p2)) AND rstr_Uitzondering = @p3) AND rstr_ID <> @p4"
+        Dim sql As String = "SELECT TOP 1 * FROM Rooster WHERE rstr_Gebruiker=@p0 AND ((rstr_StartTijd < @p2 AND rstr_EindTijd > @p1) AND rstr_Uitzondering = @p3) AND rstr_ID <> @p4"
         ' TOP 1 has no ORDER BY, so when several entries overlap, which one is returned is not
         ' fixed.
         Dim dr As DataRow = dbSession.GetFirstDataRow(sql, gebruiker, startDate, endDate, isException, id)
