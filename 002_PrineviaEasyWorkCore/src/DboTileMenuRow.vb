@@ -110,7 +110,7 @@ Public Class DboTileMenuRow
         ' An empty m_ConnectionString means GetTilesConnected has not run yet, and Nothing is
         ' returned.
         If Not String.IsNullOrEmpty(m_ConnectionString) Then
-            If m_DS.Tables(0) IsNot Nothing Then
+            If m_DS IsNot Nothing AndAlso m_DS.Tables(0) IsNot Nothing Then
                 ' DataTable.NewRow gives a detached row, which is not part of the table until it
                 ' is passed to AddRow.
                 rtn = New DboTileMenuRow(m_DS.Tables(0).NewRow())
