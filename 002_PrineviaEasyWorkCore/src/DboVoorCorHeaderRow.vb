@@ -117,7 +117,7 @@ Imports Prinevia.QuickORM
         Get
             If m_ActiveRow IsNot Nothing Then
                 Dim dS As ExtDataSet = DboVoorCorDetailRow.GetVoorraadCorrectieRegelsDS(Me.ConnectionString, m_ActiveRow.vch_Correctienr, vch_Filiaalnr)
-                If dS Is Nothing Then
+                If dS IsNot Nothing Then
                     Return dS
                 End If
             End If
