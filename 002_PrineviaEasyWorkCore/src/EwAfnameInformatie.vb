@@ -104,10 +104,10 @@
 					index = Convert.ToInt32(Math.Round(((om1 / om2) * 100), 0))
 				End If
 
-				' The cumulative index divides the running sums but is set to 0 by the same
-				' monthly zero test. With January at 100/200 and February at 300/200,
+				' The cumulative index divides the running sums and is set to 0 only when a
+				' running sum is zero. With January at 100/200 and February at 300/200,
 				' February's cumulative value is 400/400, giving 100.
-				If om2 = 0 Or om1 = 0 Then
+				If som2 = 0 Or som1 = 0 Then
 					index2 = 0
 				Else
 					index2 = Convert.ToInt32(Math.Round(((som1 / som2) * 100), 0))
