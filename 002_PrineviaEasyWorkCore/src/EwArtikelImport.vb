@@ -253,7 +253,7 @@ Public Class EwArtikelImport
 
                     ' The current code moves to the previous-code column before it is replaced, so
                     ' one earlier value is kept. A blank code changes neither column.
-                    If courantheidscode.Trim <> "" Then
+                    If Not String.IsNullOrWhiteSpace(courantheidscode) Then
                         row.art_Kourantheidskode_Voorlaatste = row.art_Kourantheidskode
                         row.art_Kourantheidskode = courantheidscode
                     End If
@@ -401,11 +401,13 @@ Public Class EwArtikelImport
                             rowsInkoop.Update()
                         End If
                     End If
-                    _conn.CommitTransaction()
                 End If
+                _conn.CommitTransaction()
             Catch ex As Exception
                 _conn.RollbackTransaction()
                 Throw ex
+            Finally
+                _conn.Dispose()
             End Try
         End If
 
@@ -744,6 +746,8 @@ Public Class EwArtikelImport
             Catch ex As Exception
                 _conn.RollbackTransaction()
                 Throw ex
+            Finally
+                _conn.Dispose()
             End Try
         End If
 
