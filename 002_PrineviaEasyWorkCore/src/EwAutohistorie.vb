@@ -314,7 +314,7 @@ Public Class EwAutohistorie
 									' positions 1, 3 and 5 match UTF-16 little-endian text
 									' made of ASCII characters, for example "A" stored as 0x41
 									' 0x00. Anything else is read as UTF-8. Data of 5 bytes or
-									' fewer is always read as UTF-16.
+									' fewer is always read as UTF-8.
 									If doc.doc_Data.Length > 5 Then
 										If doc.doc_Data(1) = 0 AndAlso doc.doc_Data(3) = 0 AndAlso doc.doc_Data(5) = 0 Then
 											txt = Encoding.Unicode.GetString(doc.doc_Data)
@@ -322,7 +322,7 @@ Public Class EwAutohistorie
 											txt = Encoding.UTF8.GetString(doc.doc_Data)
 										End If
 									Else
-										txt = Encoding.Unicode.GetString(doc.doc_Data)
+										txt = Encoding.UTF8.GetString(doc.doc_Data)
 									End If
 
 									' Unlike the line fields, which are lower-cased, this
@@ -549,6 +549,9 @@ WHERE        (ohds_Filiaalnr = @p0) AND (ohds_Ordernr = @p1)", getLinkedDocument
 
 			Case DboAutohistorieRow.Regelsoort.RDW_WOK_status, DboAutohistorieRow.Regelsoort.RDW_raadplegen_voertuiggegevens, DboAutohistorieRow.Regelsoort.RDW_auto_demontage
 				Dim at As ExD_RDWTransactieAlgemeen = getTypedXMLData(Of ExD_RDWTransactieAlgemeen)(displayRow.xmlData)
+				If at Is Nothing Then
+					Exit Function
+				End If
 
 				' Vraag antwoord velden op
 				If at.AntwoordVelden Is Nothing Then
@@ -559,6 +562,9 @@ WHERE        (ohds_Filiaalnr = @p0) AND (ohds_Ordernr = @p1)", getLinkedDocument
 
 			Case DboAutohistorieRow.Regelsoort.RDW_tellerstand_registratie
 				Dim at As ExD_RDWTellerstandRegistratie = getTypedXMLData(Of ExD_RDWTellerstandRegistratie)(displayRow.xmlData)
+				If at Is Nothing Then
+					Exit Function
+				End If
 
 				' Vraag antwoord velden op
 				If at.AntwoordVelden Is Nothing Then
@@ -611,6 +617,9 @@ WHERE        (ohds_Filiaalnr = @p0) AND (ohds_Ordernr = @p1)", getLinkedDocument
 		Select Case displayRow.SoortCode
 			Case DboAutohistorieRow.Regelsoort.Eigen_document
 				Dim culDoc As ExD_EigenDocument = getTypedXMLData(Of ExD_EigenDocument)(displayRow.xmlData)
+				If culDoc Is Nothing Then
+					Exit Sub
+				End If
 
 				Dim doc As DboDocumentenRow = DboDocumentenRow.GetCreateActiveRecord(connectionstring, displayRow.ID, culDoc.Documentnummer, False)
 				If doc IsNot Nothing Then
@@ -681,6 +690,7 @@ WHERE        (ohds_Filiaalnr = @p0) AND (ohds_Ordernr = @p1)", getLinkedDocument
 		Dim ahr As DboAutohistorieRow = DboAutohistorieRow.GetCreateActiveRecord(connectionstring, id, True)
 		If ahr IsNot Nothing Then
 
+			Dim bestaandeXML = ahr.ah_DataXML
 			' Schoon door gebruiker koppeling en de tellerstand die aan de hand daarvan bepaald wordt
 			ahr.ah_DataXML = Nothing
 
@@ -699,9 +709,9 @@ WHERE        (ohds_Filiaalnr = @p0) AND (ohds_Ordernr = @p1)", getLinkedDocument
 
 			Dim doc As DboDocumentenRow = Nothing
 			Dim culDoc As ExD_EigenDocument = Nothing
-			If ahr.ah_DataXML IsNot Nothing Then
+			If bestaandeXML IsNot Nothing Then
 				Dim err As String = ""
-				culDoc = DeserializeXML(Of ExD_EigenDocument)(ahr.ah_DataXML, err)
+				culDoc = DeserializeXML(Of ExD_EigenDocument)(bestaandeXML, err)
 				If culDoc IsNot Nothing Then
 					doc = DboDocumentenRow.GetCreateActiveRecord(connectionstring, ahr.ah_ID, culDoc.Documentnummer, True)
 				End If
@@ -727,6 +737,7 @@ WHERE        (ohds_Filiaalnr = @p0) AND (ohds_Ordernr = @p1)", getLinkedDocument
 				' written, so the row refers to a stored document.
 				If doc.UpdateActiveRecord Then
 					' doc.doc_ID is nu gevuld
+					culDoc.Documentnummer = doc.doc_ID
 					ahr.ah_DataXML = MainLib.SerializeXMLtoDocument(culDoc)
 
 					addUpdateEigendocument = ahr.UpdateActiveRecord()
@@ -764,7 +775,7 @@ WHERE        (ohds_Filiaalnr = @p0) AND (ohds_Ordernr = @p1)", getLinkedDocument
 			addEigendocumentLink = ahr.UpdateActiveRecord
 		End If
 
-		If ahr.ActiveDataSet IsNot Nothing Then ahr.ActiveDataSet.Dispose()
+		If ahr IsNot Nothing AndAlso ahr.ActiveDataSet IsNot Nothing Then ahr.ActiveDataSet.Dispose()
 	End Function
 
 	Public Shared Function addWerkorderLink(connectionstring As String, kentekenGuid As Guid, filiaalnr As Integer, werkordernr As Integer, werkorderDatum As DateTime, werkorderTotaalbedrag As Decimal, omschrijving As String) As Boolean
@@ -1382,7 +1393,7 @@ WHERE        (ohds_Filiaalnr = @p0) AND (ohds_Ordernr = @p1)", getLinkedDocument
 		For Each w As String In woorden
 			' Adds one for the separating space, except before the first word.
 			Dim len2 = lengte + If(eerste, 0, 1) + w.Length
-			If len2 > maxlengte Then
+			If len2 > maxlengte AndAlso Not eerste Then
 				GetMultilineText.Add(lijnTekst)
 				lijnTekst = w
 				lengte = w.Length
@@ -1676,7 +1687,7 @@ WHERE        (ohds_Filiaalnr = @p0) AND (ohds_Ordernr = @p1)", getLinkedDocument
 						If xmlDoc IsNot Nothing Then
 							Dim doc = DboDocumentenRow.GetDocument(connectionString, ahRow.ID, xmlDoc.Documentnummer)
 
-							If doc IsNot Nothing Then
+							If doc IsNot Nothing AndAlso doc.doc_Data IsNot Nothing Then
 								Dim strDoc As String = String.Empty
 								If doc.DocumentType = EcDocumentTypes.DocumentTypes.Platte_tekst Then
 									strDoc = GetStringFromByteArray(doc.doc_Data)
