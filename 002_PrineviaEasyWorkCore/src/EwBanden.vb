@@ -349,6 +349,28 @@ Public Class EwBanden
     Public Sub New(connString As String, xml As String)
         MyBase.New
         Me.SetConnection(connString)
+        Dim src As EwBanden = CreateFromXML(xml)
+        m_klantnr = src.m_klantnr
+        Filialen = src.Filialen
+        m_breedte = src.m_breedte
+        m_verhouding = src.m_verhouding
+        m_diameter = src.m_diameter
+        m_snelheidsAanduiding = src.m_snelheidsAanduiding
+        m_fabrikant = src.m_fabrikant
+        m_categorie = src.m_categorie
+        m_RunFlatTyre = src.m_RunFlatTyre
+        m_nettoPrijzenOptie = src.m_nettoPrijzenOptie
+        m_maxNettoPrijzenAantal = src.m_maxNettoPrijzenAantal
+        m_maxBandenAantal = src.m_maxBandenAantal
+        m_BandenAantalAanvraag = src.m_BandenAantalAanvraag
+        m_voorraadLeveranciers = src.m_voorraadLeveranciers
+        m_alleenBandenMetVoorraad = src.m_alleenBandenMetVoorraad
+        m_SorteerVolgorde = src.m_SorteerVolgorde
+        m_KlantMode = src.m_KlantMode
+        m_BandenMaat = src.m_BandenMaat
+        m_grossier = src.m_grossier
+        m_leverFiliaal = src.m_leverFiliaal
+        m_metArtikelInfoXml = src.m_metArtikelInfoXml
     End Sub
 
     ''' <summary>
@@ -472,8 +494,7 @@ Public Class EwBanden
 
     ''' <summary>
     ''' Only the service path fills the list; in database mode it is always empty. Any failure in
-    ''' the call, decompression or deserialization is caught, and the method then returns the empty
-    ''' list.
+    ''' the call, decompression or deserialization is passed on to the caller.
     ''' </summary>
     Public Function GetBandenAsObjects() As List(Of EwBand)
         Dim banden = New List(Of EwBand)
@@ -504,6 +525,7 @@ Public Class EwBanden
 
             Catch ex As Exception
                 Dim msg As String = ex.Message
+                Throw
             End Try
 
         End If
