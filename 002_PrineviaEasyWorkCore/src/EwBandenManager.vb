@@ -132,13 +132,15 @@ Public Class EwBandenManager
                 strFabrikantNaam = GetFabrikant(strFabrikant, iCategorie)
                 sbLog.AppendLine(String.Format("Fabrikant      : {0}", strFabrikantNaam))
 
-                ' Breedte, verhouding and diameter must be digits here. Integer.Parse throws on
-                ' empty or non-numeric text, which ends the whole search instead of moving on to
-                ' the next mask.
-                Dim band As EwBand_old = New EwBand_old(Integer.Parse(strBreedte), Integer.Parse(strVerhouding), Integer.Parse(strDiameter), strSpeed, iCategorie, strFabrikantNaam, CStr(row("bmsk_Mask"))) With {.Log = sbLog.ToString()}
+                ' Breedte, verhouding and diameter must be digits here. Empty or non-numeric
+                ' text rejects this mask, and the search moves on to the next mask.
+                Dim iBreedte, iVerhouding, iDiameter As Integer
+                If Integer.TryParse(strBreedte, iBreedte) AndAlso Integer.TryParse(strVerhouding, iVerhouding) AndAlso Integer.TryParse(strDiameter, iDiameter) Then
+                    Dim band As EwBand_old = New EwBand_old(iBreedte, iVerhouding, iDiameter, strSpeed, iCategorie, strFabrikantNaam, CStr(row("bmsk_Mask"))) With {.Log = sbLog.ToString()}
 
-                If band.IsOk Then
-                    Return band
+                    If band.IsOk Then
+                        Return band
+                    End If
                 End If
 
             End If
