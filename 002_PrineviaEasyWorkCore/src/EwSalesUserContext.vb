@@ -197,12 +197,15 @@ Public Class EwUserContext
         ' Check login from MGID-app
         If userName.ToUpper = "_MGID_" Then
             userId = GetKlantNrFromMGID(connectionString, Integer.Parse(userPassword))
+            If userId = -1 Then
+                Return Nothing
+            End If
             mgidLogin = True
         End If
 
         ' User via KIL CheckLogin from UserName=UIDxxxx
         If userName.ToUpper.StartsWith("UID") Then
-            userId = Integer.Parse(userName.Substring(3))
+            Integer.TryParse(userName.Substring(3), userId)
         End If
 
         ' Klant- (op klantnummer i.c.m. wachtwoord) of KIL-login
