@@ -11,6 +11,7 @@ Imports Prinevia.EasyWork.Core.Enums
 Public Class EwCrediteren
 
     Dim _dbSession As IDbSession
+    Dim _idMap As New Dictionary(Of Guid, Guid)
 
     ''' <summary>
     ''' The same session serves every read and write, so all of them share the transaction begun
@@ -30,6 +31,7 @@ Public Class EwCrediteren
         ' Assigning Nothing to an Integer gives 0. That is the value until the sequence number
         ' is fetched.
         Dim ordernr As Integer = Nothing
+        _idMap.Clear()
         Try
 
             ' The transaction starts before the sequence number is fetched and before any
@@ -88,9 +90,9 @@ Public Class EwCrediteren
     ''' later lookup returns it.
     ''' </summary>
     Private Function GetMappedId(id As Guid) As Guid
-        ' A Static local in an instance method keeps its contents for the life of this
-        ' EwCrediteren instance, across calls.
-        Static m As New Dictionary(Of Guid, Guid)
+        ' The map is emptied at the start of each MaakWerkorder call, so every credit order
+        ' gets its own new IDs.
+        Dim m = _idMap
 
         ' Guid.Empty marks "no link" and must stay empty rather than gain a new ID.
         If id = Guid.Empty Then Return Guid.Empty
@@ -303,7 +305,7 @@ Public Class EwCrediteren
         cmd.AddParameter("oh_CorrLand", factuurHeaderRow.ohh_CorrLand)
         cmd.AddParameter("oh_Telefoonnr", factuurHeaderRow.ohh_Telefoonnr)
         cmd.AddParameter("oh_AflDatumTijd", factuurHeaderRow.ohh_AflDatumTijd)
-        cmd.AddParameter("oh_AfhalenBezorgen", orderdatum.Date)
+        cmd.AddParameter("oh_AfhalenBezorgen", factuurHeaderRow.ohh_AfhalenBezorgen)
         cmd.AddParameter("oh_ReferentieKlant", factuurHeaderRow.ohh_ReferentieKlant)
         cmd.AddParameter("oh_Krediettermijn", factuurHeaderRow.ohh_Krediettermijn)
         cmd.AddParameter("oh_Orderdatum", orderdatum.Date)
