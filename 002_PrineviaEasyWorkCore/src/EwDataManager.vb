@@ -143,19 +143,20 @@ Public Class EwDataManager
 #Region "LoadRecords"
 
     Private Sub LoadRecords()
-        ' Stored before the empty check, so an empty string is remembered as well. In that
-        ' case _records and _lastLoad keep the values of the previous load.
-        _usedConnectionString = EwConfigManager.Instance.MainConnectionString
+        ' Stored only after a successful query. With an empty string, _records and _lastLoad
+        ' keep the values of the previous load.
+        Dim connectionString As String = EwConfigManager.Instance.MainConnectionString
 
-        If Not String.IsNullOrEmpty(_usedConnectionString) Then
+        If Not String.IsNullOrEmpty(connectionString) Then
 
-            Dim fac As New DatabaseFactory(_usedConnectionString)
+            Dim fac As New DatabaseFactory(connectionString)
             Using db As IDatabase = fac.GetDatabase
 
                 ' The whole table is replaced on each load. If the query throws, the exception
                 ' reaches GetRecord, _records keeps its old list and _lastLoad is not updated.
                 _records = db.Query(Of EwDataRecord)("SELECT * FROM EWData")
                 _lastLoad = Date.Now
+                _usedConnectionString = connectionString
 
             End Using
 
