@@ -148,7 +148,7 @@ Public Class DboWebshopVastGegRow
         Dim cmdText As String = ""
         MainLib.AddStr(cmdText, "SELECT     wsv_Actief")
         MainLib.AddStr(cmdText, "FROM         WebshopVastGeg")
-        MainLib.AddStr(cmdText, "WHERE     (wsv_Type = @type)")
+        MainLib.AddStr(cmdText, "WHERE     (wsv_Type = @type) AND (wsv_Actief = 1)")
         oSelect.AddSqlParameter("@type", type)
         '
         If filiaalnr > -1 Then
