@@ -21,7 +21,9 @@ Public Class EwImageManager
                 Dim bm As Drawing.Bitmap
                 DR.Read()
                 Using ms As New IO.MemoryStream(DirectCast(DR("afb_Afbeelding"), Byte()))
-                    bm = New Drawing.Bitmap(ms)
+                    Using tmp As New Drawing.Bitmap(ms)
+                        bm = New Drawing.Bitmap(tmp)
+                    End Using
                 End Using
                 DR.Close()
                 cn.Close()
@@ -44,7 +46,9 @@ Public Class EwImageManager
                 Dim bm As Drawing.Bitmap
                 DR.Read()
                 Using ms As New IO.MemoryStream(DirectCast(DR("artafb_Afbeelding"), Byte()))
-                    bm = New Drawing.Bitmap(ms)
+                    Using tmp As New Drawing.Bitmap(ms)
+                        bm = New Drawing.Bitmap(tmp)
+                    End Using
                 End Using
                 DR.Close()
                 cn.Close()
@@ -102,11 +106,12 @@ Public Class EwImageManager
         ' Nieuwe afbeelding genereren
         If breedte > 0 And hoogte > 0 Then
             Dim newBm As New Drawing.Bitmap(CInt(breedte), CInt(hoogte))
-            Dim gr As Drawing.Graphics = Drawing.Graphics.FromImage(newBm)
-            gr.InterpolationMode = Drawing.Drawing2D.InterpolationMode.High
-            gr.SmoothingMode = Drawing.Drawing2D.SmoothingMode.AntiAlias
-            Dim rct As New Drawing.Rectangle(0, 0, CInt(breedte), CInt(hoogte))
-            gr.DrawImage(bm, rct)
+            Using gr As Drawing.Graphics = Drawing.Graphics.FromImage(newBm)
+                gr.InterpolationMode = Drawing.Drawing2D.InterpolationMode.High
+                gr.SmoothingMode = Drawing.Drawing2D.SmoothingMode.AntiAlias
+                Dim rct As New Drawing.Rectangle(0, 0, CInt(breedte), CInt(hoogte))
+                gr.DrawImage(bm, rct)
+            End Using
             ' The input is disposed once a new bitmap exists, so callers must use only the
             ' returned bitmap. When no resize happens, the same instance comes back.
             bm.Dispose()
