@@ -299,7 +299,7 @@ Public Class EwKorting
                 End If
             Next
         End If
-        If intLen > 0 Then
+        If intLen > 0 AndAlso kortingsVorm <> EwKortingsvorm.OpslagpercentageOpInkoop Then
             nettoprijsIsBekend = True
         End If
         korting.AfspraakIsKorting = isKorting
