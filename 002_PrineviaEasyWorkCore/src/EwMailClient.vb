@@ -132,6 +132,10 @@ Public Class EwMailClient
 
                             stap = 7
 
+                            If IgnoreCertificateErrors Then
+                                smtpClient.ServerCertificateValidationCallback = Function(sender, certificate, chain, sslPolicyErrors) True
+                            End If
+
                             ' Auto lets MailKit choose SSL or STARTTLS from the port. None
                             ' keeps the session unencrypted.
                             If EnableSSL Then
