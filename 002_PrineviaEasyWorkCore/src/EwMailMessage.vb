@@ -152,9 +152,8 @@ Public Class EwMailMessage
 
   ''' <summary>
   ''' Same "DisplayName [Address]" format as FromSummary, joined by ", ". The setter treats ";"
-  ''' and "," alike and removes every space, including spaces inside display names. So "Sales Desk
-  ''' [x]" becomes display name "SalesDesk". An empty value or a trailing separator adds a
-  ''' recipient with an empty address, which Validate rejects with code 13.
+  ''' and "," alike and trims each part, so "Sales Desk [x]" keeps display name "Sales Desk". Empty
+  ''' parts add no recipient.
   ''' </summary>
   Public Property RecipientSummary() As String
     Get
@@ -174,10 +173,12 @@ Public Class EwMailMessage
     Set(ByVal value As String)
       ' Clearing first makes the setter replace the list instead of appending to it.
       m_recipients.Clear()
-      ' Vervang ";" door "," en verwijder spaties
-      value = value.Replace(";", ",").Replace(" ", "")
+      ' Vervang ";" door ","
+      value = value.Replace(";", ",")
       Dim addresses() As String = value.Split(",")
       For Each address As String In addresses
+        address = address.Trim
+        If address = "" Then Continue For
         Dim recipient As New EwMailAddress
         If address.Contains("[") And address.Contains("]") And address.LastIndexOf("]") > address.IndexOf("[") Then
           recipient.DisplayName = address.Substring(0, address.IndexOf("[")).Trim
@@ -413,7 +414,7 @@ Public Class EwMailMessage
     If mailMessage.IsBodyHtml Then
       html.AppendFormat("<p>{0}</p>", mailMessage.Body)
     Else
-      html.AppendFormat("<p /><pre>{0}</pre>", mailMessage.Body)
+      html.AppendFormat("<p /><pre>{0}</pre>", System.Net.WebUtility.HtmlEncode(mailMessage.Body))
     End If
     html.AppendLine("</body>")
     html.AppendLine("</html>")
