@@ -44,8 +44,9 @@ Public Class EwMailSettings
         End If
         Return cfg
     End Function
+    Private Shared ReadOnly CertCallbackLock As New Object()
     Public Shared Sub SendMailWithSettings(mailCfg As EwMailSettings, msg As Net.Mail.MailMessage)
-        Dim smtp As New Net.Mail.SmtpClient()
+        Using smtp As New Net.Mail.SmtpClient()
         smtp.Host = mailCfg.SmtpServer
         smtp.Port = mailCfg.SmtpPort
         smtp.EnableSsl = mailCfg.EnableSSL
@@ -63,6 +64,7 @@ Public Class EwMailSettings
             End If
         End If
 
+        SyncLock CertCallbackLock
         Dim previousCallback As Net.Security.RemoteCertificateValidationCallback = Net.ServicePointManager.ServerCertificateValidationCallback
         If smtp.EnableSsl AndAlso mailCfg.IgnoreCertificateErrors Then
             Net.ServicePointManager.ServerCertificateValidationCallback =
@@ -81,6 +83,8 @@ Public Class EwMailSettings
         Finally
             Net.ServicePointManager.ServerCertificateValidationCallback = previousCallback
         End Try
+        End SyncLock
+        End Using
     End Sub
 
     Private Shared Function IgnoreCertValidation(sender As Object, cert As Security.Cryptography.X509Certificates.X509Certificate, chain As Security.Cryptography.X509Certificates.X509Chain, errors As Net.Security.SslPolicyErrors) As Boolean
