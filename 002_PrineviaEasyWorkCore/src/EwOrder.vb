@@ -215,7 +215,7 @@ Public Class EwOrder
 
         Finally
 
-            conn.Dispose()
+            If conn IsNot Nothing Then conn.Dispose()
 
         End Try
 
