@@ -146,9 +146,9 @@ Public Class EwOrderDetail
                         dboOrderDetailregel.od_Filiaalnr = Me.Regel.od_Filiaalnr
                         dboOrderDetailregel.od_Ordernr = Me.Regel.od_Ordernr
                         dboOrderDetailregel.od_Regelnr = (iMaxRegelnr + iRegelnr)
-                        ' Every restored line gets InternRegelnr 0, whereas TerugzettenRegel
-                        ' uses maximum + 1.
-                        dboOrderDetailregel.od_InternRegelnr = 0
+                        ' Every restored line gets the next InternRegelnr after the maximum,
+                        ' as TerugzettenRegel does.
+                        dboOrderDetailregel.od_InternRegelnr = (iMaxInternRegelnr + iRegelnr)
                         dboOrderDetailregel.od_InternArtikelnr = dboDetailSubRow.ods_InternArtikelnr
                         dboOrderDetailregel.od_Artikelnr = dboDetailSubRow.ods_Artikelnr
                         dboOrderDetailregel.od_Omschrijving = dboDetailSubRow.ods_Omschrijving
