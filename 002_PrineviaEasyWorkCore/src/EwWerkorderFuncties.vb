@@ -163,7 +163,6 @@ Public Class EwWerkorderFuncties
 
                 regels_toe_te_voegen += 1
             Next
-            connection.CommitTransaction()
 
             ' Nu de Ordernr's aanpassen mocht er een regelnummer ergens in het 
             ' aanwezige order tussenkomen.
@@ -205,9 +204,11 @@ Public Class EwWerkorderFuncties
                 extDs.Update()
             End If
 
+            connection.CommitTransaction()
             Return True
         Catch ex As Exception
             ' Er gaat iets fout. Rollback uitvoeren
+            System.Diagnostics.Trace.TraceError(ex.ToString())
             If connection IsNot Nothing Then
                 connection.RollbackTransaction()
             End If
