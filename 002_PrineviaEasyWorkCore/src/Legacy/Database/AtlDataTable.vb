@@ -143,7 +143,7 @@ Namespace Legacy.Database
                 Return iRowPointer
             End Get
             Set(ByVal value As Integer)
-                If value <= Count() Or value >= 1 Then
+                If value <= Count() + 1 AndAlso value >= 0 Then
                     Me.iRowPointer = value
                 End If
             End Set
