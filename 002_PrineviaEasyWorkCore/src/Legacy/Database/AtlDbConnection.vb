@@ -38,6 +38,7 @@ Namespace Legacy.Database
         Private m_ServerName As String
 
         Public Sub Dispose() Implements IDisposable.Dispose
+            CloseConnection()
         End Sub
 
         ''' <summary>
