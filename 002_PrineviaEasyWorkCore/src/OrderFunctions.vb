@@ -74,10 +74,10 @@ Public Class OrderFunctions
         xq.Add("
       UPDATE O
       SET 
-	      O.oh_EMail = R.rel_EmailAdres,
-	      O.oh_Telefoonnr = R.rel_Telefoonnr
+	      O.oh_CorrEMail = R.rel_EmailAdres,
+	      O.oh_CorrTelefoonnr = R.rel_Telefoonnr
       FROM OrderHeader O
-      JOIN RelKlanten K ON K.kla_Klantnr = O.oh_Klantnr
+      JOIN RelKlanten K ON K.kla_Klantnr = O.oh_CorrKlantnr
       JOIN Relaties R ON R.rel_InternRelatienr = K.kla_Relatienr
       WHERE oh_Filiaalnr = @p0
       AND oh_Ordernr = @p1
