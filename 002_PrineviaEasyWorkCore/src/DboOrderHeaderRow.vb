@@ -285,8 +285,8 @@ Public Class DboOrderHeaderRow
             ' for empty fields. Every line ends in a line break except the e-mail line.
             Return "" &
                    IIf(String.IsNullOrEmpty(oh_Naam), "", oh_Naam + vbCrLf) &
-                   IIf(String.IsNullOrEmpty(oh_Adres + " " + oh_Nr), "", oh_Adres + " " + oh_Nr + vbCrLf) &
-                   IIf(String.IsNullOrEmpty(oh_Postcode + " " + oh_Plaats), "", oh_Postcode + " " + oh_Plaats + vbCrLf) &
+                   IIf(String.IsNullOrWhiteSpace(oh_Adres + " " + oh_Nr), "", oh_Adres + " " + oh_Nr + vbCrLf) &
+                   IIf(String.IsNullOrWhiteSpace(oh_Postcode + " " + oh_Plaats), "", oh_Postcode + " " + oh_Plaats + vbCrLf) &
                    IIf(String.IsNullOrEmpty(oh_Land), "", oh_Land + vbCrLf) &
                    IIf(String.IsNullOrEmpty(oh_Telefoonnr), "", "Tel: " + oh_Telefoonnr + vbCrLf) &
                    IIf(String.IsNullOrEmpty(oh_EMail), "", "E-mail: " + oh_EMail)
