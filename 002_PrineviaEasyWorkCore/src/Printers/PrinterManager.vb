@@ -31,6 +31,7 @@ Namespace Printers
 
 #Region "Private members"
     Private _DefaultPrinterConfiguratie As PrinterConfiguratie
+    Private _InitFallback As Boolean
 
     Private _Db As IDbSession
     Private _Hostname As String
@@ -74,7 +75,7 @@ Namespace Printers
       '    Als er nog geen default printer is opgeslagen, of 
       '    als er een default printer is opgeslagen die nu niet is geinstalleerd, 
       '    geef dan een melding aan de caller.
-      Dim sql As String = "select * from PrinterConfiguratie where pc_Hostname = @p0 and pc_LayoutGroep IS NULL"
+      Dim sql As String = "select * from PrinterConfiguratie where pc_Hostname = @p0 and pc_LayoutGroep IS NULL order by pc_ID desc"
       Dim dr As DataRow = _Db.GetFirstDataRow(sql, _Hostname)
       If Not dr Is Nothing Then
         Dim printerNaam As String = CType(dr("pc_PrinterNaam"), String)
@@ -98,13 +99,23 @@ Namespace Printers
         End If
       End If
 Fout:
+      If _InitFallback Then
+        Log("Opgeslagen Windows default printer kon niet worden geladen.")
+        RaiseEvent DefaultPrinterNotFound(Me, EventArgs.Empty)
+        Exit Sub
+      End If
       ' Geen default printer gevonden of fout tijdens laden.
       ' Gebruik default Windows printer.
       Log("Default printer niet gevonden of fout tijdens laden. Gebruik default Windows printer.")
       ' A PrinterSettings created without a name refers to the Windows default printer.
       Dim printerSettings As New Drawing.Printing.PrinterSettings
       Log(String.Format("Default Windows printer: {0}", printerSettings.PrinterName))
-      SavePrinterConfiguratie(printerSettings, Nothing)
+      _InitFallback = True
+      Try
+        SavePrinterConfiguratie(printerSettings, Nothing)
+      Finally
+        _InitFallback = False
+      End Try
     End Sub
 
     ''' <summary>
