@@ -63,7 +63,7 @@ Namespace Printers
         Dim item As New PrinterConfiguratie
         item.ID = dr.GetInt("pc_ID", 0)
         item.Hostname = dr.GetString("pc_Hostname", Nothing)
-        item.LayoutGroep = dr.GetInt("pc_LayoutGroep", 0)
+        If Not dr.IsNull("pc_LayoutGroep") Then item.LayoutGroep = dr.GetInt("pc_LayoutGroep", 0)
 
         ' Settings are built only when a printer name is stored. The stored DevMode bytes are then
         ' applied to that printer. Otherwise PrinterSettings stays Nothing.
