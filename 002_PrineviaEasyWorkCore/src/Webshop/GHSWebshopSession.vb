@@ -55,7 +55,7 @@ Namespace Webshop
       ' URL: {webshop}/auth/credentials?format=xml
       Dim url As String = _webshopUrl
       If Not url.EndsWith("/") Then url &= "/"
-      Dim postData As String = String.Format("UserName={0}&Password={1}&RememberMe=false", _webshopGegevens.wsv_Gebruikersnaam, _webshopGegevens.wsv_Wachtwoord)
+      Dim postData As String = String.Format("UserName={0}&Password={1}&RememberMe=false", Uri.EscapeDataString(If(_webshopGegevens.wsv_Gebruikersnaam, "")), Uri.EscapeDataString(If(_webshopGegevens.wsv_Wachtwoord, "")))
 
       Dim request As HttpWebRequest = DirectCast(WebRequest.Create(url & "auth/credentials?format=xml"), HttpWebRequest)
       request.Headers = New WebHeaderCollection()
@@ -65,8 +65,9 @@ Namespace Webshop
       request.Method = "POST"
       request.ContentType = "application/x-www-form-urlencoded; charset=UTF-8"
       Dim byteArray As Byte() = Encoding.UTF8.GetBytes(postData)
-      Dim requestStream As Stream = request.GetRequestStream()
-      requestStream.Write(byteArray, 0, byteArray.Length)
+      Using requestStream As Stream = request.GetRequestStream()
+        requestStream.Write(byteArray, 0, byteArray.Length)
+      End Using
       Using reader As StreamReader = New StreamReader(request.GetResponse().GetResponseStream())
         Dim xdoc As New XmlDocument()
         xdoc.Load(reader)
