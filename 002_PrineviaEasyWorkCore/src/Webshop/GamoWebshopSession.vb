@@ -324,7 +324,7 @@ Namespace Webshop
       Dim url As String = _webshopUrl
       If Not url.EndsWith("/") Then url &= "/"
 
-      Dim uriString As String = String.Format("{0}?action=getmyhash&gebruiker={1}&wachtwoord={2}", url, _webshopGegevens.wsv_Gebruikersnaam, _webshopGegevens.wsv_Wachtwoord)
+      Dim uriString As String = String.Format("{0}?action=getmyhash&gebruiker={1}&wachtwoord={2}", url, Uri.EscapeDataString(If(_webshopGegevens.wsv_Gebruikersnaam, "")), Uri.EscapeDataString(If(_webshopGegevens.wsv_Wachtwoord, "")))
 
       Try
         Dim xmlPath As New XPathDocument(uriString)
