@@ -47,12 +47,14 @@ Public Class LorlavoWebshopSession
     Private Function GetHash() As String
         'Haal een webshopsessie-id op.
         Dim postdata As [String] = String.Format("action=getUserHash&username={0}&password={1}", _
-                                                  _webshopGegevens.wsv_Gebruikersnaam, _webshopGegevens.wsv_Wachtwoord)
+                                                  Uri.EscapeDataString(If(_webshopGegevens.wsv_Gebruikersnaam, "")), Uri.EscapeDataString(If(_webshopGegevens.wsv_Wachtwoord, "")))
         Dim request As Net.WebRequest = Net.WebRequest.Create(_webshopUrl)
         request.Method = "POST"
         request.ContentType = "application/x-www-form-urlencoded"
         Dim byteArray As Byte() = System.Text.Encoding.UTF8.GetBytes(postdata)
-        request.GetRequestStream().Write(byteArray, 0, byteArray.Length)
+        Using requestStream As Stream = request.GetRequestStream()
+            requestStream.Write(byteArray, 0, byteArray.Length)
+        End Using
         Using reader As New StreamReader(request.GetResponse().GetResponseStream())
             Dim xmldoc As New XPathDocument(reader)
             Dim nav As XPathNavigator = xmldoc.CreateNavigator
@@ -83,7 +85,9 @@ Public Class LorlavoWebshopSession
         request.Method = "POST"
         request.ContentType = "application/x-www-form-urlencoded"
         Dim byteArray As Byte() = System.Text.Encoding.UTF8.GetBytes(postdata)
-        request.GetRequestStream().Write(byteArray, 0, byteArray.Length)
+        Using requestStream As Stream = request.GetRequestStream()
+            requestStream.Write(byteArray, 0, byteArray.Length)
+        End Using
         Using reader As New StreamReader(request.GetResponse().GetResponseStream())
             Dim xmldoc As New XPathDocument(reader)
             Dim nav As XPathNavigator = xmldoc.CreateNavigator
@@ -139,13 +143,15 @@ Public Class LorlavoWebshopSession
         Dim postdata As [String] = String.Format("action=addArticleToCart&hash={0}&mgartikelgroep={1}&mgartikelnummer={2}&aantal={3}", _
                                                   SessionID, _
                                                   artikel.Artikelgroep, _
-                                                  artikel.Artikelnr.Replace(" ", "_"), _
+                                                  Uri.EscapeDataString(artikel.Artikelnr.Replace(" ", "_")), _
                                                   artikel.Aantal)
         Dim request As Net.WebRequest = Net.WebRequest.Create(_webshopUrl)
         request.Method = "POST"
         request.ContentType = "application/x-www-form-urlencoded"
         Dim byteArray As Byte() = System.Text.Encoding.UTF8.GetBytes(postdata)
-        request.GetRequestStream().Write(byteArray, 0, byteArray.Length)
+        Using requestStream As Stream = request.GetRequestStream()
+            requestStream.Write(byteArray, 0, byteArray.Length)
+        End Using
         Dim accepted As Boolean = False
         Using reader As New StreamReader(request.GetResponse().GetResponseStream())
             Dim stringData As String = reader.ReadToEnd()
@@ -182,7 +188,9 @@ Public Class LorlavoWebshopSession
         request.Method = "POST"
         request.ContentType = "application/x-www-form-urlencoded"
         Dim byteArray As Byte() = System.Text.Encoding.UTF8.GetBytes(postdata)
-        request.GetRequestStream().Write(byteArray, 0, byteArray.Length)
+        Using requestStream As Stream = request.GetRequestStream()
+            requestStream.Write(byteArray, 0, byteArray.Length)
+        End Using
         Dim ok As Boolean = False
         Dim ask As String = Nothing
         Using reader As New StreamReader(request.GetResponse().GetResponseStream())
