@@ -39,7 +39,7 @@ Public Class RijsbergenCartalWebshopSession
         SessionID = Guid.NewGuid.ToString
 
         Dim url = String.Format("{0}/garagesystems?system={1}&user={2}&pass={3}&sessionid={4}&ref={5}&kenteken={6}&hideOrderButton={7}",
-                                Me.BaseURL, Me.SystemId, Me._webshopGegevens.wsv_Gebruikersnaam, Me._webshopGegevens.wsv_Wachtwoord, Me.SessionID, "Easy-work", Me._kenteken, 1)
+                                Me.BaseURL, Me.SystemId, Uri.EscapeDataString(If(Me._webshopGegevens.wsv_Gebruikersnaam, "")), Uri.EscapeDataString(If(Me._webshopGegevens.wsv_Wachtwoord, "")), Me.SessionID, "Easy-work", Uri.EscapeDataString(If(Me._kenteken, "")), 1)
         Return New Uri(url)
     End Function
 
@@ -81,8 +81,8 @@ Public Class RijsbergenCartalWebshopSession
     ''' an empty token.
     ''' </summary>
     Private Function GetToken() As String
-        Dim username = Me._webshopGegevens.wsv_Gebruikersnaam
-        Dim password = Me._webshopGegevens.wsv_Wachtwoord
+        Dim username = System.Security.SecurityElement.Escape(Me._webshopGegevens.wsv_Gebruikersnaam)
+        Dim password = System.Security.SecurityElement.Escape(Me._webshopGegevens.wsv_Wachtwoord)
 
         Dim uri As New Uri($"{Me.BaseURL}/apis/webservice/authenticate")
         Dim xmlData As String = $"<?xml version=""1.0""?>
@@ -168,8 +168,8 @@ Public Class RijsbergenCartalWebshopSession
   </authentication>
   <params>
     <cartId>{cartId}</cartId>
-    <orderReference>{orderReference}</orderReference>
-    <orderRemark>{orderRemark}</orderRemark>
+    <orderReference>{System.Security.SecurityElement.Escape(orderReference)}</orderReference>
+    <orderRemark>{System.Security.SecurityElement.Escape(orderRemark)}</orderRemark>
     <orderDeliveryDate>{orderDeliveryDate}</orderDeliveryDate>
     <awaitSalesIds />
   </params>
@@ -315,7 +315,9 @@ Public Class RijsbergenCartalWebshopSession
         Me.CreateCart()
 
         Dim token = Me.GetToken()
-        Me.AddArticles(token, artikelen)
+        If Not Me.AddArticles(token, artikelen) Then
+            Return New WebshopOrderResponse(False, Nothing)
+        End If
         Dim cartId = Me.GetCartId(token)
         ' Formatted as "yyyy-MM-dd HH:mm". A Nothing date formats as an empty string.
         Dim deliveryDate = String.Format("{0:yyyy-MM-dd HH:mm}", date1)
