@@ -35,9 +35,9 @@ Namespace Webshop
 
 			Dim body As String = ""
 			If Not String.IsNullOrEmpty(_webshopGegevensPerPC?.wsvpc_Gebruikersnaam) Then
-				body = String.Format("action=getUserHash&username={0}&password={1}", _webshopGegevensPerPC.wsvpc_Gebruikersnaam, _webshopGegevensPerPC.wsvpc_Wachtwoord)
+				body = String.Format("action=getUserHash&username={0}&password={1}", WebUtility.UrlEncode(_webshopGegevensPerPC.wsvpc_Gebruikersnaam), WebUtility.UrlEncode(_webshopGegevensPerPC.wsvpc_Wachtwoord))
 			Else
-				body = String.Format("action=getUserHash&username={0}&password={1}", _webshopGegevens.wsv_Gebruikersnaam, _webshopGegevens.wsv_Wachtwoord)
+				body = String.Format("action=getUserHash&username={0}&password={1}", WebUtility.UrlEncode(_webshopGegevens.wsv_Gebruikersnaam), WebUtility.UrlEncode(_webshopGegevens.wsv_Wachtwoord))
 			End If
 
 			Dim req As WebRequest = WebRequest.Create(Url)
@@ -49,7 +49,9 @@ Namespace Webshop
 			' Post'ed Faked Forms should be name=value&
 			Dim bytes As Byte() = System.Text.Encoding.UTF8.GetBytes(body)
 
-			req.GetRequestStream().Write(bytes, 0, bytes.Length)
+			Using reqStream As Stream = req.GetRequestStream()
+				reqStream.Write(bytes, 0, bytes.Length)
+			End Using
 			Using sr As New StreamReader(req.GetResponse().GetResponseStream())
 				Dim myXPathDoc As XPathDocument = New XPathDocument(sr)
 				Dim myNav As XPathNavigator = myXPathDoc.CreateNavigator()
@@ -83,7 +85,9 @@ Namespace Webshop
 			' Post'ed Faked Forms should be name=value&
 			Dim bytes As Byte() = Encoding.UTF8.GetBytes(body)
 
-			req.GetRequestStream().Write(bytes, 0, bytes.Length)
+			Using reqStream As Stream = req.GetRequestStream()
+				reqStream.Write(bytes, 0, bytes.Length)
+			End Using
 			Using sr As New StreamReader(req.GetResponse().GetResponseStream())
 				Dim myXPathDoc As XPathDocument = New XPathDocument(sr)
 				Dim myNav As XPathNavigator = myXPathDoc.CreateNavigator()
@@ -136,7 +140,9 @@ Namespace Webshop
 			' Post'ed Faked Forms should be name=value&
 			Dim bytes As Byte() = Encoding.UTF8.GetBytes(body)
 
-			req.GetRequestStream().Write(bytes, 0, bytes.Length)
+			Using reqStream As Stream = req.GetRequestStream()
+				reqStream.Write(bytes, 0, bytes.Length)
+			End Using
 			Dim gelukt = False
 			Using sr As New StreamReader(req.GetResponse().GetResponseStream())
 				Dim res As String = sr.ReadToEnd
@@ -172,7 +178,7 @@ Namespace Webshop
 				levermethodeString = String.Format("&datum={0}", levermethode.WebshobOrderMethode)
 			End If
 
-			Dim body As String = String.Format("action=processBasket&hash={0}{1}&opdrachtnummer={2}&opmerking={3}{4}", SessionID, kentekenString, id.Replace(" ", "_"), opmerking.Replace(" ", "_"), levermethodeString)
+			Dim body As String = String.Format("action=processBasket&hash={0}{1}&opdrachtnummer={2}&opmerking={3}{4}", SessionID, kentekenString, WebUtility.UrlEncode(id.Replace(" ", "_")), WebUtility.UrlEncode(opmerking.Replace(" ", "_")), levermethodeString)
 
 			Dim req As WebRequest = WebRequest.Create(_webshopUrl)
 
@@ -183,7 +189,9 @@ Namespace Webshop
 			' Post'ed Faked Forms should be name=value&
 			Dim bytes As Byte() = Encoding.UTF8.GetBytes(body)
 
-			req.GetRequestStream().Write(bytes, 0, bytes.Length)
+			Using reqStream As Stream = req.GetRequestStream()
+				reqStream.Write(bytes, 0, bytes.Length)
+			End Using
 			Dim gelukt = False
 			Dim orderId As String = Nothing
 			Using sr As New StreamReader(req.GetResponse().GetResponseStream())
