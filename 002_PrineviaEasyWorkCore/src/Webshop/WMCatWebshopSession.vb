@@ -25,9 +25,9 @@ Namespace Webshop
 
 			Dim url As String
 			If _webshopGegevensPerPC Is Nothing OrElse String.IsNullOrEmpty(_webshopGegevensPerPC.wsvpc_Gebruikersnaam) Then
-				url = String.Format("{0}?KD={1}&PW={2}&FMT=tcdbest4&VER=1&SPR=9&MODE=1&KAT=90", GetCartUri, _webshopGegevens.wsv_Gebruikersnaam, _webshopGegevens.wsv_Wachtwoord)
+				url = String.Format("{0}?KD={1}&PW={2}&FMT=tcdbest4&VER=1&SPR=9&MODE=1&KAT=90", GetCartUri, Uri.EscapeDataString(If(_webshopGegevens.wsv_Gebruikersnaam, "")), Uri.EscapeDataString(If(_webshopGegevens.wsv_Wachtwoord, "")))
 			Else
-				url = String.Format("{0}?KD={1}&PW={2}&FMT=tcdbest4&VER=1&SPR=9&MODE=1&KAT=90", GetCartUri, _webshopGegevensPerPC.wsvpc_Gebruikersnaam, _webshopGegevensPerPC.wsvpc_Wachtwoord)
+				url = String.Format("{0}?KD={1}&PW={2}&FMT=tcdbest4&VER=1&SPR=9&MODE=1&KAT=90", GetCartUri, Uri.EscapeDataString(If(_webshopGegevensPerPC.wsvpc_Gebruikersnaam, "")), Uri.EscapeDataString(If(_webshopGegevensPerPC.wsvpc_Wachtwoord, "")))
 			End If
 			Using wc As New WebClient
 				Dim cartResult As String = wc.DownloadString(url)
