@@ -56,12 +56,14 @@ Namespace Webshop
 
         Public Overrides Function GetShopUri() As Uri
             Dim requestUri As String = String.Format("{0}security/tickets/ticket?securitykey={1}&installerLoginName={2}&installerPassword={3}",
-                                                     m_baseUrl, m_securityKey, m_userName, m_userPassword)
-            Dim httpClient As New HttpClient()
-            Dim response As HttpResponseMessage = httpClient.GetAsync(requestUri).Result
-            response.EnsureSuccessStatusCode()
+                                                     m_baseUrl, m_securityKey, HttpUtility.UrlEncode(m_userName), HttpUtility.UrlEncode(m_userPassword))
+            Using httpClient As New HttpClient()
+                Using response As HttpResponseMessage = httpClient.GetAsync(requestUri).Result
+                    response.EnsureSuccessStatusCode()
 
-            m_ticketResult = response.Content.ReadAsStringAsync().Result.DeserializeJson(Of TicketResult)()
+                    m_ticketResult = response.Content.ReadAsStringAsync().Result.DeserializeJson(Of TicketResult)()
+                End Using
+            End Using
 
             If Not m_ticketResult.MetaData Is Nothing AndAlso m_ticketResult.MetaData.IsError Then
                 Throw New Exception(String.Format("{0}{1}{2}{3}{4}{5}",
@@ -84,36 +86,41 @@ Namespace Webshop
         Public Overrides Function GetArtikelen(Optional ClearCart As Boolean = True) As System.Collections.Generic.List(Of EasyCore.Types.Artikel)
             Dim requestUri As String = String.Format("{0}carts/current?securitykey={1}&ticket={2}",
                                                      m_baseUrl, m_securityKey, m_ticketResult.TicketGuid)
-            Dim httpClient As New HttpClient()
-            Dim response As HttpResponseMessage = httpClient.GetAsync(requestUri).Result
-            response.EnsureSuccessStatusCode()
+            Using httpClient As New HttpClient()
+                Dim cart As Cart
+                Using response As HttpResponseMessage = httpClient.GetAsync(requestUri).Result
+                    response.EnsureSuccessStatusCode()
 
-            Dim cart As Cart = response.Content.ReadAsStringAsync().Result.DeserializeJson(Of Cart)()
+                    cart = response.Content.ReadAsStringAsync().Result.DeserializeJson(Of Cart)()
+                End Using
 
-            Dim artikelen As New List(Of EasyCore.Types.Artikel)()
-            For Each cartArticle As CartArticle In cart.CartArticles
-                Dim artikel As New EasyCore.Types.Artikel()
-                artikel.Aantal = cartArticle.Amount
-                artikel.Artikelnr = cartArticle.ArticleKeyInfo.ArticleNr
-                artikel.Brutoprijs = cartArticle.PriceInfo.Retail
-                If Not String.IsNullOrEmpty(cartArticle.ArticleKeyInfo.WsArticleId) Then
-                    ' Nieuwe koppeling op basis van Artikelnr van leverancier
-                    artikel.InternArtikelnrLeverancier = cartArticle.ArticleKeyInfo.WsArticleId
-                Else
-                    ' Oude koppeling op basis van grossiercode en artikelnummer
-                    artikel.InternArtikelnrLeverancier = Global.Prinevia.Common.StringFunctions.MaxLength($"{cartArticle.ArticleKeyInfo.FourceGroupId.ToString}|{cartArticle.ArticleKeyInfo.Brand}|{cartArticle.ArticleKeyInfo.ArticleNr}",
-                                                                                   25)
+                Dim artikelen As New List(Of EasyCore.Types.Artikel)()
+                For Each cartArticle As CartArticle In cart.CartArticles
+                    Dim artikel As New EasyCore.Types.Artikel()
+                    artikel.Aantal = cartArticle.Amount
+                    artikel.Artikelnr = cartArticle.ArticleKeyInfo.ArticleNr
+                    artikel.Brutoprijs = cartArticle.PriceInfo.Retail
+                    If Not String.IsNullOrEmpty(cartArticle.ArticleKeyInfo.WsArticleId) Then
+                        ' Nieuwe koppeling op basis van Artikelnr van leverancier
+                        artikel.InternArtikelnrLeverancier = cartArticle.ArticleKeyInfo.WsArticleId
+                    Else
+                        ' Oude koppeling op basis van grossiercode en artikelnummer
+                        artikel.InternArtikelnrLeverancier = Global.Prinevia.Common.StringFunctions.MaxLength($"{cartArticle.ArticleKeyInfo.FourceGroupId.ToString}|{cartArticle.ArticleKeyInfo.Brand}|{cartArticle.ArticleKeyInfo.ArticleNr}",
+                                                                                       25)
+                    End If
+                    artikel.Merk = cartArticle.ArticleKeyInfo.Brand
+                    artikel.Nettoprijs = cartArticle.PriceInfo.Net
+                    artikel.Omschrijving = cartArticle.ArticleDescription
+                    artikelen.Add(artikel)
+                Next
+                If ClearCart Then
+                    Using deleteResponse As HttpResponseMessage = httpClient.DeleteAsync(requestUri).Result
+                        deleteResponse.EnsureSuccessStatusCode()
+                    End Using
                 End If
-                artikel.Merk = cartArticle.ArticleKeyInfo.Brand
-                artikel.Nettoprijs = cartArticle.PriceInfo.Net
-                artikel.Omschrijving = cartArticle.ArticleDescription
-                artikelen.Add(artikel)
-            Next
-            If ClearCart Then
-                httpClient.DeleteAsync(requestUri).Result.EnsureSuccessStatusCode()
-            End If
 
-            Return artikelen
+                Return artikelen
+            End Using
         End Function
 
         Public Overrides Function KanDirectBestellen() As Boolean
@@ -125,21 +132,24 @@ Namespace Webshop
 
             Dim requestUri As String = String.Format("{0}carts/current?securitykey={1}&ticket={2}",
                                          m_baseUrl, m_securityKey, m_ticketResult.TicketGuid)
-            Dim httpClient = New HttpClient()
-            Dim x = httpClient.GetAsync(m_ticketResult.ShopUrl).Result
+            Using httpClient = New HttpClient()
+                Dim x = httpClient.GetAsync(m_ticketResult.ShopUrl).Result
+                x.Dispose()
 
-            Dim cart As New Cart()
-            cart.Remark = opmerking
-            cart.ShippingMethod = levermethode.WebshobOrderMethode
-            For Each artikel In artikelen
-                cart.AddArtikel(artikel, _kenteken, _autoMerkType)
-            Next
-            httpClient.DefaultRequestHeaders.Accept.Add(New Headers.MediaTypeWithQualityHeaderValue("application/json"))
-            Dim result As HttpResponseMessage = httpClient.PostAsync(requestUri, New StringContent(cart.SerializeJson(), Encoding.UTF8, "application/json")).Result
-            result.EnsureSuccessStatusCode()
-            Dim cart2 = result.Content.ReadAsStringAsync().Result.DeserializeJson(Of Cart)()
+                Dim cart As New Cart()
+                cart.Remark = opmerking
+                cart.ShippingMethod = levermethode.WebshobOrderMethode
+                For Each artikel In artikelen
+                    cart.AddArtikel(artikel, _kenteken, _autoMerkType)
+                Next
+                httpClient.DefaultRequestHeaders.Accept.Add(New Headers.MediaTypeWithQualityHeaderValue("application/json"))
+                Using result As HttpResponseMessage = httpClient.PostAsync(requestUri, New StringContent(cart.SerializeJson(), Encoding.UTF8, "application/json")).Result
+                    result.EnsureSuccessStatusCode()
+                    Dim cart2 = result.Content.ReadAsStringAsync().Result.DeserializeJson(Of Cart)()
 
-            Return New WebshopOrderResponse(CInt(cart2.OrderNumber) > 0, cart2.OrderNumber)
+                    Return New WebshopOrderResponse(CInt(cart2.OrderNumber) > 0, cart2.OrderNumber)
+                End Using
+            End Using
 
         End Function
 
@@ -171,11 +181,14 @@ Namespace Webshop
         Public Shared Function GetWholesalers() As List(Of Wholesaler)
             Dim requestUri As String = String.Format("https://api.grossier.nu/integrator/wholesalers?token={0}",
                                                      WholesalersToken)
-            Dim httpClient As New HttpClient()
-            Dim response As HttpResponseMessage = httpClient.GetAsync(requestUri).Result
-            response.EnsureSuccessStatusCode()
+            Dim wholesalers() As Wholesaler
+            Using httpClient As New HttpClient()
+                Using response As HttpResponseMessage = httpClient.GetAsync(requestUri).Result
+                    response.EnsureSuccessStatusCode()
 
-            Dim wholesalers() As Wholesaler = response.Content.ReadAsStringAsync().Result.DeserializeJson(Of Wholesaler())()
+                    wholesalers = response.Content.ReadAsStringAsync().Result.DeserializeJson(Of Wholesaler())()
+                End Using
+            End Using
 
             If wholesalers IsNot Nothing Then
                 Return wholesalers.ToList
