@@ -594,7 +594,7 @@ Public Class DboOrderDetailRow
             Return GetDecimalValue("od_KostprijsArbeid")
         End Get
         Set(ByVal value As Nullable(Of Decimal))
-            If GetDecimalValue("od_KostprijsArbeid") <> value Or OverwriteMode Then
+            If Not value.HasValue Or GetDecimalValue("od_KostprijsArbeid") <> value Or OverwriteMode Then
                 ' An absent value is stored as DBNull.Value, which the DataRow uses for SQL
                 ' NULL. It is written straight to m_linkedDataRow rather than through
                 ' SetDecimalValue.
