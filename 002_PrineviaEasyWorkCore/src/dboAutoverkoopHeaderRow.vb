@@ -17,6 +17,7 @@ Public Class DboAutoverkoopHeaderRow
 
     Private m_KlantInfo As DboRelKlantenRow = Nothing
     Private m_RelatieInfo As DboRelatiesRow = Nothing
+    Private m_GeladenKlantnr As Nullable(Of Integer) = Nothing
 
     ''' <summary>
     ''' Stays empty on rows built by either constructor or by GetAutoverkoopHeader. While it is
@@ -76,17 +77,21 @@ Public Class DboAutoverkoopHeaderRow
     End Function
 
     ''' <summary>
-    ''' This refetches only when nothing is cached or the cached klant has a different number, so it
+    ''' This refetches only when klantnr differs from the last klantnr loaded, so it
     ''' costs one query per klantnr change. When no klant is found, or kla_Relatienr is 0 or less,
-    ''' m_RelatieInfo is not reloaded.
+    ''' m_RelatieInfo is cleared.
     ''' </summary>
     Private Sub GetKlantInfo(ByVal klantnr As Integer)
         If (Not String.IsNullOrEmpty(Me.ConnectionString)) Then
-            If (m_KlantInfo Is Nothing OrElse (m_KlantInfo.kla_Klantnr <> klantnr)) Then
+            If (Not m_GeladenKlantnr.HasValue OrElse (m_GeladenKlantnr.Value <> klantnr)) Then
+                m_GeladenKlantnr = klantnr
                 m_KlantInfo = DboRelKlantenRow.GetKlant(Me.ConnectionString, klantnr)
                 NotifyPropertyChanged("KlantInfo")
                 If ((m_KlantInfo IsNot Nothing) AndAlso (m_KlantInfo.kla_Relatienr > 0)) Then
                     m_RelatieInfo = DboRelatiesRow.GetRelatie(Me.ConnectionString, m_KlantInfo.kla_Relatienr)
+                    NotifyPropertyChanged("RelatieInfo")
+                Else
+                    m_RelatieInfo = Nothing
                     NotifyPropertyChanged("RelatieInfo")
                 End If
             End If
@@ -181,7 +186,7 @@ Public Class DboAutoverkoopHeaderRow
                 SetIntegerValue("avh_Klantnr", value)
                 NotifyPropertyChanged("avh_Klantnr")
                 ' Both derived properties are announced so bound readers query them again. The
-                ' next get reloads because kla_Klantnr no longer matches.
+                ' next get reloads because the last klantnr loaded no longer matches.
                 NotifyPropertyChanged("KlantInfo")
                 NotifyPropertyChanged("RelatieInfo")
             End If
