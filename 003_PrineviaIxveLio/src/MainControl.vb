@@ -234,14 +234,19 @@ Public Class MainControl
 
         bvccGroepen.SuspendLayout()
 
-        ' Handlers are removed before Controls.Clear, which does not dispose the removed columns.
-        ' Otherwise a discarded column could still raise ItemSelected.
+        ' Handlers are removed before Controls.Clear, which does not dispose the removed columns,
+        ' so they are disposed afterwards. Otherwise a discarded column could still raise ItemSelected.
+        Dim oudeKolommen As New List(Of Control)
         For Each column As SelectionControlColumn In bvccGroepen.Controls
             If TypeOf column Is SelectionControlColumn Then
                 RemoveHandler DirectCast(column, SelectionControlColumn).ItemSelected, AddressOf SelectionControlColumn_ItemSelected
             End If
+            oudeKolommen.Add(column)
         Next
         bvccGroepen.Controls.Clear()
+        For Each oudeKolom As Control In oudeKolommen
+            oudeKolom.Dispose()
+        Next
 
         ' Every column docks Left, and the last control added is docked first. Adding in reverse
         ' therefore puts groepen(0) leftmost and keeps the catalogue order from left to right.
@@ -684,6 +689,9 @@ Public Class MainControl
             End If
 
         End If
+
+        ' The count is refreshed after the grid has posted the edited quantity.
+        BeginInvoke(New MethodInvoker(AddressOf UpdateWinkelwagenIcon))
     End Sub
 
     ''' <summary>
@@ -773,9 +781,10 @@ Public Class MainControl
             Dim art As Artikel = gvArtikelen.GetRow(rowHandle)
 
             If Not art.Afbeelding Is Nothing Then
-                Dim dialog As New ImageDialog With {.Caption = art.Artikelnr & " - " & art.Omschrijving, .Image = art.Afbeelding}
-                dialog.TopMost = True
-                dialog.ShowDialog(Me)
+                Using dialog As New ImageDialog With {.Caption = art.Artikelnr & " - " & art.Omschrijving, .Image = art.Afbeelding}
+                    dialog.TopMost = True
+                    dialog.ShowDialog(Me)
+                End Using
             End If
 
             e.Cancel = True
@@ -829,14 +838,15 @@ Public Class MainControl
     End Sub
 
     ''' <summary>
-    ''' A parked list is restarted only when the previous run ended through cancellation. On a
-    ''' normal finish the parked list is discarded.
+    ''' A parked list is started once the previous run has ended, whether that run was cancelled
+    ''' or finished normally.
     ''' </summary>
     Private Sub fImageCacher_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles fImageCacher.RunWorkerCompleted
 
-        If e.Cancelled Then
+        If e.Cancelled OrElse Not delayedFetchlist Is Nothing Then
             If Not delayedFetchlist Is Nothing Then
                 fImageCacher.RunWorkerAsync(delayedFetchlist)
+                delayedFetchlist = Nothing
             End If
         Else
             delayedFetchlist = Nothing
