@@ -25,7 +25,7 @@ Public Class SelectionControlColumn
                 If GlobalFunctions.IsDesignMode Then
                     Visible = True
                 Else
-                Visible = False
+                Visible = Not _HideWithoutdata
                 End If
             End If
 
