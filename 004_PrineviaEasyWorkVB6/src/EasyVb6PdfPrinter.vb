@@ -139,8 +139,9 @@ Public Class EasyVb6PdfPrinter
 
     Public Property Vb6FontCount() As Short
         Get
-            Dim fonts As New Drawing.Text.InstalledFontCollection()
-            Return fonts.Families.Count
+            Using fonts As New Drawing.Text.InstalledFontCollection()
+                Return fonts.Families.Count
+            End Using
         End Get
         Set(ByVal value As Short)
             ' Do nothing
@@ -256,13 +257,19 @@ Public Class EasyVb6PdfPrinter
     Public Property Vb6ForeColor() As Integer
         Get
             ' The colour is read through a Pen made from the current brush.
-            Dim p As New Drawing.Pen(m_doc.CurrentBrush)
-            ' The result is a full 32-bit ARGB value, and the high byte is alpha.
-            Return p.Color.ToArgb
+            Using p As New Drawing.Pen(m_doc.CurrentBrush)
+                ' The result is a full 32-bit ARGB value, and the high byte is alpha.
+                Return p.Color.ToArgb
+            End Using
         End Get
         Set(ByVal value As Integer)
-            ' FromArgb takes the high byte as alpha. For example, &HFFFF0000 gives opaque red.
-            m_doc.CurrentBrush = New Drawing.SolidBrush(Drawing.Color.FromArgb(value))
+            ' A value with a zero high byte is a VB6 RGB colour (&H00BBGGRR) and is drawn opaque.
+            If (value And &HFF000000) = 0 Then
+                m_doc.CurrentBrush = New Drawing.SolidBrush(Drawing.ColorTranslator.FromOle(value))
+            Else
+                ' FromArgb takes the high byte as alpha. For example, &HFFFF0000 gives opaque red.
+                m_doc.CurrentBrush = New Drawing.SolidBrush(Drawing.Color.FromArgb(value))
+            End If
         End Set
     End Property
 
@@ -339,7 +346,7 @@ Public Class EasyVb6PdfPrinter
 
     Public Property Vb6TwipsPerPixelX() As Single
         Get
-            Return CSng((20 * Vb6DPI) / 2.54)
+            Return CSng(1440 / Vb6DPI)
         End Get
         Set(ByVal value As Single)
             ' Do nothing
@@ -348,7 +355,7 @@ Public Class EasyVb6PdfPrinter
 
     Public Property Vb6TwipsPerPixelY() As Single
         Get
-            Return CSng((20 * Vb6DPI) / 2.54)
+            Return CSng(1440 / Vb6DPI)
         End Get
         Set(ByVal value As Single)
             ' Do nothing
