@@ -96,7 +96,7 @@ Public Class IxveLioVb6
     newItem.Artikelnr = artikelnr
     newItem.Artikelgroep = artikelgroep
     newItem.ArtikelID = artikelID
-    newItem.InternArtikelnr = internArtikelnr.ToString
+    newItem.InternArtikelnr = If(internArtikelnr, String.Empty)
     newItem.Omschrijving = omschrijving
     newItem.NettoPrijs = nettoprijs
     newItem.BrutoPrijs = brutoprijs
