@@ -480,6 +480,12 @@ Namespace Components
                         ' Log delete of activeFunctionKeysItem
                     End If
 
+                    If (search.Functietoetsen IsNot Nothing) AndAlso (search.ParentForm IsNot Nothing) Then
+                        RemoveHandler search.Functietoetsen.Functietoets_Ingedrukt, AddressOf Me.ActiveFunctionKeys_Functietoets_Ingedrukt
+                        RemoveHandler search.ParentForm.KeyDown, AddressOf search.Functietoetsen.Parent_KeyDown
+                        RemoveHandler search.ParentForm.KeyUp, AddressOf search.Functietoetsen.Parent_KeyUp
+                    End If
+
                     _activeFunctionKeysByForm.Remove(search)
                     search = _activeFunctionKeysByForm.LastOrDefault()
                 End If
@@ -558,7 +564,7 @@ Namespace Components
         ''' <summary>
         ''' Only the control owning the top entry may change the keys, and the answer is False when
         ''' the stack is empty. A sender inside a UcBaseFunctionkeysDevX is resolved to it first.
-        ''' Controls are compared by Name, so two controls with the same Name count as the same.
+        ''' Controls are compared by reference.
         ''' </summary>
         Private Function HasRights(sender As Object) As Boolean
             Dim activeControl As Control = Me.GetActiveControl()
@@ -586,7 +592,7 @@ Namespace Components
                 End If
             End If
 
-            Return String.Equals(senderControl.Name, activeControl.Name)
+            Return senderControl Is activeControl
         End Function
 
         Private Function GetActiveFunctietoetsen() As UcFunctieToetsen
