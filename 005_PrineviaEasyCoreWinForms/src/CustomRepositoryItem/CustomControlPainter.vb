@@ -35,9 +35,10 @@ Friend Class CustomControlPainter
 
         ' The control is rendered to a bitmap the size of the cell, then painted at the cell's
         ' location.
-        Dim controlBitmap As New Bitmap(info.Bounds.Width, info.Bounds.Height)
-        item.DrawControl.DrawToBitmap(controlBitmap, New Rectangle(0, 0, controlBitmap.Width, controlBitmap.Height))
-        info.Graphics.DrawImage(controlBitmap, info.Bounds.Location)
+        Using controlBitmap As New Bitmap(info.Bounds.Width, info.Bounds.Height)
+            item.DrawControl.DrawToBitmap(controlBitmap, New Rectangle(0, 0, controlBitmap.Width, controlBitmap.Height))
+            info.Graphics.DrawImage(controlBitmap, info.Bounds.Location)
+        End Using
     End Sub
 End Class
 End Namespace
