@@ -72,6 +72,7 @@ Public Class BackstageViewControl
             If (value Is Nothing) Then
                 If (m_controlGroupController IsNot Nothing) Then m_controlGroupController.Remove(Me)
             Else
+                If (m_controlGroupController IsNot Nothing AndAlso m_controlGroupController IsNot value) Then m_controlGroupController.Remove(Me)
                 value.Add(Me)
             End If
             m_controlGroupController = value
@@ -108,7 +109,7 @@ Public Class BackstageViewControl
                 If TypeOf itm Is DevExpress.XtraBars.Ribbon.BackstageViewTabItem Then
                     Dim viewTab As BackstageViewTabItem = CType(itm, BackstageViewTabItem)
                     ' Only the first child of a tab's content control counts as its module.
-                    If viewTab.ContentControl.HasChildren AndAlso TypeOf viewTab.ContentControl.Controls.Item(0) Is UcBaseFunctionkeysDevX Then
+                    If viewTab.ContentControl IsNot Nothing AndAlso viewTab.ContentControl.HasChildren AndAlso TypeOf viewTab.ContentControl.Controls.Item(0) Is UcBaseFunctionkeysDevX Then
                         CType(viewTab.ContentControl.Controls.Item(0), UcBaseFunctionkeysDevX).LabelMode = m_labelMode
                     End If
                 End If
