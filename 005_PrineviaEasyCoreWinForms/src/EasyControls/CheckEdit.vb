@@ -162,12 +162,14 @@ Public Class CheckEdit
     End Get
     Set(ByVal value As Object)
           ' Only values of ValueChecked's type are accepted. For example, with Boolean values a
-          ' string "1" falls back to DefaultValue, and if that is also of another type, to
-          ' ValueUnchecked.
+          ' string "1" falls back to DefaultValue (a Boolean DefaultValue selects ValueChecked or
+          ' ValueUnchecked), and if that is of another type, to ValueUnchecked.
           If value IsNot Nothing AndAlso Properties.ValueChecked.GetType Is value.GetType Then
         MyBase.EditValue = value
           ElseIf DefaultValue IsNot Nothing AndAlso Properties.ValueChecked.GetType Is DefaultValue.GetType Then
             MyBase.EditValue = DefaultValue
+          ElseIf TypeOf DefaultValue Is Boolean Then
+            MyBase.EditValue = If(CBool(DefaultValue), Properties.ValueChecked, Properties.ValueUnchecked)
           Else
             MyBase.EditValue = Properties.ValueUnchecked
           End If
