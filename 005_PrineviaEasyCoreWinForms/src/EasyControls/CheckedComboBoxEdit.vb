@@ -46,6 +46,9 @@ Public Class CheckedComboBoxEdit
           Me.m_controlGroupController.Remove(Me)
         End If
       Else
+        If Me.m_controlGroupController IsNot Nothing AndAlso Me.m_controlGroupController IsNot value Then
+          Me.m_controlGroupController.Remove(Me)
+        End If
         value.Add(Me)
       End If
       Me.m_controlGroupController = value
