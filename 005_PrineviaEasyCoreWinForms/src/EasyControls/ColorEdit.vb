@@ -54,6 +54,7 @@ Namespace EasyControls
                     ' registers it with the new one.
                     If Not m_controlGroupController Is Nothing Then m_controlGroupController.Remove(Me)
                 Else
+                    If Not m_controlGroupController Is Nothing AndAlso Not m_controlGroupController Is value Then m_controlGroupController.Remove(Me)
                     value.Add(Me)
                 End If
                 m_controlGroupController = value
