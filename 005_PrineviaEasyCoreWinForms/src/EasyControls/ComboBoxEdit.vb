@@ -81,6 +81,7 @@ Namespace EasyControls
         Private m_constantsTable As String
         Private m_constantsColumn As String
         Private m_labelMode As Boolean
+        Private m_labelFont As Font
 
         Private Const C_DialogOnError As String = "False"
         Private m_dialogOnError As Boolean
@@ -97,11 +98,13 @@ Namespace EasyControls
                 Return m_controlGroupController
             End Get
             Set(value As ucControlGroupController)
+                If value Is m_controlGroupController Then Exit Property
                 If value Is Nothing Then
                     ' Nothing detaches this control from the current controller. A non-null value
                     ' registers it with the new one.
                     If Not m_controlGroupController Is Nothing Then m_controlGroupController.Remove(Me)
                 Else
+                    If Not m_controlGroupController Is Nothing Then m_controlGroupController.Remove(Me)
                     value.Add(Me)
                 End If
                 m_controlGroupController = value
@@ -174,7 +177,8 @@ Namespace EasyControls
                     DirectCast(Properties, RepositoryItemTextEdit).AppearanceReadOnly.Options.UseBorderColor = True
                     ' The bold font is built from the current read-only font, so its family and
                     ' size stay the same.
-                    DirectCast(Properties, RepositoryItemTextEdit).AppearanceReadOnly.Font = New Font(DirectCast(Properties, RepositoryItemTextEdit).AppearanceReadOnly.Font, FontStyle.Bold)
+                    m_labelFont = New Font(DirectCast(Properties, RepositoryItemTextEdit).AppearanceReadOnly.Font, FontStyle.Bold)
+                    DirectCast(Properties, RepositoryItemTextEdit).AppearanceReadOnly.Font = m_labelFont
                     BackColor = Color.Transparent
 
                     DirectCast(Properties, RepositoryItemTextEdit).ReadOnly = True
@@ -191,6 +195,10 @@ Namespace EasyControls
                     ' This resets the whole read-only appearance, including the transparent border
                     ' and bold font, instead of restoring earlier values.
                     DirectCast(Properties, RepositoryItemTextEdit).AppearanceReadOnly.Assign(New AppearanceObject(AppearanceDefault.Empty))
+                    If m_labelFont IsNot Nothing Then
+                        m_labelFont.Dispose()
+                        m_labelFont = Nothing
+                    End If
                     DirectCast(Properties, RepositoryItemTextEdit).BorderStyle = borderstyle_backup
                     ' The focused back colour is used again only if one has actually been set.
                     DirectCast(Properties, RepositoryItemTextEdit).AppearanceFocused.Options.UseBackColor = DirectCast(Properties, RepositoryItemTextEdit).AppearanceFocused.BackColor <> Nothing
@@ -456,7 +464,7 @@ Namespace EasyControls
                 Case EcGlobals.EcDisplayFormat.Afstand, EcGlobals.EcDisplayFormat.Geldig, EcGlobals.EcDisplayFormat.Getal, EcGlobals.EcDisplayFormat.Telefoon
                     ' Empty or non-numeric input passes through this check. For example, with
                     ' MinValue 1 and MaxValue 10, typing 12 is cancelled and the old value stays.
-                    If UseMinMax AndAlso Not String.IsNullOrEmpty(e.NewValue) AndAlso IsNumeric(e.NewValue) Then
+                    If UseMinMax AndAlso Not DBNull.Value.Equals(e.NewValue) AndAlso Not String.IsNullOrEmpty(e.NewValue) AndAlso IsNumeric(e.NewValue) Then
                         If e.NewValue < MinValue Then
                             e.Cancel = True
                         ElseIf e.NewValue > MaxValue Then
