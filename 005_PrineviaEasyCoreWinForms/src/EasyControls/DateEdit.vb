@@ -270,6 +270,7 @@ Namespace EasyControls
 
       ' Instellen dat Enter verwijst naar het volgende besturingselement.
       Me.EnterMoveNextControl = CBool(C_EnterMoveNextControl)
+      Me.AllowMouseWheel = CBool(C_AllowMouseWheel)
 
       DialogOnError = CBool(C_DialogOnError)
     End Sub
@@ -296,7 +297,8 @@ Namespace EasyControls
       Dim ctrl As DateEdit = CType(sender, DateEdit)
       If e.KeyCode = Keys.Back Then ' backspace pressed
         ' Controleer dat er niet wordt achteruit gestapt van achter een punt of dubbele punt.
-        If ctrl.SelectionStart > 0 AndAlso ctrl.SelectedText.Length > 0 AndAlso CInt(ctrl.SelectedText) <= 1 Then
+        Dim selectedNumber As Integer
+        If ctrl.SelectionStart > 0 AndAlso ctrl.SelectedText.Length > 0 AndAlso Integer.TryParse(ctrl.SelectedText, selectedNumber) AndAlso selectedNumber <= 1 Then
           ctrl.SelectionStart = ctrl.SelectionStart - 1
           ctrl.SelectionLength = 0
           e.Handled = True
