@@ -46,7 +46,10 @@ Namespace EasyControls
                         m_controlGroupController.Remove(Me)
                     End If
                 Else
-                    ' A new controller is only added to; any earlier controller is not told.
+                    ' A new controller is added to; any different earlier controller is detached first.
+                    If m_controlGroupController IsNot Nothing AndAlso m_controlGroupController IsNot value Then
+                        m_controlGroupController.Remove(Me)
+                    End If
                     value.Add(Me)
                 End If
 
@@ -211,6 +214,9 @@ Namespace EasyControls
                         m_controlGroupController.Remove(Me)
                     End If
                 Else
+                    If m_controlGroupController IsNot Nothing AndAlso m_controlGroupController IsNot value Then
+                        m_controlGroupController.Remove(Me)
+                    End If
                     value.Add(Me)
                 End If
 
