@@ -132,7 +132,7 @@ Namespace EasyControls
             If maxLength > 0 Then
               regex = "[" & customFilterString & "]{0," & maxLength.ToString() & "}"
             Else
-              regex = "[" & customFilterString & "]"
+              regex = "[" & customFilterString & "]" & lenDescription
             End If
           End If
 
