@@ -66,7 +66,7 @@ Public Class GridView
         Set(ByVal value As Integer)
             If DesignMode = True Then Return
             ' An index past the last column is ignored and focus stays where it was.
-            If value <= Columns.Count - 1 Then
+            If value >= 0 AndAlso value <= Columns.Count - 1 Then
                 FocusedColumn = Columns(value)
             End If
         End Set
