@@ -687,10 +687,11 @@ Public Class GridViewMappedC1
 
         ' When accepted, the editor takes its value back from the cell, so a value a handler
         ' changed during the event is kept. When cancelled, the value captured before the write is
-        ' put back in the editor.
+        ' put back in the cell and in the editor.
         If e.Valid Then
             e.Value = Me.FocusedValue
         Else
+            SetFocusedRowCellValue(Me.FocusedColumn, oldFocusValue)
             e.Value = oldFocusValue
         End If
 
