@@ -56,11 +56,13 @@ Public Class GroupControl
             Return m_controlGroupController
         End Get
         Set(ByVal value As ucControlGroupController)
-            If value Is Nothing Then
-                If m_controlGroupController IsNot Nothing Then
-                    m_controlGroupController.Remove(Me)
-                End If
-            Else
+            If value Is m_controlGroupController Then
+                Return
+            End If
+            If m_controlGroupController IsNot Nothing Then
+                m_controlGroupController.Remove(Me)
+            End If
+            If value IsNot Nothing Then
                 value.Add(Me)
             End If
             m_controlGroupController = value
