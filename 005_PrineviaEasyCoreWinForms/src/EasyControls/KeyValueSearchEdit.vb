@@ -437,7 +437,10 @@ Public Class KeyValueSearchEdit
                 If m_controlGroupController IsNot Nothing Then
                     m_controlGroupController.Remove(Me)
                 End If
-            Else
+            ElseIf Value IsNot m_controlGroupController Then
+                If m_controlGroupController IsNot Nothing Then
+                    m_controlGroupController.Remove(Me)
+                End If
                 Value.Add(Me)
             End If
             m_controlGroupController = Value
@@ -543,8 +546,8 @@ Public Class KeyValueSearchEdit
         End If
 
         ' An EditValue that is not Nothing but matches no row is rejected even on an optional
-        ' field. A Nothing EditValue on an optional field passes.
-        If (Not e.Cancel AndAlso keyValue Is Nothing) And Me.EditValue IsNot Nothing Then
+        ' field. A Nothing or empty EditValue on an optional field passes.
+        If (Not e.Cancel AndAlso keyValue Is Nothing) AndAlso Me.EditValue IsNot Nothing AndAlso Not (TypeOf Me.EditValue Is String AndAlso CStr(Me.EditValue) = "") Then
             If String.IsNullOrEmpty(Me.ErrorDisplayText) Then
                 Me.ErrorText = "Ongeldige waarde."
             Else
