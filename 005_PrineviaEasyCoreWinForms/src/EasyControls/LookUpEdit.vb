@@ -48,10 +48,9 @@ Public Class LookUpEdit
         Set(ByVal value As ucControlGroupController)
             ' Assigning a controller registers this control with it, and assigning Nothing
             ' unregisters it from the current one.
-            If value Is Nothing Then
+            If value IsNot m_controlGroupController Then
                 If m_controlGroupController IsNot Nothing Then m_controlGroupController.Remove(Me)
-            Else
-                value.Add(Me)
+                If value IsNot Nothing Then value.Add(Me)
             End If
             m_controlGroupController = value
         End Set
@@ -234,7 +233,7 @@ Public Class LookUpEdit
             ' the flag always sets Office2003, whatever style was set before.
             If m_mandatoryField Then
                 Me.Properties.Appearance.BorderColor = Color.Blue
-                Me.Properties.BorderStyle = BorderStyles.NoBorder
+                Me.Properties.BorderStyle = BorderStyles.Simple
             Else
                 Me.Properties.Appearance.BorderColor = Nothing
                 Me.Properties.BorderStyle = BorderStyles.Office2003
