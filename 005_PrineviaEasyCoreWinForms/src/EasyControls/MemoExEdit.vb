@@ -62,11 +62,12 @@ Namespace EasyControls
       Set(ByVal value As ucControlGroupController)
 
 
-        ' Nothing unregisters this control from the current controller; any other value registers
-        ' it with the new one.
+        ' Nothing unregisters this control from the current controller; a different value moves
+        ' it to the new one.
         If value Is Nothing Then
           If Not m_controlGroupController Is Nothing Then m_controlGroupController.Remove(Me)
-        Else
+        ElseIf Not value Is m_controlGroupController Then
+          If Not m_controlGroupController Is Nothing Then m_controlGroupController.Remove(Me)
           value.Add(Me)
         End If
 
@@ -108,6 +109,7 @@ Namespace EasyControls
         Static borderStyleUpdateLabelMode As BorderStyles
         Static tabstopUpdateLabelMode As Boolean
         Static scrollbarUpdateLabelMode As ScrollBars
+        Static readOnlyUpdateLabelMode As Boolean
 
         'labelmode veranderd ?
         If m_labelMode <> value Then
@@ -123,6 +125,7 @@ Namespace EasyControls
             borderStyleUpdateLabelMode = Properties.BorderStyle
             tabstopUpdateLabelMode = TabStop
             scrollbarUpdateLabelMode = Properties.ScrollBars
+            readOnlyUpdateLabelMode = Properties.ReadOnly
 
             Properties.BorderStyle = BorderStyles.Simple
             Properties.AppearanceReadOnly.BorderColor = Color.Transparent
@@ -138,7 +141,7 @@ Namespace EasyControls
             Properties.ScrollBars = ScrollBars.None
             Me.TabStop = False
           Else
-            Properties.ReadOnly = False
+            Properties.ReadOnly = readOnlyUpdateLabelMode
             ' Resets the read-only appearance, dropping the transparent border and bold font set
             ' when entering label mode.
             Properties.AppearanceReadOnly.Assign(New AppearanceObject(DevExpress.Utils.AppearanceDefault.Empty))
