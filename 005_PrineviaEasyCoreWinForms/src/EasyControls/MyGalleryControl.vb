@@ -13,7 +13,7 @@ Namespace EasyControls
 
     ''' <summary>
     ''' Gallery whose items are reordered by dropping one item onto another. OnMouseUp raises
-    ''' GalleryItemClicked unless a drop has just reordered items.
+    ''' GalleryItemClicked for the left button unless a drop has just reordered items.
     ''' </summary>
     <ToolboxItem(True)> _
     <ToolboxBitmap(GetType(DevExpress.XtraBars.Ribbon.GalleryControl))> _
@@ -25,6 +25,9 @@ Namespace EasyControls
         ''' effect is Move.
         ''' </summary>
         Private m_DragCursor As Cursor
+        Private m_DragCursorImage As Image = Nothing
+        Private m_DragCursorSize As Size = Size.Empty
+        Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
         ''' <summary>
         ''' Only a completed drop sets this, so the mouse-up call that follows raises no click.
         ''' OnMouseUp clears it again.
@@ -47,13 +50,16 @@ Namespace EasyControls
                 Return Me.m_controlGroupController
             End Get
             Set(ByVal value As ucControlGroupController)
-                ' Only a Nothing assignment calls Remove, and only on the controller held at that
-                ' moment. A new controller gets Add before it is stored.
+                ' Remove is called on the controller held at that moment when it is cleared or
+                ' replaced. A new controller gets Add before it is stored.
                 If value Is Nothing Then
                     If Me.m_controlGroupController IsNot Nothing Then
                         Me.m_controlGroupController.Remove(Me)
                     End If
                 Else
+                    If Me.m_controlGroupController IsNot Nothing AndAlso Me.m_controlGroupController IsNot value Then
+                        Me.m_controlGroupController.Remove(Me)
+                    End If
                     value.Add(Me)
                 End If
                 Me.m_controlGroupController = value
@@ -121,7 +127,7 @@ Namespace EasyControls
 
         Protected Overrides Sub OnMouseUp(ByVal e As System.Windows.Forms.MouseEventArgs)
             downPoint = InvalidPoint
-            If Not m_Dragged Then
+            If Not m_Dragged AndAlso e.Button = Windows.Forms.MouseButtons.Left Then
                 ' Carries selectedItem, which can be Nothing.
                 RaiseEvent GalleryItemClicked(Me, New GalleryItemClickEventArgs(Nothing, Gallery, selectedItem))
             End If
@@ -141,6 +147,7 @@ Namespace EasyControls
                     ' The GalleryItem object itself is the drag data. DoDragDrop does not return
                     ' until the drag ends.
                     DoDragDrop(selectedItem, DragDropEffects.Move)
+                    downPoint = InvalidPoint
                 End If
             End If
         End Sub
@@ -182,7 +189,17 @@ Namespace EasyControls
 
             ' Fits the image inside ImageSize while keeping its proportions. A 64x32 image with a
             ' 32x32 ImageSize gives a 32x16 cursor.
-            m_DragCursor = New Cursor(ScaleBitmap(CType(gi.Image, Bitmap), MyGallery.ImageSize.Width, MyGallery.ImageSize.Height, True, False).GetHicon())
+            If m_DragCursor Is Nothing OrElse m_DragCursorImage IsNot gi.Image OrElse m_DragCursorSize <> MyGallery.ImageSize Then
+                If m_DragCursor IsNot Nothing Then
+                    DestroyIcon(m_DragCursor.Handle)
+                    m_DragCursor.Dispose()
+                End If
+                Using scaledBmp As Bitmap = ScaleBitmap(CType(gi.Image, Bitmap), MyGallery.ImageSize.Width, MyGallery.ImageSize.Height, True, False)
+                    m_DragCursor = New Cursor(scaledBmp.GetHicon())
+                End Using
+                m_DragCursorImage = gi.Image
+                m_DragCursorSize = MyGallery.ImageSize
+            End If
 
         End Sub
 
