@@ -32,7 +32,7 @@ Namespace EasyControls
     Private m_minValue As Double
     Private m_maxValue As Double
     Private m_useMinMax As Boolean
-    Private m_maxDecimals As Integer
+    Private m_maxDecimals As Integer = CInt(C_MaxDecimals)
     Private m_displayFormat As EcGlobals.EcDisplayFormat
     Private m_filterstring As String = ""
 
