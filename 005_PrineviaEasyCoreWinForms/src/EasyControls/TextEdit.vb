@@ -553,7 +553,7 @@ Public Class TextEdit
     End Sub
 
     Private Sub TextEdit_ParseEditValue(sender As Object, e As DevExpress.XtraEditors.Controls.ConvertEditValueEventArgs) Handles Me.ParseEditValue
-        If e.Value IsNot Nothing OrElse e.Value IsNot DBNull.Value Then
+        If e.Value IsNot Nothing AndAlso e.Value IsNot DBNull.Value Then
             ' Object leaves parsing to DevExpress. For numeric types, non-numeric text is left
             ' unhandled, so the default parsing applies. IsNumeric and the conversions follow the
             ' current culture.
