@@ -26,8 +26,11 @@ Namespace EasyControls
                         Me.m_controlGroupController.Remove(Me)
                     End If
                 Else
-                    ' Only a Nothing assignment calls Remove, and only on the controller held at
+                    ' Assigning a different controller calls Remove on the controller held at
                     ' that moment.
+                    If Me.m_controlGroupController IsNot Nothing AndAlso Me.m_controlGroupController IsNot value Then
+                        Me.m_controlGroupController.Remove(Me)
+                    End If
                     value.Add(Me)
                 End If
                 Me.m_controlGroupController = value
@@ -77,26 +80,26 @@ Namespace EasyControls
             If Not ContentImage Is Nothing Then
                 Select Case ContentImageAlignment
                     Case ContentAlignment.BottomCenter
-                        ' Offsets come from the clip rectangle's size. With 400x300 and a 100x50
+                        ' Offsets come from the client area's size. With 400x300 and a 100x50
                         ' image, MiddleCenter gives (150,125) and BottomRight gives (300,250). A
                         ' larger image gives negative offsets.
-                        imgStartPoint = New Point(CInt(((pevent.ClipRectangle.Width / 2) - (Me.ContentImage.Width / 2))), pevent.ClipRectangle.Height - Me.ContentImage.Height)
+                        imgStartPoint = New Point(CInt(((Me.ClientSize.Width / 2) - (Me.ContentImage.Width / 2))), Me.ClientSize.Height - Me.ContentImage.Height)
                     Case ContentAlignment.BottomLeft
-                        imgStartPoint = New Point(0, pevent.ClipRectangle.Height - Me.ContentImage.Height)
+                        imgStartPoint = New Point(0, Me.ClientSize.Height - Me.ContentImage.Height)
                     Case ContentAlignment.BottomRight
-                        imgStartPoint = New Point(pevent.ClipRectangle.Width - Me.ContentImage.Width, pevent.ClipRectangle.Height - Me.ContentImage.Height)
+                        imgStartPoint = New Point(Me.ClientSize.Width - Me.ContentImage.Width, Me.ClientSize.Height - Me.ContentImage.Height)
                     Case ContentAlignment.MiddleCenter
-                        imgStartPoint = New Point(CInt((pevent.ClipRectangle.Width / 2) - (Me.ContentImage.Width / 2)), CInt((pevent.ClipRectangle.Height / 2) - (Me.ContentImage.Height / 2)))
+                        imgStartPoint = New Point(CInt((Me.ClientSize.Width / 2) - (Me.ContentImage.Width / 2)), CInt((Me.ClientSize.Height / 2) - (Me.ContentImage.Height / 2)))
                     Case ContentAlignment.MiddleLeft
-                        imgStartPoint = New Point(0, CInt((pevent.ClipRectangle.Height / 2) - Me.ContentImage.Height / 2))
+                        imgStartPoint = New Point(0, CInt((Me.ClientSize.Height / 2) - Me.ContentImage.Height / 2))
                     Case ContentAlignment.MiddleRight
-                        imgStartPoint = New Point(pevent.ClipRectangle.Width - Me.ContentImage.Width, CInt((pevent.ClipRectangle.Height / 2) - (Me.ContentImage.Height / 2)))
+                        imgStartPoint = New Point(Me.ClientSize.Width - Me.ContentImage.Width, CInt((Me.ClientSize.Height / 2) - (Me.ContentImage.Height / 2)))
                     Case ContentAlignment.TopCenter
-                        imgStartPoint = New Point(CInt((pevent.ClipRectangle.Width / 2) - (Me.ContentImage.Width / 2)), 0)
+                        imgStartPoint = New Point(CInt((Me.ClientSize.Width / 2) - (Me.ContentImage.Width / 2)), 0)
                     Case ContentAlignment.TopLeft
                         imgStartPoint = New Point(0, 0)
                     Case ContentAlignment.TopRight
-                        imgStartPoint = New Point(pevent.ClipRectangle.Width - Me.ContentImage.Width, 0)
+                        imgStartPoint = New Point(Me.ClientSize.Width - Me.ContentImage.Width, 0)
                 End Select
                 ' Base painting runs with a transparent colour. The colour and image are then
                 ' drawn over it, so the colour lies beneath the image.
@@ -131,8 +134,8 @@ Namespace EasyControls
                     ' before VisibleChanged is raised.
                     Components.FunctionKeysManager.Instance.SetActiveControl(Me, Me)
                 End If
-                MyBase.OnVisibleChanged(e)
             End If
+            MyBase.OnVisibleChanged(e)
         End Sub
 
     End Class
