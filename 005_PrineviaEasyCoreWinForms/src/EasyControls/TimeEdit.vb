@@ -190,9 +190,10 @@ Partial Public Class TimeEdit
     '29-01-2006 Don't skip mask-character
     Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim xTimeEdit = DirectCast(sender, TimeEdit)
+        Dim selectedNumber As Integer
         ' Backspace over a selection whose number is 0 or 1 moves the caret one position left and
         ' deletes nothing. For example, "0" selected at position 3 leaves the caret at 2.
-        If e.KeyCode = Keys.Back AndAlso xTimeEdit.SelectionStart > 0 AndAlso xTimeEdit.SelectedText.Length > 0 AndAlso CInt(xTimeEdit.SelectedText) <= 1 Then
+        If e.KeyCode = Keys.Back AndAlso xTimeEdit.SelectionStart > 0 AndAlso xTimeEdit.SelectedText.Length > 0 AndAlso Integer.TryParse(xTimeEdit.SelectedText, selectedNumber) AndAlso selectedNumber <= 1 Then
             xTimeEdit.SelectionStart = xTimeEdit.SelectionStart - 1
             xTimeEdit.SelectionLength = 0
             e.Handled = True
