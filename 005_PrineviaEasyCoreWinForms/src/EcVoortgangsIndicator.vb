@@ -669,7 +669,8 @@ Public Class EcVoortgangsIndicator
             m_ProgressBar.P2Value = m_P2Value
             m_ProgressBar.P2Omschrijving = m_P2Omschrijving
 
-            m_ProgressBar.Text = m_text
+            m_ProgressBar.Melding = m_text
+            m_ProgressBar.Titel = m_Titel
             ' "/" divides as Double, and the result is rounded to Integer with banker's
             ' rounding. Example: base height 200 and bar height 75 give 100 - 37.5 = 62.5, so
             ' Top = 62.
@@ -689,13 +690,14 @@ Public Class EcVoortgangsIndicator
             Application.DoEvents()
         Else
             'Use thread
-            m_WaitForThreadStartEvent.Reset()
             If BackgroundWorker1 Is Nothing Then
+                m_WaitForThreadStartEvent.Reset()
                 BackgroundWorker1 = New System.ComponentModel.BackgroundWorker
                 BackgroundWorker1.WorkerSupportsCancellation = True
                 BackgroundWorker1.RunWorkerAsync()
             Else
                 If BackgroundWorker1.IsBusy = False AndAlso BackgroundWorker1.CancellationPending = False Then
+                    m_WaitForThreadStartEvent.Reset()
                     BackgroundWorker1.RunWorkerAsync()
                 End If
             End If
