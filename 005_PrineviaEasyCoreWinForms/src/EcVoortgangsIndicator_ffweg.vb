@@ -361,8 +361,9 @@ Public Class EcVoortgangsIndicator_ffweg
     ''' <param name="autoDisableBaseControl">moet de basecontrol on- en uitgeschakeld worden</param>
     ''' <remarks></remarks>
     Public Sub New(ByVal basecontrol As System.Windows.Forms.Control, ByVal autoDisableBaseControl As Boolean)
-        ' This constructor does not call InitializeComponent, so BackgroundWorker1 stays Nothing
-        ' here.
+        ' InitializeComponent also runs here, so BackgroundWorker1 is created by this constructor
+        ' too.
+        InitializeComponent()
         MyClass.BaseControl = basecontrol
         MyClass.AutoDisableBaseControl = autoDisableBaseControl
 
@@ -492,7 +493,7 @@ Public Class EcVoortgangsIndicator_ffweg
             Exit Sub
         End If
 
-        ' Checked for Nothing because the constructor that takes a base control creates no worker.
+        ' BackgroundWorker1 is checked for Nothing before use.
         If Not BackgroundWorker1 Is Nothing Then
             If BackgroundWorker1.IsBusy AndAlso Not BackgroundWorker1.CancellationPending Then
                 BackgroundWorker1.CancelAsync()
@@ -536,7 +537,11 @@ Public Class EcVoortgangsIndicator_ffweg
         ' Every value is copied from the stored fields, because the setters only forward to an
         ' indicator that already exists.
         If m_ProgressBar Is Nothing Then
-            m_ProgressBar = New UcVoortgangsIndicator()
+            ' The handle is created on this thread before the indicator is published, so other
+            ' threads see InvokeRequired and marshal their calls here.
+            Dim pb As New UcVoortgangsIndicator()
+            Dim pbHandle As IntPtr = pb.Handle
+            m_ProgressBar = pb
         End If
         m_ProgressBar.AllowRefocus = m_allowRefocus
         m_ProgressBar.Style = m_Style
@@ -718,7 +723,8 @@ Public Class EcVoortgangsIndicator_ffweg
             m_ProgressBar.P2Max = m_P2Max
             m_ProgressBar.P2Value = m_P2Value
             m_ProgressBar.P2Omschrijving = m_P2Omschrijving
-            m_ProgressBar.Text = m_text
+            m_ProgressBar.Melding = m_text
+            m_ProgressBar.Titel = m_Titel
 
             ' Centres the indicator within the host. For example, a host of 600 by 400 and an
             ' indicator of 270 by 100 give Top 150 and Left 165. CInt rounds halves to even, so
