@@ -40,7 +40,7 @@ Public Partial Class FrmBaseFunctionkeysDevX
         Dim currentControl As Control = baseControl
 
         AddHandler Enter, AddressOf Control_Enter
-        AddHandler Enter, AddressOf Control_Leave
+        AddHandler Leave, AddressOf Control_Leave
         Do
 
             ' This walks every control in tab order, starting from the form. Only focusable
