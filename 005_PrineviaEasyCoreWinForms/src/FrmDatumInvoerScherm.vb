@@ -92,8 +92,8 @@ Public Class FrmDatumInvoerScherm
         If MinDatum <> Nothing Then
             _SetFunctietoets.Invoke(UcFunctieToetsen.FunctionButton.FunctionKeys.F1, String.Format("{0:dd-MM-yyyy}", MinDatum), True, False, Nothing)
         End If
-        ' Without a maximum, MaxDatum is Date.MaxValue; F2 is offered only when a maximum is set.
-        If MaxDatum <> Date.MaxValue Then
+        ' Without a maximum, MaxDatum equals Nothing (Date.MinValue); F2 is offered only when a maximum is set.
+        If MaxDatum <> Nothing Then
             _SetFunctietoets.Invoke(UcFunctieToetsen.FunctionButton.FunctionKeys.F2, String.Format("{0:dd-MM-yyyy}", MaxDatum), True, False, Nothing)
         End If
         _SetFunctietoets.Invoke(UcFunctieToetsen.FunctionButton.FunctionKeys.F4_Terug, "Annuleren", True, False, Nothing)

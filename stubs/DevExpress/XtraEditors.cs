@@ -330,7 +330,7 @@ namespace DevExpress.XtraEditors.Repository
 		public RepositoryItemTimeEdit CalendarTimeProperties { get; } = new RepositoryItemTimeEdit();
 		public RepositoryItemTimeEdit VistaTimeProperties => CalendarTimeProperties;
 		public DateTime MinValue { get; set; } = DateTime.MinValue;
-		public DateTime MaxValue { get; set; } = DateTime.MaxValue;
+		public DateTime MaxValue { get; set; } = DateTime.MinValue;
 		public override object ParseText(string s) => string.IsNullOrWhiteSpace(s) ? null : DateTime.TryParse(s, out var t) ? (object)t : null;
 	}
 	public enum CalendarView { Default, Classic, TouchUI }
@@ -806,10 +806,10 @@ namespace DevExpress.XtraEditors
 			return cal;
 		}
 		protected override object PopupValue() => cal?.SelectionStart.Date;
-		/// <summary>A typed date outside MinValue..MaxValue is brought to the nearest limit when the editor validates; DateTime.MinValue is the null date.</summary>
+		/// <summary>A typed date outside MinValue..MaxValue is brought to the nearest limit when the editor validates; DateTime.MinValue is the null date, and a MaxValue of DateTime.MinValue (the default) sets no maximum.</summary>
 		protected override void OnValidatingCore(CancelEventArgs e)
 		{
-			if (EditValue is DateTime d && d != DateTime.MinValue && (d < Properties.MinValue || d > Properties.MaxValue)) EditValue = d < Properties.MinValue ? Properties.MinValue : Properties.MaxValue;
+			if (EditValue is DateTime d && d != DateTime.MinValue && (d < Properties.MinValue || Properties.MaxValue != DateTime.MinValue && d > Properties.MaxValue)) EditValue = d < Properties.MinValue ? Properties.MinValue : Properties.MaxValue;
 			base.OnValidatingCore(e);
 		}
 		public event SpinEventHandler Spin;
