@@ -141,7 +141,6 @@ Public Class FrmEditPopup
             Case UcFunctieToetsen.FunctionButton.FunctionKeys.F12_Verwerk
                 If Me.ValidateChildren Then
                     storeValue()
-                    Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 End If
 
         End Select
