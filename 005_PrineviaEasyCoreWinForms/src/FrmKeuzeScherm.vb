@@ -169,6 +169,7 @@ Public Class FrmKeuzeScherm
                 Me.TopMost = alwaysOnTop
                 '' Gebruik globale vorm als owner ontbreekt
                 If (owner Is Nothing) Then owner = GlobalFunctions.GetGlobalParentForm()
+                If (owner IsNot Nothing) Then Me.StartPosition = FormStartPosition.CenterParent
                 MyBase.ShowDialog(owner)
             End If
         Else
