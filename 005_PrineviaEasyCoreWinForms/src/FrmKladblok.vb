@@ -112,7 +112,7 @@ Public Class FrmKladblok
                 Me.DialogResult = Windows.Forms.DialogResult.Cancel
                 Me.Close()
             Case FunctionKeys.F5_Verwijder
-                If EcMsgBox.Show("Weet u zeker dat u deze memo wilt verwijderen?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Critical, "Waarschuwing...", Nothing, False) = MsgBoxResult.Yes Then
+                If EcMsgBox.Show("Weet u zeker dat u deze memo wilt verwijderen?", MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, "Waarschuwing...", Nothing, False) = MsgBoxResult.Yes Then
                     ' Clearing and then closing with OK reports Changed, or Unchanged if the memo
                     ' was already empty.
                     reText.Text = ""
