@@ -31,6 +31,8 @@ Partial Public Class FrmKladblokRtf
     Public Delegate Sub FinishedEventHandler(ByVal Text As String, ByVal Status As KLADBLOKSTATUS)
     Public Event Finished As FinishedEventHandler
 
+    Private m_RtfBaseline As String = ""
+
     Public Function ShowKladblok(Title As String, Text As String, Optional Modal As Boolean = True, Optional AutoClose As Boolean = False, Optional MagWijzigen As Boolean = True) As cKladblokResult
         Me.Text = Title
 
@@ -55,6 +57,8 @@ Partial Public Class FrmKladblokRtf
             pnlNieuweRegelInfo.Visible = True
         End If
 
+        m_RtfBaseline = reText.RtfText
+
         ' A modal call returns the result after the dialog closes. A modeless call returns Nothing
         ' at once.
         If Modal Then
@@ -69,8 +73,8 @@ Partial Public Class FrmKladblokRtf
 
     Private Sub frmDlgKladblok_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Plain Enter closes with Abort. Only on that path is the user asked whether to save, and
-        ' only when the editor's RTF differs from the text originally passed in.
-        If MyBase.DialogResult = DialogResult.Abort AndAlso reText.RtfText <> m_TextBuffer Then
+        ' only when the editor's RTF differs from the RTF as first loaded.
+        If MyBase.DialogResult = DialogResult.Abort AndAlso reText.RtfText <> m_RtfBaseline Then
             If EcMsgBox.Show("Wilt u de wijzigingen opslaan?", MsgBoxStyle.YesNo Or MsgBoxStyle.Information, "", Nothing, False) = MsgBoxResult.Yes Then
                 m_Result.Status = KLADBLOKSTATUS.Changed
             Else
@@ -78,7 +82,7 @@ Partial Public Class FrmKladblokRtf
             End If
         ElseIf MyBase.DialogResult = DialogResult.Cancel Then
             m_Result.Status = KLADBLOKSTATUS.Cancelled
-        ElseIf reText.RtfText <> m_TextBuffer Then
+        ElseIf reText.RtfText <> m_RtfBaseline Then
             m_Result.Status = KLADBLOKSTATUS.Changed
         Else
             m_Result.Status = KLADBLOKSTATUS.Unchanged
@@ -125,7 +129,7 @@ Partial Public Class FrmKladblokRtf
 			Case UcFunctieToetsen.FunctionButton.FunctionKeys.F5_Verwijder
 				If EcMsgBox.Show("Weet u zeker dat u deze memo wilt verwijderen?", MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, "Waarschuwing...", Nothing, False) = MsgBoxResult.Yes Then
 					' Clearing before closing with OK means FormClosing compares the emptied
-					' document against the original text.
+					' document against the text as first loaded.
 					reText.Text = ""
 					Me.DialogResult = System.Windows.Forms.DialogResult.OK
 					Me.Close()
