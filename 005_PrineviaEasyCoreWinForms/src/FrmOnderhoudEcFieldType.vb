@@ -48,6 +48,7 @@ Public Class FrmOnderhoudEcFieldType
         If Me.Context Is Nothing Then
             EcMsgBox.Show("Context is niet gezet!", Microsoft.VisualBasic.MsgBoxStyle.Critical)
             Me.Close()
+            Exit Sub
         End If
         Me.BindControls()
     End Sub
@@ -61,8 +62,13 @@ Public Class FrmOnderhoudEcFieldType
                     If Not Me.CurrentFieldType Is Nothing Then
                         Me.CurrentFieldType.Save(Me.Context)
                     End If
+                ElseIf result = Microsoft.VisualBasic.MsgBoxResult.Cancel Then
+                    m_isBinding = True
+                    lstFieldTypes.SelectedItem = Me.CurrentFieldType
+                    m_isBinding = False
+                    Exit Sub
                 Else
-                    ' Any answer other than Yes reloads the list from the store, dropping the
+                    ' Answering No reloads the list from the store, dropping the
                     ' unsaved edits.
                     Me.BindTypes()
                 End If
