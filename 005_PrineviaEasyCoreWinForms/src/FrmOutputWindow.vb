@@ -8,8 +8,8 @@ Public Class FrmOutputWindow
     Public Shared ReadOnly Property Instance() As FrmOutputWindow
         Get
             ' The first access creates and shows the shared window, and later accesses return that
-            ' same window.
-            If gInstance Is Nothing Then
+            ' same window until it is closed, after which a new one is created.
+            If gInstance Is Nothing OrElse gInstance.IsDisposed Then
                 gInstance = New FrmOutputWindow()
                 gInstance.Show()
             End If
