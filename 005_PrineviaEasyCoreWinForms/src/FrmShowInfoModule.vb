@@ -93,7 +93,7 @@ Public Class FrmShowInfoModule
         If Me.m_CloseOnLostFocus Then
             ' The form is shown modeless and messages are pumped until FormClosed sets the flag,
             ' so the caller still blocks. The result is always Ignore.
-            Me.Show()
+            MyBase.Show()
 
             Do
                 Thread.Sleep(10)
