@@ -14,6 +14,8 @@ Public Class FrmShowUcFunctionKeys
     ''' </summary>
     Shared g_ActiveIDedForms As New List(Of FrmShowUcFunctionKeys)
 
+    Private Declare Function DestroyIcon Lib "user32.dll" (hIcon As IntPtr) As Boolean
+
     Public Shared Function GetActiveForm(id As Guid) As FrmShowUcFunctionKeys
 
         Dim form As FrmShowUcFunctionKeys = Nothing
@@ -63,7 +65,11 @@ Public Class FrmShowUcFunctionKeys
 
         'Set icon
         If Not control.CaptionImage Is Nothing Then
-            Me.Icon = System.Drawing.Icon.FromHandle(control.CaptionImage.GetHicon)
+            Dim hIcon As IntPtr = control.CaptionImage.GetHicon
+            Using tmpIcon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
+                Me.Icon = CType(tmpIcon.Clone(), System.Drawing.Icon)
+            End Using
+            DestroyIcon(hIcon)
         End If
 
         control.GebruikExternFKeyControl = False
@@ -128,7 +134,7 @@ Public Class FrmShowUcFunctionKeys
         End If
 
         ' Registered forms leave the shared list when they close.
-        If Me.Id <> Guid.Empty Then g_ActiveIDedForms.Remove(Me)
+        If Me.Id <> Guid.Empty AndAlso Not e.Cancel Then g_ActiveIDedForms.Remove(Me)
 
     End Sub
 
