@@ -16,6 +16,9 @@ Public Class FrmUsernamePasswordScherm
         InitializeComponent()
 
         ' Voeg eventuele initialisaties toe na de InitializeComponent() aanroep.
+        Me.Omschrijving = "Voer uw gebruikersnaam" & Constants.vbCrLf & "en wachtwoord in."
+        Me.GebruikersnaamMaxLengte = 255
+        Me.WachtwoordMaxLengte = 255
 
     End Sub
 
@@ -67,6 +70,7 @@ Public Class FrmUsernamePasswordScherm
         End Get
         Set(value As Integer)
             _GebruikersnaamMaxLengte = value
+            txtGebruikersnaam.MaxLength = value
         End Set
     End Property
 
@@ -92,6 +96,7 @@ Public Class FrmUsernamePasswordScherm
         End Get
         Set(value As Integer)
             _WachtwoordMaxLengte = value
+            txtWachtwoord.MaxLength = value
         End Set
     End Property
 
