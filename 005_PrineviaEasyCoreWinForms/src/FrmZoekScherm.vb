@@ -473,7 +473,11 @@ Public Class FrmZoekScherm
                 End If
             Next
 
-            cmdstr = cmdstr & ") "
+            If i = 1 Then
+                cmdstr = ""
+            Else
+                cmdstr = cmdstr & ") "
+            End If
         End If
         Return cmdstr
     End Function
