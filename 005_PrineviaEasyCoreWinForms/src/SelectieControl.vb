@@ -53,18 +53,18 @@ Public Class SelectieControl
     Private Sub btnAdd_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
         If lstSelectieL.SelectedItem IsNot Nothing Then
             Dim oItem As SelectieItem = CType(lstSelectieL.SelectedItem, SelectieItem)
-            If Soort = SelectieSoort.SqlSorteren Then
-                If SorteerOplopend() Then
-                    oItem.Sortering = SelectieItemSortering.Oplopend
-                Else
-                    oItem.Sortering = SelectieItemSortering.Aflopend
-                End If
-            Else
-                oItem.Sortering = SelectieItemSortering.Geen
-            End If
             ' The item is added before it is removed. The left list sorts ascending, so an item
             ' moved back lands in name order.
             If lstSelectieR.Items.Count < MaxAantal Then
+                If Soort = SelectieSoort.SqlSorteren Then
+                    If SorteerOplopend() Then
+                        oItem.Sortering = SelectieItemSortering.Oplopend
+                    Else
+                        oItem.Sortering = SelectieItemSortering.Aflopend
+                    End If
+                Else
+                    oItem.Sortering = SelectieItemSortering.Geen
+                End If
                 lstSelectieR.Items.Add(oItem)
                 lstSelectieL.Items.Remove(oItem)
             Else
