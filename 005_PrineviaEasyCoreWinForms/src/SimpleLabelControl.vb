@@ -49,6 +49,7 @@ Partial Public Class SimpleLabelControl
     Public Sub New()
         MyBase.New()
         MyBase.Font = _DefaultFont
+        MyBase.AutoSize = True
 
     End Sub
 #End Region
