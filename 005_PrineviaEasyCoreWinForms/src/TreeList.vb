@@ -61,7 +61,7 @@ Public Class TreeList
                     oCurrentNode.Expanded = False
                 End If
                 If oCurrentNode.PrevVisibleNode IsNot Nothing Then
-                    oCurrentNode.PrevVisibleNode.Selected = True
+                    FocusedNode = oCurrentNode.PrevVisibleNode
                 End If
                 ' The key is marked handled before the base call, which still runs for every key.
                 e.Handled = True
@@ -72,9 +72,9 @@ Public Class TreeList
                 End If
                 If oCurrentNode.HasChildren Then
                     ' The node has subnodes
-                    oCurrentNode.FirstNode.Selected = True
+                    FocusedNode = oCurrentNode.FirstNode
                 ElseIf oCurrentNode.NextVisibleNode IsNot Nothing Then
-                    oCurrentNode.NextVisibleNode.Selected = True
+                    FocusedNode = oCurrentNode.NextVisibleNode
                 End If
                 e.Handled = True
             ElseIf e.KeyData = Keys.Enter Then
@@ -84,7 +84,7 @@ Public Class TreeList
                     If Not (oCurrentNode.Expanded) Then
                         oCurrentNode.Expanded = True
                     End If
-                    oCurrentNode.FirstNode.Selected = True
+                    FocusedNode = oCurrentNode.FirstNode
                 Else
                     'current node has no child nodes
                     RaiseEvent NodeClick(New NodeClickEventArgs With {.Node = oCurrentNode})
