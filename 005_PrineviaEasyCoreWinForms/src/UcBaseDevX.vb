@@ -309,10 +309,10 @@ Public Class UcBaseDevX
         RaiseEvent _AddHandlersUnkownControl(control, customHandlers)
         If customHandlers Then
           AddHandler control.Enter, AddressOf Control_Enter
-          If control.GetType().GetProperty("Validating") IsNot Nothing Then
+          If control.GetType().GetEvent("Validating") IsNot Nothing Then
             AddHandler control.Validating, AddressOf Control_Validating
           End If
-          If control.GetType().GetProperty("Validated") IsNot Nothing Then
+          If control.GetType().GetEvent("Validated") IsNot Nothing Then
             AddHandler control.Validated, AddressOf Control_Validated
           End If
         End If
