@@ -108,6 +108,7 @@ Public Class UcBaseFunctionkeysDevX
           ' if we set this to nothing we need to disable the use of the external control
           GebruikExternFKeyControl = False
           m_externeUcFunctieToetsen = Nothing
+          Me.SetFKeyHandlers()
         End If
       End If
     End Set
@@ -515,11 +516,11 @@ Public Class UcBaseFunctionkeysDevX
             Dim addHandlers As Boolean = False
             RaiseEvent _AddHandlersUnkownControl(control, addHandlers)
             If addHandlers Then
-              If control.GetType.GetProperty("Validating") IsNot Nothing Then
+              If control.GetType.GetEvent("Validating") IsNot Nothing Then
                 RemoveHandler control.Validating, AddressOf Control_Validating
                 AddHandler control.Validating, AddressOf Control_Validating
               End If
-              If control.GetType.GetProperty("Validated") IsNot Nothing Then
+              If control.GetType.GetEvent("Validated") IsNot Nothing Then
                 RemoveHandler control.Validated, AddressOf Control_Validated
                 AddHandler control.Validated, AddressOf Control_Validated
               End If
