@@ -116,8 +116,8 @@ Public Class UcDocumentViewer
             Case FunctionButton.FunctionKeys.F11
                 Select Case m_ActiveEditor
                     Case EcDocumentTypes.EditorTypes.PDF
-                        m_ControlPDF.ZoomMode = PdfZoomMode.FitToVisible
                         m_ControlPDF.ZoomFactor -= 1.0F
+                        m_ControlPDF.ZoomMode = PdfZoomMode.FitToVisible
                     Case EcDocumentTypes.EditorTypes.RichEdit
                         m_ControlRichEdit.ActiveView.ZoomFactor -= 0.1F
                     Case EcDocumentTypes.EditorTypes.Workbook
@@ -439,6 +439,10 @@ Public Class UcDocumentViewer
         m_RicheditInitialized = False
         gcSimpleGrid.DataSource = Nothing
         gvSimpleGrid.Columns.Clear()
+        For Each node As GridLevelNode In gcSimpleGrid.LevelTree.Nodes.Cast(Of GridLevelNode)().ToList()
+            If node.LevelTemplate IsNot Nothing Then node.LevelTemplate.Dispose()
+        Next
+        gcSimpleGrid.LevelTree.Nodes.Clear()
         m_HighliteSearchText = ""
     End Sub
     Public Sub PrintCurrentDocument()
@@ -542,7 +546,7 @@ Public Class UcDocumentViewer
                             CaptionImage = My.Resources.Resources.pdf_16x16
                         Case EcDocumentTypes.EditorTypes.Picturebox
                             m_ControlPicturebox = New EasyControls.PictureBox
-                            m_ControlPicturebox.Image = System.Drawing.Image.FromStream(str)
+                            m_ControlPicturebox.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(data))
                             m_ControlPicturebox.SizeMode = PictureBoxSizeMode.Zoom
                             m_ControlPicturebox.BorderStyle = System.Windows.Forms.BorderStyle.None
                             m_ControlActive = m_ControlPicturebox
