@@ -174,14 +174,16 @@ Public Class UcFunctieToetsen
       Dim lAutoHide As Boolean = If(m_verbergAlsNietActief, autoHide, False)
 
       ' Text goes before Enabled and AutoHide, because their setters work out visibility from the
-      ' current text. Each property is set only on a change, so its setter does not run again.
-      If lFunctietoets.Text <> lTekst Then
+      ' current text. Each property is set only on a change, so its setter does not run again;
+      ' AutoHide is also set after a text change, so visibility is worked out again.
+      Dim lTekstGewijzigd As Boolean = (lFunctietoets.Text <> lTekst)
+      If lTekstGewijzigd Then
         lFunctietoets.Text = lTekst
       End If
       If lFunctietoets.Enabled <> actief Then
         lFunctietoets.Enabled = actief
       End If
-      If lFunctietoets.AutoHide <> lAutoHide Then
+      If lTekstGewijzigd OrElse lFunctietoets.AutoHide <> lAutoHide Then
         lFunctietoets.AutoHide = lAutoHide
       End If
 
@@ -358,10 +360,13 @@ Public Class UcFunctieToetsen
         If Not e.Handled Then
           If Not g_ProcessingFunctionKeys Then
             g_ProcessingFunctionKeys = True
-            ' KeyCode converts straight to FunctionKeys because its values equal Keys.F1 to
-            ' Keys.F12.
-            Me.CheckFunctietoets(e.KeyCode)
-            g_ProcessingFunctionKeys = False
+            Try
+              ' KeyCode converts straight to FunctionKeys because its values equal Keys.F1 to
+              ' Keys.F12.
+              Me.CheckFunctietoets(e.KeyCode)
+            Finally
+              g_ProcessingFunctionKeys = False
+            End Try
           End If
           e.Handled = True
         End If
