@@ -84,6 +84,11 @@ Public Class UcProgrammaContainer
             ' Closing the first loaded screen shows no other screen.
             If (index > 0) Then
                 ShowProgramma(g_geladenProgrammas(index - 1))
+            Else
+                m_actiefProgramma = Nothing
+                If Not m_UcFunctieToetsen Is Nothing Then
+                    m_UcFunctieToetsen.FunctietoetsIngedrukt = Nothing
+                End If
             End If
         End If
         RemoveHandler programma._CloseUserControl, AddressOf UcBaseDevX__CloseUserControl
