@@ -246,9 +246,9 @@ Public Class UcProgrammaKop
     Private Sub UcProgrammaKop_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         If GlobalFunctions.IsDesignMode() Then Return
 
-        ' TimeSpan.Seconds is only the seconds part, not the total. A gap of 3 s and a gap of 63 s
-        ' both give 3 and both pass this test.
-        If _UpdateTooltipShown = DateTime.MinValue OrElse (Now - _UpdateTooltipShown).Seconds <= 5 Then
+        ' TimeSpan.TotalSeconds is the whole gap, so a gap of 3 s passes this test and a gap of
+        ' 63 s does not.
+        If _UpdateTooltipShown = DateTime.MinValue OrElse (Now - _UpdateTooltipShown).TotalSeconds <= 5 Then
             _UpdateTooltipShown = Now
             ToolTipController1.ShowHint(New DevExpress.Utils.ToolTipControllerShowEventArgs() With {.SuperTip = btnDownload.SuperTip, .ToolTipType = ToolTipType.SuperTip}, btnDownload)
         End If
@@ -257,7 +257,7 @@ Public Class UcProgrammaKop
     Private Sub UcProgrammaKop_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         If GlobalFunctions.IsDesignMode() Then Return
 
-        If _UpdateTooltipShown = DateTime.MinValue OrElse (Now - _UpdateTooltipShown).Seconds <= 5 Then
+        If _UpdateTooltipShown = DateTime.MinValue OrElse (Now - _UpdateTooltipShown).TotalSeconds <= 5 Then
             _UpdateTooltipShown = Now
             ToolTipController1.ShowHint(New DevExpress.Utils.ToolTipControllerShowEventArgs() With {.SuperTip = btnDownload.SuperTip, .ToolTipType = ToolTipType.SuperTip}, btnDownload)
         End If
