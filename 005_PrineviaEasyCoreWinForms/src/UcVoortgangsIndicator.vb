@@ -272,6 +272,8 @@ Public Class UcVoortgangsIndicator
             m_Timer.Stop()
             m_Timer = Nothing
         End If
+        kbHook?.Unhook()
+        kbHook = Nothing
     End Sub
 
     ''' <summary>
