@@ -33,7 +33,10 @@ Public Class ucCollapsibleGroupPanel
                 If Not m_controlGroupController Is Nothing Then
                     m_controlGroupController.Remove(Me)
                 End If
-            Else
+            ElseIf Not Value Is m_controlGroupController Then
+                If Not m_controlGroupController Is Nothing Then
+                    m_controlGroupController.Remove(Me)
+                End If
                 Value.Add(Me)
             End If
             m_controlGroupController = Value
