@@ -421,6 +421,7 @@ Public Class ucInfoPanel
             ' This places the image at its own size with no scaling, so a larger image can reach
             ' past the control's 19-pixel left and bottom padding into the content area.
             e.Graphics.DrawImage(img, 0, Me.Height - img.Height, img.Width, img.Height)
+            img.Dispose()
         End If
 
     End Sub
@@ -444,6 +445,7 @@ Public Class ucInfoPanel
             ' by ucInfoPanel_Paint. For an image 76 high and a panel 147 high, it is drawn at
             ' (-19, 89).
             e.Graphics.DrawImage(img, 0 - diff_x, (pnlContent.Height) - (img.Height) + diff_y - 5, img.Width, img.Height)
+            img.Dispose()
         End If
     End Sub
     ''' <summary>
@@ -463,6 +465,7 @@ Public Class ucInfoPanel
             ' With tlpContent 143 high and an image 76 high, the icon is drawn at (-21, 87) in
             ' tlpLeft's coordinates.
             e.Graphics.DrawImage(img, 0 - diff_x, (tlpContent.Height) - (img.Height) + diff_y - 5, img.Width, img.Height)
+            img.Dispose()
         End If
     End Sub
 #End Region
