@@ -130,7 +130,10 @@ Public Class ucInfoPanelChart
             Dim KeuzeIcon As System.Drawing.Image = Me.getIconImage(Me.IconType)
             ' The icon lands in the 19-pixel left and bottom padding. The content panels paint the
             ' part that overlaps them.
-            If KeuzeIcon IsNot Nothing Then e.Graphics.DrawImage(KeuzeIcon, 0, Me.Height - KeuzeIcon.Height, KeuzeIcon.Width, KeuzeIcon.Height)
+            If KeuzeIcon IsNot Nothing Then
+                e.Graphics.DrawImage(KeuzeIcon, 0, Me.Height - KeuzeIcon.Height, KeuzeIcon.Width, KeuzeIcon.Height)
+                KeuzeIcon.Dispose()
+            End If
         End If
     End Sub
 
@@ -143,6 +146,7 @@ Public Class ucInfoPanelChart
 
 
             If Me.IconType = ucInfoPanelChart.IconTypes.Pie_Chart Then
+                If KeuzeIcon IsNot Nothing Then KeuzeIcon.Dispose()
                 KeuzeIcon = My.Resources.IP_PieChart_76x76
             End If
 
@@ -156,6 +160,7 @@ Public Class ucInfoPanelChart
 
             If KeuzeIcon IsNot Nothing Then
                 e.Graphics.DrawImage(KeuzeIcon, 0 - inParentLocationX, Me.pnlContent.Height - KeuzeIcon.Height + inParentLocationY - 5, KeuzeIcon.Width, KeuzeIcon.Height)
+                KeuzeIcon.Dispose()
             End If
 
         End If
@@ -170,6 +175,7 @@ Public Class ucInfoPanelChart
 
 
             If Me.IconType = ucInfoPanelChart.IconTypes.Pie_Chart Then
+                If KeuzeIcon IsNot Nothing Then KeuzeIcon.Dispose()
                 KeuzeIcon = My.Resources.IP_PieChart_76x76
             End If
 
@@ -180,6 +186,7 @@ Public Class ucInfoPanelChart
 
             If KeuzeIcon IsNot Nothing Then
                 e.Graphics.DrawImage(KeuzeIcon, 0 - inParentLocationX, tlpContent.Height - KeuzeIcon.Height + inParentLocationY - 5, KeuzeIcon.Width, KeuzeIcon.Height)
+                KeuzeIcon.Dispose()
             End If
 
         End If
