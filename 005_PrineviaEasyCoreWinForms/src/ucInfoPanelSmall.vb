@@ -180,6 +180,7 @@ Public Class ucInfoPanelSmall
                 ' The icon is drawn at its own size, with its bottom edge on the control's bottom
                 ' edge.
                 e.Graphics.DrawImage(icon, 0, Me.Height - icon.Height, icon.Width, icon.Height)
+                icon.Dispose()
             End If
         End If
     End Sub
@@ -193,19 +194,21 @@ Public Class ucInfoPanelSmall
             Dim icon = getIconImage(Me.IconType)
             Select Case Me.IconType
                 Case IconTypes.Pie_Chart
+                    icon.Dispose()
                     icon = My.Resources.IP_PieChart_76x76
             End Select
             Dim horvert As Integer = 0
             ' Offsets are taken through screen coordinates, so they hold however deeply the panel
             ' is nested. With the designer layout, horvert is 19 and verticaal is 23, so the
-            ' icon's top is at y = 147 - height + 23 - 5 = 165 - height.
+            ' icon's top is at y = 189 - height - 23 = 166 - height.
             horvert = Me.pnlContent.PointToScreen(New System.Drawing.Point(0, 0)).X - Me.PointToScreen(New System.Drawing.Point(0, 0)).X
 
             Dim verticaal As Integer = 0
             verticaal = Me.pnlContent.PointToScreen(New System.Drawing.Point(0, 0)).Y - Me.PointToScreen(New System.Drawing.Point(0, 0)).Y
 
             If icon IsNot Nothing Then
-                e.Graphics.DrawImage(icon, 0 - horvert, Me.pnlContent.Height - icon.Height + verticaal - 5, icon.Width, icon.Height)
+                e.Graphics.DrawImage(icon, 0 - horvert, Me.Height - icon.Height - verticaal, icon.Width, icon.Height)
+                icon.Dispose()
             End If
         End If
     End Sub
@@ -215,11 +218,12 @@ Public Class ucInfoPanelSmall
             Dim icon = getIconImage(Me.IconType)
             Select Case Me.IconType
                 Case IconTypes.Pie_Chart
+                    icon.Dispose()
                     icon = My.Resources.IP_PieChart_76x76
             End Select
             Dim horvert As Integer = 0
             ' With the designer layout, the 2-pixel panel border gives horvert 21 and verticaal
-            ' 25, so the icon's top is at y = 143 - height + 25 - 5 = 163 - height.
+            ' 25, so the icon's top is at y = 189 - height - 25 = 164 - height.
             horvert = Me.tlpContent.PointToScreen(New System.Drawing.Point(0, 0)).X - Me.PointToScreen(New System.Drawing.Point(0, 0)).X
 
             Dim verticaal As Integer = 0
@@ -227,7 +231,8 @@ Public Class ucInfoPanelSmall
 
 
             If icon IsNot Nothing Then
-                e.Graphics.DrawImage(icon, 0 - horvert, Me.tlpContent.Height - icon.Height + verticaal - 5, icon.Width, icon.Height)
+                e.Graphics.DrawImage(icon, 0 - horvert, Me.Height - icon.Height - verticaal, icon.Width, icon.Height)
+                icon.Dispose()
             End If
         End If
     End Sub
