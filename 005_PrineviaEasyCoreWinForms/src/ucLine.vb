@@ -76,7 +76,9 @@ Public Class UcLine
         Else
             m_Length = PictureBox1.Height
         End If
+        Dim oldImage As Image = PictureBox1.Image
         PictureBox1.Image = DrawLine(m_lineColor, m_Length, m_horizontal, m_fadedTips)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     Private Function DrawLine(ByVal color As Color, ByVal length As Integer, ByVal horizontal As Boolean, ByVal fadedTips As Boolean) As Image
@@ -91,6 +93,8 @@ Public Class UcLine
                     Dim g As Graphics = Graphics.FromImage(bm)
                     Dim pen As New Pen(color, 1)
                     g.DrawLine(pen, 0, 0, length, 0)
+                    pen.Dispose()
+                    g.Dispose()
 
                     If fadedTips Then
                         ' Example: length 120 gives a fade of 20, so alpha rises in steps of 12.75
@@ -114,6 +118,8 @@ Public Class UcLine
                     Dim g As Graphics = Graphics.FromImage(bm)
                     Dim pen As New Pen(color, 1)
                     g.DrawLine(pen, 0, 0, 0, length)
+                    pen.Dispose()
+                    g.Dispose()
 
                     If fadedTips Then
                         Dim fadeLength As Integer = Math.Round(length / 6)
