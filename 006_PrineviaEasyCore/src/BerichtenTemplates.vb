@@ -123,7 +123,7 @@ Public Class EcBerichtenTemplate
       Dim deValue As String
       ' NULL columns become empty text, so the placeholder is removed instead of being left in
       ' the message.
-      If dr.IsNull(deField.DataField) Then
+      If dr Is Nothing OrElse dr.IsNull(deField.DataField) Then
         deValue = String.Empty
       Else
         deValue = dr.Item(deField.DataField)
