@@ -1,3 +1,4 @@
+Imports System.Net
 Imports System.Text
 Imports Prinevia.QuickORM
 
@@ -27,10 +28,10 @@ Namespace Communication
       returnValue.AppendLine("<table>")
       ' Unlike the surrounding calls, AppendFormat adds no line break. A Nothing Destination gives
       ' an empty cell.
-      returnValue.AppendFormat("<tr><td>Ontvanger</td><td>:</td><td>{0}</td></tr>", Destination)
+      returnValue.AppendFormat("<tr><td>Ontvanger</td><td>:</td><td>{0}</td></tr>", WebUtility.HtmlEncode(Destination))
       returnValue.AppendLine("</table>")
       returnValue.AppendLine("<pre>")
-      returnValue.AppendLine(Message)
+      returnValue.AppendLine(WebUtility.HtmlEncode(Message))
       returnValue.AppendLine("</pre>")
       returnValue.AppendLine("</body>")
       returnValue.AppendLine("</html>")
