@@ -27,9 +27,10 @@ Public Class ALDETOR_DataDictionary
 			
         End If
         ' A table is loaded only once. Later calls reuse the cached DataTable and do not query
-        ' again.
-        If Ds.Tables.Contains(pTable) = False Then
+        ' again, unless pClearFirst is set.
+        If pClearFirst OrElse Ds.Tables.Contains(pTable) = False Then
             Con.Open()
+            Try
             Dim vSql As String = ""
             ModDatabase.AddStr(vSql, "Select * From A_DD")
             ModDatabase.AddStr(vSql, "Where DatabaseName = @DatabaseName")
@@ -43,8 +44,11 @@ Public Class ALDETOR_DataDictionary
             m_Sd.SelectCommand.Parameters.AddWithValue("@TableName", If(pTable, ""))
             m_Sd.SelectCommand.CommandTimeout = ModDatabase.gCommandTimeout
             m_Sd.Fill(Ds, pTable)
+            Finally
             Con.Close()
+            End Try
         End If
+        Open = True
 		
     End Function
     Function Update(ByVal pTable As String) As Boolean
