@@ -38,8 +38,8 @@ Public Class ALDETOR_DataReader
     Public Sub Dispose() Implements IDisposable.Dispose
 
         m_Connection = Nothing
-        m_SqlCom.Dispose()
-        m_Dr.Close()
+        If m_SqlCom IsNot Nothing Then m_SqlCom.Dispose()
+        If m_Dr IsNot Nothing Then m_Dr.Close()
 
     End Sub
 End Class
