@@ -15,6 +15,7 @@ Namespace Database
         Function Find(key As Object) As DataRow
             Find = Nothing
             Columns(0).Unique = True
+            If PrimaryKey.Length = 0 Then PrimaryKey = New DataColumn() {Columns(0)}
 
             Find = Rows.Find(key)
 
@@ -115,7 +116,7 @@ Namespace Database
                 RowPointer = intResult
             End Get
             Set(value As Integer)
-                If value <= Count() Or value >= 1 Then 'Mag in aantal rijen +1 zetten (om aan te geven dat het eind is).
+                If value <= Count() + 1 AndAlso value >= 0 Then 'Mag in aantal rijen +1 zetten (om aan te geven dat het eind is).
                     iRowPointer = value
                 End If
             End Set
