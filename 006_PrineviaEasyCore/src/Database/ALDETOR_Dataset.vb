@@ -147,7 +147,7 @@ Public Class ALDETOR_DataSet
         End If
 
         If m_Ds.Tables(0).Rows.Count = 0 Then
-            Return False
+            Return True
         End If
 
         If iRowPointer = m_Ds.Tables(0).Rows.Count + 1 Then
@@ -183,7 +183,7 @@ Public Class ALDETOR_DataSet
             Return iRowPointer
         End Get
         Set(ByVal value As Integer)
-            If value <= Count() Or value >= 1 Then
+            If value <= Count() AndAlso value >= 0 Then
                 iRowPointer = value
             End If
         End Set
@@ -195,7 +195,7 @@ Public Class ALDETOR_DataSet
             Throw New Exception("Error in ALDETOR_Dataset. Not instantiated with a valid connection.")
         End If
 
-        Return OpenTable(pSql, m_Connection, pTableName, pClearAll, , conflictOption)
+        Return OpenTable(pSql, m_Connection, pTableName, pClearAll, Hierarchical, conflictOption)
     End Function
 
     Public Function OpenTable(ByVal pSql As String, pCon As ALDETOR_DBConnection,
@@ -291,12 +291,14 @@ Public Class ALDETOR_DataSet
                     Next
                 Next
                 AddStr(gFaultText, sErr)
-                AddStr(gFaultText, m_Sd.UpdateCommand.CommandText)
-                AddStr(gFaultText, "")
-                Dim oParameter As SqlParameter
-                For Each oParameter In m_Sd.UpdateCommand.Parameters
-                    AddStr(gFaultText, oParameter.ParameterName + ": " + oParameter.Value.ToString)
-                Next
+                If Not (m_Sd.UpdateCommand Is Nothing) Then
+                    AddStr(gFaultText, m_Sd.UpdateCommand.CommandText)
+                    AddStr(gFaultText, "")
+                    Dim oParameter As SqlParameter
+                    For Each oParameter In m_Sd.UpdateCommand.Parameters
+                        AddStr(gFaultText, String.Format("{0}: {1}", oParameter.ParameterName, oParameter.Value))
+                    Next
+                End If
                 AddStr(gFaultText, "")
                 Throw New Exception(ex.Message, ex)
             Catch ex As SqlTypes.SqlTypeException
@@ -441,6 +443,7 @@ Public Class ALDETOR_DataSet
         Else
             State = AtlDsState.NoTables
         End If
+        Return True
     End Function
 
     Public Sub AddDataSqlDataReader(ByVal pDr As SqlDataReader, ByVal pTableName As String)
@@ -689,8 +692,10 @@ Public Class ALDETOR_DataSet
                 Else
                     If Ds.Tables.Count = 1 Then
                         State = AtlDsState.SingleTableNoRecords
+                    ElseIf Hierarchical = True Then
+                        State = AtlDsState.MultiTableHierarchical
                     Else
-                        State = AtlDsState.NoTables
+                        State = AtlDsState.MultiTable
                     End If
                 End If
             Catch ex As System.InvalidOperationException
