@@ -450,6 +450,7 @@ Public Class EbCrediteurFactuur
             Specificatienr = dr.Item("Specificatienr")
             Factuurdatum = dr.Item("Factuurdatum")
             Blokkade = dr.Item("Blokkade")
+            Definitief = dr.Item("Definitief")
         End If
     End Sub
 
@@ -504,9 +505,9 @@ Public Class EbCrediteurFactuur
         cmd.AddSqlParameter("@journaalnr", Journaalnr)
         cmd.AddSqlParameter("@boekstuknr", Boekstuknr)
         cmd.AddSqlParameter("@betaaltermijn", Betaaltermijn)
-        ' The stored payment-order date is always this fixed date, whatever DatumBetaalopdracht
-        ' holds.
-        cmd.AddSqlParameter("@datumBetaalopdracht", #01/01/1980#)
+        ' The stored payment-order date falls back to this fixed date when DatumBetaalopdracht
+        ' was never set.
+        cmd.AddSqlParameter("@datumBetaalopdracht", If(DatumBetaalopdracht = Date.MinValue, #01/01/1980#, DatumBetaalopdracht))
         cmd.AddSqlParameter("@betaalopdrachtnr", Betaalopdrachtnr)
         cmd.AddSqlParameter("@betalingAfgeschreven", BetalingAfgeschreven)
         cmd.AddSqlParameter("@bedragKredietbeperking", BedragKredietbeperking)
@@ -532,9 +533,9 @@ Public Class EbCrediteurFactuur
             Throw New EbException(EbExceptionCode.CrediteurFactuurKanNietGewijzigdWorden, "De inkoopfactuur is al definitief.")
         End If
 
-        ' The returned number is adopted only when the field holds -1 and the return is positive.
-        ' VB's And evaluates both sides.
-        If m_internFactuurnr = -1 And nieuwFactuurnr > 0 Then
+        ' The returned number is adopted only when the field holds 0 or less and the return is
+        ' positive. VB's And evaluates both sides.
+        If m_internFactuurnr <= 0 And nieuwFactuurnr > 0 Then
             m_internFactuurnr = nieuwFactuurnr
             NotifyPropertyChanged("InternFactuurnr")
         End If
