@@ -128,12 +128,14 @@ Namespace EasyBook
         ''' </summary>
         Private Shared Function GetSpecialeDagboeknrs(context As EbContext) As String()
             Dim config As EbConfiguratie = EbConfiguratie.GetWaarde(context, EbConfiguratieOptie.SpecialeDagboeken)
+            If config Is Nothing Then Return New String() {}
             Dim s As String() = config.ToString.Split(","c)
+            Dim nrs As New List(Of String)
             For i As Integer = 0 To s.Length - 1
                 config = EbConfiguratie.GetWaarde(context, s(i))
-                s(i) = config.ToString
+                If config IsNot Nothing Then nrs.Add(config.ToString)
             Next
-            Return s
+            Return nrs.ToArray
         End Function
 
         Private Shared Function GetDatatableByZoekString(context As EbContext, zoekString As String, filterSpecialeDagboeken As Boolean) As DataTable
@@ -152,7 +154,7 @@ Namespace EasyBook
                 Next
                 ' Appending works only while the statement text ends where another AND condition
                 ' may follow.
-                cmd.CommandText &= String.Format(" AND (EbDagboek.Dagboeknr NOT IN ({0}))", Join(names, ","))
+                If nrs.Length > 0 Then cmd.CommandText &= String.Format(" AND (EbDagboek.Dagboeknr NOT IN ({0}))", Join(names, ","))
             End If
             Return cmd.GetDataTable
         End Function
