@@ -434,6 +434,7 @@ Public Class EbDebiteurFactuur
     Factuurdatum = CDate(dr("Factuurdatum"))
     AantalAanmaningen = dr("AantalAanmaningen")
     Memo = dr("Memo")
+    Definitief = CBool(dr("Definitief"))
   End Sub
 #End Region
 #Region " OBJECT MANAGEMENT "
