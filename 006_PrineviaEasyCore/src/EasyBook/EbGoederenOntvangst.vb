@@ -139,6 +139,9 @@ Public Class EbGoederenOntvangst
 
         ' The new list needs its own handler, and "Items" must be raised because bound controls
         ' still hold the old list.
+        RemoveHandler m_items.ListChanged, AddressOf ItemVeranderd
+        m_items.RaiseListChangedEvents = False
+        m_items.Clear()
         m_items = nieuweItems
         m_items.RaiseListChangedEvents = True
         AddHandler m_items.ListChanged, AddressOf ItemVeranderd
