@@ -239,7 +239,9 @@ Namespace EasyBook
       ''' <param name="definitief">Of de journaalpost definitief is</param>
       Public Sub New(context As EbContext, journaalnr As Integer, definitief As Boolean)
          MyBase.New(context)
-         ' The day book and booking date come only from the loaded rows.
+         ' The day book and booking date come from the loaded rows. Without rows the placeholder
+         ' day book stays.
+         m_dagboek = New EbDagboek(-1, "<>", -1, "<>", "<>", "<>", False)
          BindData(journaalnr, definitief)
       End Sub
 #End Region
@@ -638,24 +640,25 @@ Namespace EasyBook
             Throw New EbException(EbExceptionCode.JournaalpostIsNietSluitend, String.Format("De journaalpost met journaalnummer {0} is niet sluitend.", Me.Journaalnr))
          End If
 
+         Dim definitiefJournaalnr As Integer
          Using ecn As New ExtSqlConnection(Context.ConnectionString)
             Try
                ecn.BeginTransaction()
 
                ' The final number is drawn through the same connection, inside the transaction.
                Dim volgnr As New EbVolgnummer(Context, ecn, "Journaalnr")
-               Dim definitiefJournaalnr As Integer = volgnr.volgnummer
+               definitiefJournaalnr = volgnr.volgnummer
                MaakDefinitief(ecn, m_journaalnr, definitiefJournaalnr)
 
                ecn.CommitTransaction()
-               ' The entry is reloaded only after the commit, reading the rows as final under the
-               ' new number.
-               BindData(definitiefJournaalnr, True)
             Catch e As Exception
                ecn.RollbackTransaction()
                Throw New EbException(EbExceptionCode.VerwerkenJournaalpostMislukt, e.Message, e.InnerException)
             End Try
          End Using
+         ' The entry is reloaded only after the commit, reading the rows as final under the
+         ' new number.
+         BindData(definitiefJournaalnr, True)
       End Sub
 
       ''' <summary>
