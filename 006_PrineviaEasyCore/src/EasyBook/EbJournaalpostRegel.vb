@@ -133,6 +133,7 @@ Namespace EasyBook
 					m_kostenplaatsnr = value
 					BindKostenplaatsOmschrijving()
 					NotifyPropertyChanged()
+					NotifyPropertyChanged(NameOf(KostenplaatsOmschrijving))
 				End If
 			End Set
 		End Property
