@@ -189,14 +189,14 @@ Namespace EasyBook
         Public ReadOnly Property BankGiro As String
             Get
                 Dim bg As String = ""
-                If Banknr.Trim() <> "" Then
-                    bg = "B: " & Banknr.Trim()
+                If If(Banknr, "").Trim() <> "" Then
+                    bg = "B: " & If(Banknr, "").Trim()
                 End If
-                If Gironr.Trim() <> "" Then
+                If If(Gironr, "").Trim() <> "" Then
                     If bg <> "" Then
-                        bg &= " / G: " & Gironr.Trim()
+                        bg &= " / G: " & If(Gironr, "").Trim()
                     Else
-                        bg = "G: " & Gironr.Trim()
+                        bg = "G: " & If(Gironr, "").Trim()
                     End If
                 End If
                 Return bg
