@@ -53,9 +53,9 @@ Public Class EbVerkoopboek
                 Throw New EbException(EbExceptionCode.FactuurBehoortNietTotJournaalpost, "Deze factuur is niet ingeboekt tijdens deze journaalpost.")
             End If
             m_huidigeFactuur = value
-            ' Only clears the lines. The lines and totals are refilled by UpdateTellingen, which
-            ' runs when the journal's lines change.
-            m_regelshuidigefactuurboeking.Clear()
+            ' Rebuilds the lines and totals for the new selection. UpdateTellingen also runs when
+            ' the journal's lines change.
+            UpdateTellingen()
             NotifyPropertyChanged("HuidigeFactuur")
         End Set
     End Property
@@ -146,9 +146,9 @@ Public Class EbVerkoopboek
 
         If Not m_huidigeFactuur Is Nothing Then
             For Each regel As EbJournaalpostRegel In parentJournaalpost.Regels
-                ' Lines belong to the invoice by document number. Lines of other invoices in the
+                ' Lines belong to the invoice by invoice number. Lines of other invoices in the
                 ' same journal entry are skipped.
-                If regel.Boekstuknr = m_huidigeFactuur.Boekstuknr Then
+                If regel.Factuurnr = m_huidigeFactuur.Factuurnr Then
                     m_regelshuidigefactuurboeking.Add(regel)
                     totaalDebet += regel.BedragDebet
                     totaalCredit += regel.BedragCredit
