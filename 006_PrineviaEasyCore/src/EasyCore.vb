@@ -152,7 +152,9 @@ Public Class EcThreadSafeTimer
     End Get
     Set(ByVal Value As Boolean)
       pStopOnTick = Value
-      TimerChange()
+      If (sysTimer IsNot Nothing) Then
+        TimerChange()
+      End If
     End Set
   End Property
 
