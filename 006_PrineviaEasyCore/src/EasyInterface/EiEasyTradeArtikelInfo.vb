@@ -149,7 +149,7 @@ Namespace EasyInterface
 
       Using webshopProxy As New WebShopInterface
 
-        webshopProxy.Url = serviceUrl
+        If Not String.IsNullOrEmpty(serviceUrl) Then webshopProxy.Url = serviceUrl
 
         ' The request key is "A" plus article number, group and quantity joined by ";", for
         ' example "A123;0;2". The quantity is formatted in the current culture. If decompression
@@ -186,7 +186,7 @@ Namespace EasyInterface
     Public Shared Function GetInfo(context As EcContext,
                                    artikelNr As String,
                                    filiaalNr As Integer) As EcArtikelInfo
-      Return GetInfoExt(context, "", 1, "APP_SECRET_PLACEHOLDER", "uid1", "PASSWORD_PLACEHOLDER", artikelNr, 0, 0, 0, String.Empty)
+      Return GetInfoExt(context, "", 1, "APP_SECRET_PLACEHOLDER", "uid1", "PASSWORD_PLACEHOLDER", artikelNr, 0, 0, filiaalNr, String.Empty)
     End Function
 
     Public Event PropertyChanged(sender As Object, e As PropertyChangedEventArgs) Implements INotifyPropertyChanged.PropertyChanged
