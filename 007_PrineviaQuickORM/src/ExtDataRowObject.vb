@@ -73,7 +73,7 @@ Public Class ExtDataRowObject
     Public Sub SetValue(ByVal propertyName As String, ByVal columnName As String, ByVal value As String)
         ' GetString maps DBNull to Nothing, so a null column is compared as Nothing against
         ' the new value.
-        If Not GetString(columnName) = value Then
+        If Not String.Equals(GetString(columnName), value) Then
             SetString(columnName, value)
             NotifyPropertyChanged(propertyName)
         End If
