@@ -109,7 +109,7 @@ Public Class ExtDataSet
             If m_dataSet.Tables(0).Rows.Count = 0 Then
                 Return False
             Else
-                Return (m_rowPointer = 0)
+                Return (m_rowPointer = If(RowPointerMode = ExtRowPointerMode.ZeroBased, -1, 0))
             End If
         End Get
     End Property
@@ -561,8 +561,8 @@ Public Class ExtDataSet
                         "MovePrevious is not accessible. There are multiple or no tables existing in the dataset.")
         End If
 
-        ' The lower bound is 0 in both pointer modes.
-        If m_rowPointer > 0 Then
+        ' The lower bound is -1 in ZeroBased mode and 0 in the other mode.
+        If m_rowPointer > If(RowPointerMode = ExtRowPointerMode.ZeroBased, -1, 0) Then
             m_rowPointer -= 1
         End If
     End Sub
