@@ -85,9 +85,9 @@ Public Class ExtDataTableNavigator
 
   Public ReadOnly Property EOF As Boolean
     Get
-      ' An empty table never reports EOF. With 3 rows, EOF is pointer 3 in zero-based mode and 4
+      ' An empty table always reports EOF. With 3 rows, EOF is pointer 3 in zero-based mode and 4
       ' in one-based mode.
-      If fDataTable.Rows.Count = 0 Then Return False
+      If fDataTable.Rows.Count = 0 Then Return True
       If Me.RowPointerMode = ExtRowPointerMode.ZeroBased Then
         Return (fRowPointer = fDataTable.Rows.Count)
       Else
