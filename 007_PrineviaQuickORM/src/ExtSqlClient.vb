@@ -233,6 +233,11 @@ Public Class ExtSqlClient
     Catch ex As Exception
       Throw New ApplicationException(ex.Message, ex)
     Finally
+      cmd.Parameters.Clear()
+      If da IsNot Nothing Then
+        da.Dispose()
+      End If
+      cmd.Dispose()
     End Try
 
     ' A query with no rows returns an empty table, not Nothing.
@@ -285,6 +290,7 @@ Public Class ExtSqlClient
       Throw New ApplicationException(ex.Message, ex)
     Finally
       ' Only the command is disposed; the connection stays open for the next call.
+      cmd.Parameters.Clear()
       cmd.Dispose()
     End Try
   End Function
