@@ -126,7 +126,7 @@ Public Class ExtSqlCommand
 		Dim size = 0
 		If value <> Nothing Then size = value.Length
 		Dim parameter As New SqlParameter(name, SqlDbType.VarChar, size)
-		parameter.Value = value
+		parameter.Value = If(CObj(value), DBNull.Value)
 		_Parameters.Add(parameter)
 	End Sub
 
@@ -251,6 +251,7 @@ Public Class ExtSqlCommand
 	''' Adds the same SqlParameter instances held in Parameters rather than copies.
 	''' </summary>
 	Private Function GetSqlCommand() As SqlCommand
+		If _InternalCommand IsNot Nothing Then _InternalCommand.Parameters.Clear()
 		Dim comm As New SqlCommand
 		comm.CommandText = _CommandText
 		comm.CommandType = If(_StoredProcedure = False, CommandType.Text, CommandType.StoredProcedure)
