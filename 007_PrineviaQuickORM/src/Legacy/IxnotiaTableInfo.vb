@@ -115,6 +115,7 @@ Public Class IxnotiaTableInfo
         Me.m_tableName = GetTableNameFromObjectType(item.GetType)
         Me.m_tableData = GetMemberDataFromObject(item)
         Me.m_tableKeys = GetKeysFromObject(item)
+        Me.m_tableLinks = GetLinkedDataFromObject(item)
         Me.m_useIdentity = GetUseIdentityFromObjectType(item.GetType)
         ' DoChecks runs last, so a type without a table mapping or keys is fully reflected before
         ' it fails with IxnotiaOrmException.
