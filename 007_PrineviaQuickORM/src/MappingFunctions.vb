@@ -15,12 +15,12 @@ Public Class MappingFunctions
         Dim table As New DataTable
         For Each pi As System.Reflection.PropertyInfo In pis
             Dim col As New DataColumn(pi.Name)
-            col.DataType = pi.PropertyType
+            col.DataType = If(Nullable.GetUnderlyingType(pi.PropertyType), pi.PropertyType)
             table.Columns.Add(col)
         Next
         Dim dr As DataRow = table.NewRow
         For Each pi As System.Reflection.PropertyInfo In pis
-            dr(pi.Name) = pi.GetValue(obj, Nothing)
+            dr(pi.Name) = If(pi.GetValue(obj, Nothing), DBNull.Value)
         Next
         ' The row is added before returning, so its Table is set and its RowState is Added.
         table.Rows.Add(dr)
