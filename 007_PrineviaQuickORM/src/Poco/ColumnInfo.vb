@@ -110,6 +110,8 @@ Public Class ColumnInfo
             Return DbType.Int64
         ElseIf propertyType = GetType(Guid) Then
             Return DbType.Guid
+        ElseIf propertyType = GetType(Guid?) Then
+            Return DbType.Guid
         Else
             Return DbType.String
         End If
