@@ -245,7 +245,11 @@ Public Class BaseClass
                         ' Prijs is the hourly rate derived from the line total. For example, 90
                         ' minutes at a total of 75 gives Aantal 1.5 and Prijs 50.
                         item.Aantal = labour.timeUnits / 60   ' minuten omzetten naar uren
-                        item.Prijs = CDbl(labour.price.Value) / item.Aantal
+                        If item.Aantal <> 0 Then
+                            item.Prijs = CDbl(FixDBNullDecimal(labour.price, 0)) / item.Aantal
+                        Else
+                            item.Prijs = 0
+                        End If
 
                         result.Add(item)
                     End If
@@ -715,6 +719,8 @@ Public Class BaseClass
                 End If
                 If remarkKm <> "" AndAlso remarkKm <> "0" Then
                     remarkKm = "Tellerstand: " & remarkKm
+                Else
+                    remarkKm = ""
                 End If
 
                 ' Separators go in only after a non-empty part. With no reference, chassis "ABC"
@@ -1205,7 +1211,7 @@ Public Class BaseClass
 
                                     If Not found Then
                                         ' Regel bestaat niet meer, verwijderen
-                                        vb6_DeleteItemFromDB(CInt(nr("od_InternRegelnr")))
+                                        DeleteItemFromDB(CInt(nr("od_InternRegelnr")))
                                     End If
                                 Else
                                     ' Add regelsoort artikel
@@ -1231,16 +1237,14 @@ Public Class BaseClass
 
                                     If Not found Then
                                         ' Regel bestaat niet meer, verwijderen
-                                        vb6_DeleteItemFromDB(CInt(nr("od_InternRegelnr")))
+                                        DeleteItemFromDB(CInt(nr("od_InternRegelnr")))
                                     End If
                                 End If
                             End If
                         End If
                     Next
 
-                    ' vb6_FixRegelNummersDB only acts in VB6 mode, so in this layout it returns
-                    ' False and leaves OrderDetail numbering as it is.
-                    vb6_FixRegelNummersDB()
+                    FixRegelNummersDB()
 
                     ' Lijsten instellen op werkorderobject
                     workorder.ListLabours = labourList.ToArray
@@ -1437,8 +1441,8 @@ Public Class BaseClass
                                FixDBNullDecimal(labour.price, 0) <> FixDBNullDecimal(dr2("wod_BedragTotaal"), 0) Then
                         ' Aantal en prijs kunnen gewijzigd zijn.
                         dr2("wod_Aantal") = CDbl(FixDBNullInt(labour.timeUnits, 0) / 60)
-                        ' A price of 0 or less stores a zero rate instead of dividing.
-                        If FixDBNullDecimal(labour.price, 0) > 0 Then
+                        ' A price of 0 or less, or zero time, stores a zero rate instead of dividing.
+                        If FixDBNullDecimal(labour.price, 0) > 0 AndAlso FixDBNullInt(labour.timeUnits, 0) <> 0 Then
                             dr2("wod_PrijsExclBtw") = FixDecimal(FixDBNullDecimal(labour.price, 0) / CDec(FixDBNullInt(labour.timeUnits, 0) / 60), 2)
                         Else
                             dr2("wod_PrijsExclBtw") = 0
@@ -1466,10 +1470,10 @@ Public Class BaseClass
 
                     ' Wijzigingen teruggeven
                     If FixDBNullInt(labour.timeUnits, 0) <> CDbl(FixDBNullDecimal(dr2("od_Aantal"), 0) * 60) OrElse
-                       FixDBNullDecimal(labour.price, 0) <> FixDBNullDecimal(dr2("od_Brutoprijs"), 0) Then
+                       FixDBNullDecimal(labour.price, 0) <> FixDBNullDecimal(dr2("od_RegelTotaal"), 0) Then
                         ' Aantal en prijs kunnen gewijzigd zijn.
                         dr2("od_Aantal") = CDbl(FixDBNullInt(labour.timeUnits, 0) / 60)
-                        If FixDBNullDecimal(labour.price, 0) > 0 Then
+                        If FixDBNullDecimal(labour.price, 0) > 0 AndAlso FixDBNullInt(labour.timeUnits, 0) <> 0 Then
                             dr2("od_Brutoprijs") = FixDecimal(FixDBNullDecimal(labour.price, 0) / CDec(FixDBNullInt(labour.timeUnits, 0) / 60), 2)
                         Else
                             dr2("od_Brutoprijs") = 0
@@ -1518,7 +1522,7 @@ Public Class BaseClass
                 part.ArticleNumber = FixLength(dr("art_artikelnr").ToString, 30)
                 part.Brand = FixLength(dr("artg_Merk").ToString, 50)
                 part.Description = FixLength(dr("wod_Omschrijving").ToString, 255)
-                part.IArt = CInt(dr("art_InternArtikelnr"))
+                part.IArt = FixDBNullInt(dr("art_InternArtikelnr"), 0)
                 part.internalReference = FixLength(dr("wod_AlvitecReferentie").ToString, 50)
                 part.Price = CDec(dr("wod_PrijsExclBtw"))
                 part.Remark = ""
@@ -1550,7 +1554,7 @@ Public Class BaseClass
                 part.ArticleNumber = FixLength(dr("art_artikelnr").ToString, 30)
                 part.Brand = FixLength(dr("artg_Merk").ToString, 50)
                 part.Description = FixLength(dr("od_Omschrijving").ToString, 255)
-                part.IArt = CInt(dr("art_InternArtikelnr"))
+                part.IArt = FixDBNullInt(dr("art_InternArtikelnr"), 0)
                 part.internalReference = FixLength(FixDBNullGUID(dr("od_UniqueID")).ToString("N") & ";" & Now.Ticks.ToString("X"), 50)
                 part.Price = CDec(dr("od_Brutoprijs"))
                 part.Remark = ""
