@@ -78,7 +78,7 @@ Public Class EasyReport
     Public ReadOnly Property NeedMorePages() As Boolean
         Get
             ' GridData must be set, or reading this throws.
-            Return RegelIndex < (GridData.Rows.Count - 1)
+            Return RegelIndex < GridData.Rows.Count
         End Get
     End Property
 
@@ -326,13 +326,13 @@ Public Class EasyReport
             ' A sub-column is drawn in the lower half of the row, under the column before it,
             ' and never advances CurrentX.
             If col.SubColumn Then
-                PdfDoc.HoldY = PdfDoc.CurrentY
+                Dim sngTextY As Single = PdfDoc.CurrentY
                 ' CurrentX has already moved past the previous column, so this steps back
                 ' under it. A sub-column therefore must not be the first entry in Columns.
                 PdfDoc.CurrentX -= Columns(n - 1).Width
                 PdfDoc.CurrentY += PdfDoc.GetDotsFromCm(sngRowHeight / 2)
                 DrawFormattedField(row, col)
-                PdfDoc.CurrentY = PdfDoc.HoldY
+                PdfDoc.CurrentY = sngTextY
             Else
                 DrawFormattedField(row, col)
             End If
