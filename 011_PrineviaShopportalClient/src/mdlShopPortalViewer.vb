@@ -97,7 +97,9 @@ Public Class mdlShopPortalViewer
   Private Sub Verwerk(ByVal directBestellen As Boolean)
     If directBestellen Then
       ' The delivery method and the DirectBesteld flag are set before ProcessCartItems runs.
-      m_shopPortal.DirectBesteldLevermethode = SelecteerLevermethode()
+      Dim gekozenLevermethode As Levermethode = SelecteerLevermethode()
+      If gekozenLevermethode Is Nothing Then Return
+      m_shopPortal.DirectBesteldLevermethode = gekozenLevermethode
       m_shopPortal.DirectBesteld = True
     End If
     m_shopPortal.ProcessCartItems()
