@@ -67,15 +67,15 @@ Public Class IxnotiaEasyMailMessage
   End Sub
  <Runtime.InteropServices.ComVisible(True)>
   Public Shared Function IsValidEmailAddress(ByVal input As String) As Boolean
-    Dim pattern As String = "^[A-Z0-9._%+-]+@[A-Z0-9.-]+\.[A-Z]{2,4}$"
+    Dim pattern As String = "^[A-Z0-9._%+-]+@[A-Z0-9.-]+\.[A-Z]{2,}$"
     Return Regex.IsMatch(input, pattern, RegexOptions.IgnoreCase)
   End Function
  <Runtime.InteropServices.ComVisible(True)>
   Public Function Send() As IxnotiaEasyMailResult
     Dim result As IxnotiaEasyMailResult = Validate()
     Dim [step] As Integer
-    Dim message As MailMessage
-    Dim client As SmtpClient
+    Dim message As MailMessage = Nothing
+    Dim client As SmtpClient = Nothing
 
     If result.ResultCode = 0 Then
       Try
@@ -156,6 +156,9 @@ Public Class IxnotiaEasyMailMessage
         Else
           result.Message = String.Format("Fout bij versturen : {0} {1} {2} ST={3}", ex.Message, ex.StackTrace, ex.InnerException.Message, [step])
         End If
+      Finally
+        If client IsNot Nothing Then client.Dispose()
+        If message IsNot Nothing Then message.Dispose()
       End Try
     End If
 
@@ -172,7 +175,7 @@ Public Class IxnotiaEasyMailMessage
       mailResult.Message = "Afzender niet ingevuld."
       Return mailResult
     End If
-    If Not IsValidEmailAddress(m_from.Address) Then
+    If String.IsNullOrEmpty(m_from.Address) OrElse Not IsValidEmailAddress(m_from.Address) Then
       mailResult.ResultCode = 11
       mailResult.Message = "E-mail adres van afzender niet geldig."
       Return mailResult
@@ -262,7 +265,7 @@ Public Class IxnotiaEasyMailMessage
     msg.AppendLine("<body>")
     msg.AppendLine("<table>")
     If mailMessage.From IsNot Nothing Then
-      msg.AppendFormat("<tr><td>Afzender</td><td>:</td><td>{0} ({1})</td></tr>", mailMessage.From.DisplayName, mailMessage.From.Address)
+      msg.AppendFormat("<tr><td>Afzender</td><td>:</td><td>{0} ({1})</td></tr>", System.Net.WebUtility.HtmlEncode(mailMessage.From.DisplayName), System.Net.WebUtility.HtmlEncode(mailMessage.From.Address))
     End If
     msg.AppendLine()
     msg.Append("<tr><td>Ontvanger</td><td>:</td><td>")
@@ -271,18 +274,18 @@ Public Class IxnotiaEasyMailMessage
       If index > 0 Then
         msg.Append(";")
       End If
-      msg.AppendFormat("{0} ({1})", recipient.DisplayName, recipient.Address)
+      msg.AppendFormat("{0} ({1})", System.Net.WebUtility.HtmlEncode(recipient.DisplayName), System.Net.WebUtility.HtmlEncode(recipient.Address))
       index += 1
     Next
     msg.AppendLine("</td></tr>")
-    msg.AppendFormat("<tr><td>Onderwerp</td><td>:</td><td>{0}</td></tr>", mailMessage.Subject)
+    msg.AppendFormat("<tr><td>Onderwerp</td><td>:</td><td>{0}</td></tr>", System.Net.WebUtility.HtmlEncode(mailMessage.Subject))
     msg.AppendLine()
     msg.AppendLine("</table>")
 
     If mailMessage.IsBodyHtml Then
       msg.AppendFormat("<p>{0}</p>", mailMessage.Body)
     Else
-      msg.AppendFormat("<p /><pre>{0}</pre>", mailMessage.Body)
+      msg.AppendFormat("<p /><pre>{0}</pre>", System.Net.WebUtility.HtmlEncode(mailMessage.Body))
     End If
 
     msg.AppendLine("</body>")
@@ -300,7 +303,7 @@ Public Class IxnotiaEasyMailMessage
     Dim index As Integer = 0
     For Each recipient In mailMessage.Recipients
       If index > 0 Then
-        msg.Append(";")
+        msg.Append(", ")
       End If
       msg.AppendFormat("""{0}"" <{1}>", recipient.DisplayName, recipient.Address)
       index += 1
@@ -452,7 +455,7 @@ Public Class IxnotiaEasyMailMessage
            newMailAddress.DisplayName = entry.Substring(0, entry.IndexOf("[")).Trim
            newMailAddress.Address = entry.Substring(entry.IndexOf("[") + 1, entry.LastIndexOf("]") - (entry.IndexOf("[") + 1)).Trim
          Else
-           newMailAddress.Address = entry
+           newMailAddress.Address = entry.Trim
          End If
         m_recipients.Add(newMailAddress)
       Next
