@@ -16,11 +16,12 @@ Public Class IxnotiaEasyMailUtils
 	Dim memoryStream As New IO.MemoryStream
     Dim xmlWriterSettings As New System.Xml.XmlWriterSettings
     xmlWriterSettings.OmitXmlDeclaration = True
-    xmlWriterSettings.ConformanceLevel = System.Xml.ConformanceLevel.Fragment
+    xmlWriterSettings.ConformanceLevel = System.Xml.ConformanceLevel.Document
     xmlWriterSettings.CloseOutput = False
-    Dim xmlTextWriter As New System.Xml.XmlTextWriter(memoryStream, System.Text.Encoding.UTF8)
-    xmlTextWriter.Formatting = Xml.Formatting.Indented
-    xmlTextWriter.Indentation = 2
+    xmlWriterSettings.Encoding = System.Text.Encoding.UTF8
+    xmlWriterSettings.Indent = True
+    xmlWriterSettings.IndentChars = "  "
+    Dim xmlTextWriter As System.Xml.XmlWriter = System.Xml.XmlWriter.Create(memoryStream, xmlWriterSettings)
     serializer.Serialize(xmlTextWriter, item)
     memoryStream.Position = 0
 	Dim streamReader As New IO.StreamReader(memoryStream)
