@@ -78,6 +78,7 @@ Imports Microsoft.InteropFormTools
 
     Private Sub BindControls()
         ' An empty article number skips the service call.
+        m_ai = Nothing
         If Not String.IsNullOrEmpty(Me.Artikelnummer) Then
             m_ai = EiEasyTradeArtikelInfo.GetInfoExt(Me.Context, Me.WebserviceURL, Me.AppID, Me.AppSecret, Me.UserName, Me.UserPassword, Me.Artikelnummer, Me.Artikelgroep, Me.Aantal, Me.FiliaalNr, Me.ExtraParameters)
 
