@@ -631,7 +631,7 @@ Public Class BoPlanningAfspraak
                         ' month and datum's month. Example: a start in March, a datum in July and
                         ' her_Periode 2 give 4 Mod 2 = 0.
                         Dim monthStart = a.vpa_StartTijd.Month
-                        Dim monthDelta = Math.Abs(monthStart - datum.Month)
+                        Dim monthDelta = Math.Abs((datum.Year - a.vpa_StartTijd.Year) * 12 + datum.Month - monthStart)
                         Dim remainder As Double = monthDelta Mod a.her_Periode
                         If remainder = 0 Then
                             ' Zero is RecoccurenceIndicator.ByNumber, meaning the appointment
@@ -677,20 +677,20 @@ Public Class BoPlanningAfspraak
                                             End If
                                         Case RecoccurenceIndicator.Second
                                             Dim firstDayWeekOfMonth = datum.AddDays(-datum.Day + 1)
-                                            firstDayWeekOfMonth = firstDayWeekOfMonth.AddDays(firstDayWeekOfMonth.DayOfWeek - 1)
-                                            If datum.Day - firstDayWeekOfMonth.Day > 7 AndAlso datum.Day - firstDayWeekOfMonth.Day <= 14 Then
+                                            firstDayWeekOfMonth = firstDayWeekOfMonth.AddDays((CInt(datum.DayOfWeek) - CInt(firstDayWeekOfMonth.DayOfWeek) + 7) Mod 7)
+                                            If datum.Day - firstDayWeekOfMonth.Day >= 7 AndAlso datum.Day - firstDayWeekOfMonth.Day < 14 Then
                                                 addZaak = True
                                             End If
                                         Case RecoccurenceIndicator.Third
                                             Dim firstDayWeekOfMonth = datum.AddDays(-datum.Day + 1)
-                                            firstDayWeekOfMonth = firstDayWeekOfMonth.AddDays(firstDayWeekOfMonth.DayOfWeek - 1)
-                                            If datum.Day - firstDayWeekOfMonth.Day > 14 AndAlso datum.Day - firstDayWeekOfMonth.Day <= 21 Then
+                                            firstDayWeekOfMonth = firstDayWeekOfMonth.AddDays((CInt(datum.DayOfWeek) - CInt(firstDayWeekOfMonth.DayOfWeek) + 7) Mod 7)
+                                            If datum.Day - firstDayWeekOfMonth.Day >= 14 AndAlso datum.Day - firstDayWeekOfMonth.Day < 21 Then
                                                 addZaak = True
                                             End If
                                         Case RecoccurenceIndicator.Fourth
                                             Dim firstDayWeekOfMonth = datum.AddDays(-datum.Day + 1)
-                                            firstDayWeekOfMonth = firstDayWeekOfMonth.AddDays(firstDayWeekOfMonth.DayOfWeek - 1)
-                                            If datum.Day - firstDayWeekOfMonth.Day > 21 AndAlso datum.Day - firstDayWeekOfMonth.Day <= 28 Then
+                                            firstDayWeekOfMonth = firstDayWeekOfMonth.AddDays((CInt(datum.DayOfWeek) - CInt(firstDayWeekOfMonth.DayOfWeek) + 7) Mod 7)
+                                            If datum.Day - firstDayWeekOfMonth.Day >= 21 AndAlso datum.Day - firstDayWeekOfMonth.Day < 28 Then
                                                 addZaak = True
                                             End If
                                         Case RecoccurenceIndicator.Last
@@ -749,20 +749,20 @@ Public Class BoPlanningAfspraak
                                             End If
                                         Case RecoccurenceIndicator.Second
                                             Dim firstDayWeekOfMonth = datum.AddDays(-datum.Day + 1)
-                                            firstDayWeekOfMonth = firstDayWeekOfMonth.AddDays(firstDayWeekOfMonth.DayOfWeek - 1)
-                                            If datum.Day - firstDayWeekOfMonth.Day > 7 AndAlso datum.Day - firstDayWeekOfMonth.Day <= 14 Then
+                                            firstDayWeekOfMonth = firstDayWeekOfMonth.AddDays((CInt(datum.DayOfWeek) - CInt(firstDayWeekOfMonth.DayOfWeek) + 7) Mod 7)
+                                            If datum.Day - firstDayWeekOfMonth.Day >= 7 AndAlso datum.Day - firstDayWeekOfMonth.Day < 14 Then
                                                 addZaak = True
                                             End If
                                         Case RecoccurenceIndicator.Third
                                             Dim firstDayWeekOfMonth = datum.AddDays(-datum.Day + 1)
-                                            firstDayWeekOfMonth = firstDayWeekOfMonth.AddDays(firstDayWeekOfMonth.DayOfWeek - 1)
-                                            If datum.Day - firstDayWeekOfMonth.Day > 14 AndAlso datum.Day - firstDayWeekOfMonth.Day <= 21 Then
+                                            firstDayWeekOfMonth = firstDayWeekOfMonth.AddDays((CInt(datum.DayOfWeek) - CInt(firstDayWeekOfMonth.DayOfWeek) + 7) Mod 7)
+                                            If datum.Day - firstDayWeekOfMonth.Day >= 14 AndAlso datum.Day - firstDayWeekOfMonth.Day < 21 Then
                                                 addZaak = True
                                             End If
                                         Case RecoccurenceIndicator.Fourth
                                             Dim firstDayWeekOfMonth = datum.AddDays(-datum.Day + 1)
-                                            firstDayWeekOfMonth = firstDayWeekOfMonth.AddDays(firstDayWeekOfMonth.DayOfWeek - 1)
-                                            If datum.Day - firstDayWeekOfMonth.Day > 21 AndAlso datum.Day - firstDayWeekOfMonth.Day <= 28 Then
+                                            firstDayWeekOfMonth = firstDayWeekOfMonth.AddDays((CInt(datum.DayOfWeek) - CInt(firstDayWeekOfMonth.DayOfWeek) + 7) Mod 7)
+                                            If datum.Day - firstDayWeekOfMonth.Day >= 21 AndAlso datum.Day - firstDayWeekOfMonth.Day < 28 Then
                                                 addZaak = True
                                             End If
                                         Case RecoccurenceIndicator.Last
