@@ -16,13 +16,13 @@ Public Class frmSearch
         End Get
         Set(value As Integer)
             ' An index out of range, including the default -1, leaves the grid unsorted.
-            If value >= 0 AndAlso value < Me.dgvSearchResults.Columns.Count Then Me.dgvSearchResults.Sort(Me.dgvSearchResults.Columns(value), CType(Me.dgvSearchResults.SortOrder, System.ComponentModel.ListSortDirection))
+            If value >= 0 AndAlso value < Me.dgvSearchResults.Columns.Count Then Me.dgvSearchResults.Sort(Me.dgvSearchResults.Columns(value), If(Me.dgvSearchResults.SortOrder = System.Windows.Forms.SortOrder.Descending, ListSortDirection.Descending, ListSortDirection.Ascending))
         End Set
     End Property
 
     Public Property SortDirection As ListSortDirection
         Get
-            Return Me.dgvSearchResults.SortOrder
+            Return If(Me.dgvSearchResults.SortOrder = System.Windows.Forms.SortOrder.Descending, ListSortDirection.Descending, ListSortDirection.Ascending)
         End Get
         Set(value As ListSortDirection)
             If Me.dgvSearchResults.SortedColumn IsNot Nothing Then Me.dgvSearchResults.Sort(Me.dgvSearchResults.SortedColumn, value)
@@ -181,7 +181,7 @@ Public Class frmSearch
         For Each SearchField As String In SearchFields
             ' An empty SearchText splits into one empty term, giving like '%%', which matches
             ' every non-null value. Toon alles relies on this. SearchText must not be Nothing.
-            For Each SearchTerm As String In SearchText.Split("*"c)
+            For Each SearchTerm As String In If(SearchText.Replace("*", "").Length = 0, {""}, SearchText.Split({"*"c}, StringSplitOptions.RemoveEmptyEntries))
                 ' Quotes inside a term are doubled so the term stays inside its string literal,
                 ' e.g. O'Brien becomes O''Brien.
                 Sql &= " (" & SearchField & " like '%" & SearchTerm.Replace("'", "''") & "%') OR "
