@@ -591,6 +591,7 @@ Public Class DboOrderDetailRow
 
     Public Property od_KostprijsArbeid() As Nullable(Of Decimal)
         Get
+            If m_linkedDataRow.IsNull("od_KostprijsArbeid") Then Return Nothing
             Return GetDecimalValue("od_KostprijsArbeid")
         End Get
         Set(ByVal value As Nullable(Of Decimal))
