@@ -586,6 +586,7 @@ Public Class DboOrderHistDetailSubRow
 
     Public Property ohds_KostprijsArbeid As Decimal?
 		Get
+		    If m_linkedDataRow.IsNull("ohds_KostprijsArbeid") Then Return Nothing
 		    Return GetDecimalValue("ohds_KostprijsArbeid")
 		End Get
 		Set(value As Decimal?)
