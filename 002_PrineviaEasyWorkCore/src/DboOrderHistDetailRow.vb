@@ -707,24 +707,24 @@ Public Class DboOrderHistDetailRow
     End Property
 
     ''' <summary>
-    ''' This is the only property typed Nullable(Of Decimal), so callers can pass Nothing. The
-    ''' getter still reads through GetDecimalValue, the same as the non-nullable decimals.
+    ''' This is the only property typed Nullable(Of Decimal), so callers can pass Nothing, which
+    ''' is stored and read back as DBNull.
     ''' </summary>
     Public Property ohd_KostprijsArbeid As System.Nullable(Of Decimal)
         Set(ByVal value As System.Nullable(Of Decimal))
-            If ((Me.GetDecimalValue("ohd_KostprijsArbeid") <> value) _
+            If ((Not Nullable.Equals(Of Decimal)(Me.GetDecimalValue("ohd_KostprijsArbeid"), value)) _
                         Or Me.OverwriteMode) Then
                 ' This setter writes the DataRow indexer directly instead of going through a
-                ' typed setter. The Nullable value arrives boxed, either as a Decimal or as
-                ' Nothing. The indexer throws ArgumentException if the row's table has no
-                ' column of this name.
-                Me.m_linkedDataRow("ohd_KostprijsArbeid") = value
+                ' typed setter. Nothing is written as DBNull. The indexer throws ArgumentException
+                ' if the row's table has no column of this name.
+                Me.m_linkedDataRow("ohd_KostprijsArbeid") = If(value.HasValue, CObj(value.Value), DBNull.Value)
                 ' The notified name matches the property name, as in the other setters, even
                 ' though the write path differs.
                 Me.NotifyPropertyChanged("ohd_KostprijsArbeid")
             End If
         End Set
         Get
+            If Me.m_linkedDataRow.IsNull("ohd_KostprijsArbeid") Then Return Nothing
             Return Me.GetDecimalValue("ohd_KostprijsArbeid")
         End Get
     End Property
