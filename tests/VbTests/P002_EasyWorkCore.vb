@@ -357,4 +357,20 @@ Public Class P002_EasyWorkCore
         Assert.Equal(0, man.GetBandFromArtikel("X2055516V", "").Breedte)
     End Sub
 
+    <Fact>
+    Public Sub HerhalingPerMaandOverJaargrensEnOpNdeWeekdag()
+        Dim her = DboPlanningHerhalingRow.GetEmptyRow(m_cs)
+        her.her_PerPeriode = CByte(DboPlanningHerhalingRow.PerPeriods.Maand)
+        her.her_Periode = 5
+        Assert.True(DboPlanningHerhalingRow.AppointmentIsRecurring(her, New Date(2025, 3, 10), New Date(2024, 10, 10)))
+        her.her_Periode = 1
+        her.her_OpDinsdag = True
+        her.her_IedereZoveelste = CByte(DboPlanningHerhalingRow.EveryNths.Third)
+        Assert.True(DboPlanningHerhalingRow.AppointmentIsRecurring(her, New Date(2024, 10, 15), New Date(2024, 1, 1)))
+        her.her_OpDinsdag = False
+        her.her_OpMaandag = True
+        her.her_IedereZoveelste = CByte(DboPlanningHerhalingRow.EveryNths.Last)
+        Assert.False(DboPlanningHerhalingRow.AppointmentIsRecurring(her, New Date(2024, 9, 23), New Date(2024, 1, 1)))
+    End Sub
+
 End Class
