@@ -1,4 +1,4 @@
-/* Stand-in for user32.dll GetFocus under Mono: answers the window that has the keyboard focus in Mono's WinForms (XplatUI.GetFocus). */
+/* Stand-in for user32.dll GetFocus and DestroyIcon under Mono: GetFocus answers the window that has the keyboard focus in Mono's WinForms (XplatUI.GetFocus). */
 #define _GNU_SOURCE
 #include <dlfcn.h>
 #include <stddef.h>
@@ -21,4 +21,10 @@ P GetFocus(void)
     }
     P result = invoke(method, NULL, NULL, NULL);
     return result ? *(P *)unbox(result) : NULL;
+}
+
+/* Under Mono the handle from Bitmap.GetHicon is a libgdiplus image that a live Icon or Cursor may still use, so nothing is freed here. */
+int DestroyIcon(P icon)
+{
+    return icon != NULL;
 }
