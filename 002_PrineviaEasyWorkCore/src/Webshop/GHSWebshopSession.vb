@@ -43,7 +43,7 @@ Namespace Webshop
     End Function
 
     Public Overrides Function GetLoginParameters() As String
-      Return String.Format("UserName={0}&Password={1}&RememberMe=false", _webshopGegevens.wsv_Gebruikersnaam, _webshopGegevens.wsv_Wachtwoord)
+      Return String.Format("UserName={0}&Password={1}&RememberMe=false", Uri.EscapeDataString(If(_webshopGegevens.wsv_Gebruikersnaam, "")), Uri.EscapeDataString(If(_webshopGegevens.wsv_Wachtwoord, "")))
 
     End Function
 
