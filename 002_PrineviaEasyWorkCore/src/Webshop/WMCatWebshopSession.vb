@@ -108,9 +108,9 @@ Namespace Webshop
 			Dim parameters As String = ""
 
 			If _webshopGegevensPerPC Is Nothing OrElse String.IsNullOrEmpty(_webshopGegevensPerPC.wsvpc_Gebruikersnaam) Then
-				parameters = String.Format("sid={0}&user={1}&pw={2}", _Sid, _webshopGegevens.wsv_Gebruikersnaam, _webshopGegevens.wsv_Wachtwoord)
+				parameters = String.Format("sid={0}&user={1}&pw={2}", _Sid, Uri.EscapeDataString(If(_webshopGegevens.wsv_Gebruikersnaam, "")), Uri.EscapeDataString(If(_webshopGegevens.wsv_Wachtwoord, "")))
 			Else
-				parameters = String.Format("sid={0}&user={1}&pw={2}", _Sid, _webshopGegevensPerPC.wsvpc_Gebruikersnaam, _webshopGegevensPerPC.wsvpc_Wachtwoord)
+				parameters = String.Format("sid={0}&user={1}&pw={2}", _Sid, Uri.EscapeDataString(If(_webshopGegevensPerPC.wsvpc_Gebruikersnaam, "")), Uri.EscapeDataString(If(_webshopGegevensPerPC.wsvpc_Wachtwoord, "")))
 			End If
 			If Not String.IsNullOrEmpty(_kenteken) Then
 				parameters &= String.Format("&ref={0}", _kenteken.Replace("-", ""))
