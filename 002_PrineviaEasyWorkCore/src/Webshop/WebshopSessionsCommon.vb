@@ -213,13 +213,13 @@ Namespace Webshop
             Dim uristr As String
             If ClearCart Then
                 uristr = String.Format("{0}?usr={1}&pwd={2}&cat={3}&delete=yes",
-                                        GetCartUri.AbsoluteUri, _webshopGegevens.wsv_Gebruikersnaam,
-                                        _webshopGegevens.wsv_Wachtwoord,
+                                        GetCartUri.AbsoluteUri, HttpUtility.UrlEncode(_webshopGegevens.wsv_Gebruikersnaam),
+                                        HttpUtility.UrlEncode(_webshopGegevens.wsv_Wachtwoord),
                                         _webshopGegevens.wsv_Klantnr)
             Else
                 uristr = String.Format("{0}?usr={1}&pwd={2}&cat={3}&delete=no",
-                                        GetCartUri.AbsoluteUri, _webshopGegevens.wsv_Gebruikersnaam,
-                                        _webshopGegevens.wsv_Wachtwoord,
+                                        GetCartUri.AbsoluteUri, HttpUtility.UrlEncode(_webshopGegevens.wsv_Gebruikersnaam),
+                                        HttpUtility.UrlEncode(_webshopGegevens.wsv_Wachtwoord),
                                         _webshopGegevens.wsv_Klantnr)
             End If
             Dim xdoc As New XPathDocument(uristr)
@@ -279,8 +279,8 @@ Namespace Webshop
 
             p = p.Replace("{cat}", _webshopGegevens.wsv_Klantnr)
 
-            p = p.Replace("{naam}", _webshopGegevens.wsv_Gebruikersnaam)
-            p = p.Replace("{wachtwoord}", _webshopGegevens.wsv_Wachtwoord)
+            p = p.Replace("{naam}", HttpUtility.UrlEncode(_webshopGegevens.wsv_Gebruikersnaam))
+            p = p.Replace("{wachtwoord}", HttpUtility.UrlEncode(_webshopGegevens.wsv_Wachtwoord))
 
             Return p
         End Function
@@ -309,14 +309,14 @@ Namespace Webshop
                 uristr = String.Format("{0}?cat={1}&usr={2}&pwd={3}&delete=yes",
                                        GetCartUri.AbsoluteUri,
                                        _webshopGegevens.wsv_Klantnr,
-                                       _webshopGegevens.wsv_Gebruikersnaam,
-                                       _webshopGegevens.wsv_Wachtwoord)
+                                       HttpUtility.UrlEncode(_webshopGegevens.wsv_Gebruikersnaam),
+                                       HttpUtility.UrlEncode(_webshopGegevens.wsv_Wachtwoord))
             Else
                 uristr = String.Format("{0}?cat={1}&usr={2}&pwd={3}&delete=no",
                                        GetCartUri.AbsoluteUri,
                                        _webshopGegevens.wsv_Klantnr,
-                                       _webshopGegevens.wsv_Gebruikersnaam,
-                                       _webshopGegevens.wsv_Wachtwoord)
+                                       HttpUtility.UrlEncode(_webshopGegevens.wsv_Gebruikersnaam),
+                                       HttpUtility.UrlEncode(_webshopGegevens.wsv_Wachtwoord))
             End If
             Dim xdoc As New XPathDocument(uristr)
             Dim xnav As XPathNavigator = xdoc.CreateNavigator
@@ -388,12 +388,12 @@ Namespace Webshop
             Dim url As String = ""
             If Not String.IsNullOrEmpty(_webshopGegevensPerPC?.wsvpc_Klantnr) Then
                 url = String.Format("login={0}•{1}&password={2}",
-                                    _webshopGegevensPerPC.wsvpc_Klantnr, _webshopGegevensPerPC.wsvpc_Gebruikersnaam,
-                                    _webshopGegevensPerPC.wsvpc_Wachtwoord)
+                                    _webshopGegevensPerPC.wsvpc_Klantnr, HttpUtility.UrlEncode(_webshopGegevensPerPC.wsvpc_Gebruikersnaam),
+                                    HttpUtility.UrlEncode(_webshopGegevensPerPC.wsvpc_Wachtwoord))
             Else
                 url = String.Format("login={0}•{1}&password={2}",
-                                    _webshopGegevens.wsv_Klantnr, _webshopGegevens.wsv_Gebruikersnaam,
-                                    _webshopGegevens.wsv_Wachtwoord)
+                                    _webshopGegevens.wsv_Klantnr, HttpUtility.UrlEncode(_webshopGegevens.wsv_Gebruikersnaam),
+                                    HttpUtility.UrlEncode(_webshopGegevens.wsv_Wachtwoord))
             End If
 
             If Not String.IsNullOrEmpty(_kenteken) Then
@@ -464,8 +464,8 @@ Namespace Webshop
                 p = p.Replace("{licenseplate}", _kenteken)
             End If
 
-            p = p.Replace("{username}", _webshopGegevens.wsv_Gebruikersnaam)
-            p = p.Replace("{password}", _webshopGegevens.wsv_Wachtwoord)
+            p = p.Replace("{username}", HttpUtility.UrlEncode(_webshopGegevens.wsv_Gebruikersnaam))
+            p = p.Replace("{password}", HttpUtility.UrlEncode(_webshopGegevens.wsv_Wachtwoord))
 
             Return New Uri(_webshopUrl & p)
         End Function
