@@ -366,7 +366,7 @@ Public Class EwOrderDetail
 
         Finally
 
-            conn.Dispose()
+            If conn IsNot Nothing Then conn.Dispose()
         End Try
 
         Return False
@@ -412,7 +412,7 @@ Public Class EwOrderDetail
             If conn IsNot Nothing Then conn.RollbackTransaction()
 
         Finally
-            conn.Dispose()
+            If conn IsNot Nothing Then conn.Dispose()
         End Try
 
         Return False
@@ -449,7 +449,7 @@ Public Class EwOrderDetail
             If conn IsNot Nothing Then conn.RollbackTransaction()
 
         Finally
-            conn.Dispose()
+            If conn IsNot Nothing Then conn.Dispose()
         End Try
 
         Return False
