@@ -213,7 +213,7 @@ Public Class EwWerkorderFuncties
                 connection.RollbackTransaction()
             End If
         Finally
-            connection.Dispose()
+            If connection IsNot Nothing Then connection.Dispose()
         End Try
         Return False
     End Function
