@@ -179,7 +179,7 @@ Namespace ALDETOR
 
         Public Property RowPointer As Integer
             Set(value As Integer)
-                If value <= Count() Or value >= 1 Then
+                If value <= Count() + 1 AndAlso value >= 0 Then
                     iRowPointer = value
                 End If
                 ' Do nothing.. Me.RowPointer will be set after a requery
