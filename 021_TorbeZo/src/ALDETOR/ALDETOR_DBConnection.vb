@@ -24,7 +24,7 @@ Public Class ALDETOR_DBConnection
     Private m_ServerName As String
 
    Public Sub Dispose() Implements IDisposable.Dispose
-        'er is niets te doen
+        CloseConnection()
     End Sub
 
     '***************************************************************************************
