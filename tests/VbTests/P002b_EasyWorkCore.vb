@@ -110,6 +110,8 @@ Public Class P002b_EasyWorkCore
         Dim m365 = EwMailSettings.GetMailSettings(cs, 13).CreateMailClient(cs, 13).Send(msg)
         Assert.Equal(100, m365.ResultCode)
         Assert.Contains("tenant tenant", m365.Message)
+        msg.AddRecipient("noord@example.nl", "Filiaal Noord")
+        Assert.Equal(msg.RecipientSummary, EwMailMessage.CreateFromXml(EwMailMessage.ToXml(msg)).RecipientSummary)
         msg.Recipients.Clear()
         Assert.Equal(12, New EwMailClient(cs, 12).Send(msg).ResultCode)
     End Sub
@@ -187,6 +189,7 @@ Public Class P002b_EasyWorkCore
             Dim pm As New Printers.PrinterManager(db, New NoLog())
             Assert.Equal(161, pm.GetPrinterVoorLayout("F16").ID)
             Assert.Equal(160, pm.GetPrinterVoorLayout("W16").ID)
+            Assert.Null(pm.GetPrinterVoorLayout("W16").LayoutGroep)
             Assert.Null(pm.GetPrinterVoorLayoutgroep(17))
         End Using
     End Sub
@@ -238,6 +241,7 @@ Public Class P002b_EasyWorkCore
         Assert.Equal(12, info.OmzetDitJaar.Rows.Count)
         Assert.Equal({125, 300, 0}, info.Indexes.Rows.Cast(Of DataRow).Take(3).Select(Function(r) CInt(r!Index)))
         Assert.Equal(138, CInt(info.Indexes.Rows(1)!IndexCumulatief))
+        Assert.Equal(138, CInt(info.Indexes.Rows(2)!IndexCumulatief))
         Assert.Equal({1, 2}, DboEsStatisiek.GetOmzetAfwijkingen(cs, 1901, jaar).Rows.Cast(Of DataRow).Select(Function(r) CInt(r!Maand)))
         Sql(cs, "INSERT INTO LijstLayOPDeb (opd_debnummer, opd_faktdatum, opd_Debet, opd_openstaand, laatstebetalingsdatum) VALUES (1901, @p0, 100, 0, @p1), (1901, @p0, 300, 0, @p2), (1901, @p0, 50, 50, NULL)", Today.AddDays(-60), Today.AddDays(-50), Today.AddDays(-30))
         Assert.Equal(25.0, DboLijstLayout.GetGemiddeldeBetaaltermijn(cs, 1901, 1))
