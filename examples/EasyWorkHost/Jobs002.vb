@@ -149,9 +149,9 @@ Partial Public Class HostJobs
         Dim r = OrderFunctions.ControleerContactgegevens(cs, 1, 4805)
         Console.WriteLine("ControleerContactgegevens: afwijkend {0}, klantgegevens verouderd {1}", r.Afwijkend, r.KlantgegevensVerouderd)
         OrderFunctions.OverschrijfContactgegevens(cs, 1, 4805)
-        Dim h = Row002(cs, "SELECT oh_EMail, oh_Telefoonnr FROM OrderHeader WHERE oh_Filiaalnr = 1 AND oh_Ordernr = 4805")
-        Console.WriteLine("OverschrijfContactgegevens: order e-mail {0}, telefoon {1}", h("oh_EMail"), h("oh_Telefoonnr"))
-        Sql002(cs, "UPDATE OrderHeader SET oh_CorrEMail = 'info@devries.example' WHERE oh_Filiaalnr = 1 AND oh_Ordernr = 4805")
+        Dim h = Row002(cs, "SELECT oh_CorrEMail, oh_CorrTelefoonnr FROM OrderHeader WHERE oh_Filiaalnr = 1 AND oh_Ordernr = 4805")
+        Console.WriteLine("OverschrijfContactgegevens: order e-mail {0}, telefoon {1}", h("oh_CorrEMail"), h("oh_CorrTelefoonnr"))
+        Sql002(cs, "UPDATE OrderHeader SET oh_CorrTelefoonnr = '0612345678' WHERE oh_Filiaalnr = 1 AND oh_Ordernr = 4805")
         r = OrderFunctions.ControleerContactgegevens(cs, 1, 4805)
         Console.WriteLine("zelfde e-mail, telefoon = mobiel nummer klant: afwijkend {0}", r.Afwijkend)
     End Sub

@@ -345,7 +345,7 @@ Public Class P002_EasyWorkCore
         ws.BandenAantalAanvraag = 5
         Assert.Equal({"B2055516V"}, ws.GetBandenAsObjects().Select(Function(x) x.Artikelnummer))
         Assert.Contains(16, ws.GetAlleDiameters())
-        Assert.Empty(New EwBanden(17, "fout", "garage", "welkom", m_url).GetBandenAsObjects())
+        Assert.Throws(Of Net.WebException)(Function() New EwBanden(17, "fout", "garage", "welkom", m_url).GetBandenAsObjects())
         Exec("INSERT INTO BandenMasks (bmsk_ID, bmsk_Mask) VALUES (1, 'B&@@@##$$%')")
         Exec("INSERT INTO BandenCategorie (bcat_ID, bcat_Default, bcat_ArtikelnrStartsWith) VALUES (1, 1, ''), (2, 0, 'BW')")
         Exec("INSERT INTO BandenCategorieKeywords (bckw_ID, bckw_Keyword, bckw_Categorie) VALUES (1, 'ALPIN', 2)")
