@@ -442,9 +442,9 @@ Public Class ucInfoPanel
         Dim diff_y As Integer = pnlContent.PointToScreen(New Point(0, 0)).Y - Me.PointToScreen(New Point(0, 0)).Y
         If img IsNot Nothing Then
             ' The image is shifted by the panel's offset so that it lines up with the copy drawn
-            ' by ucInfoPanel_Paint. For an image 76 high and a panel 147 high, it is drawn at
-            ' (-19, 89).
-            e.Graphics.DrawImage(img, 0 - diff_x, (pnlContent.Height) - (img.Height) + diff_y - 5, img.Width, img.Height)
+            ' by ucInfoPanel_Paint. For an image 76 high and a control 189 high, it is drawn at
+            ' (-19, 90).
+            e.Graphics.DrawImage(img, 0 - diff_x, Me.Height - img.Height - diff_y, img.Width, img.Height)
             img.Dispose()
         End If
     End Sub
@@ -462,9 +462,9 @@ Public Class ucInfoPanel
         Dim diff_x As Integer = tlpContent.PointToScreen(New Point(0, 0)).X - Me.PointToScreen(New Point(0, 0)).X
         Dim diff_y As Integer = tlpContent.PointToScreen(New Point(0, 0)).Y - Me.PointToScreen(New Point(0, 0)).Y
         If img IsNot Nothing Then
-            ' With tlpContent 143 high and an image 76 high, the icon is drawn at (-21, 87) in
+            ' With the control 189 high and an image 76 high, the icon is drawn at (-21, 88) in
             ' tlpLeft's coordinates.
-            e.Graphics.DrawImage(img, 0 - diff_x, (tlpContent.Height) - (img.Height) + diff_y - 5, img.Width, img.Height)
+            e.Graphics.DrawImage(img, 0 - diff_x, Me.Height - img.Height - diff_y, img.Width, img.Height)
             img.Dispose()
         End If
     End Sub
