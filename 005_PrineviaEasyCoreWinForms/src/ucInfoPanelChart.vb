@@ -154,12 +154,12 @@ Public Class ucInfoPanelChart
             'parent control Me
             Dim inParentLocationX As Integer = Me.pnlContent.PointToScreen(New Point(0, 0)).X - Me.PointToScreen(New Point(0, 0)).X
             ' With the designer sizes the panel sits at x 19, y 23 with height 373. The icon is
-            ' drawn at x -19 and y 391 minus its height, so it lines up with the control's own
+            ' drawn at x -19 and y 392 minus its height, so it lines up with the control's own
             ' drawing near its bottom-left corner.
             Dim inParentLocationY As Integer = Me.pnlContent.PointToScreen(New Point(0, 0)).Y - Me.PointToScreen(New Point(0, 0)).Y
 
             If KeuzeIcon IsNot Nothing Then
-                e.Graphics.DrawImage(KeuzeIcon, 0 - inParentLocationX, Me.pnlContent.Height - KeuzeIcon.Height + inParentLocationY - 5, KeuzeIcon.Width, KeuzeIcon.Height)
+                e.Graphics.DrawImage(KeuzeIcon, 0 - inParentLocationX, Me.Height - KeuzeIcon.Height - inParentLocationY, KeuzeIcon.Width, KeuzeIcon.Height)
                 KeuzeIcon.Dispose()
             End If
 
@@ -185,7 +185,7 @@ Public Class ucInfoPanelChart
             Dim inParentLocationY As Integer = tlpContent.PointToScreen(New Point(0, 0)).Y - Me.PointToScreen(New Point(0, 0)).Y
 
             If KeuzeIcon IsNot Nothing Then
-                e.Graphics.DrawImage(KeuzeIcon, 0 - inParentLocationX, tlpContent.Height - KeuzeIcon.Height + inParentLocationY - 5, KeuzeIcon.Width, KeuzeIcon.Height)
+                e.Graphics.DrawImage(KeuzeIcon, 0 - inParentLocationX, Me.Height - KeuzeIcon.Height - inParentLocationY, KeuzeIcon.Width, KeuzeIcon.Height)
                 KeuzeIcon.Dispose()
             End If
 
