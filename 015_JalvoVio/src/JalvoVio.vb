@@ -535,9 +535,9 @@ Public Class JalvoVio
                     End If
 
                 Case ReoccurrenceMode.Month
-                    ' Only month numbers are compared, not years. A start in March with period 2
-                    ' matches May, and also January (|3 − 1| = 2).
-                    If ((Math.Abs(StartDatum.Month - ControleDatum.Month)) Mod .her_Periode) = 0 Then
+                    ' Months are counted from the start across years. A start in March 2026 with
+                    ' period 5 matches August 2026 and January 2027.
+                    If ((Math.Abs((ControleDatum.Year - StartDatum.Year) * 12 + ControleDatum.Month - StartDatum.Month)) Mod .her_Periode) = 0 Then
 
                         If .her_IedereZoveelste = RecoccurenceIndicator.ByNumber Then
                             'Exacte overeenkomst Datum= startdatum
@@ -587,22 +587,22 @@ Public Class JalvoVio
 
                                     Case RecoccurenceIndicator.Second
                                         Dim MaandBegin As Date = ControleDatum.AddDays(-ControleDatum.Day + 1)
-                                        MaandBegin = MaandBegin.AddDays(MaandBegin.DayOfWeek - 1)
-                                        If ((ControleDatum.Day - MaandBegin.Day) > 7) AndAlso ((ControleDatum.Day - MaandBegin.Day) <= 14) Then
+                                        MaandBegin = MaandBegin.AddDays((CInt(ControleDatum.DayOfWeek) - CInt(MaandBegin.DayOfWeek) + 7) Mod 7)
+                                        If ((ControleDatum.Day - MaandBegin.Day) >= 7) AndAlso ((ControleDatum.Day - MaandBegin.Day) < 14) Then
                                             bRet = True
                                         End If
 
                                     Case RecoccurenceIndicator.Third
                                         Dim MaandBegin As Date = ControleDatum.AddDays(-ControleDatum.Day + 1)
-                                        MaandBegin = MaandBegin.AddDays(MaandBegin.DayOfWeek - 1)
-                                        If ((ControleDatum.Day - MaandBegin.Day) > 14) AndAlso ((ControleDatum.Day - MaandBegin.Day) <= 21) Then
+                                        MaandBegin = MaandBegin.AddDays((CInt(ControleDatum.DayOfWeek) - CInt(MaandBegin.DayOfWeek) + 7) Mod 7)
+                                        If ((ControleDatum.Day - MaandBegin.Day) >= 14) AndAlso ((ControleDatum.Day - MaandBegin.Day) < 21) Then
                                             bRet = True
                                         End If
 
                                     Case RecoccurenceIndicator.Fourth
                                         Dim MaandBegin As Date = ControleDatum.AddDays(-ControleDatum.Day + 1)
-                                        MaandBegin = MaandBegin.AddDays(MaandBegin.DayOfWeek - 1)
-                                        If ((ControleDatum.Day - MaandBegin.Day) > 21) AndAlso ((ControleDatum.Day - MaandBegin.Day) <= 28) Then
+                                        MaandBegin = MaandBegin.AddDays((CInt(ControleDatum.DayOfWeek) - CInt(MaandBegin.DayOfWeek) + 7) Mod 7)
+                                        If ((ControleDatum.Day - MaandBegin.Day) >= 21) AndAlso ((ControleDatum.Day - MaandBegin.Day) < 28) Then
                                             bRet = True
                                         End If
 
@@ -676,22 +676,22 @@ Public Class JalvoVio
 
                                 Case RecoccurenceIndicator.Second
                                     Dim MaandBegin As Date = ControleDatum.AddDays(-ControleDatum.Day + 1)
-                                    MaandBegin = MaandBegin.AddDays(MaandBegin.DayOfWeek - 1)
-                                    If ((ControleDatum.Day - MaandBegin.Day) > 7) AndAlso ((ControleDatum.Day - MaandBegin.Day) <= 14) Then
+                                    MaandBegin = MaandBegin.AddDays((CInt(ControleDatum.DayOfWeek) - CInt(MaandBegin.DayOfWeek) + 7) Mod 7)
+                                    If ((ControleDatum.Day - MaandBegin.Day) >= 7) AndAlso ((ControleDatum.Day - MaandBegin.Day) < 14) Then
                                         bRet = True
                                     End If
 
                                 Case RecoccurenceIndicator.Third
                                     Dim MaandBegin As Date = ControleDatum.AddDays(-ControleDatum.Day + 1)
-                                    MaandBegin = MaandBegin.AddDays(MaandBegin.DayOfWeek - 1)
-                                    If ((ControleDatum.Day - MaandBegin.Day) > 14) AndAlso ((ControleDatum.Day - MaandBegin.Day) <= 21) Then
+                                    MaandBegin = MaandBegin.AddDays((CInt(ControleDatum.DayOfWeek) - CInt(MaandBegin.DayOfWeek) + 7) Mod 7)
+                                    If ((ControleDatum.Day - MaandBegin.Day) >= 14) AndAlso ((ControleDatum.Day - MaandBegin.Day) < 21) Then
                                         bRet = True
                                     End If
 
                                 Case RecoccurenceIndicator.Fourth
                                     Dim MaandBegin As Date = ControleDatum.AddDays(-ControleDatum.Day + 1)
-                                    MaandBegin = MaandBegin.AddDays(MaandBegin.DayOfWeek - 1)
-                                    If ((ControleDatum.Day - MaandBegin.Day) > 21) AndAlso ((ControleDatum.Day - MaandBegin.Day) <= 28) Then
+                                    MaandBegin = MaandBegin.AddDays((CInt(ControleDatum.DayOfWeek) - CInt(MaandBegin.DayOfWeek) + 7) Mod 7)
+                                    If ((ControleDatum.Day - MaandBegin.Day) >= 21) AndAlso ((ControleDatum.Day - MaandBegin.Day) < 28) Then
                                         bRet = True
                                     End If
 
