@@ -20,6 +20,9 @@ Public Class ucMultiBrowser
                     m_controlGroupController.Remove(Me)
                 End If
             Else
+                If Not m_controlGroupController Is Nothing AndAlso Not m_controlGroupController Is value Then
+                    m_controlGroupController.Remove(Me)
+                End If
                 value.Add(Me)
             End If
 
