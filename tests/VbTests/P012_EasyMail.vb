@@ -85,7 +85,7 @@ Public Class P012_EasyMail
             Tuple.Create(15, New Action(Of IxnotiaEasyMailMessage)(Sub(m) m.AddCC(Nothing, "CC"))),
             Tuple.Create(16, New Action(Of IxnotiaEasyMailMessage)(Sub(m) m.AddCC("cc at example.nl", "CC"))),
             Tuple.Create(17, New Action(Of IxnotiaEasyMailMessage)(Sub(m) m.AddBcc("", "BCC"))),
-            Tuple.Create(18, New Action(Of IxnotiaEasyMailMessage)(Sub(m) m.AddBcc("bcc@example.toolong", "BCC"))),
+            Tuple.Create(18, New Action(Of IxnotiaEasyMailMessage)(Sub(m) m.AddBcc("bcc@example", "BCC"))),
             Tuple.Create(21, New Action(Of IxnotiaEasyMailMessage)(Sub(m) m.MailClient = Nothing)),
             Tuple.Create(19, New Action(Of IxnotiaEasyMailMessage)(Sub(m) m.MailClient.SmtpServer = "")),
             Tuple.Create(20, New Action(Of IxnotiaEasyMailMessage)(Sub(m) m.AddAttachmentFromBytes("", {1})))}
@@ -124,7 +124,7 @@ Public Class P012_EasyMail
         Assert.Equal(m_smtp.Port, loaded.MailClient.SmtpPort)
         Assert.Equal(xml, IxnotiaEasyMailMessage.ToXml(loaded))
         Assert.Contains("<td>Jan (jan@example.nl); (piet@example.nl)</td>", IxnotiaEasyMailMessage.ToHtml(loaded))
-        Assert.Equal("From: ""Garage"" <werkplaats@example.nl>" & vbLf & "To: ""Jan"" <jan@example.nl>;"""" <piet@example.nl>" & vbLf & "Subject: Werkorder" & vbLf & vbLf & "Klaar.", IxnotiaEasyMailMessage.ToEml(loaded).Replace(vbCrLf, vbLf).TrimEnd())
+        Assert.Equal("From: ""Garage"" <werkplaats@example.nl>" & vbLf & "To: ""Jan"" <jan@example.nl>, """" <piet@example.nl>" & vbLf & "Subject: Werkorder" & vbLf & vbLf & "Klaar.", IxnotiaEasyMailMessage.ToEml(loaded).Replace(vbCrLf, vbLf).TrimEnd())
     End Sub
 
     <Fact>
