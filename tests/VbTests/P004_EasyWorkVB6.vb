@@ -22,6 +22,8 @@ Public Class P004_EasyWorkVB6
         Dim prn = CreateObject("Prinevia.EasyWork.VB6.EasyVb6PdfPrinter")
         prn.Vb6DocumentName = file
         prn.Vb6CurrentX = 1134 : prn.Vb6CurrentY = 1134
+        prn.Vb6ForeColor = &HFF ' VB6 RGB(255, 0, 0)
+        Assert.Equal(Color.Red.ToArgb(), CInt(prn.Vb6ForeColor))
         prn.Vb6Print("Factuur 1")
         prn.Vb6PaintPicture(New Bitmap(40, 30), 1134, 2000, 2400, 1800)
         prn.Vb6NewPage()

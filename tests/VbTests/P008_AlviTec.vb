@@ -95,6 +95,13 @@ Public Class P008_AlviTec
         Assert.Equal(90, Assert.Single(wo.ListLabours).timeUnits)
         Dim rows = DetailRows(8102)
         Assert.Equal({wo.ListParts(0).internalReference, wo.ListLabours(0).internalReference, wo.ListParts(1).internalReference}.Select(AddressOf RegelId), rows.Select(Function(r) RegelId(r("wod_AlvitecReferentie"))))
+        ' An article line whose article is not in artike is sent as well.
+        Insert(8110)
+        AddRow(8110, 4, "A", 4711, "VRIJ-1", "Ruitenvloeistof", 1D, 5D, Nothing)
+        bc = Base()
+        Assert.True(bc.vb6_OpenWorkorder(8110, 1))
+        Assert.True(bc.vb6_UpdateCloud())
+        Assert.Contains("Ruitenvloeistof", m_cloud.GetWorkOrder(bc.vb6_CloseWorkorder(), m_mechanic).ListParts.Select(Function(p) p.Description))
     End Sub
 
     <Fact>
@@ -199,6 +206,12 @@ Public Class P008_AlviTec
         Assert.Equal({"W712", "Mann", filterLine.ToString("N")}, {part.ArticleNumber, part.Brand, RegelId(part.internalReference)})
         Dim labour = Assert.Single(wo.ListLabours)
         Assert.Equal({"30", "30.00", labourLine.ToString("N")}, {labour.timeUnits.ToString(), labour.price.Value.ToString("0.00", Globalization.CultureInfo.InvariantCulture), RegelId(labour.internalReference)})
+        ' Read back: the line removed in the cloud goes from OrderDetail, and the rest is renumbered.
+        m_cloud.DeleteWorkOrderPart(part.UID, wo.UID, m_mechanic)
+        Exec("UPDATE OrderHeader SET oh_AlvitecID = @p0 WHERE oh_Filiaalnr = 1 AND oh_Ordernr = 8109", wo.UID)
+        bc.OpenWorkorder(8109, 1)
+        Assert.True(bc.UpdateWorkorder())
+        Assert.Equal({"1 Werkplaats"}, New ExtDbContext(m_cs).GetDataTable("SELECT od_Regelnr, od_Omschrijving FROM OrderDetail WHERE od_Filiaalnr = 1 AND od_Ordernr = 8109").Rows.Cast(Of DataRow).Select(Function(r) $"{r(0)} {r(1)}"))
     End Sub
 
 End Class

@@ -65,6 +65,7 @@ Public Class P012_EasyMail
     Public Sub J012_1_MessageWithTwoRecipientsAndAttachmentIsSent()
         Dim msg = NewMessage()
         msg.AddRecipient("piet@example.nl", "")
+        msg.AddCC("balie@garage.amsterdam", "")
         Assert.Equal(0, msg.AddAttachmentFromDisk("werkorder.txt", AttachmentFile()))
         Dim result = msg.Send()
         Assert.Equal(0, result.ResultCode)
@@ -79,6 +80,7 @@ Public Class P012_EasyMail
         Dim cases As New List(Of Tuple(Of Integer, Action(Of IxnotiaEasyMailMessage))) From {
             Tuple.Create(10, New Action(Of IxnotiaEasyMailMessage)(Sub(m) m.From = Nothing)),
             Tuple.Create(11, New Action(Of IxnotiaEasyMailMessage)(Sub(m) m.FromSummary = "Garage [werkplaats]")),
+            Tuple.Create(11, New Action(Of IxnotiaEasyMailMessage)(Sub(m) m.From.Address = Nothing)),
             Tuple.Create(12, New Action(Of IxnotiaEasyMailMessage)(Sub(m) m.Recipients.Clear())),
             Tuple.Create(13, New Action(Of IxnotiaEasyMailMessage)(Sub(m) m.AddRecipient("", "Leeg"))),
             Tuple.Create(14, New Action(Of IxnotiaEasyMailMessage)(Sub(m) m.AddRecipient("jan@example", "Jan"))),

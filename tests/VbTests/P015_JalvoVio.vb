@@ -102,6 +102,11 @@ Public Class P015_JalvoVio
         Assert.Equal(4, dc.GetViewPlanningAfspraak(Dag).Count())
         dc.DelPlanningGebruiker(id)
         dc.DelPlanningAfspraak(id)
+        ' Every second Tuesday, from February: 10 March 2026 is one (the month starts on a Sunday).
+        id = Planning015.Add(dc, 2, New Date(2026, 2, 10, 15, 0, 0), 30, 0, 0, dc.AddPlanningHerhaling(New PlanningHerhaling With {.her_PerPeriode = PlanningDC.ReoccurrenceMode.Month, .her_Periode = 1, .her_IedereZoveelste = 2, .her_OpDinsdag = True, .her_EindDatum = Dag.AddDays(28)}))
+        Assert.Contains(id, BoPlanningAfspraak.GetOpDag(dc.ConnectionString, Dag, 0, 2).Select(Function(a) a.vpa_AfspraakID))
+        dc.DelPlanningGebruiker(id)
+        dc.DelPlanningAfspraak(id)
     End Sub
 
     <Fact>
@@ -159,6 +164,8 @@ Public Class P015_JalvoVio
     <InlineData(2, 2, 0, "2026-03-17", False)>
     <InlineData(3, 1, 2, "2026-04-14", True)>
     <InlineData(3, 1, 2, "2026-04-07", False)>
+    <InlineData(3, 1, 2, "2026-03-10", True)>
+    <InlineData(3, 5, 0, "2027-01-10", True)>
     <InlineData(4, 1, 0, "2027-03-10", True)>
     <InlineData(2, 1, 0, "2026-03-03", False)>
     Public Sub RecurrenceByDayWeekMonthYear(perPeriode As Integer, periode As Integer, zoveelste As Integer, datum As String, expected As Boolean)
