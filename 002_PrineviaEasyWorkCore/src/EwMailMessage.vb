@@ -291,7 +291,7 @@ Public Class EwMailMessage
       result.Message = "Afzender niet ingevuld."
       Return result
 
-    ElseIf Not IsValidEmailAddress(m_from.Address) Then
+    ElseIf String.IsNullOrEmpty(m_from.Address) OrElse Not IsValidEmailAddress(m_from.Address) Then
       result.ResultCode = 11
       result.Message = "E-mail adres van afzender niet geldig."
       Return result
@@ -395,7 +395,7 @@ Public Class EwMailMessage
     html.AppendLine("<body>")
     html.AppendLine("<table>")
     If Not mailMessage.From Is Nothing Then
-      html.AppendFormat("<tr><td>Afzender</td><td>:</td><td>{0} ({1})</td></tr>", mailMessage.From.DisplayName, mailMessage.From.Address)
+      html.AppendFormat("<tr><td>Afzender</td><td>:</td><td>{0} ({1})</td></tr>", System.Net.WebUtility.HtmlEncode(mailMessage.From.DisplayName), System.Net.WebUtility.HtmlEncode(mailMessage.From.Address))
     End If
     html.AppendLine()
     html.Append("<tr><td>Ontvanger</td><td>:</td><td>")
@@ -404,11 +404,11 @@ Public Class EwMailMessage
       If i > 0 Then
         html.Append(";")
       End If
-      html.AppendFormat("{0} ({1})", recipient.DisplayName, recipient.Address)
+      html.AppendFormat("{0} ({1})", System.Net.WebUtility.HtmlEncode(recipient.DisplayName), System.Net.WebUtility.HtmlEncode(recipient.Address))
       i += 1
     Next
     html.AppendLine("</td></tr>")
-    html.AppendFormat("<tr><td>Onderwerp</td><td>:</td><td>{0}</td></tr>", mailMessage.Subject)
+    html.AppendFormat("<tr><td>Onderwerp</td><td>:</td><td>{0}</td></tr>", System.Net.WebUtility.HtmlEncode(mailMessage.Subject))
     html.AppendLine()
     html.AppendLine("</table>")
     If mailMessage.IsBodyHtml Then
@@ -423,7 +423,7 @@ Public Class EwMailMessage
 
   ''' <summary>
   ''' Writes only From, To and Subject headers, then a blank line that separates the headers from
-  ''' the body. CC, BCC and attachments are not written. Recipients are joined with ";".
+  ''' the body. CC, BCC and attachments are not written. Recipients are joined with ", ".
   ''' </summary>
   Public Shared Function ToEml(ByVal mailMessage As EwMailMessage) As String
     Dim eml As New StringBuilder
@@ -435,7 +435,7 @@ Public Class EwMailMessage
     Dim i As Integer = 0
     For Each recipient As EwMailAddress In mailMessage.Recipients
       If i > 0 Then
-        eml.Append(";")
+        eml.Append(", ")
       End If
       eml.AppendFormat("""{0}"" <{1}>", recipient.DisplayName, recipient.Address)
       i += 1
