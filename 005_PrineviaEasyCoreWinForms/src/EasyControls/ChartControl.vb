@@ -23,13 +23,16 @@ Public Class ChartControl
         Return m_controlGroupController
       End Get
       Set(ByVal value As ucControlGroupController)
-        ' Nothing removes this chart from the current controller. A new controller only gets Add,
-        ' so set Nothing first to switch.
+        ' Nothing removes this chart from the current controller. A new controller gets Add,
+        ' and a different previous one gets Remove.
         If value Is Nothing Then
           If m_controlGroupController IsNot Nothing Then
             m_controlGroupController.Remove(Me)
           End If
         Else
+          If m_controlGroupController IsNot Nothing AndAlso m_controlGroupController IsNot value Then
+            m_controlGroupController.Remove(Me)
+          End If
           value.Add(Me)
         End If
 
