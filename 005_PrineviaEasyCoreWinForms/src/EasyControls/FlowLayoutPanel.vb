@@ -30,6 +30,9 @@ Namespace EasyControls
             m_controlGroupController.Remove(Me)
           End If
         Else
+          If m_controlGroupController IsNot Nothing AndAlso m_controlGroupController IsNot value Then
+            m_controlGroupController.Remove(Me)
+          End If
           value.Add(Me)
         End If
 
