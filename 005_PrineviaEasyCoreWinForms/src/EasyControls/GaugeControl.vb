@@ -30,6 +30,9 @@ Public Class GaugeControl
                     m_controlGroupController.Remove(Me)
                 End If
             Else
+                If m_controlGroupController IsNot Nothing AndAlso m_controlGroupController IsNot Value Then
+                    m_controlGroupController.Remove(Me)
+                End If
                 Value.Add(Me)
             End If
             m_controlGroupController = Value
