@@ -58,13 +58,16 @@ Public Class GridControl
             Return m_controlGroupController
         End Get
         Set(ByVal value As ucControlGroupController)
-            ' Only a Nothing assignment calls Remove, and only on the controller held at that
+            ' Clearing or replacing the controller calls Remove on the controller held at that
             ' moment; any other value calls Add on the new controller.
             If value Is Nothing Then
                 If m_controlGroupController IsNot Nothing Then
                     m_controlGroupController.Remove(Me)
                 End If
             Else
+                If m_controlGroupController IsNot Nothing AndAlso m_controlGroupController IsNot value Then
+                    m_controlGroupController.Remove(Me)
+                End If
                 value.Add(Me)
             End If
             m_controlGroupController = value
