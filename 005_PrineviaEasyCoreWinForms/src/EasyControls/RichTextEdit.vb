@@ -31,10 +31,12 @@ Namespace EasyControls
             End Get
             Set(ByVal value As ucControlGroupController)
                 ' Setting Nothing removes the control from its current group; a non-null value
-                ' only calls Add on the new controller before storing it.
+                ' removes it from a different current group and calls Add on the new controller
+                ' before storing it.
                 If (value Is Nothing) Then
                     If (m_controlGroupController IsNot Nothing) Then m_controlGroupController.Remove(Me)
                 Else
+                    If (m_controlGroupController IsNot Nothing AndAlso m_controlGroupController IsNot value) Then m_controlGroupController.Remove(Me)
                     value.Add(Me)
                 End If
                 m_controlGroupController = value
