@@ -27,6 +27,9 @@ Public Class SpinEdit
                     Me.m_controlGroupController.Remove(Me)
                 End If
             Else
+                If (Not (Me.m_controlGroupController) Is Nothing) AndAlso (Not (Me.m_controlGroupController) Is Value) Then
+                    Me.m_controlGroupController.Remove(Me)
+                End If
                 Value.Add(Me)
             End If
 
