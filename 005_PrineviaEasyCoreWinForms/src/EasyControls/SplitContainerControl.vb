@@ -23,13 +23,16 @@ Namespace EasyControls
                 Return Me.m_controlGroupController
             End Get
             Set(ByVal value As ucControlGroupController)
-                ' Only a Nothing assignment calls Remove, and only on the controller held at that
-                ' moment.
+                ' Remove is called on the controller held at that moment when it is cleared or
+                ' replaced by a different one.
                 If value Is Nothing Then
                     If Me.m_controlGroupController IsNot Nothing Then
                         Me.m_controlGroupController.Remove(Me)
                     End If
                 Else
+                    If Me.m_controlGroupController IsNot Nothing AndAlso Me.m_controlGroupController IsNot value Then
+                        Me.m_controlGroupController.Remove(Me)
+                    End If
                     value.Add(Me)
                 End If
                 Me.m_controlGroupController = value
