@@ -32,6 +32,9 @@ Public Class TabControl
                     Me.m_controlGroupController.Remove(Me)
                 End If
             Else
+                If (Not (Me.m_controlGroupController) Is Nothing) AndAlso (Not (Me.m_controlGroupController) Is Value) Then
+                    Me.m_controlGroupController.Remove(Me)
+                End If
                 Value.Add(Me)
             End If
 
