@@ -55,6 +55,9 @@ Public Class CheckEdit
           m_controlGroupController.Remove(Me)
         End If
       Else
+        If m_controlGroupController IsNot Nothing AndAlso m_controlGroupController IsNot value Then
+          m_controlGroupController.Remove(Me)
+        End If
         value.Add(Me)
       End If
 
