@@ -111,6 +111,9 @@ Public Class TextEdit
                     m_controlGroupController.Remove(Me)
                 End If
             Else
+                If Not m_controlGroupController Is Nothing AndAlso Not m_controlGroupController Is value Then
+                    m_controlGroupController.Remove(Me)
+                End If
                 value.Add(Me)
             End If
             m_controlGroupController = value
