@@ -35,6 +35,7 @@ Partial Public Class TimeEdit
             If value Is Nothing Then
                 If m_controlGroupController IsNot Nothing Then m_controlGroupController.Remove(Me)
             Else
+                If m_controlGroupController IsNot Nothing AndAlso m_controlGroupController IsNot value Then m_controlGroupController.Remove(Me)
                 value.Add(Me)
             End If
             m_controlGroupController = value
