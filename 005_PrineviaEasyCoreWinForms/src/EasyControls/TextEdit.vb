@@ -473,6 +473,7 @@ Public Class TextEdit
         ' Each mask-related setter calls SetRegularExpression. DisplayFormat is set after
         ' MaxLength and MaxDecimals, so the final mask reflects all three.
         Me.EnterMoveNextControl = CBool(C_EnterMoveNextControl)
+        Me.AllowMouseWheel = CBool(C_AllowMouseWheel)
         Me.MandatoryField = CBool(C_Mandatory)
         Me.MinValue = CDbl(C_MinValue)
         Me.MaxValue = CDbl(C_MaxValue)
