@@ -320,7 +320,7 @@ Public Class TextEdit
             m_mandatoryField = value
             If m_mandatoryField Then
                 Me.Properties.Appearance.BorderColor = Color.Blue
-                Me.Properties.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
+                Me.Properties.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.Simple
             Else
                 Me.Properties.Appearance.BorderColor = Nothing
                 Me.Properties.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.Office2003
