@@ -59,6 +59,7 @@ Public Class CheckedComboBoxEdit
 #Region " LabelMode "
 
   Private m_labelMode As Boolean
+  Private m_labelFont As Font
   <System.ComponentModel.Browsable(False),
   System.ComponentModel.ParenthesizePropertyName(True),
   System.ComponentModel.DefaultValue(GetType(Boolean), "false")>
@@ -85,7 +86,8 @@ Public Class CheckedComboBoxEdit
           Me.Properties.BorderStyle = BorderStyles.Simple
           Me.Properties.AppearanceReadOnly.BorderColor = Color.Transparent
           Me.Properties.AppearanceReadOnly.Options.UseBorderColor = True
-          Me.Properties.AppearanceReadOnly.Font = New Font(Me.Properties.AppearanceReadOnly.Font, FontStyle.Bold)
+          m_labelFont = New Font(Me.Properties.AppearanceReadOnly.Font, FontStyle.Bold)
+          Me.Properties.AppearanceReadOnly.Font = m_labelFont
           Me.BackColor = Color.Transparent
           Me.Properties.ReadOnly = True
           Me.Properties.AppearanceFocused.Options.UseBackColor = False
@@ -98,6 +100,7 @@ Public Class CheckedComboBoxEdit
           ' Resetting the read-only appearance removes the transparent border and bold font
           ' applied on entry.
           Me.Properties.AppearanceReadOnly.Assign(New AppearanceObject(AppearanceDefault.Empty))
+          If m_labelFont IsNot Nothing Then m_labelFont.Dispose()
           Me.Properties.BorderStyle = _borderStyle
           ' The focused back colour is used again only if one was explicitly set.
           Me.Properties.AppearanceFocused.Options.UseBackColor = Me.Properties.AppearanceFocused.BackColor <> Color.Empty
