@@ -41,6 +41,7 @@ Namespace EasyControls
         Private m_constantsColumn As String = ""
         Private m_mandatoryField As Boolean
         Private m_labelMode As Boolean = False
+        Private m_labelFont As Font
 
 #End Region
 
@@ -182,7 +183,8 @@ Namespace EasyControls
                         Me.Properties.AppearanceReadOnly.Options.UseBorderColor = True
                         ' Builds a bold copy of the current read-only font and keeps its family
                         ' and size.
-                        Me.Properties.AppearanceReadOnly.Font = New System.Drawing.Font(Me.Properties.AppearanceReadOnly.Font, FontStyle.Bold)
+                        m_labelFont = New System.Drawing.Font(Me.Properties.AppearanceReadOnly.Font, FontStyle.Bold)
+                        Me.Properties.AppearanceReadOnly.Font = m_labelFont
                         Me.BackColor = Color.Transparent
                         Me.Properties.ReadOnly = True
                         Me.Properties.AppearanceFocused.Options.UseBackColor = False
@@ -194,6 +196,7 @@ Namespace EasyControls
                         ' including the bold font and transparent border, instead of restoring
                         ' earlier values.
                         Me.Properties.AppearanceReadOnly.Assign(New AppearanceObject(AppearanceDefault.Empty))
+                        If m_labelFont IsNot Nothing Then m_labelFont.Dispose()
                         Me.Properties.BorderStyle = amBorderStyle
                         ' Focused back color is used again only if one has been set.
                         Me.Properties.AppearanceFocused.Options.UseBackColor = (Me.Properties.AppearanceFocused.BackColor <> Nothing)
