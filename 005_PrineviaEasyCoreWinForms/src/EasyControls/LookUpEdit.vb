@@ -98,6 +98,7 @@ Public Class LookUpEdit
     End Property
 
     Private m_labelMode As Boolean
+    Private m_labelFont As Font
     <ParenthesizePropertyName(True), _
     DefaultValue(GetType(Boolean), "false"), _
     Browsable(False)> _
@@ -125,7 +126,8 @@ Public Class LookUpEdit
                 Me.Properties.BorderStyle = BorderStyles.NoBorder
                 Me.Properties.AppearanceReadOnly.BorderColor = Color.Transparent
                 Me.Properties.AppearanceReadOnly.Options.UseBorderColor = True
-                Me.Properties.AppearanceReadOnly.Font = New Font(Me.Properties.AppearanceReadOnly.Font, FontStyle.Bold)
+                m_labelFont = New Font(Me.Properties.AppearanceReadOnly.Font, FontStyle.Bold)
+                Me.Properties.AppearanceReadOnly.Font = m_labelFont
                 Me.BackColor = Color.Transparent
                 Me.Properties.ReadOnly = True
                 Me.Properties.AppearanceFocused.Options.UseBackColor = False
@@ -139,6 +141,7 @@ Public Class LookUpEdit
                 ' Leaving label mode resets the read-only appearance to empty, so a custom
                 ' read-only appearance set before label mode is not kept.
                 Me.Properties.AppearanceReadOnly.Assign(New AppearanceObject(AppearanceDefault.Empty))
+                If m_labelFont IsNot Nothing Then m_labelFont.Dispose()
                 Me.Properties.BorderStyle = m_labelMode_BorderStyle
                 ' Focused back colour is switched back on only when one is set, because Nothing
                 ' compares as Color.Empty.
