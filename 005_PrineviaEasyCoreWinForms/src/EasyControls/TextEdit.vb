@@ -67,6 +67,7 @@ Public Class TextEdit
     Private m_editValueUnboundType As EditValueTypes = EditValueTypes.Object
 
     Private m_labelMode As Boolean = False
+    Private m_labelFont As Font
 
     Private Const C_DialogOnError As String = "False"
     Private m_dialogOnError As Boolean
@@ -234,11 +235,13 @@ Public Class TextEdit
                     Me.Properties.AppearanceReadOnly.Options.UseBorderColor = True
 
                     If m_EmailControl OrElse m_PhoneControl Then
-                        Me.Properties.AppearanceReadOnly.Font = New System.Drawing.Font(Me.Properties.AppearanceReadOnly.Font, System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline)
+                        m_labelFont = New System.Drawing.Font(Me.Properties.AppearanceReadOnly.Font, System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline)
+                        Me.Properties.AppearanceReadOnly.Font = m_labelFont
                         Me.Cursor = Cursors.Hand
                         Me.MaskBox.Cursor = Cursors.Hand
                     Else
-                        Me.Properties.AppearanceReadOnly.Font = New System.Drawing.Font(Me.Properties.AppearanceReadOnly.Font, System.Drawing.FontStyle.Bold)
+                        m_labelFont = New System.Drawing.Font(Me.Properties.AppearanceReadOnly.Font, System.Drawing.FontStyle.Bold)
+                        Me.Properties.AppearanceReadOnly.Font = m_labelFont
                         Me.Cursor = Cursors.Default
                         Me.MaskBox.Cursor = Cursors.IBeam
                     End If
@@ -256,6 +259,7 @@ Public Class TextEdit
                     ' Resets the read-only appearance, which drops the bold/underline font and
                     ' transparent border set in label mode.
                     Me.Properties.AppearanceReadOnly.Assign(New AppearanceObject(AppearanceDefault.Empty))
+                    If m_labelFont IsNot Nothing Then m_labelFont.Dispose()
                     Me.Properties.BorderStyle = previousBorderStyle
                     ' The focused back colour is used again only if one is actually set (not
                     ' Color.Empty).
