@@ -33,6 +33,7 @@ Namespace EasyControls
     Private m_controlGroupController As ucControlGroupController
     Private m_mandatoryField As Boolean
     Private m_labelMode As Boolean
+    Private m_labelFont As Font
     Private Const C_DialogOnError As String = "False"
 
     Private m_lmBorderStyle As DevExpress.XtraEditors.Controls.BorderStyles
@@ -126,7 +127,8 @@ Namespace EasyControls
           Properties.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.Simple
           Properties.AppearanceReadOnly.BorderColor = System.Drawing.Color.Transparent
           Properties.AppearanceReadOnly.Options.UseBorderColor = True
-          Properties.AppearanceReadOnly.Font = New System.Drawing.Font(Properties.AppearanceReadOnly.Font, System.Drawing.FontStyle.Bold)
+          m_labelFont = New System.Drawing.Font(Properties.AppearanceReadOnly.Font, System.Drawing.FontStyle.Bold)
+          Properties.AppearanceReadOnly.Font = m_labelFont
           BackColor = System.Drawing.Color.Transparent
           Properties.ReadOnly = True
           Properties.AppearanceFocused.Options.UseBackColor = False
@@ -140,6 +142,7 @@ Namespace EasyControls
           '---------------------------------------------------
           Properties.ReadOnly = False
           Properties.AppearanceReadOnly.Assign(New DevExpress.Utils.AppearanceObject(DevExpress.Utils.AppearanceDefault.Empty))
+          If m_labelFont IsNot Nothing Then m_labelFont.Dispose()
           Properties.BorderStyle = m_lmBorderStyle
           ' The focused back colour is only re-enabled when one was actually set.
           Properties.AppearanceFocused.Options.UseBackColor = Properties.AppearanceFocused.BackColor <> System.Drawing.Color.Empty
