@@ -24,6 +24,7 @@ Namespace EasyControls
 
         Private m_controlGroupController As ucControlGroupController = Nothing
         Private m_labelMode As Boolean = False
+        Private m_labelFont As Font
 
 #Region "Component Interfaces"
 
@@ -75,7 +76,8 @@ Namespace EasyControls
                         Me.Properties.AppearanceReadOnly.Options.UseBorderColor = True
                         ' Builds a bold copy of the current read-only font and keeps its family
                         ' and size.
-                        Me.Properties.AppearanceReadOnly.Font = New System.Drawing.Font(Me.Properties.AppearanceReadOnly.Font, FontStyle.Bold)
+                        m_labelFont = New System.Drawing.Font(Me.Properties.AppearanceReadOnly.Font, FontStyle.Bold)
+                        Me.Properties.AppearanceReadOnly.Font = m_labelFont
                         Me.BackColor = Color.Transparent
                         Me.Properties.ReadOnly = True
                         ' Stops the focused back color from showing through the transparent label
@@ -89,6 +91,7 @@ Namespace EasyControls
                         ' including the bold font and transparent border, instead of restoring
                         ' earlier values.
                         Me.Properties.AppearanceReadOnly.Assign(New AppearanceObject(AppearanceDefault.Empty))
+                        If m_labelFont IsNot Nothing Then m_labelFont.Dispose()
                         Me.Properties.BorderStyle = amBorderStyle
                         ' Focused back color is used again only if one has been set.
                         Me.Properties.AppearanceFocused.Options.UseBackColor = (Me.Properties.AppearanceFocused.BackColor <> Nothing)
