@@ -44,6 +44,7 @@ Partial Public Class TimeEdit
 
     'UcLabelModeInterface
     Private m_labelMode As Boolean = False
+    Private m_labelFont As Font
     <Browsable(False)>
     <ParenthesizePropertyName(True)>
     <DefaultValue(GetType(Boolean), "false")>
@@ -74,7 +75,8 @@ Partial Public Class TimeEdit
                     Properties.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.Simple
                     Properties.AppearanceReadOnly.BorderColor = Color.Transparent
                     Properties.AppearanceReadOnly.Options.UseBorderColor = True
-                    Properties.AppearanceReadOnly.Font = New Font(Properties.AppearanceReadOnly.Font, FontStyle.Bold)
+                    m_labelFont = New Font(Properties.AppearanceReadOnly.Font, FontStyle.Bold)
+                    Properties.AppearanceReadOnly.Font = m_labelFont
                     Me.BackColor = Color.Transparent
                     Properties.ReadOnly = True
                     Properties.AppearanceFocused.Options.UseBackColor = False
@@ -87,6 +89,7 @@ Partial Public Class TimeEdit
                     ' bold font. Any custom read-only appearance set before label mode is lost as
                     ' well.
                     Properties.AppearanceReadOnly.Assign(New DevExpress.Utils.AppearanceObject(DevExpress.Utils.AppearanceDefault.Empty))
+                    If m_labelFont IsNot Nothing Then m_labelFont.Dispose()
                     Properties.BorderStyle = oldBorderStyle
                     ' The focused back color is used again only if one has been set.
                     Properties.AppearanceFocused.Options.UseBackColor = Not (Properties.AppearanceFocused.BackColor = Nothing)
