@@ -32,6 +32,7 @@ Namespace EasyControls
     Private m_controlGroupController As ucControlGroupController = Nothing
     Private m_mandatoryField As Boolean
     Private m_labelMode As Boolean = False
+    Private m_labelFont As Font
     Private m_defaultValue As Object
 
 #End Region
@@ -131,7 +132,8 @@ Namespace EasyControls
             Properties.AppearanceReadOnly.BorderColor = Color.Transparent
             Properties.AppearanceReadOnly.Options.UseBorderColor = True
             ' Builds a bold copy of the current read-only font.
-            Properties.AppearanceReadOnly.Font = New System.Drawing.Font(Properties.AppearanceReadOnly.Font, FontStyle.Bold)
+            m_labelFont = New System.Drawing.Font(Properties.AppearanceReadOnly.Font, FontStyle.Bold)
+            Properties.AppearanceReadOnly.Font = m_labelFont
 
 
             Me.BackColor = Color.Transparent
@@ -145,6 +147,7 @@ Namespace EasyControls
             ' Resets the read-only appearance, dropping the transparent border and bold font set
             ' when entering label mode.
             Properties.AppearanceReadOnly.Assign(New AppearanceObject(DevExpress.Utils.AppearanceDefault.Empty))
+            If m_labelFont IsNot Nothing Then m_labelFont.Dispose()
             Properties.BorderStyle = borderStyleUpdateLabelMode
 
             'Only when a focused backcolor is assigned, UseBackColor = True
