@@ -338,6 +338,7 @@ Public Class KeyValueSearchEdit
 #Region " UcLabelModeInterface "
 
     Private m_labelMode As Boolean
+    Private m_labelFont As Font
 
     Private fBorderStyle As DevExpress.XtraEditors.Controls.BorderStyles
     Private fTabStop As Boolean
@@ -378,7 +379,8 @@ Public Class KeyValueSearchEdit
                     Me.Properties.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.Simple
                     Me.Properties.AppearanceReadOnly.BorderColor = Color.Transparent
                     Me.Properties.AppearanceReadOnly.Options.UseBorderColor = True
-                    Me.Properties.AppearanceReadOnly.Font = New Font(Me.Properties.AppearanceReadOnly.Font, FontStyle.Bold)
+                    m_labelFont = New Font(Me.Properties.AppearanceReadOnly.Font, FontStyle.Bold)
+                    Me.Properties.AppearanceReadOnly.Font = m_labelFont
                     Me.BackColor = Color.Transparent
                     Me.Properties.ReadOnly = True
                     Me.Properties.AppearanceFocused.Options.UseBackColor = False
@@ -396,6 +398,7 @@ Public Class KeyValueSearchEdit
                     ' Read-only appearance is reset to defaults rather than restored from saved
                     ' values.
                     Me.Properties.AppearanceReadOnly.Assign(New DevExpress.Utils.AppearanceObject(DevExpress.Utils.AppearanceDefault.Empty))
+                    If m_labelFont IsNot Nothing Then m_labelFont.Dispose()
                     Me.Properties.BorderStyle = Me.fBorderStyle
                     ' Focused back colour is used again only when one has been set.
                     Me.Properties.AppearanceFocused.Options.UseBackColor = Me.Properties.AppearanceFocused.BackColor <> Nothing
