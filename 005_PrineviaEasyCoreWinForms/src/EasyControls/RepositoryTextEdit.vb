@@ -183,7 +183,7 @@ Namespace EasyControls
 
           ' Non-numeric text is not rejected here. With MinValue 1 and MaxValue 100, "150" is
           ' cancelled and "abc" passes; with both left at 0, any non-zero number is cancelled.
-          If UseMinMax AndAlso Not String.IsNullOrEmpty(e.NewValue) AndAlso IsNumeric(e.NewValue) Then
+          If UseMinMax AndAlso Not DBNull.Value.Equals(e.NewValue) AndAlso Not String.IsNullOrEmpty(e.NewValue) AndAlso IsNumeric(e.NewValue) Then
 
             ' Late-bound comparison; bounds are inclusive, so values equal to MinValue or MaxValue
             ' are accepted.
