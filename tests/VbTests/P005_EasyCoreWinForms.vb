@@ -207,6 +207,20 @@ Public Class P005_EasyCoreWinForms
             Assert.Equal(3, CType(klant.Properties.DataSource, DataTable).Rows.Count)
             Assert.Equal("kl_Plaats DESC", sortering.OrderBySQL)
         End Using
+        Dim oud As New ucControlGroupController, aantal As New EasyControls.ComboBoxEdit With {.DisplayFormat = EcGlobals.EcDisplayFormat.Getal, .UseMinMax = True, .MaxValue = 10}
+        aantal.ControlGroupController = oud
+        aantal.ControlGroupController = New ucControlGroupController
+        oud.Enabled = False
+        Assert.True(aantal.Enabled)
+        aantal.EditValue = DBNull.Value
+        Dim datum As New EasyControls.DateEdit With {.EditValue = #12/17/2026#, .SelectionStart = 2, .SelectionLength = 1}
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(datum, {New KeyEventArgs(Keys.Back)})
+        Dim zoek As New EasyControls.KeyValueSearchEdit With {.EditValue = ""}, bedrag As New RepositoryTextEdit With {.DisplayFormat = EcGlobals.EcDisplayFormat.Bedrag}
+        Assert.True(zoek.DoValidate())
+        Assert.Equal("[-]?[0-9]*\.?[0-9]{0,2}", bedrag.Mask.EditMask)
+        Dim mask As New DevExpress.XtraEditors.Mask.MaskProperties
+        EcGlobals.SetRegularExpression(EcGlobals.EcDisplayFormat.Geen, 0, 0, mask, New DevExpress.Utils.FormatInfo, "0123456789")
+        Assert.Equal("[0123456789]+", mask.EditMask)
     End Sub
 
     <Fact>
