@@ -25,12 +25,15 @@ Public Class TreeList
         End Get
         Set(value As ucControlGroupController)
             ' Setting Nothing detaches this tree from the current controller. A non-null value
-            ' registers the tree with that controller.
+            ' moves the tree to that controller.
             If value Is Nothing Then
                 If m_controlGroupController IsNot Nothing Then
                     m_controlGroupController.Remove(Me)
                 End If
             Else
+                If m_controlGroupController IsNot Nothing AndAlso m_controlGroupController IsNot value Then
+                    m_controlGroupController.Remove(Me)
+                End If
                 value.Add(Me)
             End If
             m_controlGroupController = value
