@@ -104,8 +104,7 @@ Public Class ExtDataSet
                             "No BOF information available. There are multiple or no tables existing in the dataset.")
             End If
 
-            ' With no rows, both BOF and EOF return False. Check RowCount before looping on
-            ' EOF.
+            ' With no rows, BOF returns False and EOF True, so a loop on EOF reads no row.
             If m_dataSet.Tables(0).Rows.Count = 0 Then
                 Return False
             Else
@@ -193,7 +192,7 @@ Public Class ExtDataSet
             ' Assigning to EOF sets the property's return value. EOF is one past the last row:
             ' Count in ZeroBased mode, Count+1 otherwise.
             If m_dataSet.Tables(0).Rows.Count = 0 Then
-                EOF = False
+                EOF = True
             Else
                 If RowPointerMode = ExtRowPointerMode.ZeroBased Then
                     EOF = (m_rowPointer = m_dataSet.Tables(0).Rows.Count)
