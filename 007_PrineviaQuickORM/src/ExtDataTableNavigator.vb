@@ -51,16 +51,15 @@ Public Class ExtDataTableNavigator
   End Sub
 
   Public Sub MovePrevious()
-    ' This stops at 0 in both modes, which in one-based mode is the position before the first row.
-    If fRowPointer > 0 Then
+    ' This stops at the position before the first row: -1 in zero-based mode, 0 in one-based mode.
+    If fRowPointer > If(Me.RowPointerMode = ExtRowPointerMode.ZeroBased, -1, 0) Then
       fRowPointer -= 1
     End If
   End Sub
 
   Public ReadOnly Property BOF As Boolean
     Get
-      ' This ignores the mode, so in zero-based mode BOF is True while on the first row.
-      Return (fRowPointer = 0)
+      Return (fRowPointer = If(Me.RowPointerMode = ExtRowPointerMode.ZeroBased, -1, 0))
     End Get
   End Property
 
