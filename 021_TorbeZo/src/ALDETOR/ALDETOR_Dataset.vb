@@ -147,7 +147,7 @@ Namespace ALDETOR
             End If
 
             If m_Ds.Tables(0).Rows.Count = 0 Then
-                Return False
+                Return True
             End If
 
             Return (iRowPointer = (m_Ds.Tables(0).Rows.Count + 1))
@@ -179,7 +179,7 @@ Namespace ALDETOR
 
         Public Property RowPointer As Integer
             Set(value As Integer)
-                If value <= Count() + 1 AndAlso value >= 0 Then
+                If value <= Count() AndAlso value >= 0 Then
                     iRowPointer = value
                 End If
                 ' Do nothing.. Me.RowPointer will be set after a requery
@@ -256,11 +256,13 @@ Namespace ALDETOR
                         Next
                     Next
                     AddStr(sError, eErrText)
-                    AddStr(sError, m_Sd.UpdateCommand.CommandText)
-                    AddStr(sError, "")
-                    For Each param As SqlClient.SqlParameter In m_Sd.UpdateCommand.Parameters
-                        AddStr(sError, param.ParameterName & ": " & param.Value.ToString)
-                    Next
+                    If Not m_Sd.UpdateCommand Is Nothing Then
+                        AddStr(sError, m_Sd.UpdateCommand.CommandText)
+                        AddStr(sError, "")
+                        For Each param As SqlClient.SqlParameter In m_Sd.UpdateCommand.Parameters
+                            AddStr(sError, String.Format("{0}: {1}", param.ParameterName, param.Value))
+                        Next
+                    End If
                     AddStr(sError, "")
                     Throw New Exception(ex2.Message, ex2)
                 Catch ex3 As System.Data.SqlTypes.SqlTypeException
@@ -406,6 +408,7 @@ Namespace ALDETOR
                 'No tables, State must be NoTables
                 Me.State = AtlDsState.NoTables
             End If
+            Return True
 
         End Function
         Public Sub AddDataSqlDataReader(pDr As SqlDataReader, pTableName As String)
@@ -657,8 +660,10 @@ Namespace ALDETOR
 
                         If Ds.Tables.Count = 1 Then
                             State = AtlDsState.SingleTableNoRecords
+                        ElseIf Hierarchical = True Then
+                            State = AtlDsState.MultiTableHierarchical
                         Else
-                            State = AtlDsState.NoTables
+                            State = AtlDsState.MultiTable
                         End If
 
                     End If
