@@ -246,8 +246,8 @@ Public Class SolveNorClient
             If Me.m_parameters IsNot Nothing Then
 
                 For Each param As SqlParameter In Me.m_parameters
-                    ' ADO.NET rejects a parameter that already belongs to another command. Each
-                    ' instance therefore serves one command.
+                    ' ADO.NET rejects a parameter that already belongs to another command, so
+                    ' Finally takes them off this command again.
                     cmd.Parameters.Add(param)
 
                 Next
@@ -261,6 +261,10 @@ Public Class SolveNorClient
 
         Catch ex As Exception
             Throw New ApplicationException(ex.Message, ex)
+
+        Finally
+            cmd.Parameters.Clear()
+            cmd.Dispose()
 
         End Try
 
@@ -308,6 +312,7 @@ Public Class SolveNorClient
         Finally
             ' Disposing the command does not close the connection. The connection stays under the
             ' instance's control.
+            cmd.Parameters.Clear()
             cmd.Dispose()
 
         End Try
