@@ -126,8 +126,8 @@ namespace Prinevia.Common.Data.Poco
     }
     
     /// <summary>
-    /// Nullable types map to the same DbType as their underlying type. Guid? is not listed, so it
-    /// falls through to String, as do enums and any other type not listed.
+    /// Nullable types map to the same DbType as their underlying type. Enums and any other type
+    /// not listed fall through to String.
     /// </summary>
     private DbType GetDbType(Type type)
     {
@@ -168,6 +168,8 @@ namespace Prinevia.Common.Data.Poco
       else if (type == typeof(long?))
         return DbType.Int64;
       else if (type == typeof(Guid))
+        return DbType.Guid;
+      else if (type == typeof(Guid?))
         return DbType.Guid;
       else
         return DbType.String; //anders gebruiken we gewoon string
