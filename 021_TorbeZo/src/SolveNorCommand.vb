@@ -212,8 +212,8 @@ Public Class SolveNorCommand
 
                 For Each p As SqlParameter In Me.m_parameters
 
-                    ' A parameter can belong to only one command. This instance is bound to the
-                    ' first command that uses it.
+                    ' A parameter can belong to only one command, so Finally takes them off this
+                    ' command again.
                     sqlCommand.Parameters.Add(p)
 
                 Next
@@ -232,6 +232,7 @@ Public Class SolveNorCommand
             Return -1
 
         Finally
+            sqlCommand.Parameters.Clear()
             connection.Close()
             connection.Dispose()
 
@@ -278,6 +279,7 @@ Public Class SolveNorCommand
             Return newTable
 
         Finally
+            cmd.Parameters.Clear()
             connection.Close()
             connection.Dispose()
 
