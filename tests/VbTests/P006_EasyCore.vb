@@ -94,6 +94,7 @@ Public Class P006_EasyCore_Sql
         Dim template As New EcBerichtenTemplate(m_cs, t.id)
         Assert.Equal(EcBerichtenTemplate.BerichtenTemplateSoort.Email, template.Soort)
         Assert.Equal("Jansen: 12-ABC-3 klaar", template.RenderTemplate(t.klantnr, "12ABC3"))
+        Assert.Equal(":  klaar", template.RenderTemplate(t.klantnr, "99XX99"))
     End Sub
 
     <Fact>
@@ -135,6 +136,7 @@ Public Class P006_EasyCore_Sql
             conn.BeginTransaction()
             Dim ds As New Database.ALDETOR_DataSet(conn)
             ds.OpenTable("SELECT DatabaseName, TableName, FieldName FROM A_DD")
+            Assert.True(ds.EOF)
             Dim row = ds.NewRow
             row.ItemArray = {"EasyWork", "T006", If(commit, "Kept", "Dropped")}
             ds.Tables(0).Rows.Add(row)
