@@ -45,6 +45,7 @@ Public Class P007_QuickORM
         Assert.Equal("Bout", New ExtDbContext(m_cs).GetFirstDataRow("SELECT qi_Naam FROM QuickOrmItems WHERE qi_ID = @p0", 1101)(0))
         Dim sp As New ExtSqlCommand("QuickOrmItemsVanaf", True, m_cs)
         sp.AddSqlParameter("@aantal", 9000)
+        Assert.Equal(1, sp.GetDataTable().Rows.Count)
         Assert.Equal(1101, sp.GetFirstDataRow()("qi_ID"))
     End Sub
 
@@ -136,7 +137,7 @@ Public Class P007_QuickORM
     Public Sub ExtDataSetNavigationStopsAtEofAndNeedsOneTable()
         Insert(1701, "a", 1, 1702, "b", 1, 1703, "c", 1)
         Using ds = New ExtDbContext(m_cs).GetExtDataSet("SELECT * FROM QuickOrmItems WHERE qi_ID BETWEEN @p0 AND @p1 ORDER BY qi_ID", 1700, 1799)
-            Assert.True(ds.BOF)
+            Assert.False(ds.BOF)
             Dim seen As New List(Of Object)
             While Not ds.EOF
                 seen.Add(ds.CurrentRow("qi_ID"))
@@ -156,7 +157,7 @@ Public Class P007_QuickORM
         End Using
         Using empty = ExtDataSet.CreateEmptyDataSet(m_cs, "QuickOrmItems")
             Assert.Equal(ExtDataSetState.SingleTableNoRows, empty.State)
-            Assert.False(empty.BOF Or empty.EOF)
+            Assert.True(Not empty.BOF And empty.EOF)
             empty.Connection.Dispose()
         End Using
         Dim two As New DataSet
@@ -165,7 +166,7 @@ Public Class P007_QuickORM
         Assert.Equal(ExtDataSetState.MultipleTables, multi.State)
         Assert.Equal(ExtDataSetExceptionCode.SingleTableRequired, Assert.Throws(Of ExtDataSetException)(Sub() multi.MoveFirst()).Code)
         Dim nav As New ExtDataTableNavigator(New DataTable) With {.RowPointerMode = ExtRowPointerMode.OneBased}
-        Assert.True(nav.IsEmpty And Not nav.EOF)
+        Assert.True(nav.IsEmpty And nav.EOF)
     End Sub
 
     <Fact>
