@@ -27,6 +27,7 @@ Namespace Legacy.Database
         Public Function Find(ByVal key As Object) As DataRow
             ' zet de key op Unique 
             Me.Columns(0).Unique = True
+            If Me.PrimaryKey.Length = 0 Then Me.PrimaryKey = New DataColumn() {Me.Columns(0)}
 
             ' Zoek de datarow
             Dim row As DataRow = Me.Rows.Find(key)
