@@ -90,18 +90,17 @@ Public Class EwCrediteren
     ''' later lookup returns it.
     ''' </summary>
     Private Function GetMappedId(id As Guid) As Guid
-        ' The map is emptied at the start of each MaakWerkorder call, so every credit order
+        ' _idMap is emptied at the start of each MaakWerkorder call, so every credit order
         ' gets its own new IDs.
-        Dim m = _idMap
 
         ' Guid.Empty marks "no link" and must stay empty rather than gain a new ID.
         If id = Guid.Empty Then Return Guid.Empty
 
-        If m.ContainsKey(id) Then Return m(id)
+        If _idMap.ContainsKey(id) Then Return _idMap(id)
 
         Dim uid = Guid.NewGuid
 
-        m.Add(id, uid)
+        _idMap.Add(id, uid)
 
         Return uid
     End Function

@@ -47,43 +47,43 @@ Public Class EwMailSettings
     Private Shared ReadOnly CertCallbackLock As New Object()
     Public Shared Sub SendMailWithSettings(mailCfg As EwMailSettings, msg As Net.Mail.MailMessage)
         Using smtp As New Net.Mail.SmtpClient()
-        smtp.Host = mailCfg.SmtpServer
-        smtp.Port = mailCfg.SmtpPort
-        smtp.EnableSsl = mailCfg.EnableSSL
+            smtp.Host = mailCfg.SmtpServer
+            smtp.Port = mailCfg.SmtpPort
+            smtp.EnableSsl = mailCfg.EnableSSL
 
-        ' Auth
-        If Not String.IsNullOrEmpty(mailCfg.Username) And Not String.IsNullOrEmpty(mailCfg.Password) Then
-            If Not String.IsNullOrEmpty(mailCfg.Domain) Then
-                smtp.UseDefaultCredentials = False
-                smtp.DeliveryMethod = Net.Mail.SmtpDeliveryMethod.Network
-                smtp.Credentials = New Net.NetworkCredential(mailCfg.Username, mailCfg.Password, mailCfg.Domain)
-            Else
-                smtp.UseDefaultCredentials = False
-                smtp.DeliveryMethod = Net.Mail.SmtpDeliveryMethod.Network
-                smtp.Credentials = New Net.NetworkCredential(mailCfg.Username, mailCfg.Password)
+            ' Auth
+            If Not String.IsNullOrEmpty(mailCfg.Username) And Not String.IsNullOrEmpty(mailCfg.Password) Then
+                If Not String.IsNullOrEmpty(mailCfg.Domain) Then
+                    smtp.UseDefaultCredentials = False
+                    smtp.DeliveryMethod = Net.Mail.SmtpDeliveryMethod.Network
+                    smtp.Credentials = New Net.NetworkCredential(mailCfg.Username, mailCfg.Password, mailCfg.Domain)
+                Else
+                    smtp.UseDefaultCredentials = False
+                    smtp.DeliveryMethod = Net.Mail.SmtpDeliveryMethod.Network
+                    smtp.Credentials = New Net.NetworkCredential(mailCfg.Username, mailCfg.Password)
+                End If
             End If
-        End If
 
-        SyncLock CertCallbackLock
-        Dim previousCallback As Net.Security.RemoteCertificateValidationCallback = Net.ServicePointManager.ServerCertificateValidationCallback
-        If smtp.EnableSsl AndAlso mailCfg.IgnoreCertificateErrors Then
-            Net.ServicePointManager.ServerCertificateValidationCallback =
-                Function(sender As Object, cert As Security.Cryptography.X509Certificates.X509Certificate, chain As Security.Cryptography.X509Certificates.X509Chain, errors As Net.Security.SslPolicyErrors) As Boolean
-                    If sender Is smtp Then
-                        Return IgnoreCertValidation(sender, cert, chain, errors)
-                    End If
-                    If previousCallback IsNot Nothing Then
-                        Return previousCallback(sender, cert, chain, errors)
-                    End If
-                    Return errors = Net.Security.SslPolicyErrors.None
-                End Function
-        End If
-        Try
-            smtp.Send(msg)
-        Finally
-            Net.ServicePointManager.ServerCertificateValidationCallback = previousCallback
-        End Try
-        End SyncLock
+            SyncLock CertCallbackLock
+                Dim previousCallback As Net.Security.RemoteCertificateValidationCallback = Net.ServicePointManager.ServerCertificateValidationCallback
+                If smtp.EnableSsl AndAlso mailCfg.IgnoreCertificateErrors Then
+                    Net.ServicePointManager.ServerCertificateValidationCallback =
+                        Function(sender As Object, cert As Security.Cryptography.X509Certificates.X509Certificate, chain As Security.Cryptography.X509Certificates.X509Chain, errors As Net.Security.SslPolicyErrors) As Boolean
+                            If sender Is smtp Then
+                                Return IgnoreCertValidation(sender, cert, chain, errors)
+                            End If
+                            If previousCallback IsNot Nothing Then
+                                Return previousCallback(sender, cert, chain, errors)
+                            End If
+                            Return errors = Net.Security.SslPolicyErrors.None
+                        End Function
+                End If
+                Try
+                    smtp.Send(msg)
+                Finally
+                    Net.ServicePointManager.ServerCertificateValidationCallback = previousCallback
+                End Try
+            End SyncLock
         End Using
     End Sub
 
