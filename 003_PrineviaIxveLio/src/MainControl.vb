@@ -843,12 +843,8 @@ Public Class MainControl
     ''' </summary>
     Private Sub fImageCacher_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles fImageCacher.RunWorkerCompleted
 
-        If e.Cancelled OrElse Not delayedFetchlist Is Nothing Then
-            If Not delayedFetchlist Is Nothing Then
-                fImageCacher.RunWorkerAsync(delayedFetchlist)
-                delayedFetchlist = Nothing
-            End If
-        Else
+        If Not delayedFetchlist Is Nothing Then
+            fImageCacher.RunWorkerAsync(delayedFetchlist)
             delayedFetchlist = Nothing
         End If
 
