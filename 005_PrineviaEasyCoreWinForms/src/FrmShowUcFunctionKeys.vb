@@ -16,6 +16,17 @@ Public Class FrmShowUcFunctionKeys
 
     Private Declare Function DestroyIcon Lib "user32.dll" (hIcon As IntPtr) As Boolean
 
+    ''' <summary>
+    ''' Copies a caption image into an icon of its own, then frees the handle that GetHicon made.
+    ''' </summary>
+    Friend Shared Function IconFromImage(image As Bitmap) As System.Drawing.Icon
+        Dim hIcon As IntPtr = image.GetHicon
+        Using tmpIcon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
+            IconFromImage = CType(tmpIcon.Clone(), System.Drawing.Icon)
+        End Using
+        DestroyIcon(hIcon)
+    End Function
+
     Public Shared Function GetActiveForm(id As Guid) As FrmShowUcFunctionKeys
 
         Dim form As FrmShowUcFunctionKeys = Nothing
@@ -65,11 +76,7 @@ Public Class FrmShowUcFunctionKeys
 
         'Set icon
         If Not control.CaptionImage Is Nothing Then
-            Dim hIcon As IntPtr = control.CaptionImage.GetHicon
-            Using tmpIcon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(hIcon)
-                Me.Icon = CType(tmpIcon.Clone(), System.Drawing.Icon)
-            End Using
-            DestroyIcon(hIcon)
+            Me.Icon = IconFromImage(control.CaptionImage)
         End If
 
         control.GebruikExternFKeyControl = False

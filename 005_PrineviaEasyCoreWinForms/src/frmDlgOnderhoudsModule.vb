@@ -6,10 +6,6 @@ Public Class frmDlgOnderhoudsModule
 
     Private WithEvents m_control As UcBaseFunctionkeysDevX
 
-    <Global.System.Runtime.InteropServices.DllImport("user32.dll")>
-    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
-    End Function
-
     Public Sub New(control As UcBaseFunctionkeysDevX)
 
         ' This call is required by the designer.
@@ -21,11 +17,7 @@ Public Class frmDlgOnderhoudsModule
         End If
 
         If Not control.CaptionImage Is Nothing Then
-            Dim hIcon As IntPtr = control.CaptionImage.GetHicon()
-            Using tmpIcon As Global.System.Drawing.Icon = Global.System.Drawing.Icon.FromHandle(hIcon)
-                Me.Icon = CType(tmpIcon.Clone(), Global.System.Drawing.Icon)
-            End Using
-            DestroyIcon(hIcon)
+            Me.Icon = FrmShowUcFunctionKeys.IconFromImage(control.CaptionImage)
         End If
 
         control.GebruikExternFKeyControl = False
