@@ -153,12 +153,9 @@ Public Class DienstenDirect
                                     ' Rec Update
                                     ' --------------------------------------------------------------
                                     drROBHeader("rob_Filiaalnr") = MainLib.FixDBNullInt(filiaalnummer, 0)
-                                    ' Unlike the lines below, this does not use ?. on invoicing.
-                                    ' If invoicing is Nothing, the exception goes to the inner
-                                    ' Catch and ends the whole loop. The remaining requests and
-                                    ' the final 'G' update are then skipped, while rows already
-                                    ' updated stay saved.
-                                    drROBHeader("rob_FactuurStatus") = VertaalFactuurstatusNieuwNaarOud(sr.invoicing.statusEnum)
+                                    ' If invoicing is Nothing, the status is stored as "", the
+                                    ' same value used for a work order not yet invoiced.
+                                    drROBHeader("rob_FactuurStatus") = If(sr.invoicing Is Nothing, "", VertaalFactuurstatusNieuwNaarOud(sr.invoicing.statusEnum))
                                     drROBHeader("rob_Kenteken") = MainLib.FixDBNullString(sr.licensePlate)
                                     ' Stores the lessor id returned by the service, not the
                                     ' leasemaatschappijnummer argument. The argument only scopes
