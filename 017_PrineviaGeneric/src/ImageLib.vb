@@ -50,9 +50,12 @@ Public Class ImageLib
             If Not String.IsNullOrEmpty(bgColor) Then
                 ' Filled before drawing so transparent source pixels show bgColor, which is given
                 ' in HTML colour notation.
-                g.FillRectangle(New SolidBrush(ColorTranslator.FromHtml(bgColor)), rectDest)
+                Using br As New SolidBrush(ColorTranslator.FromHtml(bgColor))
+                    g.FillRectangle(br, rectDest)
+                End Using
             End If
             g.DrawImage(bm, rectDest, rect, GraphicsUnit.Pixel)
+            g.Dispose()
             Return bmDestImage
         End If
         Return bm.Clone
@@ -61,6 +64,7 @@ Public Class ImageLib
         Dim res As New Bitmap(r.Width, r.Height)
         Dim g As Graphics = Graphics.FromImage(res)
         g.DrawImage(bm, New Rectangle(0, 0, r.Width, r.Height), r, GraphicsUnit.Pixel)
+        g.Dispose()
         Return res
     End Function
     Public Shared Function StampImage(ByVal bm As Bitmap, ByVal bmStamp As Bitmap) As Bitmap
@@ -69,6 +73,8 @@ Public Class ImageLib
         ' The stamp is centred. A 400x200 stamp on a 200x200 image becomes 200x100 at offset (0,
         ' 50). bm itself is drawn on and returned.
         g.DrawImage(bmResize, New Rectangle((bm.Width - bmResize.Width) / 2, (bm.Height - bmResize.Height) / 2, bmResize.Width, bmResize.Height))
+        g.Dispose()
+        bmResize.Dispose()
         Return bm
     End Function
     Public Shared Function OpaqueImage(ByVal bm As Bitmap, ByVal percentage As Double) As Bitmap
@@ -89,6 +95,8 @@ Public Class ImageLib
         Dim bitmap2 As Bitmap = New Bitmap(bm.Width, bm.Height)
         Dim g As Graphics = Graphics.FromImage(bitmap2)
         g.DrawImage(bm, New Rectangle(0, 0, bm.Width, bm.Height), 0, 0, bm.Width, bm.Height, GraphicsUnit.Pixel, bmAttributes)
+        g.Dispose()
+        bmAttributes.Dispose()
         Return bitmap2
     End Function
     Public Shared Function Bitmap2ByteArray(ByVal bm As Bitmap) As Byte()
