@@ -204,11 +204,14 @@ Public Class Kenteken
         Dim fontFactor As Single = 1
         ' The "amerikaans" resource font is used only for the Amerikaans format, and every other
         ' format uses "kenteken". All branches below read Families(0) from this collection.
+        Dim fontData As Byte()
         If props.Formaat = KentekenPlaatProperties.PlaatFormaat.Amerikaans Then
-            kentekenFont.AddMemoryFont(System.Runtime.InteropServices.Marshal.UnsafeAddrOfPinnedArrayElement(My.Resources.amerikaans, 0), My.Resources.amerikaans.Length)
+            fontData = My.Resources.amerikaans
         Else
-            kentekenFont.AddMemoryFont(System.Runtime.InteropServices.Marshal.UnsafeAddrOfPinnedArrayElement(My.Resources.kenteken, 0), My.Resources.kenteken.Length)
+            fontData = My.Resources.kenteken
         End If
+        Dim fontHandle As System.Runtime.InteropServices.GCHandle = System.Runtime.InteropServices.GCHandle.Alloc(fontData, System.Runtime.InteropServices.GCHandleType.Pinned)
+        kentekenFont.AddMemoryFont(fontHandle.AddrOfPinnedObject(), fontData.Length)
 
         g.InterpolationMode = InterpolationMode.High
         g.SmoothingMode = SmoothingMode.AntiAlias
@@ -301,6 +304,8 @@ Public Class Kenteken
                 ' first character.
                 DrawKar(g, ophoogCode.ToString, kentekenFontAlternatiefGroot, bN, bL, bD, fontx + (kentekenText.IndexOf("-") * fontdy), fonty)
             End If
+            kentekenFontGroot.Dispose()
+            kentekenFontAlternatiefGroot.Dispose()
 
         ElseIf props.Formaat = KentekenPlaatProperties.PlaatFormaat.Rechthoekig Then
 
@@ -335,6 +340,8 @@ Public Class Kenteken
                 ' example, "AB" with the EU block starts at 340, so the code is at 230.
                 DrawKar(g, ophoogCode.ToString, kentekenFontAlternatiefGroot, bN, bL, bD, fontdx - (regelboven.Length * fontdy / 2) - fontdy, fontY1)
             End If
+            kentekenFontGroot.Dispose()
+            kentekenFontAlternatiefGroot.Dispose()
 
         ElseIf props.Formaat = KentekenPlaatProperties.PlaatFormaat.Motor Then
 
@@ -352,8 +359,8 @@ Public Class Kenteken
                 fontdx = fontdxNoEU
             End If
 
-            Dim regelboven As String = kentekenText.Substring(0, kentekenText.IndexOf("-"))
-            Dim regelonder As String = kentekenText.Substring(kentekenText.IndexOf("-") + 1)
+            Dim regelboven As String = kentekenText.Substring(0, If(kentekenText.IndexOf("-") >= 0, kentekenText.IndexOf("-"), kentekenText.Length))
+            Dim regelonder As String = If(kentekenText.IndexOf("-") >= 0, kentekenText.Substring(kentekenText.IndexOf("-") + 1), "")
 
             DrawString(g, regelboven, kentekenFontGroot, bN, bL, bD, fontdx - (regelboven.Length * fontdy / 2), fontY1, fontdy, Nothing)
             DrawString(g, regelonder, kentekenFontGroot, bN, bL, bD, fontdxNoEU - (regelonder.Length * fontdy / 2), fontY2, fontdy, Nothing)
@@ -361,6 +368,8 @@ Public Class Kenteken
             If (ophoogCode > 0) Then
                 DrawKar(g, ophoogCode.ToString, kentekenFontAlternatiefGroot, bN, bL, bD, fontdx - (regelboven.Length * fontdy / 2) - fontdy, fontY1)
             End If
+            kentekenFontGroot.Dispose()
+            kentekenFontAlternatiefGroot.Dispose()
 
         ElseIf props.Formaat = KentekenPlaatProperties.PlaatFormaat.Amerikaans Then
 
@@ -379,6 +388,8 @@ Public Class Kenteken
             If (ophoogCode > 0) Then
                 DrawKar(g, ophoogCode.ToString, kentekenFontAlternatiefGroot, bN, bL, bD, fontx + (kentekenText.IndexOf("-") * fontdy), fonty + 20)
             End If
+            kentekenFontGroot.Dispose()
+            kentekenFontAlternatiefGroot.Dispose()
         ElseIf props.Formaat = KentekenPlaatProperties.PlaatFormaat.BromfietsLiggend Then
             ' Moped plates use the unformatted text padded with six spaces. This lets the two
             ' Substring calls of three characters never run past the end, even for short input.
@@ -407,6 +418,9 @@ Public Class Kenteken
 
             Dim brommerHologram As Bitmap = New Bitmap(My.Resources.brommerhologram)
             g.DrawImage(brommerHologram, 40, 170, 30, 30)
+            brommerHologram.Dispose()
+            kentekenFontRegular.Dispose()
+            kentekenFontOphoogRegular.Dispose()
 
         ElseIf props.Formaat = KentekenPlaatProperties.PlaatFormaat.BromfietsStaand Then
             kentekenText = BareFormat(kentekenString) & Space(6)
@@ -430,10 +444,15 @@ Public Class Kenteken
 
             Dim brommerHologram As Bitmap = New Bitmap(My.Resources.brommerhologram)
             g.DrawImage(brommerHologram, 60, 170, 30, 30)
+            brommerHologram.Dispose()
+            kentekenFontRegular.Dispose()
+            kentekenFontOphoogRegular.Dispose()
         End If
         ' The Graphics must be released before resizing, so all drawing has to happen above this
         ' line.
         g.Dispose()
+        kentekenFont.Dispose()
+        fontHandle.Free()
 
         ' Passing 0 as the second size argument leaves the height to ImageLib.
         Dim result As Image = ImageLib.ResizeImage(plaatImage, breedte, 0, True, "", False)
