@@ -48,9 +48,14 @@ Namespace ViewModel
         End Sub
 
         ''' <summary>
-        ''' Replacing an item does not record the replaced one as removed.
+        ''' Replacing an item applies the same rule as RemoveItem to the replaced one.
         ''' </summary>
         Protected Overrides Sub SetItem(index As Integer, item As T)
+            Dim oldItem As T = Me.Items(index)
+            If oldItem.State <> ViewModelState.Created Then
+                oldItem.MarkAsRemoved()
+                m_removedItems.Add(oldItem)
+            End If
             MyBase.SetItem(index, item)
         End Sub
 
