@@ -111,7 +111,7 @@ Public Class A_DatumHerhaalSelector
         cbJaar_Maand1.ValueMember = "ID"
         cbJaar_Maand1.DisplayMember = "Description"
 
-        cbJaar_Maand2.DataSource = dtMaanden
+        cbJaar_Maand2.DataSource = New DataView(dtMaanden)
         cbJaar_Maand2.ValueMember = "ID"
         cbJaar_Maand2.DisplayMember = "Description"
 
@@ -170,6 +170,15 @@ Public Class A_DatumHerhaalSelector
                                 cbWeek_Zondag.Value = True
                         End Select
                     Else
+                        ' The new days are ticked first, so clearing the old ones never leaves
+                        ' every box empty.
+                        If .OnMonday Then cbWeek_Maandag.Value = True
+                        If .OnThuesday Then cbWeek_Dinsdag.Value = True
+                        If .OnWednesday Then cbWeek_Woensdag.Value = True
+                        If .OnThursday Then cbWeek_Donderdag.Value = True
+                        If .OnFriday Then cbWeek_Vrijdag.Value = True
+                        If .OnSaturday Then cbWeek_Zaterdag.Value = True
+                        If .OnSunday Then cbWeek_Zondag.Value = True
                         cbWeek_Maandag.Value = .OnMonday
                         cbWeek_Dinsdag.Value = .OnThuesday
                         cbWeek_Woensdag.Value = .OnWednesday
@@ -235,10 +244,10 @@ Public Class A_DatumHerhaalSelector
                 .PerPeriod = PerPeriods.Jaar
                 If RBJaar1.Checked Then
                     .EveryNth = EveryNths.PerPeriod
-                    ' The day must exist in the chosen month of pr_Date's year. New Date throws
-                    ' ArgumentOutOfRangeException otherwise, for example month 2 with day 30,
-                    ' because tbJaar_Dag accepts anything from 1 to 31.
-                    Dim newDate As Date = New Date(pr_Date.Year, cbJaar_Maand1.Value, tbJaar_Dag.Value)
+                    ' The day is limited to the last day of the chosen month of pr_Date's year,
+                    ' for example month 2 with day 30, because tbJaar_Dag accepts anything from
+                    ' 1 to 31.
+                    Dim newDate As Date = New Date(pr_Date.Year, cbJaar_Maand1.Value, Math.Min(CInt(tbJaar_Dag.Value), Date.DaysInMonth(pr_Date.Year, CInt(cbJaar_Maand1.Value))))
                     If newDate <> pr_Date Then
                         pr_Date = newDate
                         RaiseEvent StartDateChanged(pr_Date)
@@ -369,6 +378,12 @@ Public Class A_DatumHerhaalSelector
         ' ByTabChange stops SetControls from selecting a tab again while this tab change is still
         ' being handled.
         SetControls(True)
+    End Sub
+
+    Private Sub TabControl_Deselecting(sender As Object, e As TabControlCancelEventArgs) Handles TabControl.Deselecting
+        ' The tab being left is read only when it matches the stored period, so a tab change
+        ' made by SetControls does not overwrite settings that were just assigned.
+        If e.TabPage IsNot Nothing AndAlso pr_Settings.PerPeriod = CInt(e.TabPage.Tag) Then GetControls()
     End Sub
 
     Public Sub New()
