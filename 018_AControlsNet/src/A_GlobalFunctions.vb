@@ -21,7 +21,10 @@ Public Class A_GlobalFunctions
                 If Not IsNothing(pValue) Then
                     ' Val always reads a dot as the decimal sign, so "12,5" first becomes "12.5"
                     ' and returns 12.5.
-                    Return Val(CCpIntern(CStr(pValue)))
+                    Dim cValue As String = CStr(pValue)
+                    Dim nfi As Globalization.NumberFormatInfo = Globalization.NumberFormatInfo.CurrentInfo
+                    If cValue.Contains(nfi.NumberDecimalSeparator) Then cValue = cValue.Replace(nfi.NumberGroupSeparator, "")
+                    Return Val(CCpIntern(cValue))
                 End If
             End If
         End If
