@@ -537,6 +537,10 @@ Public Class A_TextV3
         End If
     End Sub
 
+    Private Sub A_TextV3_MouseLeave(sender As Object, e As EventArgs) Handles pbIcon.MouseLeave, MyBase.MouseLeave, m_ActiveEditBox.MouseLeave, lblDescription.MouseLeave
+        ToolTip1.Hide(Me)
+    End Sub
+
     '-- giveback events end
 
     '''<Summary>
@@ -761,11 +765,13 @@ Public Class A_TextV3
 
     Private Sub m_ActiveEditBox_GotFocus(sender As Object, e As EventArgs) Handles m_ActiveEditBox.GotFocus
         m_GotFocus = True
-        ' The whole content is selected every time focus enters.
-        If TypeOf m_ActiveEditBox Is MaskedTextBox Then
-            mtbInput.SelectAll()
-        Else
-            txtInput.SelectAll()
+        ' The whole content is selected when focus enters if SelectTextOnFocus is set.
+        If pr_SelectTextOnFocus Then
+            If TypeOf m_ActiveEditBox Is MaskedTextBox Then
+                mtbInput.SelectAll()
+            Else
+                txtInput.SelectAll()
+            End If
         End If
         Call SetBackgroundColor(m_ActiveEditBox)
 
