@@ -48,21 +48,22 @@ Public Class mdlWebshop
         Dim result As Boolean = False
 
         Try
-            Dim key = Registry.CurrentUser.OpenSubKey(cBrowserEmulationKey, True)
-            If (key IsNot Nothing) Then
-                ' The value is keyed by the executable's file name without a path.
-                Dim programName As String = System.IO.Path.GetFileName(Environment.GetCommandLineArgs()(0))
-                ' Default removes this program's value instead of writing zero.
-                If (browserEmulationVersion <> BrowserEmulationVersion.Default) Then
-                    ' if it's a valid value, update or create the value
-                    key.SetValue(programName, CInt(browserEmulationVersion), RegistryValueKind.DWord)
-                Else
-                    ' otherwise, remove the existing value
-                    key.DeleteValue(programName, False)
-                End If
+            Using key = Registry.CurrentUser.OpenSubKey(cBrowserEmulationKey, True)
+                If (key IsNot Nothing) Then
+                    ' The value is keyed by the executable's file name without a path.
+                    Dim programName As String = System.IO.Path.GetFileName(Environment.GetCommandLineArgs()(0))
+                    ' Default removes this program's value instead of writing zero.
+                    If (browserEmulationVersion <> BrowserEmulationVersion.Default) Then
+                        ' if it's a valid value, update or create the value
+                        key.SetValue(programName, CInt(browserEmulationVersion), RegistryValueKind.DWord)
+                    Else
+                        ' otherwise, remove the existing value
+                        key.DeleteValue(programName, False)
+                    End If
 
-                result = True
-            End If
+                    result = True
+                End If
+            End Using
 
         Catch ex1 As SecurityException
             ' The user does not have the permissions required to read from the registry key.
