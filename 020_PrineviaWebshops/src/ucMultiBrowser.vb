@@ -15,14 +15,10 @@ Public Class ucMultiBrowser
         Set(ByVal value As ucControlGroupController)
             ' Assigning Nothing removes this browser from its current group, if any, before the
             ' field is cleared.
-            If value Is Nothing Then
-                If Not m_controlGroupController Is Nothing Then
-                    m_controlGroupController.Remove(Me)
-                End If
-            Else
-                If Not m_controlGroupController Is Nothing AndAlso Not m_controlGroupController Is value Then
-                    m_controlGroupController.Remove(Me)
-                End If
+            If Not m_controlGroupController Is Nothing AndAlso Not m_controlGroupController Is value Then
+                m_controlGroupController.Remove(Me)
+            End If
+            If Not value Is Nothing AndAlso Not value Is m_controlGroupController Then
                 value.Add(Me)
             End If
 
