@@ -136,13 +136,24 @@ Public Class ALDETOR_Constanten
         If LocalAldetorDs(0).Rows.Count > 0 Then
             ' All existing constants are deleted only when the file holds at least one row, so an
             ' empty file leaves the table untouched.
-            m_Connection.Execute("delete from CCOnstanten", Nothing)
-            Dim LocalDataAdapter As New SqlClient.SqlDataAdapter("Select * From CConstanten", m_Connection.SqlConnection)
-            Dim LocalCommandBuilder As New SqlClient.SqlCommandBuilder(LocalDataAdapter)
-            LocalDataAdapter.MissingSchemaAction = MissingSchemaAction.AddWithKey
-            ' Rows read from XML are in the Added state, so Update inserts each of them through
-            ' the command builder.
-            LocalDataAdapter.Update(LocalAldetorDs.Ds, LocalAldetorDs(0).TableName)
+            Dim LocalTransaction As SqlClient.SqlTransaction = m_Connection.SqlConnection.BeginTransaction()
+            Try
+                Dim LocalDeleteCommand As New SqlClient.SqlCommand("delete from CCOnstanten", m_Connection.SqlConnection, LocalTransaction)
+                LocalDeleteCommand.ExecuteNonQuery()
+                Dim LocalDataAdapter As New SqlClient.SqlDataAdapter("Select * From CConstanten", m_Connection.SqlConnection)
+                Dim LocalCommandBuilder As New SqlClient.SqlCommandBuilder(LocalDataAdapter)
+                LocalDataAdapter.MissingSchemaAction = MissingSchemaAction.AddWithKey
+                LocalDataAdapter.SelectCommand.Transaction = LocalTransaction
+                LocalDataAdapter.InsertCommand = LocalCommandBuilder.GetInsertCommand()
+                LocalDataAdapter.InsertCommand.Transaction = LocalTransaction
+                ' Rows read from XML are in the Added state, so Update inserts each of them through
+                ' the command builder.
+                LocalDataAdapter.Update(LocalAldetorDs.Ds, LocalAldetorDs(0).TableName)
+                LocalTransaction.Commit()
+            Catch
+                LocalTransaction.Rollback()
+                Throw
+            End Try
         End If
 
        
@@ -271,13 +282,15 @@ Public Class ALDETOR_Constanten
                         Dim varATLSearchWindow As String = ConstantRow("cs_AtlSearchWindow").ToString
 
                         'voor het Constanten veld 
-                        AlsVeldConstantRow = ConstantTable(VeldnaamOpSplitten(0))(VeldnaamOpSplitten(1))
+                        AlsVeldConstantRow = Nothing
+                        Dim AlsVeldTabel As ALDETOR_ConstantTable = ConstantTable(VeldnaamOpSplitten(0))
+                        If Not AlsVeldTabel Is Nothing Then AlsVeldConstantRow = AlsVeldTabel(VeldnaamOpSplitten(1))
 
                         'vullen van de alsveldnaam gelijk maken aan de inhoud van de Constantentabel
                         For Each CurrentDataColumn In LocalDS("Constanten").Columns
                             ' The identity columns are skipped so the row keeps its own table and
                             ' field name. Every other value comes from the referenced row.
-                            If (CurrentDataColumn.ColumnName <> "cs_DatabaseNaam") And (CurrentDataColumn.ColumnName <> "cs_TabelNaam") And (CurrentDataColumn.ColumnName <> "cs_VeldNaam") And (CurrentDataColumn.ColumnName <> "cs_AlsVeldNaam") Then
+                            If (Not AlsVeldConstantRow Is Nothing) And (CurrentDataColumn.ColumnName <> "cs_DatabaseNaam") And (CurrentDataColumn.ColumnName <> "cs_TabelNaam") And (CurrentDataColumn.ColumnName <> "cs_VeldNaam") And (CurrentDataColumn.ColumnName <> "cs_AlsVeldnaam") Then
                                 CallByName(CurrentConstantRow, Right(CurrentDataColumn.ColumnName, CurrentDataColumn.ColumnName.Length - 3), CallType.Let, CallByName(AlsVeldConstantRow, Right(CurrentDataColumn.ColumnName, CurrentDataColumn.ColumnName.Length - 3), CallType.Get))
                             End If
                         Next
@@ -405,7 +418,8 @@ Public Class ALDETOR_Constanten
                     ColInfo = Nothing
                 Next
                 ' Drops the trailing comma: "'a','b'," becomes "('a','b')". If every column was
-                ' filtered out the string is empty and Substring raises.
+                ' filtered out an empty name is used, so the list becomes "('')".
+                If LijstConstanten = "" Then LijstConstanten = "'',"
                 LijstConstanten = "(" + LijstConstanten.Substring(0, LijstConstanten.Length - 1) + ")"
 
                 Ss = "Select cs_TabelNaam, cs_Veldnaam from CConstanten "
@@ -453,6 +467,9 @@ Public Class ALDETOR_Constanten
 
         FieldDs.Dispose()
         TableDs.Dispose()
+        If LijstFouten.Trim() <> "" Then
+            MsgBox("Constanten zonder bestaand veld of tabel:" + vbCrLf + LijstFouten, MsgBoxStyle.Exclamation)
+        End If
         MsgBox("Gereed!", MsgBoxStyle.Information)
     End Sub
 
@@ -520,12 +537,12 @@ Public Class ALDETOR_Constanten
                 ElseIf strWaarde = TypeCode.Int16.ToString() Or strWaarde = TypeCode.Int32.ToString() Or strWaarde = TypeCode.Int64.ToString() Or strWaarde = TypeCode.Byte.ToString() Then
                     If pCol.DataType.ToString() = "System.Int16" Then
                         ' Widths are digit counts: Int16 up to 32767 needs 5, Byte up to 255 needs
-                        ' 3, and 11 allows a sign plus 10 digits.
+                        ' 3, 11 allows a sign plus 10 digits, and 20 a sign plus 19 digits.
                         LocalDataRow("cs_MaxLength") = 5
                     ElseIf pCol.DataType.ToString() = "System.Int32" Then
                         LocalDataRow("cs_MaxLength") = 11
                     ElseIf pCol.DataType.ToString() = "System.Int64" Then
-                        LocalDataRow("cs_MaxLength") = 11
+                        LocalDataRow("cs_MaxLength") = 20
                     ElseIf pCol.DataType.ToString() = "System.Byte" Then
                         LocalDataRow("cs_MaxLength") = 3
                     End If
