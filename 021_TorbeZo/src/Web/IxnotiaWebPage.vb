@@ -78,14 +78,13 @@ Public Class IxnotiaWebPage
         Get
             Dim script As String = Me.ScriptName
 
-            ' Example: "/app/sub/page.aspx" is cut at the first dot to "/app/sub/page". The second
-            ' step takes the text after the last slash, giving "page".
-            If script.IndexOf(".") >= 0 Then
-                script = script.Substring(0, Me.ScriptName.IndexOf("."))
-            End If
+            ' Example: "/app/sub/page.aspx" gives the text after the last slash, "page.aspx". The
+            ' second step cuts it at the first dot, giving "page".
             If script.IndexOf("/") >= 0 Then
-                ' The slash position comes from the full ScriptName, not from the shortened text.
-                script = script.Substring(Me.ScriptName.LastIndexOf("/") + 1)
+                script = script.Substring(script.LastIndexOf("/") + 1)
+            End If
+            If script.IndexOf(".") >= 0 Then
+                script = script.Substring(0, script.IndexOf("."))
             End If
 
             Return script
