@@ -37,6 +37,8 @@ Public Class CachedBitmap
     Public Function getImage(ByVal imageType As ImageType, ByRef imageColor As Color, Optional ByVal Width As Integer = 0, Optional ByVal Height As Integer = 0) As Bitmap
 
         Dim cached As Bitmap = findImage(imageType, imageColor, Width, Height)
+        ' Stored bitmaps always take the resource size, so fall back to any size before building.
+        If cached Is Nothing Then cached = findImage(imageType, imageColor, 0, 0)
 
         If cached IsNot Nothing Then Return cached
 
@@ -109,12 +111,16 @@ Public Class CachedBitmap
         g.CompositingQuality = Drawing2D.CompositingQuality.HighSpeed
 
         g.DrawImageUnscaled(hiliteFixed, 0, 0)
+        hiliteFixed.Dispose()
+        If alphaFixed IsNot result Then alphaFixed.Dispose()
 
 
         If Shadow IsNot Nothing Then
             Dim shadowFixed As Bitmap = m_GF.FixBitmapResolution(Shadow)
             g.DrawImageUnscaled(shadowFixed, 0, 0)
+            shadowFixed.Dispose()
         End If
+        g.Dispose()
 
         Return result
 
