@@ -23,6 +23,7 @@ Public Class GlobalFunctions
         g.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
         g.PixelOffsetMode = Drawing2D.PixelOffsetMode.HighQuality
         g.DrawImage(Bitmap, 0, 0, r, GraphicsUnit.Pixel)
+        g.Dispose()
         Return b
     End Function
 
