@@ -20,6 +20,7 @@ Public Class frmOnderhoud
                 Me.Close()
             Case A_Controls_Net.A_FkeysControl.at_FKeysEnum.F9Save
                 ' If saving throws, the form stays open.
+                If Not Me.ValidateChildren() Then Exit Sub
                 Me.StoreData()
                 Me.Close()
         End Select
@@ -79,10 +80,13 @@ Public Class frmOnderhoud
     Private Function CreateImage(ByVal Color As Color) As Bitmap
         'Get a Bmp and its Graphics object
         Dim newBmp As New Bitmap(16, 16)
-        Dim g As Graphics = Graphics.FromImage(newBmp)
-        g.FillRectangle(New SolidBrush(Color), 0, 0, 16, 16)
-        ' A 15x15 outline covers pixels 0 to 15, so the border fits inside the 16x16 bitmap.
-        g.DrawRectangle(Pens.Black, 0, 0, 15, 15)
+        Using g As Graphics = Graphics.FromImage(newBmp)
+            Using br As New SolidBrush(Color)
+                g.FillRectangle(br, 0, 0, 16, 16)
+            End Using
+            ' A 15x15 outline covers pixels 0 to 15, so the border fits inside the 16x16 bitmap.
+            g.DrawRectangle(Pens.Black, 0, 0, 15, 15)
+        End Using
         Return newBmp
     End Function
 
