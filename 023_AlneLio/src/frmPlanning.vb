@@ -237,6 +237,9 @@ Public Class frmPlanning
         ' Day columns always start on the Monday of the chosen week. Day view (Period 3) uses the
         ' chosen date as it is.
         Dim newDate As Date = FindStartofWeek(selectedDate)
+        Do While flpDagen.Controls.Count > 0
+            flpDagen.Controls(0).Dispose()
+        Loop
         flpDagen.Controls.Clear()
         Select Case Period
             Case 1
@@ -410,7 +413,7 @@ Public Class frmPlanning
             Case ucDayStrip.RightClickActions.Delete
                 ' Ids of 0 or lower come from an empty timeslot, not a stored appointment.
                 If AfspraakID <= 0 Then Exit Sub ' Attempted to delete timeslot instead of an appointment
-                If MsgBox("Weet u zeker dat u deze afspraak wilt verwijderen?", vbCritical + vbQuestion + vbYesNo + vbDefaultButton2, "Waarschuwing...") <> vbYes Then Exit Sub
+                If MsgBox("Weet u zeker dat u deze afspraak wilt verwijderen?", vbQuestion + vbYesNo + vbDefaultButton2, "Waarschuwing...") <> vbYes Then Exit Sub
                 g_DC.DelPlanningAfspraak(AfspraakID)
             Case ucDayStrip.RightClickActions.Worksheet
                 If WerkorderID <= 0 Then Exit Sub ' No worksheet exists
