@@ -252,13 +252,11 @@ Partial Public Class iucPlanningsModuleOnderhoud
 
 
     Private Sub frmOnderhoud_FormClosing(sender As Object, e As FormClosingEventArgs)
-        ' The close is always cancelled here, even when the host sets AllowClose to True, because
-        ' that value only lands in m_FormMayClose after e.Cancel is set. A True answer lets the
-        ' next close attempt through, and every later one too, since the flag is never reset.
-        If m_FormMayClose = False Then
-            e.Cancel = True
-            RaiseEvent FormWantsToClose(m_FormMayClose)
-        End If
+        ' The host is asked on every close attempt, and the close goes ahead only when it sets
+        ' AllowClose to True.
+        m_FormMayClose = False
+        RaiseEvent FormWantsToClose(m_FormMayClose)
+        e.Cancel = Not m_FormMayClose
     End Sub
 
     Public Sub ConnectAndShow()
