@@ -159,15 +159,17 @@ Public Class ucAppointment
         e.Graphics.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
         ' The title is drawn red while highlighted and royal blue otherwise, matching the hover
         ' background.
-        If m_IsHilited Then
-            e.Graphics.DrawString(m_Titel, New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold), Brushes.Red, 2, 2)
-        Else
-            e.Graphics.DrawString(m_Titel, New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold), Brushes.RoyalBlue, 2, 2)
-        End If
-        e.Graphics.DrawString(m_FromDate.ToString("HH:mm") & "-" & m_ToDate.ToString("HH:mm"), New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular), Brushes.RoyalBlue, Me.Width - e.Graphics.MeasureString(m_FromDate.ToString("hh:MM") & "-" & m_ToDate.ToString("hh:MM"), New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)).Width, 2)
-        ' The two text lines sit at y 16 and 26, below the title row at y 2, inside the
-        ' 42-pixel-high tile.
-        e.Graphics.DrawString(m_Tekst1, New Font("Microsoft Sans Serif", 6.5, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, 2, 16)
-        e.Graphics.DrawString(m_Tekst2, New Font("Microsoft Sans Serif", 6.5, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, 2, 26)
+        Using fTitel As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold), fTijd As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular), fTekst As New Font("Microsoft Sans Serif", 6.5, FontStyle.Regular, GraphicsUnit.Point)
+            If m_IsHilited Then
+                e.Graphics.DrawString(m_Titel, fTitel, Brushes.Red, 2, 2)
+            Else
+                e.Graphics.DrawString(m_Titel, fTitel, Brushes.RoyalBlue, 2, 2)
+            End If
+            e.Graphics.DrawString(m_FromDate.ToString("HH:mm") & "-" & m_ToDate.ToString("HH:mm"), fTijd, Brushes.RoyalBlue, Me.Width - e.Graphics.MeasureString(m_FromDate.ToString("HH:mm") & "-" & m_ToDate.ToString("HH:mm"), fTijd).Width, 2)
+            ' The two text lines sit at y 16 and 26, below the title row at y 2, inside the
+            ' 42-pixel-high tile.
+            e.Graphics.DrawString(m_Tekst1, fTekst, Brushes.Black, 2, 16)
+            e.Graphics.DrawString(m_Tekst2, fTekst, Brushes.Black, 2, 26)
+        End Using
     End Sub
 End Class
