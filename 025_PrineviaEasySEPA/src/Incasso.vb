@@ -162,10 +162,27 @@ Public Class Incasso
         CreateBatch = ""
 
         'Pak de juiste PaymentInstructionInformation waarin de juiste transacties vastliggen aan de hand van het incassoType
-        Dim currPayments As List(Of pain_008_001_02.PaymentInstructionInformation4) = SplitPaymentType(m_PaymentInformations, incassoType)
+        Dim herhalingen = {pain_008_001_02.SequenceType1Code.FRST, pain_008_001_02.SequenceType1Code.RCUR, pain_008_001_02.SequenceType1Code.FNAL, pain_008_001_02.SequenceType1Code.OOFF}
+        Dim buckets As List(Of pain_008_001_02.DirectDebitTransactionInformation9)()
+        Select Case incassoType
+            Case IncassoType.COR1
+                buckets = {m_DDTIs_COR1_FRST, m_DDTIs_COR1_RCUR, m_DDTIs_COR1_FNAL, m_DDTIs_COR1_OOFF}
+            Case IncassoType.B2B
+                buckets = {m_DDTIs_B2B_FRST, m_DDTIs_B2B_RCUR, m_DDTIs_B2B_FNAL, m_DDTIs_B2B_OOFF}
+            Case Else
+                buckets = {m_DDTIs_CORE_FRST, m_DDTIs_CORE_RCUR, m_DDTIs_CORE_FNAL, m_DDTIs_CORE_OOFF}
+        End Select
+        Dim allPayments As New List(Of pain_008_001_02.PaymentInstructionInformation4)
+        For i = 0 To herhalingen.Length - 1
+            Dim payment = FillPaymentInformation(BatchID & "-" & incassoType.ToString & "-" & herhalingen(i).ToString & "-B", Eigennaam, EigenIBAN.ToUpper, EigenBIC.ToUpper, EigenCID.ToUpper,
+                                                 buckets(i), herhalingen(i), incassoType, Uitvoerdatum.Date.AddHours(Uitvoerdatum.Hour).AddMinutes(Uitvoerdatum.Minute), errorMsg)
+            If errorMsg.ErrorCode <> 0 Then Return ""
+            If payment IsNot Nothing Then allPayments.Add(payment)
+        Next
+        Dim currPayments As List(Of pain_008_001_02.PaymentInstructionInformation4) = SplitPaymentType(allPayments, incassoType)
 
-        ' The payments are filtered from m_PaymentInformations by local instrument code. When
-        ' nothing matches, the method returns an empty string and leaves errorMsg untouched.
+        ' The payments are built from the buckets of this scheme. When all buckets are empty,
+        ' the method returns an empty string with ErrorCode 0.
         If currPayments IsNot Nothing AndAlso currPayments.Count > 0 Then
             Dim painDocument = New pain_008_001_02.Document
             m_CustomerDirectDebitInitiation = New pain_008_001_02.CustomerDirectDebitInitiationV02
