@@ -210,6 +210,7 @@ Public Class ucAPKGebrekenKeuze
             Return _GebrekCode
         End Get
         Set(value As String)
+            Dim oldGebrekCode = _GebrekCode
             _SelectedItem = GetGebrekInfo(value)
             If _SelectedItem Is Nothing Then
                 _GebrekCode = ""
@@ -238,7 +239,7 @@ Public Class ucAPKGebrekenKeuze
                 End If
             End If
 
-            If _GebrekCode <> value Then
+            If _GebrekCode <> oldGebrekCode Then
 
                 NotifyPropertyChanged(NameOf(GebrekCode))
                 NotifyPropertyChanged(NameOf(SelectedItem))
