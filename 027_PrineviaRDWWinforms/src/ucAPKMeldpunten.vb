@@ -350,13 +350,13 @@ Public Class ucAPKMeldpunten
                     If naarGoedkeur Then
                         If String.IsNullOrEmpty(gebrek.GebrekActie) AndAlso Not String.IsNullOrEmpty(info.ActieBijGoedkeur) Then
                             gebrek.GebrekActie = info.ActieBijGoedkeur
-                        ElseIf gebrek.GebrekActie.ToUpper = "AFK" AndAlso Not String.IsNullOrEmpty(info.ActieBijGoedkeur) Then
+                        ElseIf Not String.IsNullOrEmpty(gebrek.GebrekActie) AndAlso gebrek.GebrekActie.ToUpper = "AFK" AndAlso Not String.IsNullOrEmpty(info.ActieBijGoedkeur) Then
                             gebrek.GebrekActie = info.ActieBijGoedkeur
                         End If
                     Else
                         If String.IsNullOrEmpty(gebrek.GebrekActie) AndAlso Not String.IsNullOrEmpty(info.ActieBijAfkeur) Then
                             gebrek.GebrekActie = info.ActieBijAfkeur
-                        ElseIf gebrek.GebrekActie.ToUpper = "REP" Then
+                        ElseIf Not String.IsNullOrEmpty(gebrek.GebrekActie) AndAlso gebrek.GebrekActie.ToUpper = "REP" Then
                             gebrek.GebrekActie = info.ActieBijAfkeur
                         End If
                     End If
@@ -534,7 +534,7 @@ Public Class ucAPKMeldpunten
             If e.Value Is Nothing OrElse String.IsNullOrEmpty(e.Value) Then
                 e.ErrorText = "U dient een punt te kiezen."
                 e.Valid = False
-            ElseIf CheckPuntKomtAlVoor(e.Value) Then
+            ElseIf CheckPuntKomtAlVoor(e.Value, TryCast(gvAPKTCP.GetFocusedRow(), RDW_VoertuigGebrek)) Then
                 e.ErrorText = "Dit punt komt al op de lijst voor."
                 e.Valid = False
                 gvAPKTCP.SetFocusedRowCellValue(colMeldpunt, "")
@@ -806,9 +806,9 @@ Public Class ucAPKMeldpunten
                         If Not IsGoedkeur Then
                             If String.IsNullOrEmpty(rec.GebrekActie) AndAlso Not String.IsNullOrEmpty(info.ActieBijGoedkeur) Then
                                 rec.GebrekActie = info.ActieBijGoedkeur
-                            ElseIf rec.GebrekActie.ToUpper = "REP" Then
+                            ElseIf Not String.IsNullOrEmpty(rec.GebrekActie) AndAlso rec.GebrekActie.ToUpper = "REP" Then
                                 rec.GebrekActie = info.ActieBijAfkeur
-                            ElseIf rec.GebrekActie.ToUpper = "AFK" AndAlso Not String.IsNullOrEmpty(info.ActieBijGoedkeur) Then
+                            ElseIf Not String.IsNullOrEmpty(rec.GebrekActie) AndAlso rec.GebrekActie.ToUpper = "AFK" AndAlso Not String.IsNullOrEmpty(info.ActieBijGoedkeur) Then
                                 rec.GebrekActie = info.ActieBijGoedkeur
                             End If
                         End If
