@@ -196,7 +196,7 @@ Partial Public Class ucDiensten
         Dim Info As GridHitInfo = view.CalcHitInfo(pt)
 
         If Info.InRow OrElse Info.InRowCell Then
-            If Info.Column.FieldName.ToLower = "verwijder" Then
+            If Info.Column Is Nothing OrElse Info.Column.FieldName.ToLower = "verwijder" Then
                 'do nothing
             Else
                 ' The PDF shown is taken from the focused row, not from the row in the hit info.
@@ -325,6 +325,7 @@ Partial Public Class ucDiensten
         ElseIf sender Is nbiOverigOpvragenKeuringsinstantie Then
             pcDiensten.SelectedTabPage = tpOpvKeuringsInstantie
             m_ActiveUsernumberRDCOverride = m_RDW_Vast.RDC_APKDeelnemersnr
+            SetActiveUserData(CType(rgProvider.EditValue, RDW_Provider))
             APKOpvKeuringsInstantie()
 
         ElseIf sender Is nbiOKRTellerstand Then
