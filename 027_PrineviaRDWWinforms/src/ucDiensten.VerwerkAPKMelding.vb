@@ -119,7 +119,7 @@ Partial Public Class ucDiensten
                     ' Up to six attempts, stopping at the first OK. The shown attempt number is 7
                     ' - i, so i = 6 shows attempt 1.
                     For i As Integer = 6 To 1 Step -1
-                        m_ProgressBar.Text = $"Voertuig: {lMeldApk.Kenteken} - Bevestigen steekproef (poging {(7 - i).ToString}/5)"
+                        m_ProgressBar.Text = $"Voertuig: {lMeldApk.Kenteken} - Bevestigen steekproef (poging {(7 - i).ToString}/6)"
                         ' Lets the progress text repaint before the blocking service call.
                         Application.DoEvents()
 
@@ -158,7 +158,7 @@ Partial Public Class ucDiensten
                 ' Same six-attempt retry as the spot-check confirmation. After the loop, result
                 ' holds the last attempt.
                 For i As Integer = 6 To 1 Step -1
-                    m_ProgressBar.Text = $"Voertuig: {lMeldApk.Kenteken} - Ophalen rapport (poging {(7 - i).ToString}/5)"
+                    m_ProgressBar.Text = $"Voertuig: {lMeldApk.Kenteken} - Ophalen rapport (poging {(7 - i).ToString}/6)"
                     Application.DoEvents()
 
                     result = m_RDWDiensten.dienstEKIAPK_opvragenAPKrapport(dsAPKopvragen, rgProvider.EditValue, m_ActiveUsername, m_ActivePassword)
