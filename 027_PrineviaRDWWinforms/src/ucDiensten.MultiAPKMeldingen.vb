@@ -312,9 +312,9 @@ Partial Public Class ucDiensten
 
             'verhoog progress meter
             progress += 1
-            ' The step value is set after the increment, so it follows the counter that also feeds
-            ' the progress text.
-            m_ProgressBar.StepValue = progress
+            ' The step value is set after the increment and counts the items handled so far, one
+            ' less than the 1-based counter that feeds the progress text.
+            m_ProgressBar.StepValue = progress - 1
 
             'Update GUI
             UcMultiAPKBar1.UpdateItem(voertuig)
@@ -331,7 +331,7 @@ Partial Public Class ucDiensten
             Loop Until EcMsgBox.Show("Er zijn 1 of meer meldingen mis gegaan tijdens het verwerken." &
                                      "_Raadpleeg de APK meldingen of het RDW voor de huidige status!" &
                                      "__U BENT VERANTWOORDELIJK VOOR DE MELDING EN CONTROLE HIEROP!" &
-                                     "__Heeft u deze melding goed gelezen?", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.DefaultButton2, "", Nothing, False) = MsgBoxResult.No
+                                     "__Heeft u deze melding goed gelezen?", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.DefaultButton2, "", Nothing, False) = MsgBoxResult.Yes
         End If
         ' The label keeps the spot-check warning after the dialog closes.
         If steekproefMeldingen.Count > 0 Then
@@ -341,7 +341,7 @@ Partial Public Class ucDiensten
             Do
             Loop Until EcMsgBox.Show("LET OP: ER VOLGT EEN STEEKPROEF OP 1 OF MEERDERE KENTEKENS." &
                                      "_Controleer de multi-afmeldlijst aan de rechterkant!" &
-                                     "__Heeft u dit gelezen?", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "", Nothing, False) = MsgBoxResult.No
+                                     "__Heeft u dit gelezen?", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "", Nothing, False) = MsgBoxResult.Yes
         End If
         'wait for answer yes/no
         If EcMsgBox.Show("Wilt u alle meldingen die zijn gelukt en" &
