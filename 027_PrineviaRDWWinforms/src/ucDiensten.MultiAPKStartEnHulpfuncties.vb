@@ -126,7 +126,7 @@ Partial Public Class ucDiensten
                     APKMelden_Pasnummer.Text = .PasnummerKeurmeester
                     APKMelden_Pincode.Text = .PincodeKeurmeester
                     APKMelden_Tellerstand.Text = .Tellerstand
-                    APKMelding_Tellersoort.ItemIndex = .TellerEenheid.ToInt(0)
+                    If CInt(.TellerEenheid) = -1 Then APKMelding_Tellersoort.EditValue = "Geen teller" Else APKMelding_Tellersoort.ItemIndex = .TellerEenheid.ToInt(0)
                     APKMelding_IndicatieLichtZwaar.ItemIndex = .IndicatieLichtZwaar.ToInt(0)
                     ' Index 0 is the approval type; the rejection branch uses index 1.
                     APKMelding_Soortkeuring.ItemIndex = 0
@@ -169,7 +169,7 @@ Partial Public Class ucDiensten
                     APKMelden_Pasnummer.Text = .PasnummerKeurmeester
                     APKMelden_Pincode.Text = .PincodeKeurmeester
                     APKMelden_Tellerstand.Text = .Tellerstand
-                    APKMelding_Tellersoort.ItemIndex = .TellerEenheid.ToInt(0)
+                    If CInt(.TellerEenheid) = -1 Then APKMelding_Tellersoort.EditValue = "Geen teller" Else APKMelding_Tellersoort.ItemIndex = .TellerEenheid.ToInt(0)
                     APKMelding_IndicatieLichtZwaar.ItemIndex = .IndicatieLichtZwaar.ToInt(0)
                     APKMelding_Soortkeuring.ItemIndex = 1
 
@@ -311,6 +311,9 @@ Partial Public Class ucDiensten
                 pl.PrintDlg()
             Catch ex As Exception
                 EcMsgBox.Show("Er is een probleem met de printer," & "kindly check if the printer is online and is functioning properly.", MsgBoxStyle.Exclamation)
+            Finally
+                pl.Dispose()
+                ps.Dispose()
             End Try
         Else
             EcMsgBox.Show("Geen gegevens om af te drukken gevonden.", MsgBoxStyle.Exclamation)
