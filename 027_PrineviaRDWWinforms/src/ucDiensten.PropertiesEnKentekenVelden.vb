@@ -194,12 +194,12 @@ Partial Public Class ucDiensten
               Klant ON Kenteken.ken_Eigenaar = Klant.kl_Klantnr
             WHERE     Kenteken.ken_KentekenVerkort = @kenteken"
         Else
-            ' Owner and driver flags are combined with a bitwise OR. ISNULL turns a NULL result
+            ' Owner and driver flags are combined with a bitwise OR. ISNULL turns each NULL flag
             ' into 0, so the Boolean read further down never sees DBNull.
             sSql = "
         SELECT
 	        ISNULL(Relaties.rel_Naam, '(niet gevonden)') AS EigenaarNaam,
-			    ISNULL(RelKlanten.kla_GeenExterneDataVersturen | RelKlanten_Bestuurder.kla_GeenExterneDataVersturen, 0) AS GeenExterneDataVersturen,
+			    ISNULL(RelKlanten.kla_GeenExterneDataVersturen, 0) | ISNULL(RelKlanten_Bestuurder.kla_GeenExterneDataVersturen, 0) AS GeenExterneDataVersturen,
 	        Kenteken.ken_Kenteken AS Kenteken,
 	        Kenteken.ken_Chasisnr AS Chassisnr,
 	        Kenteken.ken_Brandstof1 AS Brandstof, -- Brandstof is nu Brandstof1 en Brandstof2
