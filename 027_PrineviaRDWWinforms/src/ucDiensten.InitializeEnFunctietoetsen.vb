@@ -132,6 +132,7 @@ Partial Public Class ucDiensten
                         ' from.
                         control.Focus()
                     End If
+                    If frmzk IsNot ExternKentekenZoekScherm Then TryCast(frmzk, IDisposable)?.Dispose()
 
                 ElseIf control IsNot Nothing AndAlso control.Name.ToUpper.IndexOf("KEURMEESTERNR") >= 0 Then
                     'frmZoekKeurmeester
