@@ -63,7 +63,7 @@ Partial Public Class ucDiensten
                         Do
                             ' The attempt number is 7 minus the counter, read before the
                             ' decrement, so the first call shows 1.
-                            m_ProgressBar.Text = "Voertuig: " & act.Antwoord.Kenteken & " - Ophalen raport (poging " & (7 - aantalpogingen).ToString & "/5)"
+                            m_ProgressBar.Text = "Voertuig: " & act.Antwoord.Kenteken & " - Ophalen raport (poging " & (7 - aantalpogingen).ToString & "/6)"
                             ' Lets the window repaint the progress text before each blocking
                             ' service call.
                             Application.DoEvents()
@@ -96,8 +96,9 @@ Partial Public Class ucDiensten
                         })
 
                             If EcMsgBox.Show("Wilt u het APK-rapport direct bekijken?__Het is ook opgeslagen onder 'APKformulieren'.", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                                Dim frmPDF As New frmPDFDevX
-                                frmPDF.ShowDialog("APK-rapport: " & actRap.Antwoord.Kenteken, actRap.Antwoord.APKrapport, "APK_Formulier_" & act.Antwoord.Kenteken & ".pdf", Me)
+                                Using frmPDF As New frmPDFDevX
+                                    frmPDF.ShowDialog("APK-rapport: " & actRap.Antwoord.Kenteken, actRap.Antwoord.APKrapport, "APK_Formulier_" & act.Antwoord.Kenteken & ".pdf", Me)
+                                End Using
                             End If
                         Else
                             ' result was overwritten by the report calls, so this message is
@@ -147,7 +148,7 @@ Partial Public Class ucDiensten
                         ' loop, result holds only the last call's outcome.
                         Dim aantalpogingen As Integer = 6 ' 5 pogingen + originele aanroep
                         Do
-                            m_ProgressBar.Text = "Voertuig: " & act.Antwoord.Kenteken & " - Ophalen raport (poging " & (7 - aantalpogingen).ToString & "/5)"
+                            m_ProgressBar.Text = "Voertuig: " & act.Antwoord.Kenteken & " - Ophalen raport (poging " & (7 - aantalpogingen).ToString & "/6)"
                             Application.DoEvents()
                             result = m_RDWDiensten.dienstEKIAPK_opvragenAPKrapport(actRap, rgProvider.EditValue, m_ActiveUsername, m_ActivePassword)
                             aantalpogingen = aantalpogingen - 1
@@ -175,8 +176,9 @@ Partial Public Class ucDiensten
                             })
 
                             If EcMsgBox.Show("Wilt u het APK-rapport direct bekijken?__Het is ook opgeslagen onder 'APKformulieren'.", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                                Dim frmPDF As New frmPDFDevX
-                                frmPDF.ShowDialog("APK-rapport: " & actRap.Antwoord.Kenteken, actRap.Antwoord.APKrapport, "APK_Formulier_" & act.Antwoord.Kenteken & ".pdf", Me)
+                                Using frmPDF As New frmPDFDevX
+                                    frmPDF.ShowDialog("APK-rapport: " & actRap.Antwoord.Kenteken, actRap.Antwoord.APKrapport, "APK_Formulier_" & act.Antwoord.Kenteken & ".pdf", Me)
+                                End Using
                             End If
                         Else
                             ' result was overwritten by the report calls, so this message is
