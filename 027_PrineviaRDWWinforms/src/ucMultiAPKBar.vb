@@ -745,6 +745,7 @@ Public Class ucMultiAPKBar
         m_ReadingFromDB = True
         TimerRefresh.Enabled = False
 
+        Try
         Dim sqlCommand As New ExtSqlCommand("Select * FROM APKMulti ORDER BY apkm_SortID", False, m_connectionString)
         Dim dataTable As DataTable = sqlCommand.GetDataTable
 
@@ -847,9 +848,11 @@ Public Class ucMultiAPKBar
         GridControl1.ResumeLayout()
         FixDBSortID()
 
-        TimerRefresh.Enabled = True
+        Finally
+            TimerRefresh.Enabled = True
 
-        m_ReadingFromDB = False
+            m_ReadingFromDB = False
+        End Try
     End Sub
 
     ''' <summary>
@@ -1021,8 +1024,8 @@ Public Class ucMultiAPKBar
     Private Sub btnDown_Click(sender As Object, e As EventArgs) Handles btnDown.Click
         Dim selItem As APKBarItem = LayoutView1.GetRow(LayoutView1.FocusedRowHandle)
         Dim idx As Integer = m_aPKItems.IndexOf(selItem)
-        ' The last item cannot move further down.
-        If (idx < m_aPKItems.Count - 1) Then
+        ' The last item cannot move further down, and idx is -1 when nothing is focused.
+        If (idx >= 0 AndAlso idx < m_aPKItems.Count - 1) Then
             Dim tmpItem As APKBarItem = m_aPKItems(idx + 1)
             m_aPKItems(idx + 1) = m_aPKItems(idx)
             m_aPKItems(idx) = tmpItem
