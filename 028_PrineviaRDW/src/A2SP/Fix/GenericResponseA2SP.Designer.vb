@@ -33,7 +33,7 @@ Namespace A2SP.Fix
         
         Private arrayTypeField As String
         
-        <System.Xml.Serialization.XmlArrayItemAttribute("item", GetType(returnArrayGegevensItem), IsNullable:=false)>  _
+        <System.Xml.Serialization.XmlArrayItemAttribute("item", GetType(returnArrayGegevensItem()), IsNullable:=false)>  _
         Public Property item() As returnArrayGegevensItem()()
             Get
                 Return Me.itemField
