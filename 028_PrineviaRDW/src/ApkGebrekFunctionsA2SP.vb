@@ -11,6 +11,7 @@ Public Class ApkGebrekFunctionsA2SP
     Dim huidig As ApkGebrekTreeNode = Nothing
     Dim sorteerSleutel As String = Nothing
     For Each gebrek In controlepunten
+      huidig = Nothing
       sorteerSleutel = gebrek.sorteersleutelNiveau0
       If Not String.IsNullOrEmpty(sorteerSleutel) Then
         ' Node ids must be unique across all levels and defect codes, because SingleOrDefault
@@ -66,7 +67,7 @@ Public Class ApkGebrekFunctionsA2SP
       huidig = New ApkGebrekTreeNode
       huidig.NodeId = gebrek.code
       huidig.Omschrijving = gebrek.omschrijving
-      huidig.ParentNodeId = parent.NodeId
+      huidig.ParentNodeId = If(parent Is Nothing, "", parent.NodeId)
       huidig.Artikelnummer = gebrek.artikelnummer
 
       huidig.GebrekInfo = New ApkGebrekInfo
@@ -74,7 +75,7 @@ Public Class ApkGebrekFunctionsA2SP
       huidig.GebrekInfo.Code = gebrek.code
       huidig.GebrekInfo.CodeRdw = gebrek.sorteersleutel
       huidig.GebrekInfo.Omschrijving = gebrek.omschrijving
-      huidig.GebrekInfo.ParentCodeRdw = parent.NodeId
+      huidig.GebrekInfo.ParentCodeRdw = If(parent Is Nothing, "", parent.NodeId)
       huidig.GebrekInfo.ActieBijAfkeur = ""
       huidig.GebrekInfo.ActieBijGoedkeur = ""
       If gebrek.soortenacties IsNot Nothing Then
