@@ -20,6 +20,8 @@ Public Class ApkGebrekFunctionsRDC
 
            For Each cp As TechnischeControlepunten In controlepunten
 
+               tmpSubTakNode = Nothing
+
                ' Each level is looked up by key so that a category shared by many checkpoints is
                ' created only once. SingleOrDefault throws if two nodes in the list already share
                ' that key, for instance a defect whose code equals a category key.
@@ -116,7 +118,7 @@ Public Class ApkGebrekFunctionsRDC
 
                    tmpSubTakNode.Omschrijving = gebrek.GebrekOmschrijving
 
-                   tmpSubTakNode.ParentNodeId = subtakNode.NodeId
+                   tmpSubTakNode.ParentNodeId = If(subtakNode Is Nothing, "", subtakNode.NodeId)
 
                    tmpSubTakNode.Artikelnummer = gebrek.Artikelnummer
 
