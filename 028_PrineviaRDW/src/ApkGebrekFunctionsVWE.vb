@@ -202,9 +202,9 @@ Public Class ApkGebrekFunctionsVWE
                                        End If
 
                                        ' Defects with these codes are left out of the tree. The
-                                       ' test is a substring search in the whole string, so codes
-                                       ' such as "70" or "3;7" are left out as well.
-                                       If "701;702;703;704;705;706;707;708;709".Contains(apkInfo.Code) Then
+                                       ' test is an exact match against each listed code, so codes
+                                       ' such as "70" or "3;7" are kept.
+                                       If Array.IndexOf("701;702;703;704;705;706;707;708;709".Split(";"c), apkInfo.Code) >= 0 Then
                                            'skip fake treearcade-codes
                                        Else
 
