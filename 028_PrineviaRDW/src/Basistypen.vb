@@ -340,10 +340,9 @@ Public Enum ROB_FactuurStatusWerkOpdracht
     N = 3
     T = 4
     ''' <summary>
-    ''' Onbekend and EF are both 0, so an unset status reads as either one. ToString and parsing
-    ''' cannot tell them apart.
+    ''' An unset status reads as EF, because EF is 0. Onbekend has to be set explicitly.
     ''' </summary>
-    Onbekend = 0
+    Onbekend = 5
 End Enum
 
 Public Enum ROB_StatusOpdrachtLeverancier
