@@ -40,6 +40,9 @@ Partial Public Class Diensten
                                 Dim soap = ws.ResponseSoapContext.Envelope.InnerXml
                                 With data.Antwoord
                                     .RDCNummer = response.RDCNummer
+                                    .AsGegevens.Clear()
+                                    .Bijzonderheden.Clear()
+                                    .CarrosserieGegevens.Clear()
                                     If response.AsGegevensRDW IsNot Nothing Then
                                         For Each rdwgeg In response.AsGegevensRDW
                                             Dim asgeg As New RDW_AsType
@@ -196,6 +199,9 @@ Partial Public Class Diensten
                                     ' The RDC number comes from the customer number echoed in the
                                     ' response, not from the request.
                                     .RDCNummer = response.client.authenticatie.eindgebruiker.klantnummer
+                                    .AsGegevens.Clear()
+                                    .Bijzonderheden.Clear()
+                                    .CarrosserieGegevens.Clear()
                                     If response.technischegegevens.assen IsNot Nothing Then
                                         For Each rdwgeg In response.technischegegevens.assen
                                             Dim asgeg As New RDW_AsType
@@ -320,6 +326,9 @@ Partial Public Class Diensten
                                             ' data.Antwoord, so request fields are written out in
                                             ' full as data.Aanvraag.
                                             .RDCNummer = data.Aanvraag.RDCNummer
+                                            .AsGegevens.Clear()
+                                            .Bijzonderheden.Clear()
+                                            .CarrosserieGegevens.Clear()
 
                                             'Assen
                                             If response.assen IsNot Nothing Then
