@@ -294,7 +294,7 @@ Partial Public Class Diensten
                                         .RDCNummer = antwoord.client.authenticatie.eindgebruiker.klantnummer
                                         .EPasEmailAdres = ""
                                         .EPasNummer = ""
-                                        .Kenteken = antwoord.voertuig.kenteken
+                                        If antwoord.voertuig IsNot Nothing Then .Kenteken = antwoord.voertuig.kenteken
 
                                         ' The history is read only when the reply reports a
                                         ' positive count.
