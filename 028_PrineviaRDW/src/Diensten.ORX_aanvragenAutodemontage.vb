@@ -291,7 +291,7 @@ Partial Public Class Diensten
 
                         Catch ex As Exception
                             res = HandleException(ex, service, Result.ErrorCodes.DienstOpvraag,
-                                RDW_Dienst.OKR_opvoerenTellerstandOnderhoud, "")
+                                RDW_Dienst.ORX_aanvragenAutodemontage, "")
                         Finally
                             service.Dispose()
                             service = Nothing
