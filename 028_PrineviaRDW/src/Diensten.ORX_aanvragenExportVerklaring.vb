@@ -137,6 +137,8 @@ Partial Public Class Diensten
                             service = Nothing
                         End Try
 
+                    Else
+                        service.Dispose()
                     End If
 
                 Case RDW_Provider.VWE
@@ -245,7 +247,7 @@ Partial Public Class Diensten
                                     ' missing status code means a counter reading is present.
                                     If String.IsNullOrEmpty(myresult.voertuig.statuscodetellerstand) OrElse myresult.voertuig.statuscodetellerstand.ToUpper <> "X" Then
                                         .Tellerstand = myresult.voertuig.tellerstand
-                                        .TellerEenheid = ConversieFuncties.StringToTellerstandEenheid(myresult.voertuig.tellerstand)
+                                        .TellerEenheid = ConversieFuncties.StringToTellerstandEenheid(myresult.voertuig.afstandseenheidtellerstand)
                                     Else
                                         .TellerEenheid = RDW_TellerstandEenheid.Geen_Teller
                                     End If
@@ -290,6 +292,8 @@ Partial Public Class Diensten
                             service.Dispose()
                             service = Nothing
                         End Try
+                    Else
+                        service.Dispose()
                     End If
 
                 Case RDW_Provider.A2SP
@@ -431,6 +435,8 @@ Partial Public Class Diensten
                             serviceEDD = Nothing
                         End Try
 
+                    Else
+                        serviceEDD.Dispose()
                     End If
 
             End Select
