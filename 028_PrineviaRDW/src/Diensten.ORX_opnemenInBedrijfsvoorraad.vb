@@ -129,7 +129,7 @@ Partial Public Class Diensten
 
                                     ' A missing status code becomes "" and is treated as a counter
                                     ' being present. ToUpper makes the "X" test case-insensitive.
-                                    If MainLib.FixDBNullString(uitvoer.voertuig.statuscodetellerstand, "").ToUpper <> "X" Then
+                                    If uitvoer.voertuig IsNot Nothing AndAlso MainLib.FixDBNullString(uitvoer.voertuig.statuscodetellerstand, "").ToUpper <> "X" Then
                                         .Tellerstand = uitvoer.voertuig.tellerstand
                                         ' Only "K" maps to Kilometer, so any other unit, including
                                         ' an empty one, becomes Miles.
@@ -223,10 +223,12 @@ Partial Public Class Diensten
                             If Not String.IsNullOrEmpty(.Kenteken) Then
                                 overdracht.kenteken = .Kenteken
                             End If
+                            vraag.Item = overdracht
                         ElseIf .KentekenType = RDW_KentekenType.Eigen_Voertuig Then
                             Dim eigenVoertuig As New RDC.ORX.InVoorraadIdentificatie
                             If Not String.IsNullOrEmpty(.Kenteken) Then eigenVoertuig.kenteken = .Kenteken
                             If Not String.IsNullOrEmpty(.Meldcode) Then eigenVoertuig.meldcode = .Meldcode
+                            vraag.Item = eigenVoertuig
                         End If
 
                         ' The Specified flag follows the same boolean, so the element is written
@@ -394,7 +396,7 @@ Partial Public Class Diensten
                                         ' The reading is taken when the status code is empty or
                                         ' anything but "X". An "X" status leaves Tellerstand
                                         ' unchanged and sets only the unit to Geen_Teller.
-                                        If String.IsNullOrEmpty(retval.teller?.statuscode) OrElse retval.teller.statuscode.ToUpper <> "X" Then
+                                        If retval.teller IsNot Nothing AndAlso (String.IsNullOrEmpty(retval.teller.statuscode) OrElse retval.teller.statuscode.ToUpper <> "X") Then
                                             .Tellerstand = retval.teller.stand
                                             .TellerEenheid = ConversieFuncties.StringToTellerstandEenheid(retval.teller?.eenheid)
                                         Else
@@ -453,7 +455,7 @@ Partial Public Class Diensten
                             End Try
 
                         Catch ex As Exception
-                            r = HandleException(ex, proxy, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.OKR_opvoerenTellerstandOnderhoud, "")
+                            r = HandleException(ex, proxy, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.ORX_opnemenInBedrijfsvoorraad, "")
                         Finally
                             proxy.Dispose()
                             proxy = Nothing
