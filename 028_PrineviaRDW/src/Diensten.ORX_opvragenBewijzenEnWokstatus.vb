@@ -137,7 +137,7 @@ Partial Public Class Diensten
                             resultaat.Message = "Geen antwoord ontvangen."
                             resultaat.Code = Result.ErrorCodes.SOAP
                         Catch ex As Exception
-                            resultaat = HandleException(ex, vweService, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.ORX_opvragenVrijwaringsbewijs, ToXML(vweQuery))
+                            resultaat = HandleException(ex, vweService, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.ORX_opvragenBedrijfsvoorraadbewijs, ToXML(vweQuery))
                         Finally
                             vweService.Dispose()
                             vweService = Nothing
@@ -183,7 +183,7 @@ Partial Public Class Diensten
                             End With
 
                         Catch ex As Exception
-                            resultaat = HandleException(ex, b2bService, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.OKR_opvoerenTellerstandOnderhoud, "")
+                            resultaat = HandleException(ex, b2bService, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.ORX_opvragenBedrijfsvoorraadbewijs, "")
                         Finally
                             b2bService.Dispose()
                             b2bService = Nothing
@@ -384,6 +384,7 @@ Partial Public Class Diensten
                                                     ' The message is built from the notice kind, number
                                                     ' and text, for example "F.123 - text".
                                                     resultaat.Message = String.Format("{0}.{1} - {2}", b2bOutput.meldingSoort, b2bOutput.meldingNummer, b2bOutput.melding)
+                                                    resultaat.Code = Result.ErrorCodes.DienstOpvraag
                                                     ' Exit Try skips the OK = True below. The Finally
                                                     ' still disposes the service.
                                                     Exit Try
@@ -401,7 +402,7 @@ Partial Public Class Diensten
                             End With
 
                         Catch ex As Exception
-                            resultaat = HandleException(ex, b2bService, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.OKR_opvoerenTellerstandOnderhoud, "")
+                            resultaat = HandleException(ex, b2bService, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.ORX_opvragenVrijwaringsbewijs, "")
                         Finally
                             b2bService.Dispose()
                             b2bService = Nothing
