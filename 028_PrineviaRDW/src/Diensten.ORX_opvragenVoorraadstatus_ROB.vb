@@ -408,6 +408,9 @@ Partial Public Class Diensten
                     End If
                 Catch ex As Exception
                     resultaat = HandleException(ex, web_wsOrvOnderwijl, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.ORX_opvragenVrijwaringsbewijs, ToXML(request_OpvragenInput))
+                Finally
+                    web_wsOrvOnderwijl.Dispose()
+                    web_wsOrvOnderwijl = Nothing
                 End Try
             End If
         Catch ex As Exception
