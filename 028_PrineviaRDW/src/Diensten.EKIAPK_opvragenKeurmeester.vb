@@ -94,7 +94,7 @@ Partial Public Class Diensten
 
                                         kh.BegindatumBevoegdheidKeurmeester = FixDBNullDate(item.BegindatumBevoegdheidKeurmeester)
                                         kh.CusumstandKeuringsinstantieField = FixDBNullDecimal(item.CusumstandKeuringsinstantie)
-                                        kh.Cusumstand = FixDBNullString(kh.Cusumstand)
+                                        kh.Cusumstand = FixDBNullString(item.CusumstandKeuringsinstantie)
                                         kh.EinddatumBevoegdheidKeurmeester = FixDBNullDate(item.EinddatumBevoegdheidKeurmeester)
                                         ' Same Specified rule as for the address, so an absent
                                         ' date leaves the target date untouched.
