@@ -247,7 +247,7 @@ Partial Public Class Diensten
                             Catch exc As Exception
                                 rc = HandleException(exc, oServiceEKIAPK, _
                                           Result.ErrorCodes.DienstOpvraag, _
-                                          RDW_Dienst.OKR_opvoerenTellerstandOnderhoud, _
+                                          RDW_Dienst.EKIAPK_opvragenAPKrapport, _
                                           "")
                             Finally
                                 oServiceEKIAPK.Dispose()
@@ -545,8 +545,9 @@ Partial Public Class Diensten
                                     End If
                                 End Using
                             Catch exc As Exception
-                                rc = HandleException(exc, Nothing, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.OKR_opvoerenTellerstandOnderhoud, "")
+                                rc = HandleException(exc, oServiceEKIAPK, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.EKIAPK_opvragenKeuringsinstantie, "")
                             Finally
+                                oServiceEKIAPK.Dispose()
                                 oServiceEKIAPK = Nothing
                             End Try
                         End If
