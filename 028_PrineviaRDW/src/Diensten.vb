@@ -298,6 +298,7 @@ Partial Public Class Diensten
                                     proxy.ClientCertificates.Add(c)
                                 Next
                             End If
+                            MyStore.Close()
 
                         End If
                         ' The token step runs only when the certificate step succeeds. A
@@ -348,6 +349,7 @@ Partial Public Class Diensten
                                     proxy.ClientCertificates.Add(c)
                                 Next
                             End If
+                            MyStore.Close()
                         End If
                     Catch ex As Exception
                         myResult = Me.HandleException(ex, proxy, Diensten.Result.ErrorCodes.Certificate, Nothing, "")
@@ -395,6 +397,7 @@ Partial Public Class Diensten
                                     proxy.ClientCertificates.Add(c)
                                 Next
                             End If
+                            MyStore.Close()
 
                         End If
 
@@ -447,6 +450,7 @@ Partial Public Class Diensten
                                     proxy.ClientCertificates.Add(c)
                                 Next
                             End If
+                            MyStore.Close()
 
                         End If
                         Try
@@ -490,6 +494,7 @@ Partial Public Class Diensten
                                 Next
 
                             End If
+                            MyStore.Close()
 
                         End If
                     Catch ex As Exception
@@ -536,6 +541,7 @@ Partial Public Class Diensten
                                     proxy.ClientCertificates.Add(c)
                                 Next
                             End If
+                            MyStore.Close()
 
                         End If
 
