@@ -29,15 +29,15 @@ Public Class ROB_ServiceCreateInvoiceRequest
     End Class
 
     Public Class cTotal
-        Property vat As Single
-        Property excludingVat As Single
-        Property includingVat As Single
+        Property vat As Double
+        Property excludingVat As Double
+        Property includingVat As Double
     End Class
 
     Public Class cVatline
         Property vatPercentage As Single
-        Property priceWithoutVat As Single
-        Property priceWithVat As Single
+        Property priceWithoutVat As Double
+        Property priceWithVat As Double
     End Class
 
 End Class
