@@ -15,6 +15,7 @@ Public Class TestMarc
         For Each certificate In store.Certificates.Find(Security.Cryptography.X509Certificates.X509FindType.FindByIssuerName, "A2SP", True)
             tmpWS.ClientCertificates.Add(certificate)
         Next certificate
+        store.Close()
 
         Dim soapRpcMethodAttributes = DirectCast(GetType(A2SP.RV.Backend_RvService).GetMethod("raadpleegVoertuig").GetCustomAttributes(GetType(Web.Services.Protocols.SoapRpcMethodAttribute), True), Web.Services.Protocols.SoapRpcMethodAttribute())
         For Each sr As Web.Services.Protocols.SoapRpcMethodAttribute In soapRpcMethodAttributes
