@@ -30,7 +30,7 @@ Public Class cRDWVast
                 RDC_Username = reader("Rdc_Username").ToString
                 RDW_BedrijfsnrOrb = reader("Rdc_BedrijfsnrOrb").ToString
                 RDW_CertificateName = reader("Rdc_CertificateName").ToString
-                RDW_DatumWijzWachtw = reader("Rdc_DatumWijzWachtw").ToString
+                If Not IsDBNull(reader("Rdc_DatumWijzWachtw")) Then RDW_DatumWijzWachtw = CDate(reader("Rdc_DatumWijzWachtw"))
                 RDW_GebruikersId = reader("Rdc_GebruikersId").ToString
                 RDW_KeuringsInstantienr = reader("Rdc_KeuringsInstantienr").ToString
                 RDW_Klantnr = reader("Rdc_Klantnr").ToString
@@ -42,7 +42,7 @@ Public Class cRDWVast
                 A2SP_UserName = reader("Rdc_A2SP_UserName").ToString
                 A2SP_UserNumber = reader("Rdc_A2SP_UserNumber").ToString
                 A2SP_UserPassword = reader("Rdc_A2SP_UserPassword").ToString
-                RDC_DatumBijgewerkt = reader("Rdc_DatumBijgewerkt")
+                If Not IsDBNull(reader("Rdc_DatumBijgewerkt")) Then RDC_DatumBijgewerkt = reader("Rdc_DatumBijgewerkt")
                 ROB_Username = reader("Rdc_ROB_Username").ToString
                 ROB_Password = reader("Rdc_ROB_Password").ToString
                 ROB_Bearer = reader("Rdc_ROB_Bearer").ToString
@@ -78,7 +78,7 @@ Public Class cRDWVast
     Public Property RDW_KeuringsInstantienr As String
         Get
             ' Always returned upper-cased, whatever case was stored.
-            Return m_rDW_KeuringsInstantienr.ToUpper
+            Return If(m_rDW_KeuringsInstantienr, "").ToUpper
         End Get
         Set(value As String)
             m_rDW_KeuringsInstantienr = value
@@ -105,6 +105,7 @@ Public Class cRDWVast
             ' memory.
             Dim tbl = New ExtSqlCommand("SELECT TOP(1) Rdc_DatumBijgewerkt FROM RdcVast ORDER BY Rdc_Key", False, m_ConnectionString)
             Dim reader = tbl.GetFirstDataRow
+            If reader Is Nothing OrElse IsDBNull(reader("Rdc_DatumBijgewerkt")) Then Return True
             RDC_DatumBijgewerkt = reader("Rdc_DatumBijgewerkt")
 
             ' True while the last recorded refresh falls before today's midnight: a refresh stored
