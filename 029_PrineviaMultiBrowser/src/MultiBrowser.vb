@@ -79,7 +79,7 @@ Partial Public Class MultiBrowser
                 Case BrowserModes.DotNet
                     _webBrowser.Url = value
                 Case BrowserModes.WebView2
-                    NavigateWebView2(New Webview2NavigationData With {.Url = value.OriginalString})
+                    NavigateWebView2(New Webview2NavigationData With {.Url = If(value Is Nothing, "about:blank", value.OriginalString)})
             End Select
         End Set
     End Property
@@ -231,7 +231,11 @@ Partial Public Class MultiBrowser
                         ' ExecuteScriptAsync returns its result JSON-encoded, so this is a quoted,
                         ' escaped string. It holds only the body element, not the whole document
                         ' as in DotNet mode.
-                        returnValue = _webview2.CoreWebView2.ExecuteScriptAsync($"document.body.outerHTML").GetAwaiter().GetResult()
+                        Dim scriptTask = _webview2.CoreWebView2.ExecuteScriptAsync($"document.body.outerHTML")
+                        Do Until scriptTask.IsCompleted
+                            Application.DoEvents()
+                        Loop
+                        returnValue = scriptTask.GetAwaiter().GetResult()
                     End If
                     Return returnValue
             End Select
@@ -285,8 +289,9 @@ Partial Public Class MultiBrowser
             Return _browserMode
         End Get
         Set(value As BrowserModes)
-            ' Assigning the current value does not rerun initialization.
-            If value <> _browserMode Then
+            ' Assigning the current value does not rerun initialization. Once a browser exists
+            ' the mode stays the one of that browser.
+            If value <> _browserMode AndAlso _webBrowser Is Nothing AndAlso _webview2 Is Nothing Then
                 _browserMode = value
                 InitializeBrowserComponent()
             End If
@@ -421,10 +426,13 @@ Partial Public Class MultiBrowser
                 Dim userDataFolderPath As String = Path.Combine(
                     System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData),
                     ".ixnotia_multibrowser")
-                ' The environment is created synchronously, but InitializeWebview2 is an Async
-                ' Sub, so CoreWebView2 stays Nothing until CoreWebView2InitializationCompleted
-                ' fires. All instances share the user data folder under roaming AppData.
-                InitializeWebview2(CoreWebView2Environment.CreateAsync(Nothing, userDataFolderPath, Nothing).GetAwaiter().GetResult())
+                ' The control creates the environment from CreationProperties in the background,
+                ' so nothing waits on the UI thread; initialization starts here, before a
+                ' navigation sets Source. InitializeWebview2 is an Async Sub, so CoreWebView2 stays
+                ' Nothing until CoreWebView2InitializationCompleted fires. All instances share the
+                ' user data folder under roaming AppData.
+                _webview2.CreationProperties = New CoreWebView2CreationProperties With {.UserDataFolder = userDataFolderPath}
+                InitializeWebview2(Nothing)
                 _webview2.Dock = DockStyle.Fill
                 Me.Controls.Add(_webview2)
             End If
