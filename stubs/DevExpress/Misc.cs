@@ -203,7 +203,7 @@ namespace DevExpress.XtraPrinting
 {
 	public class PrintingSystem : Component { }
 	/// <summary>Prints the shown text of a grid's rows.</summary>
-	public class PrintableComponentLink
+	public class PrintableComponentLink : Component
 	{
 		public PrintableComponentLink(PrintingSystem ps) { }
 		public object Component { get; set; }
