@@ -278,15 +278,13 @@ Public Class iucOnderhoudActiviteiten
 
     Private m_FormMayClose As Boolean = False
     ''' <summary>
-    ''' Every close is cancelled until m_FormMayClose is True. The host receives the flag by
-    ''' reference; setting it True still cancels this close but lets the next one through, and
-    ''' nothing here resets it.
+    ''' The host is asked on every close attempt, and the close goes ahead only when it sets
+    ''' AllowClose to True.
     ''' </summary>
     Private Sub frmOnderhoud_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
-        If m_FormMayClose = False Then
-            e.Cancel = True
-            RaiseEvent FormWantsToClose(m_FormMayClose)
-        End If
+        m_FormMayClose = False
+        RaiseEvent FormWantsToClose(m_FormMayClose)
+        e.Cancel = Not m_FormMayClose
     End Sub
 
     ''' <summary>
