@@ -112,6 +112,30 @@ Public Class P023_AlneLio
     End Sub
 
     <Fact>
+    Public Sub SettingsScreenKeepsAWrongTimeAndClosesOnTheHostsYes()
+        Using host As New Form
+            Dim ctl = Iuc("AlneLio.iucPlanningsModuleOnderhoud", host)
+            Dim asked = 0
+            AddHandler CType(ctl, iucPlanningsModuleOnderhoud).FormWantsToClose, Sub(ByRef allow As Boolean)
+                                                                                    asked += 1
+                                                                                    allow = True
+                                                                                End Sub
+            ctl.ConnectAndShow()
+            Dim frm As Form = ctl.Controls(0)
+            Dim van = CType(frm.Controls.Find("atFromTime", True)(0), A_TextV3)
+            Dim oud = van.Text
+            van.Text = "25:99"
+            ctl.VB6_FKeyPressed(9)
+            Assert.Equal(0, asked)
+            Assert.Equal(New Date(1900, 1, 1, 8, 0, 0), CDate(Scalar(m_db.ConnectionString, "SELECT cfg_PlanningStartTijd FROM AVastGeg")))
+            van.Text = oud
+            ctl.VB6_FKeyPressed(9)
+            Assert.Equal(1, asked)
+            Assert.True(frm.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J023_4_ActivityScreenAddsOnF8F9()
         Using host As New Form
             Dim ctl = Iuc("AlneLio.iucOnderhoudActiviteiten", host)
