@@ -44,6 +44,20 @@ Public Class P025_EasySEPA
     End Sub
 
     <Fact>
+    Public Sub CreateBatch_OfAScheme_HoldsEachSequenceTypeOfIt()
+        Dim inc As New Incasso("INC1", New Date(2024, 6, 3), "Garage", "NL91ABNA0417164300", "ABNANL2A", CID)
+        inc.AddSinglePaymentTransaction("F1", "Jansen", "NL20INGB0001234567", "INGBNL2A", "Factuur 1", 10D, SequenceType1Code.FRST, Incasso.IncassoType.CORE, "M1", Now)
+        inc.AddSinglePaymentTransaction("F2", "De Vries", "NL44RABO0123456789", "RABONL2U", "Factuur 2", 20D, SequenceType1Code.RCUR, Incasso.IncassoType.CORE, "M2", Now)
+        inc.AddSinglePaymentTransaction("F3", "Bakker", "NL44RABO0123456789", "RABONL2U", "Factuur 3", 30D, SequenceType1Code.RCUR, Incasso.IncassoType.B2B, "M3", Now)
+        Dim err As New ErrorMessage
+        Dim xml = inc.CreateBatch(err, Incasso.IncassoType.CORE)
+        Const ns = "urn:iso:std:iso:20022:tech:xsd:pain.008.001.02"
+        Assert.Equal(0, err.ErrorCode)
+        Assert.Equal({"FRST", "RCUR"}, Elements(xml, ns, "SeqTp").Select(Function(s) s.Value))
+        Assert.Equal({"Jansen", "De Vries"}, Elements(xml, ns, "Dbtr").Select(Function(d) d.Value))
+    End Sub
+
+    <Fact>
     Public Sub J025_3_CreditTransferBatchOfTwo()
         Dim bet As New Betaling("BET1", New Date(2024, 6, 3), "Garage", "nl91 abna 0417 1643 00", "ABNANL2A")
         Assert.Equal(0, bet.AddSinglePaymentTransaction("B1", "Onderdelen BV", "NL20INGB0001234567", "INGBNL2A", "Inkoop 1", 310D).ErrorCode)
