@@ -237,12 +237,14 @@ Namespace ALDETOR
                         Next
                     Next
                     AddStr(sError, eErrText)
-                    AddStr(sError, m_Sd.UpdateCommand.CommandText)
-                    AddStr(sError, "")
+                    If Not m_Sd.UpdateCommand Is Nothing Then
+                        AddStr(sError, m_Sd.UpdateCommand.CommandText)
+                        AddStr(sError, "")
 
-                    For Each param As SqlClient.SqlParameter In m_Sd.UpdateCommand.Parameters
-                        AddStr(sError, param.ParameterName & ": " & param.Value.ToString)
-                    Next
+                        For Each param As SqlClient.SqlParameter In m_Sd.UpdateCommand.Parameters
+                            AddStr(sError, String.Format("{0}: {1}", param.ParameterName, param.Value))
+                        Next
+                    End If
                     AddStr(sError, "")
                     Throw New Exception("SqlException", ex)
                 Catch ex2 As DataException
@@ -329,7 +331,7 @@ Namespace ALDETOR
 
                     ElseIf Ds.Tables.Count = 1 Then
 
-                        State = AtlDsState.MultiTable
+                        State = AtlDsState.ReadonlySingleTable
 
                     End If
 
@@ -450,7 +452,8 @@ Namespace ALDETOR
             lTable.TableName = pTableName
             Ds.Tables.Clear()
             Ds.Tables.Add(lTable)
-
+            State = AtlDsState.ReadonlySingleTable
+            iRowPointer = 1
 
         End Sub
 
@@ -469,7 +472,7 @@ Namespace ALDETOR
                        m_State = AtlDsState.SingleTableNoRecords Or _
                        m_State = AtlDsState.ReadonlySingleTable Then ' Row is only accessible in SingleTable state
 
-                        iRowPointer = m_Ds.Tables(0).Rows.Count
+                        iRowPointer = 1
 
                     End If
 
