@@ -135,9 +135,9 @@ Public Class SolveNorClient
     ''' <param name="value">Waarde van de parameter (mag <c>Nothing</c> zijn).</param>
     ''' <remarks></remarks>
     Public Sub AddSqlParameter(ByVal name As String, ByVal value As String)
-        ' The parameter size is taken from the string's length, so value must not be Nothing.
-        Dim sqlParam As New SqlParameter(name, SqlDbType.VarChar, value.Length)
-        sqlParam.Value = value
+        ' The parameter size is taken from the string's length. Nothing is sent as a database null.
+        Dim sqlParam As New SqlParameter(name, SqlDbType.VarChar, If(value Is Nothing, 0, value.Length))
+        sqlParam.Value = If(value Is Nothing, DBNull.Value, CObj(value))
         Me.m_parameters.Add(sqlParam)
 
     End Sub
