@@ -86,6 +86,9 @@ Public Class P021_TorbeZo
         Assert.Equal("afspraak", page.ShortScriptName)
         Assert.Equal("http://127.0.0.1/planning/", page.UrlPath)
         Assert.Equal((42, -1), (page.GetNumericParameterValue("id"), page.GetNumericParameterValue("x")))
+        Dim dotted As New Web.IxnotiaWebPage()
+        dotted.ProcessRequest(New System.Web.HttpContext(New System.Web.Hosting.SimpleWorkerRequest("/planning.nl", Path.GetTempPath(), "afspraak.aspx", "", New StringWriter())))
+        Assert.Equal("afspraak", dotted.ShortScriptName)
     End Sub
 
     <Fact>
@@ -100,6 +103,35 @@ Public Class P021_TorbeZo
         Dim named As New SolveNorCommand("x", False, m_cs)
         named.SetConnectionStringByName("GeenNaam")
         Assert.Equal(m_cs, named.ConnectionString)
+    End Sub
+
+    <Fact>
+    Public Sub SolveNorClientSendsANullText()
+        Using client As New SolveNorClient(m_cs)
+            client.OpenSqlConnection()
+            client.AddSqlParameter("@oms", CStr(Nothing))
+            Assert.Equal("leeg", client.GetDataTable("SELECT COALESCE(@oms, 'leeg')").Rows(0)(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AldetorDataSetWalksFromTheFirstRowAndKeepsTheSqlError()
+        Insert("T021d", "d_Eerste").ExecuteNonQuery() : Insert("T021d", "d_Tweede").ExecuteNonQuery()
+        Using conn = Open()
+            Dim ds As New ALDETOR_DataSet(conn)
+            ds.OpenTable("SELECT * FROM CConstanten WHERE cs_TabelNaam = 'T021d' ORDER BY cs_VeldNaam")
+            Dim velden As New List(Of String)
+            Do Until ds.EOF()
+                velden.Add(CStr(ds.Row()("cs_VeldNaam"))) : ds.MoveNext()
+            Loop
+            Assert.Equal({"d_Eerste", "d_Tweede"}, velden)
+            Insert("T021d", "d_Derde").ExecuteNonQuery()
+            Dim dubbel = ds.NewRow()
+            dubbel.ItemArray = ds(0).Rows(0).ItemArray
+            dubbel("cs_VeldNaam") = "d_Derde"
+            ds(0).Rows.Add(dubbel)
+            Assert.IsAssignableFrom(Of SqlException)(Assert.Throws(Of Exception)(Function() ds.Update()).InnerException)
+        End Using
     End Sub
 
     <Fact>
