@@ -446,6 +446,7 @@ Partial Public Class Diensten
                                                     'Zet message en OK=false
                                                     resultaat.OK = False
                                                     resultaat.Message = $"{response.meldingSoort}.{response.meldingNummer} - {response.melding}"
+                                                    resultaat.Code = Result.ErrorCodes.DienstOpvraag
                                                 Else
                                                     resultaat.OK = True
                                                 End If
