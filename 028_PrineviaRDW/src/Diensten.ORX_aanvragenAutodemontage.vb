@@ -271,11 +271,10 @@ Partial Public Class Diensten
                                         ' Only kinds "F" and "S" count as failure, and the answer
                                         ' fields above are still filled. For kind "F", number 12
                                         ' and text "abc" the message becomes "F.12 - abc".
-                                        ' res.Code is not set here, so it keeps the value from
-                                        ' AddSecurityHeaders.
                                         If Not String.IsNullOrEmpty(rx.meldingSoort) AndAlso (rx.meldingSoort = "F" OrElse rx.meldingSoort = "S") Then
                                             res.OK = False
                                             res.Message = $"{rx.meldingSoort}.{rx.meldingNummer} - {rx.melding}"
+                                            res.Code = Result.ErrorCodes.DienstOpvraag
                                         Else
                                             res.OK = True
                                         End If
