@@ -407,10 +407,11 @@ Partial Public Class Diensten
                                             If myresult.meldingSoort = "F" OrElse myresult.meldingSoort = "S" Then
                                                 result.OK = False
                                                 result.Message = $"{myresult.meldingSoort}.{myresult.meldingNummer} - {myresult.melding}"
+                                                result.Code = Result.ErrorCodes.DienstOpvraag
                                                 ' Exit Select leaves the Using, With and Try blocks,
                                                 ' so ts is still disposed and the Finally still
                                                 ' disposes serviceEDD. result.OK = True below is
-                                                ' skipped, and result.Code is not set on this path.
+                                                ' skipped.
                                                 Exit Select
                                             End If
                                         End If
