@@ -433,6 +433,7 @@ Partial Public Class Diensten
                                             If retval.meldingSoort = "F" OrElse retval.meldingSoort = "S" Then
                                                 r.OK = False
                                                 r.Message = String.Format("{0}.{1} - {2}", retval.meldingSoort, retval.meldingNummer, retval.melding)
+                                                r.Code = Result.ErrorCodes.DienstOpvraag
                                                 ' Exit Try leaves only the inner Try, so r.OK = True
                                                 ' below is skipped. The Finally still disposes
                                                 ' uitvoerder, and data.Antwoord has already been
