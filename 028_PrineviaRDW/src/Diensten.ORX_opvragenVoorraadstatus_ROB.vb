@@ -163,6 +163,7 @@ Partial Public Class Diensten
                                             If raadplegenVoorraadStatusAntwoord.meldingSoort = "F" OrElse raadplegenVoorraadStatusAntwoord.meldingSoort = "S" Then
                                                 resultaat.OK = False
                                                 resultaat.Message = $"{raadplegenVoorraadStatusAntwoord.meldingSoort}.{raadplegenVoorraadStatusAntwoord.meldingNummer} - {raadplegenVoorraadStatusAntwoord.melding}"
+                                                resultaat.Code = Result.ErrorCodes.DienstOpvraag
                                             Else
                                                 resultaat.OK = True
                                             End If
