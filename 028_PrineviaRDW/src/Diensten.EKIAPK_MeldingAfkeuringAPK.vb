@@ -495,6 +495,7 @@ Partial Public Class Diensten
                                             If antwoord.meldingSoort = "F" OrElse antwoord.meldingSoort = "S" Then
                                                 resultaat.OK = False
                                                 resultaat.Message = String.Format("{0}.{1} - {2}", antwoord.meldingSoort, antwoord.meldingNummer, antwoord.melding)
+                                                resultaat.Code = Result.ErrorCodes.DienstOpvraag
                                             Else
                                                 resultaat.OK = True
                                             End If
