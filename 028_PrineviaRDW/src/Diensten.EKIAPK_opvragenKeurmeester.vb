@@ -298,13 +298,13 @@ Partial Public Class Diensten
                                     ' e.g. "F.123 - text". data.Antwoord and AlleVelden are
                                     ' already filled at this point and stay filled. Any other kind
                                     ' still returns OK. Exit Select leaves the Using and Try, so t
-                                    ' is disposed and Finally runs. res.Code is not set on this
-                                    ' path.
+                                    ' is disposed and Finally runs.
                                     If Not String.IsNullOrEmpty(response.meldingSoort) Then
                                         If response.meldingSoort = "F" OrElse
                                             response.meldingSoort = "S" Then
                                             res.OK = False
                                             res.Message = $"{response.meldingSoort}.{response.meldingNummer} - {response.melding}"
+                                            res.Code = Result.ErrorCodes.DienstOpvraag
                                             Exit Select
                                         End If
                                     End If
