@@ -189,9 +189,10 @@ fail:
                                             If RDWResult.meldingSoort = "F" OrElse RDWResult.meldingSoort = "S" Then
                                                 res.OK = False
                                                 res.Message = $"{RDWResult.meldingSoort}.{RDWResult.meldingNummer} - {RDWResult.melding}"
+                                                res.Code = Result.ErrorCodes.DienstOpvraag
                                                 ' Exit Select skips the res.OK = True below, so a
                                                 ' "F" or "S" notice fails the call with a message
-                                                ' such as "F.12 - text" and leaves Code unset.
+                                                ' such as "F.12 - text".
                                                 ' Antwoord has already been filled by then.
                                                 Exit Select
                                             End If
