@@ -221,11 +221,11 @@ Partial Public Class Diensten
                                             If Not String.IsNullOrEmpty(oResult.meldingSoort) Then
                                                 ' Only melding kinds "F" and "S" fail the call, with
                                                 ' a message such as "F.123 - melding". Any other
-                                                ' kind, or none, counts as success. rc.Code is left
-                                                ' unchanged here.
+                                                ' kind, or none, counts as success.
                                                 If oResult.meldingSoort = "F" OrElse oResult.meldingSoort = "S" Then
                                                     rc.OK = False
                                                     rc.Message = String.Format("{0}.{1} - {2}", oResult.meldingSoort, oResult.meldingNummer, oResult.melding)
+                                                    rc.Code = Result.ErrorCodes.DienstOpvraag
                                                     bCheckMelding = False
                                                 End If
                                             End If
@@ -530,6 +530,7 @@ Partial Public Class Diensten
                                                 If oResult.meldingSoort = "F" OrElse oResult.meldingSoort = "S" Then
                                                     rc.OK = False
                                                     rc.Message = String.Format("{0}.{1} - {2}", oResult.meldingSoort, oResult.meldingNummer, oResult.melding)
+                                                    rc.Code = Result.ErrorCodes.DienstOpvraag
                                                     bCheckMelding = False
                                                 End If
                                             End If
