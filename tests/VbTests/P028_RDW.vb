@@ -96,9 +96,11 @@ Public Class P028_RDW
     Public Sub J028_3_TechnicalData(provider As String)
         Dim data As New dataEKIAPK_OpvragenTechnischeGegevensTbvKeuringsinstantie
         data.Aanvraag.Kenteken = "VGK23B" : data.Aanvraag.Meldcode = "7788"
-        Assert.True(m_rdw.dienstEKIAPK_OpvragenTechnischeGegevensTbvKeuringsinstantie(data, P(provider), "garage", "geheim").OK)
-        Assert.Equal({"WF0YXXTTGYKR57788", "FORD", "B"}, {data.Antwoord.Chassisnummer, data.Antwoord.Merk, data.Antwoord.VoertuigSoort})
-        Assert.Equal({"1500", "1650"}, data.Antwoord.AsGegevens.Select(Function(a) a.MaximumLastAs))
+        For Each keer In {1, 2}
+            Assert.True(m_rdw.dienstEKIAPK_OpvragenTechnischeGegevensTbvKeuringsinstantie(data, P(provider), "garage", "geheim").OK)
+            Assert.Equal({"WF0YXXTTGYKR57788", "FORD", "B"}, {data.Antwoord.Chassisnummer, data.Antwoord.Merk, data.Antwoord.VoertuigSoort})
+            Assert.Equal({"1500", "1650"}, data.Antwoord.AsGegevens.Select(Function(a) a.MaximumLastAs))
+        Next
     End Sub
 
     <Theory, InlineData("RDC"), InlineData("VWE"), InlineData("A2SP")>
@@ -212,6 +214,13 @@ Public Class P028_RDW
         Dim wok As New dataORX_opnemenInBedrijfsvoorraad
         wok.Aanvraag.Kenteken = "HX404T" : wok.Aanvraag.Meldcode = "1122" : wok.Aanvraag.RDWBedrijfsnummer = "12345"
         Assert.False(m_rdw.dienstORX_opnemenInBedrijfsvoorraad(wok, P(provider), "garage", "geheim").OK)
+        If provider <> "RDC" Then Return
+        Dim eigen As New dataORX_opnemenInBedrijfsvoorraad
+        With eigen.Aanvraag
+            .RDWBedrijfsnummer = "67890" : .KentekenType = RDW_KentekenType.Eigen_Voertuig : .Kenteken = kenteken : .Meldcode = $"{5010 + i}" : .TellerEenheid = RDW_TellerstandEenheid.Geen_Teller
+        End With
+        Assert.True(m_rdw.dienstORX_opnemenInBedrijfsvoorraad(eigen, RDW_Provider.RDC, "garage", "geheim").OK)
+        Assert.Equal(kenteken, eigen.Antwoord.Kenteken)
     End Sub
 
     <Theory, InlineData("RDC", 0), InlineData("VWE", 1), InlineData("A2SP", 2)>
@@ -293,6 +302,12 @@ Public Class P028_RDW
         Assert.Equal(5, boom.Where(Function(n) n.GebrekInfo IsNot Nothing).Count())
         Assert.Equal({"205", "206", "AC1"}, service.SearchGebrekTree(boom, ApkGebrekVoertuigsoort.Personenauto, True, Date.Today, "rem").Where(Function(n) n.GebrekInfo IsNot Nothing).Select(Function(n) n.GebrekInfo.Code).OrderBy(Function(c) c))
         Assert.Equal("PBA", service.GetGebrekInfo("206").Voertuigsoorten)
+        ' A defect without category keys hangs at the top of the tree, for both list types.
+        Dim los = ApkGebrekFunctionsA2SP.GetApkGebreken({New A2SP.APK.Cls_Backend_DataTypes_Rdw_Gebrekenlijst_Gebrek With {.code = "900", .sorteersleutel = "900", .omschrijving = "Los", .artikelnummer = "9.0", .voertuigsoorten = {}}})
+        los.AddRange(ApkGebrekFunctionsRDC.GetApkGebreken({New RDC.EKIAPK.TechnischeControlepunten With {.Controlepunt = {New RDC.EKIAPK.Controlepunt With {
+            .GebrekIdentificatie = "901", .SorteersleutelGebrek = "901", .GebrekOmschrijving = "Los", .Artikelnummer = "9.1", .GebrekActies = {}, .VoertuigSoorten = {}}}}}))
+        service.BewaarGebreken(los)
+        Assert.Equal({"", ""}, {service.GetGebrekInfo("900").ParentCodeRdw, service.GetGebrekInfo("901").ParentCodeRdw})
     End Sub
 
     <Fact>
