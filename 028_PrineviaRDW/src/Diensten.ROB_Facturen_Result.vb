@@ -55,15 +55,15 @@ Partial Public Class Diensten
         For Each btwregel As ROB_ServiceCreateInvoiceData.cBTW In data.BTWRegels
             proxyResult.vatLines.Add(New ROB_ServiceCreateInvoiceRequest.cVatline With {
                     .vatPercentage = CType(btwregel.Percentage, Single),
-                    .priceWithoutVat = CType(btwregel.Grondslag, Single),
-                    .priceWithVat = CType(btwregel.TotaalBedrag, Single)
+                    .priceWithoutVat = CType(btwregel.Grondslag, Double),
+                    .priceWithVat = CType(btwregel.TotaalBedrag, Double)
             })
         Next
 
         proxyResult.total = New ROB_ServiceCreateInvoiceRequest.cTotal With {
-                        .vat = CType(data.TotaalBedragBTW, Single),
-                        .excludingVat = CType(data.TotaalBedragFactuurExBTW, Single),
-                        .includingVat = CType(data.TotaalBedragFactuurInBTW, Single)
+                        .vat = CType(data.TotaalBedragBTW, Double),
+                        .excludingVat = CType(data.TotaalBedragFactuurExBTW, Double),
+                        .includingVat = CType(data.TotaalBedragFactuurInBTW, Double)
                     }
 
         ' A total of exactly zero is sent as Debit; only a negative total including VAT makes
