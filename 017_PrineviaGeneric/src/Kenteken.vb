@@ -323,11 +323,11 @@ Public Class Kenteken
                 fontdx = fontdxnoEU
             End If
 
-            ' Only the first dash splits the text, giving the top line and the rest. The text must
-            ' contain a dash. Without one, IndexOf returns -1 and Substring(0, -1) throws. Format
-            ' only leaves the text without a dash when its mask has a single group.
-            Dim regelboven As String = kentekenText.Substring(0, kentekenText.IndexOf("-"))
-            Dim regelonder As String = kentekenText.Substring(kentekenText.IndexOf("-") + 1)
+            ' Only the first dash splits the text, giving the top line and the rest. Format
+            ' leaves the text without a dash when it is empty or its mask has a single group; the
+            ' whole text then goes on the top line.
+            Dim regelboven As String = kentekenText.Substring(0, If(kentekenText.IndexOf("-") >= 0, kentekenText.IndexOf("-"), kentekenText.Length))
+            Dim regelonder As String = If(kentekenText.IndexOf("-") >= 0, kentekenText.Substring(kentekenText.IndexOf("-") + 1), "")
 
             DrawString(g, regelboven, kentekenFontGroot, bN, bL, bD, fontdx - (regelboven.Length * fontdy / 2), fontY1, fontdy, Nothing)
             ' The bottom line is always centred on the no-EU column, while the top line moves
