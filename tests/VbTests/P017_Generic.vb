@@ -13,6 +13,12 @@ Public Class P017_Generic
         Using img = Kenteken.KentekenImage("12ABC3", 400)
             Assert.Equal(400, img.Width)
         End Using
+        ' An empty plate on the two-line kinds has no dash to split on.
+        For Each soort In {Kenteken.Soort.Euro_Motor, Kenteken.Soort.Euro_Rechthoekig}
+            Using img = Kenteken.KentekenImageEx(soort, "", 0, 1)
+                Assert.True(img.Width > 0)
+            End Using
+        Next
     End Sub
 
     <Fact>
