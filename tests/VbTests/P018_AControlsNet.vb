@@ -68,6 +68,7 @@ Public Class P018_AControlsNet
             Assert.True(aantal.FieldContainsError)
             Assert.Equal({"Ongeldige waarde (Geldige waarde: 1 t/m 100)"}, errors)
             Assert.Equal(New Date(2026, 3, 14), datum.Value)
+            Assert.Equal(1234.56, New A_GlobalFunctions().EigenVal("1.234,56"))
         End Using
         Threading.Thread.CurrentThread.CurrentCulture = culture
     End Sub
@@ -81,6 +82,22 @@ Public Class P018_AControlsNet
             h.ReoccurenceSettings = New A_DatumHerhaalSelector.RepeatSettings With {.PerPeriod = A_DatumHerhaalSelector.PerPeriods.Maand, .Period = 2, .EveryNth = A_DatumHerhaalSelector.EveryNths.Second, .OnThuesday = True}
             Dim r = h.ReoccurenceSettings
             Assert.Equal({A_DatumHerhaalSelector.PerPeriods.Maand, 2, A_DatumHerhaalSelector.EveryNths.Second, True, False}, New Object() {r.PerPeriod, r.Period, r.EveryNth, r.OnThuesday, r.OnMonday})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RecurrenceNewWeekdayReplacesTheTickedOneAndYearDayStopsAtMonthEnd()
+        Using f As New Form, h As New A_DatumHerhaalSelector
+            f.Controls.Add(h)
+            f.Show()
+            h.StartDate = New Date(2026, 3, 9)
+            h.ReoccurenceSettings = New A_DatumHerhaalSelector.RepeatSettings With {.PerPeriod = A_DatumHerhaalSelector.PerPeriods.Week, .Period = 1, .OnFriday = True}
+            Dim r = h.ReoccurenceSettings
+            Assert.Equal({False, True}, {r.OnMonday, r.OnFriday})
+            h.ReoccurenceSettings = New A_DatumHerhaalSelector.RepeatSettings With {.PerPeriod = A_DatumHerhaalSelector.PerPeriods.Jaar}
+            CType(h.Controls.Find("cbJaar_Maand1", True)(0), A_ComboBox).Value = 2
+            CType(h.Controls.Find("tbJaar_Dag", True)(0), A_TextV3).Value = 30
+            Assert.Equal(New Date(2026, 2, 28), h.StartDate)
         End Using
     End Sub
 
