@@ -35,6 +35,17 @@ Public Class P029_MultiBrowser
     End Sub
 
     <Fact>
+    Public Sub ModeStaysWithTheBrowserOnceItIsBuilt()
+        Using f As New Form
+            Dim b As New Prinevia.MultiBrowser.MultiBrowser
+            f.Controls.Add(b)
+            b.BrowserMode = BrowserModes.DotNet
+            b.BrowserMode = BrowserModes.WebView2
+            Assert.Equal(BrowserModes.DotNet, b.BrowserMode)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CallersModeNamesMapOntoTheTwoBrowsers()
         Assert.Equal(BrowserModes.WebView2, BrowserModes.Chromium)
         Assert.True({BrowserModes.InternetExplorer, BrowserModes.CLR, BrowserModes.DotNetWebBrowser}.All(Function(m) m = BrowserModes.DotNet))
