@@ -95,7 +95,7 @@ Partial Public Class ucDiensten
                         ' are made. It stops at the first OK answer. The attempt shown is 7 minus
                         ' the counter, so the first call shows 1.
                         Do
-                            m_ProgressBar.Text = "Voertuig (" & progress.ToString() & "/" & total.ToString & "): " & voertuig.Kenteken & " - Bevestigen steekproef (poging " & (7 - pogingen).ToString() & "/5)"
+                            m_ProgressBar.Text = "Voertuig (" & progress.ToString() & "/" & total.ToString & "): " & voertuig.Kenteken & " - Bevestigen steekproef (poging " & (7 - pogingen).ToString() & "/6)"
                             Application.DoEvents()
                             'bevestigen
                             resultBevestig = m_RDWDiensten.dienstEKIAPK_BevestigenSteekproef(dataBevestig, rgProvider.EditValue, m_ActiveUsername, m_ActivePassword)
@@ -127,7 +127,7 @@ Partial Public Class ucDiensten
                     ' Same retry scheme as the confirmation, with at most 6 report requests. The
                     ' first OK answer stops it.
                     Do
-                        m_ProgressBar.Text = "Voertuig (" & progress.ToString() & "/" & total.ToString & "): " & voertuig.Kenteken & " - Ophalen raport (poging " & (7 - pogingenOpvragen).ToString() & "/5)"
+                        m_ProgressBar.Text = "Voertuig (" & progress.ToString() & "/" & total.ToString & "): " & voertuig.Kenteken & " - Ophalen raport (poging " & (7 - pogingenOpvragen).ToString() & "/6)"
                         Application.DoEvents()
 
                         'opvragen
@@ -228,7 +228,7 @@ Partial Public Class ucDiensten
                         Dim pogingen As Integer = 6
                         ' At most 6 confirmation calls, stopping at the first OK answer.
                         Do
-                            m_ProgressBar.Text = "Voertuig (" & progress.ToString() & "/" & total.ToString & "): " & voertuig.Kenteken & " - Bevestigen steekproef (poging " & (7 - pogingen).ToString() & "/5)"
+                            m_ProgressBar.Text = "Voertuig (" & progress.ToString() & "/" & total.ToString & "): " & voertuig.Kenteken & " - Bevestigen steekproef (poging " & (7 - pogingen).ToString() & "/6)"
                             Application.DoEvents()
                             'bevestigen
                             resultBevestig = m_RDWDiensten.dienstEKIAPK_BevestigenSteekproef(dataBevestig, rgProvider.EditValue, m_ActiveUsername, m_ActivePassword)
@@ -256,7 +256,7 @@ Partial Public Class ucDiensten
                     Dim pogingenOpvragen As Integer = 6
                     ' At most 6 report requests, stopping at the first OK answer.
                     Do
-                        m_ProgressBar.Text = "Voertuig (" & progress.ToString() & "/" & total.ToString & "): " & voertuig.Kenteken & " - Ophalen raport (poging " & (7 - pogingenOpvragen).ToString() & "/5)"
+                        m_ProgressBar.Text = "Voertuig (" & progress.ToString() & "/" & total.ToString & "): " & voertuig.Kenteken & " - Ophalen raport (poging " & (7 - pogingenOpvragen).ToString() & "/6)"
                         Application.DoEvents()
 
                         'opvragen
