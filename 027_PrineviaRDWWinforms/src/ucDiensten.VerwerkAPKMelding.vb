@@ -188,8 +188,9 @@ Partial Public Class ucDiensten
                                      .Transactienummer = dsAPKMelden.Antwoord.TransactiecodeErkenning})
                     If Prinevia.EasyCore.WinForms.EcMsgBox.Show($"Wilt u het APK-rapport direct bekijken?__Het is ook opgeslagen onder 'APKformulieren'.", vbYesNo) = vbYes Then
 
-                        Dim dlg As New frmPDFDevX()
-                        dlg.ShowDialog($"APK-rapport: {dsAPKopvragen.Antwoord.Kenteken}", dsAPKopvragen.Antwoord.APKrapport, $"APK_Formulier_{dsAPKMelden.Antwoord.Kenteken}.pdf", Me)
+                        Using dlg As New frmPDFDevX()
+                            dlg.ShowDialog($"APK-rapport: {dsAPKopvragen.Antwoord.Kenteken}", dsAPKopvragen.Antwoord.APKrapport, $"APK_Formulier_{dsAPKMelden.Antwoord.Kenteken}.pdf", Me)
+                        End Using
 
                     End If
                 Else
@@ -311,8 +312,9 @@ Partial Public Class ucDiensten
 
                     If Prinevia.EasyCore.WinForms.EcMsgBox.Show($"Wilt u het APK-rapport direct bekijken?__Het is ook opgeslagen onder 'APKformulieren'.", vbYesNo) = vbYes Then
 
-                        Dim dlg As New frmPDFDevX()
-                        dlg.ShowDialog($"APK-rapport: {dsAPKopvragen.Antwoord.Kenteken}", dsAPKopvragen.Antwoord.APKrapport, $"APK_Formulier_{dsAPKMelden.Antwoord.Kenteken}.pdf", Me)
+                        Using dlg As New frmPDFDevX()
+                            dlg.ShowDialog($"APK-rapport: {dsAPKopvragen.Antwoord.Kenteken}", dsAPKopvragen.Antwoord.APKrapport, $"APK_Formulier_{dsAPKMelden.Antwoord.Kenteken}.pdf", Me)
+                        End Using
 
                     End If
                 Else
