@@ -360,6 +360,16 @@ Public Class P027_RDWWinforms
     End Sub
 
     <Fact>
+    Public Sub OwnersOptOutOfDataSharingHoldsWithoutADriver()
+        m_fixture.Exec("INSERT INTO RelKlanten (kla_GUID, kla_Klantnr, kla_Relatienr, kla_Actief, kla_GeenExterneDataVersturen) VALUES (@p0, 1005, 0, 1, 1)", Guid.NewGuid())
+        m_fixture.Exec("INSERT INTO Kenteken (ken_GUID, ken_Kenteken, ken_KentekenVerkort, ken_Automerk, ken_Chasisnr, ken_RDW_kode, ken_TellerSoort, ken_Eigenaar) VALUES (@p0, 'GB123X', 'GB123X', 'OPEL', 'W0L000051T2123456', '3456', 'K', 1005)", Guid.NewGuid())
+        Dim uc = Open(False)
+        Rdw027Fixture.Dienst(uc, "nbiAPKVoertuiggegevens")
+        Rdw027Fixture.Vul(uc, ("APKVoertuiggeg_Kenteken", "GB123X"))
+        Assert.True(uc.ActieveAutoGegevens.NoDataSharing)
+    End Sub
+
+    <Fact>
     Public Sub CountriesAreListedByNameInTheChosenCode()
         Dim uc = Open()
         Assert.Equal({"BEL", "NLD"}, uc.Landcodes(ucDiensten.LandWeergave.Code3Letters).Select(Function(p) CStr(p.Value)))
