@@ -298,6 +298,7 @@ Partial Public Class ucDiensten
                 ' Shown modally with a suggested file name built from the plate, e.g. plate AB123C
                 ' gives "Exportkentekenbewijs_AB123C.pdf".
                 PdfScherm.ShowDialog("Exportkentekenbewijs", .ExportKentekenBewijsPdf, "Exportkentekenbewijs_" & .Kenteken & ".pdf", Me)
+                PdfScherm.Dispose()
 
             End With
         Else
