@@ -36,6 +36,7 @@ Partial Public Class ucDiensten
                 "Vrijwaringsbewijs",
                 pdf,
                 "Vrijwaringsbewijs_" & kenteken & ".pdf", Me)
+            frmDocument.Dispose()
         End If
 
     End Sub
@@ -162,6 +163,7 @@ Partial Public Class ucDiensten
             .ExportKentekenBewijsPdf,
             "Exportkentekenbewijs_" & .Kenteken & ".pdf", Me
         )
+                frmDocument.Dispose()
             End With
         Else
             ' Clearing the grid keeps an earlier successful answer from appearing to belong to
@@ -284,6 +286,7 @@ Partial Public Class ucDiensten
                 .VrijwaringsbewijsPDF,
                 "Vrijwaringsbewijs_" & .Kenteken & ".pdf", Me
             )
+                    frmDocument.Dispose()
                 End If
                 'bedrijfsvoorraad
                 If Not IsNothing(.BedrijfsvoorraadbewijsPDF) Then
@@ -304,6 +307,7 @@ Partial Public Class ucDiensten
                 .BedrijfsvoorraadbewijsPDF,
                 "Bedrijfsvoorraadbewijs_" & .Kenteken & ".pdf", Me
             )
+                    frmDocument.Dispose()
                 End If
                 'kentekencard overdrachtverklaring
                 If Not IsNothing(.KentekencardOverdrachtsVerklaringPdf) Then
@@ -323,6 +327,7 @@ Partial Public Class ucDiensten
                 .KentekencardOverdrachtsVerklaringPdf,
                 "Kentekencardoverdrachtsverklaring_" & .Kenteken & ".pdf", Me
             )
+                    frmDocument.Dispose()
                 End If
                 'tellerrapport
                 If Not IsNothing(.TellerrapportPdf) Then
@@ -342,6 +347,7 @@ Partial Public Class ucDiensten
                 .TellerrapportPdf,
                 "Tellerrapport_" & .Kenteken & ".pdf", Me
             )
+                    frmDocument.Dispose()
                 End If
 
                 'Transactie naar derden loggen
@@ -475,6 +481,7 @@ Partial Public Class ucDiensten
             .BedrijfsvoorraadbewijsPdf,
             "Bedrijfsvoorraadbewijs_" & .Kenteken & ".pdf", Me
         )
+                frmDocument.Dispose()
             End With
         Else
             gcORxVrrdBewijs.DataSource = Nothing
