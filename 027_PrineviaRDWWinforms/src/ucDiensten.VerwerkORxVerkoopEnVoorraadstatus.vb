@@ -47,6 +47,7 @@ Partial Public Class ucDiensten
                 If .TellerrapportPdf IsNot Nothing AndAlso .MeldingSoort = "B" Then
                     Dim frm As New frmPDFDevX
                     frm.ShowDialog("Tellerrapport", .TellerrapportPdf, "Tellerrapport_" & .kenteken & ".pdf", Me)
+                    frm.Dispose()
                 End If
             End With
         Else
