@@ -55,7 +55,7 @@ Namespace EasyControls
                     If Not m_controlGroupController Is Nothing Then m_controlGroupController.Remove(Me)
                 Else
                     If Not m_controlGroupController Is Nothing AndAlso Not m_controlGroupController Is value Then m_controlGroupController.Remove(Me)
-                    value.Add(Me)
+                    If Not m_controlGroupController Is value Then value.Add(Me)
                 End If
                 m_controlGroupController = value
             End Set
