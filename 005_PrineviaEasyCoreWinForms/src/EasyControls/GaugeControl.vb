@@ -33,7 +33,7 @@ Public Class GaugeControl
                 If m_controlGroupController IsNot Nothing AndAlso m_controlGroupController IsNot Value Then
                     m_controlGroupController.Remove(Me)
                 End If
-                Value.Add(Me)
+                If m_controlGroupController IsNot Value Then Value.Add(Me)
             End If
             m_controlGroupController = Value
         End Set
