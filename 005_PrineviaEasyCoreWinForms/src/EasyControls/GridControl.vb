@@ -59,7 +59,7 @@ Public Class GridControl
         End Get
         Set(ByVal value As ucControlGroupController)
             ' Clearing or replacing the controller calls Remove on the controller held at that
-            ' moment; any other value calls Add on the new controller.
+            ' moment; a different non-null value calls Add on the new controller.
             If value Is Nothing Then
                 If m_controlGroupController IsNot Nothing Then
                     m_controlGroupController.Remove(Me)
@@ -68,7 +68,7 @@ Public Class GridControl
                 If m_controlGroupController IsNot Nothing AndAlso m_controlGroupController IsNot value Then
                     m_controlGroupController.Remove(Me)
                 End If
-                value.Add(Me)
+                If m_controlGroupController IsNot value Then value.Add(Me)
             End If
             m_controlGroupController = value
         End Set
