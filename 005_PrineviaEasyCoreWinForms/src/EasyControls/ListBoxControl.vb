@@ -27,7 +27,7 @@ Namespace EasyControls
                 If Me.m_controlGroupController IsNot Nothing AndAlso Me.m_controlGroupController IsNot value Then
                     Me.m_controlGroupController.Remove(Me)
                 End If
-                If value IsNot Nothing Then
+                If value IsNot Nothing AndAlso Me.m_controlGroupController IsNot value Then
                     value.Add(Me)
                 End If
                 Me.m_controlGroupController = value
