@@ -38,7 +38,7 @@ Public Class SimpleButton
                 If (Not (Me.m_controlGroupController) Is Nothing) AndAlso (Not (Me.m_controlGroupController) Is Value) Then
                     Me.m_controlGroupController.Remove(Me)
                 End If
-                Value.Add(Me)
+                If (Not (Me.m_controlGroupController) Is Value) Then Value.Add(Me)
             End If
 
             Me.m_controlGroupController = Value
