@@ -30,7 +30,7 @@ Public Class TableLayoutPanel
                 If (Not (Me.m_controlGroupController) Is Nothing) AndAlso (Not (Me.m_controlGroupController) Is Value) Then
                     Me.m_controlGroupController.Remove(Me)
                 End If
-                Value.Add(Me)
+                If (Not (Me.m_controlGroupController) Is Value) Then Value.Add(Me)
             End If
 
             Me.m_controlGroupController = Value
