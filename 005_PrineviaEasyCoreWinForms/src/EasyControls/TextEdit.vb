@@ -115,7 +115,7 @@ Public Class TextEdit
                 If Not m_controlGroupController Is Nothing AndAlso Not m_controlGroupController Is value Then
                     m_controlGroupController.Remove(Me)
                 End If
-                value.Add(Me)
+                If Not m_controlGroupController Is value Then value.Add(Me)
             End If
             m_controlGroupController = value
         End Set
