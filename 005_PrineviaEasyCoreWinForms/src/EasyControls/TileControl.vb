@@ -31,7 +31,7 @@ Namespace EasyControls
                     If Me.m_controlGroupController IsNot Nothing AndAlso Me.m_controlGroupController IsNot value Then
                         Me.m_controlGroupController.Remove(Me)
                     End If
-                    value.Add(Me)
+                    If Me.m_controlGroupController IsNot value Then value.Add(Me)
                 End If
                 Me.m_controlGroupController = value
             End Set
