@@ -17,7 +17,7 @@ Public Class WebBrowser
                 If m_controlGroupController IsNot Nothing Then m_controlGroupController.Remove(Me)
             Else
                 If m_controlGroupController IsNot Nothing AndAlso m_controlGroupController IsNot value Then m_controlGroupController.Remove(Me)
-                value.Add(Me)
+                If m_controlGroupController IsNot value Then value.Add(Me)
             End If
             m_controlGroupController = value
         End Set
