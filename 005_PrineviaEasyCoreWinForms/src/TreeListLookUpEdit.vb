@@ -34,8 +34,8 @@ Public Class TreeListLookUpEdit
     'UcBaseController
     Private m_controlGroupController As ucControlGroupController = Nothing
     ''' <summary>
-    ''' Only assigning Nothing removes this control from the current controller. A non-null value is
-    ''' added to directly.
+    ''' Assigning Nothing or another controller removes this control from the current controller. A
+    ''' different non-null value gets it added.
     ''' </summary>
     <ParenthesizePropertyName(True)> Public Property ControlGroupController As ucControlGroupController
         Get
@@ -46,7 +46,7 @@ Public Class TreeListLookUpEdit
                 If m_controlGroupController IsNot Nothing Then m_controlGroupController.Remove(Me)
             Else
                 If m_controlGroupController IsNot Nothing AndAlso m_controlGroupController IsNot value Then m_controlGroupController.Remove(Me)
-                value.Add(Me)
+                If m_controlGroupController IsNot value Then value.Add(Me)
             End If
             m_controlGroupController = value
         End Set
