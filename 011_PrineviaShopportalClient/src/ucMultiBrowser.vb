@@ -20,7 +20,7 @@ Public Class ucMultiBrowser
                 If m_controlGroupController IsNot Nothing AndAlso m_controlGroupController IsNot value Then
                     m_controlGroupController.Remove(Me)
                 End If
-                value.Add(Me)
+                If m_controlGroupController IsNot value Then value.Add(Me)
             End If
             m_controlGroupController = value
         End Set
