@@ -1,4 +1,4 @@
-' Tests of part 005 PrineviaEasyCoreWinForms, jobs J005-2 and J005-5: the function keys after a failing key handler, a search of only asterisks.
+' Tests of part 005 PrineviaEasyCoreWinForms, jobs J005-2, J005-5 and J005-14: the function keys after a failing key handler, a search of only asterisks, an editor given its group twice.
 Imports Prinevia.EasyCore.WinForms
 Imports Prinevia.EasyCore.WinForms.UcFunctieToetsen.FunctionButton
 Imports Xunit
@@ -21,6 +21,16 @@ Public Class P005b_EasyCoreWinForms
     <Fact>
     Public Sub J005_5_ASearchOfOnlyAsterisksHasNoWhere()
         Assert.Equal("", FrmZoekScherm.CreateWhereString("naam LIKE @z", "@z", "*".Split("*"c)))
+    End Sub
+
+    <Fact>
+    Public Sub J005_14_AnEditorGivenItsGroupTwiceLeavesItAtOnce()
+        Dim groep As New ucControlGroupController, kenteken As New EasyControls.TextEdit
+        kenteken.ControlGroupController = groep
+        kenteken.ControlGroupController = groep
+        kenteken.ControlGroupController = Nothing
+        groep.Enabled = False
+        Assert.True(kenteken.Enabled)
     End Sub
 
 End Class
