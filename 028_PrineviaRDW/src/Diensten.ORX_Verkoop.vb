@@ -195,6 +195,7 @@ Partial Public Class Diensten
 												If antwoord.meldingSoort = "F" OrElse antwoord.meldingSoort = "S" Then
 													r.OK = False
 													r.Message = String.Format("{0}.{1} - {2}", antwoord.meldingSoort, antwoord.meldingNummer, antwoord.melding)
+													r.Code = Result.ErrorCodes.DienstOpvraag
 												Else
 													r.OK = True
 												End If
@@ -345,6 +346,7 @@ Partial Public Class Diensten
 												If antwoord.meldingSoort = "F" OrElse antwoord.meldingSoort = "S" Then
 													r.OK = False
 													r.Message = String.Format("{0}.{1} - {2}", antwoord.meldingSoort, antwoord.meldingNummer, antwoord.melding)
+													r.Code = Result.ErrorCodes.DienstOpvraag
 												Else
 													r.OK = True
 												End If
