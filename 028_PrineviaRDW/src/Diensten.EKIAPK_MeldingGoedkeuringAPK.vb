@@ -482,9 +482,10 @@ Partial Public Class Diensten
                                             If response.meldingSoort = "F" OrElse response.meldingSoort = "S" Then
                                                 lResult.OK = False
                                                 lResult.Message = $"{response.meldingSoort}.{response.meldingNummer} - {response.melding}"
+                                                lResult.Code = Result.ErrorCodes.DienstOpvraag
                                                 ' Leaves the provider Select. The Using and the
                                                 ' Finally still dispose, and the method returns
-                                                ' lResult with OK False and Code unchanged.
+                                                ' lResult with OK False and Code DienstOpvraag.
                                                 Exit Select
                                             End If
                                         End If
