@@ -279,11 +279,11 @@ Partial Public Class Diensten
                                         .AlleVelden = CreatePropertyList(antwoord, provider, Nothing, True, "", True)
                                         ' Only meldingSoort "F" or "S" counts as failure, giving a
                                         ' message such as "F.123 - text". An empty or other
-                                        ' meldingSoort is treated as success, and Code is not set
-                                        ' on this path.
+                                        ' meldingSoort is treated as success.
                                         If Not String.IsNullOrEmpty(antwoord.meldingSoort) AndAlso (antwoord.meldingSoort = "F" OrElse antwoord.meldingSoort = "S") Then
                                             Test.OK = False
                                             Test.Message = $"{antwoord.meldingSoort}.{antwoord.meldingNummer} - {antwoord.melding}"
+                                            Test.Code = Result.ErrorCodes.DienstOpvraag
                                         Else
                                             Test.OK = True
                                         End If
