@@ -251,14 +251,14 @@ Partial Public Class Diensten
                                             ' Soort F or S marks the registration as failed even
                                             ' though a response arrived. AlleVelden is already
                                             ' filled, so the caller still gets the details. Exit
-                                            ' Try skips setting OK to True, and res.Code keeps
-                                            ' whatever AddSecurityHeaders left in it. Any other
-                                            ' soort counts as success.
+                                            ' Try skips setting OK to True. Any other soort counts
+                                            ' as success.
                                             If Not String.IsNullOrEmpty(rdwAnt.meldingSoort) Then
                                                 If rdwAnt.meldingSoort = "F" _
                                                 OrElse rdwAnt.meldingSoort = "S" Then
                                                     res.OK = False
                                                     res.Message = $"{rdwAnt.meldingSoort}.{rdwAnt.meldingNummer} - {rdwAnt.melding}"
+                                                    res.Code = Result.ErrorCodes.DienstOpvraag
                                                     Exit Try
                                                 End If
                                             End If
