@@ -383,14 +383,14 @@ Partial Public Class Diensten
                                     ' Soort "F" or "S" counts as a failure even though
                                     ' data.Antwoord has already been filled above. Exit Select
                                     ' skips OK = True below, while Using and Finally still dispose
-                                    ' the thread helper and the service. Code keeps the value it
-                                    ' got from AddSecurityHeaders.
+                                    ' the thread helper and the service.
                                     If Not String.IsNullOrEmpty(antwoord.meldingSoort) Then
                                         If antwoord.meldingSoort = "F" OrElse antwoord.meldingSoort = "S" Then
                                             result.OK = False
                                             ' For example soort "F", nummer 12 and melding "abc"
                                             ' give "F.12 - abc".
                                             result.Message = String.Format("{0}.{1} - {2}", antwoord.meldingSoort, antwoord.meldingNummer, antwoord.melding)
+                                            result.Code = Result.ErrorCodes.DienstOpvraag
                                             Exit Select
                                         End If
                                     End If
