@@ -296,14 +296,15 @@ Partial Public Class Diensten
                                         .AlleVelden = CreatePropertyList(antw, provider, Nothing)
                                         If Not String.IsNullOrEmpty(antw.meldingSoort) Then
                                             ' An F or S meldingSoort turns an answer into a
-                                            ' failure with a message such as "F.12 - text";
-                                            ' dr.Code is left as it was. Exit Try skips dr.OK =
-                                            ' True but still runs the Finally, so the service is
-                                            ' disposed and the Using ends.
+                                            ' failure with a message such as "F.12 - text".
+                                            ' Exit Try skips dr.OK = True but still runs the
+                                            ' Finally, so the service is disposed and the Using
+                                            ' ends.
                                             If antw.meldingSoort = "F" OrElse antw.meldingSoort = "S" Then
                                                 'Fout vrijgeven
                                                 dr.OK = False
                                                 dr.Message = String.Format("{0}.{1} - {2}", antw.meldingSoort, antw.meldingNummer, antw.melding)
+                                                dr.Code = Result.ErrorCodes.DienstOpvraag
                                                 Exit Try
                                             End If
                                         End If
