@@ -336,6 +336,7 @@ Partial Public Class Diensten
                                             If Not String.IsNullOrEmpty(loRes.meldingSoort) AndAlso (loRes.meldingSoort = "F" OrElse loRes.meldingSoort = "S") Then
                                                 result.OK = False
                                                 result.Message = $"{loRes.meldingSoort}.{loRes.meldingNummer} - {loRes.melding}"
+                                                result.Code = Result.ErrorCodes.DienstOpvraag
                                             Else
                                                 result.OK = True
                                             End If
