@@ -528,6 +528,7 @@ Partial Public Class Diensten
                                         If antwoordDVS.meldingSoort = "F" OrElse antwoordDVS.meldingSoort = "S" Then
                                             dienstResult.OK = False
                                             dienstResult.Message = String.Format("{0}.{1} - {2}", antwoordDVS.meldingSoort, antwoordDVS.meldingNummer, antwoordDVS.melding)
+                                            dienstResult.Code = Result.ErrorCodes.DienstOpvraag
                                             Exit Select
                                         End If
                                     End If
