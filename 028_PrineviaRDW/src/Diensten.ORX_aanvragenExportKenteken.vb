@@ -230,15 +230,17 @@ Partial Public Class Diensten
                                     ' the A2SP branch copies it from the request.
                                     .RDCNummer = v3Antwoord.client.authenticatie.eindgebruiker.klantnummer
 
-                                    If String.IsNullOrEmpty(v3Antwoord.voertuig.statuscodetellerstand) OrElse v3Antwoord.voertuig.statuscodetellerstand.ToUpper <> "X" Then
-                                        .Tellerstand = v3Antwoord.voertuig.tellerstand
-                                        .TellerEenheid = ConversieFuncties.StringToTellerstandEenheid(v3Antwoord.voertuig.afstandseenheidtellerstand)
-                                    Else
-                                        .TellerEenheid = RDW_TellerstandEenheid.Geen_Teller
-                                    End If
+                                    If v3Antwoord.voertuig IsNot Nothing Then
+                                        If String.IsNullOrEmpty(v3Antwoord.voertuig.statuscodetellerstand) OrElse v3Antwoord.voertuig.statuscodetellerstand.ToUpper <> "X" Then
+                                            .Tellerstand = v3Antwoord.voertuig.tellerstand
+                                            .TellerEenheid = ConversieFuncties.StringToTellerstandEenheid(v3Antwoord.voertuig.afstandseenheidtellerstand)
+                                        Else
+                                            .TellerEenheid = RDW_TellerstandEenheid.Geen_Teller
+                                        End If
 
-                                    .Kenteken = v3Antwoord.voertuig.kenteken
-                                    .Meldcode = v3Antwoord.voertuig.meldcode
+                                        .Kenteken = v3Antwoord.voertuig.kenteken
+                                        .Meldcode = v3Antwoord.voertuig.meldcode
+                                    End If
 
                                     ' Codes are appended, so codes already in data.Antwoord stay
                                     ' in front of the ones from this answer.
