@@ -247,7 +247,9 @@ Public Class P028_RDW
         Dim intrekken As New dataORX_intrekkenVerkoop
         intrekken.Aanvraag.Kenteken = kenteken : intrekken.Aanvraag.Meldcode = meldcode : intrekken.Aanvraag.BedrijfsnummerVerkoper = 12345
         Assert.True(m_rdw.dienstORX_intrekkenVerkoop(intrekken, P(provider), "garage", "geheim").OK)
-        Assert.False(m_rdw.dienstORX_intrekkenVerkoop(intrekken, P(provider), "garage", "geheim").OK)
+        Dim nogmaals = m_rdw.dienstORX_intrekkenVerkoop(intrekken, P(provider), "garage", "geheim")
+        Assert.False(nogmaals.OK)
+        If provider = "A2SP" Then Assert.Equal(Diensten.Result.ErrorCodes.DienstOpvraag, nogmaals.Code)
     End Sub
 
     <Theory, InlineData("RDC"), InlineData("VWE")>
