@@ -134,11 +134,9 @@ namespace Prinevia.Common
             var fontPtr = System.Runtime.InteropServices.Marshal.AllocCoTaskMem(resourceBytes.Length);
             System.Runtime.InteropServices.Marshal.Copy(resourceBytes, 0, fontPtr, resourceBytes.Length);
 
-            // Add the font to the font collection.
+            // Add the font to the font collection. GDI+ reads the font from this buffer while the
+            // font is used, so it is kept as long as the cached collection, not freed.
             fontCollection.AddMemoryFont(fontPtr, resourceBytes.Length);
-
-            // Free the unmanaged memory buffer.
-            System.Runtime.InteropServices.Marshal.FreeCoTaskMem(fontPtr);
 
             if (plaatFormaat == KentekenPlaatProperties.PlaatFormaat.Amerikaans)
             {
@@ -334,6 +332,8 @@ namespace Prinevia.Common
                             // DrawString uses.
                             DrawKar(g, ophoogCode.ToString(), F2, bN, bD, bb, startX + kentekenGeformat.IndexOf("-") * dx, y);
                         }
+                        F.Dispose();
+                        F2.Dispose();
                     }
                     else if (plaatProperties.Formaat == KentekenPlaatProperties.PlaatFormaat.Rechthoekig)
                     {
@@ -356,11 +356,11 @@ namespace Prinevia.Common
                         {
                             startX = startX2;
                         }
-                        // These formats need at least one dash in the formatted text. With no
-                        // dash, IndexOf returns -1 and Substring throws, for example on a
-                        // single-run input such as "12345".
-                        string kentekenEerste = kentekenGeformat.Substring(0, kentekenGeformat.IndexOf("-"));
-                        string kentekenTweede = kentekenGeformat.Substring(kentekenGeformat.IndexOf("-") + 1);
+                        // The first dash splits the text into the two rows. Format leaves no
+                        // dash for a single-run input such as "12345"; the whole text then goes
+                        // on the top row.
+                        string kentekenEerste = kentekenGeformat.Substring(0, kentekenGeformat.IndexOf("-") >= 0 ? kentekenGeformat.IndexOf("-") : kentekenGeformat.Length);
+                        string kentekenTweede = kentekenGeformat.IndexOf("-") >= 0 ? kentekenGeformat.Substring(kentekenGeformat.IndexOf("-") + 1) : "";
                         // Each row is centred on its own x. The top row is pushed right by the EU
                         // band, and the bottom row is not. Example: "AB" on a square plate with
                         // the band starts at 450 - 2*110/2 = 340.
@@ -372,6 +372,8 @@ namespace Prinevia.Common
                             // top row.
                             DrawKar(g, ophoogCode.ToString(), F2, bN, bD, bb, startX - kentekenEerste.Length * dx / 2 - dx, y);
                         }
+                        F.Dispose();
+                        F2.Dispose();
                     }
                     else if (plaatProperties.Formaat == KentekenPlaatProperties.PlaatFormaat.Motor)
                     {
@@ -395,14 +397,16 @@ namespace Prinevia.Common
                             startX = startX2;
                         }
 
-                        string kentekenEerste = kentekenGeformat.Substring(0, kentekenGeformat.IndexOf("-"));
-                        string kentekenTweede = kentekenGeformat.Substring(kentekenGeformat.IndexOf("-") + 1);
+                        string kentekenEerste = kentekenGeformat.Substring(0, kentekenGeformat.IndexOf("-") >= 0 ? kentekenGeformat.IndexOf("-") : kentekenGeformat.Length);
+                        string kentekenTweede = kentekenGeformat.IndexOf("-") >= 0 ? kentekenGeformat.Substring(kentekenGeformat.IndexOf("-") + 1) : "";
                         DrawString(g, kentekenEerste, F, bN, bD, bb, startX - kentekenEerste.Length * dx / 2, y, dx);
                         DrawString(g, kentekenTweede, F, bN, bD, bb, startX2 - kentekenTweede.Length * dx / 2, y2, dx);
                         if (ophoogCode > 0)
                         {
                             DrawKar(g, ophoogCode.ToString(), F2, bN, bD, bb, startX - kentekenEerste.Length * dx / 2 - dx, y);
                         }
+                        F.Dispose();
+                        F2.Dispose();
                     }
                     else if (plaatProperties.Formaat == KentekenPlaatProperties.PlaatFormaat.Amerikaans)
                     {
@@ -424,6 +428,8 @@ namespace Prinevia.Common
                         {
                             DrawKar(g, ophoogCode.ToString(), F2, bN, bD, bb, start + kentekenGeformat.IndexOf("-") * dx, y + 20);
                         }
+                        F.Dispose();
+                        F2.Dispose();
                     }
                     else if (plaatProperties.Formaat == KentekenPlaatProperties.PlaatFormaat.BromfietsLiggend)
                     {
@@ -456,7 +462,10 @@ namespace Prinevia.Common
                         {
                             DrawKar(g, ophoogCode.ToString(), F2, bN, bD, bb, 30, 15);
                         }
-                        g.DrawImage(new Bitmap(Resources.brommerhologram), 40, 170, 30, 30);
+                        using (var brommerHologram = new Bitmap(Resources.brommerhologram))
+                            g.DrawImage(brommerHologram, 40, 170, 30, 30);
+                        F.Dispose();
+                        F2.Dispose();
                     }
                     else if (plaatProperties.Formaat == KentekenPlaatProperties.PlaatFormaat.BromfietsStaand)
                     {
@@ -484,7 +493,10 @@ namespace Prinevia.Common
                         {
                             DrawKar(g, ophoogCode.ToString(), F2, bN, bD, bb, 45, 167);
                         }
-                        g.DrawImage(new Bitmap(Resources.brommerhologram), 60, 170, 30, 30);
+                        using (var brommerHologram = new Bitmap(Resources.brommerhologram))
+                            g.DrawImage(brommerHologram, 60, 170, 30, 30);
+                        F.Dispose();
+                        F2.Dispose();
                     }
                     g.Dispose();
                     bN.Dispose();
