@@ -226,6 +226,7 @@ namespace Prinevia.Common
 			gfx = Graphics.FromImage(bmCrop);
 			// add a image to crop to the gfx object
 			gfx.DrawImage(bm, new Rectangle(0, 0, r.Width, r.Height), r, GraphicsUnit.Pixel);
+			gfx.Dispose();
 			return bmCrop;
 		}
 		public static Bitmap StampImage(Bitmap bm, Bitmap bmStamp)
@@ -236,6 +237,8 @@ namespace Prinevia.Common
 			Graphics gfx = null;
 			gfx = Graphics.FromImage(bm);
 			gfx.DrawImage(bmScaledStamp, new Rectangle((bm.Width - bmScaledStamp.Width) / 2, (bm.Height - bmScaledStamp.Height) / 2, bmScaledStamp.Width, bmScaledStamp.Height));
+			gfx.Dispose();
+			bmScaledStamp.Dispose();
 			return bm;
 		}
 		public static Bitmap StampImage(Bitmap bm, Bitmap bmStamp, Rectangle stampPos)
@@ -246,6 +249,8 @@ namespace Prinevia.Common
 			// The fitted stamp is then stretched again into stampPos, whatever the ratio of
 			// stampPos is.
 			gfx.DrawImage(bmScaledStamp, stampPos);
+			gfx.Dispose();
+			bmScaledStamp.Dispose();
 			return bm;
 		}
 
@@ -272,6 +277,8 @@ namespace Prinevia.Common
             Graphics gfx = Graphics.FromImage(resultBmp);
 
             gfx.DrawImage(bm, new Rectangle(0, 0, bm.Width, bm.Height), 0, 0, bm.Width, bm.Height, GraphicsUnit.Pixel, imageAttributes);
+            gfx.Dispose();
+            imageAttributes.Dispose();
 
             return resultBmp;
         }
