@@ -47,6 +47,13 @@ namespace Prinevia.Common.ViewModel
 
         protected override void SetItem(int index, T item)
         {
+            // The replaced item follows the same rule as in RemoveItem.
+            T oldItem = this.Items[index];
+            if (oldItem.State != ViewModelState.Created)
+            {
+                oldItem.MarkAsRemoved();
+                m_removedItems.Add(oldItem);
+            }
             base.SetItem(index, item);
         }
 
