@@ -25,8 +25,12 @@ Public Class EwAlgemeen
   Public Shared Function EigenVal(pValue As Object) As Double
     If IsNumeric(pValue) And Not IsNothing(pValue) Then
       ' Val only accepts a period as decimal separator, so commas are turned into periods first:
-      ' "12,5" gives 12.5.
-      Return Conversion.Val(CCpIntern(pValue))
+      ' "12,5" gives 12.5. Thousands separators are dropped first when the decimal separator is
+      ' there too: with Dutch settings "1.234,56" gives 1234.56.
+      Dim cValue As String = CStr(pValue)
+      Dim nfi As Globalization.NumberFormatInfo = Globalization.NumberFormatInfo.CurrentInfo
+      If cValue.Contains(nfi.NumberDecimalSeparator) Then cValue = cValue.Replace(nfi.NumberGroupSeparator, "")
+      Return Conversion.Val(CCpIntern(cValue))
     Else
       Return 0
     End If
