@@ -88,6 +88,10 @@ namespace CsTests
                 Assert.Equal(new Size(400, 85), img.Size);
             using (var img = KentekenFunctions.KentekenImage(KentekenPlaatProperties.KentekenSoort.Auto, "12ABC3", 0, 0))
                 Assert.Equal(KentekenFunctions.KentekenImage(KentekenPlaatProperties.KentekenSoort.Euro_Lang, "12ABC3", 0, 0).Size, img.Size);
+            // A single-run plate has no dash to split the two rows of the square and motor kinds on.
+            foreach (var soort in new[] { KentekenPlaatProperties.KentekenSoort.Euro_Rechthoekig, KentekenPlaatProperties.KentekenSoort.Euro_Motor })
+                using (var img = KentekenFunctions.KentekenImage(soort, "12345", 0, 0))
+                    Assert.Equal(KentekenPlaatProperties.GetProperties(soort).Breedte, img.Width);
         }
 
         [Fact]
