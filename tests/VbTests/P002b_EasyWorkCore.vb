@@ -130,6 +130,7 @@ Public Class P002b_EasyWorkCore
         Assert.Equal("Special", EwDataManager.Instance.GetRecord("CAO").ewd_Value)
         Assert.Equal(("LijstLayX", "TabelX"), (EwConstantenManager.Instance.GetTablename("x_Nr"), EwConstantenManager.Instance.GetTablename("x_Nr", True)))
         Assert.Equal(12.5, EwAlgemeen.EigenVal("12,5"))
+        Assert.Equal(1234.56, EwAlgemeen.EigenVal((1234.56).ToString("N2")))
         Assert.Equal(1, EwVolgnummer.GetVolgnummer(cs, 13, "Factuurnr"))
     End Sub
 
