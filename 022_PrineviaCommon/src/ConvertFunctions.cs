@@ -38,6 +38,9 @@ namespace Prinevia.Common
                 return 0;
 
             string s = value.ToString();
+            // Thousands separators are dropped when the decimal separator is there too: with Dutch
+            // settings "1.234,56" gives 1234.56.
+            if (s.Contains(NumberFormatInfo.CurrentInfo.NumberDecimalSeparator)) s = s.Replace(NumberFormatInfo.CurrentInfo.NumberGroupSeparator, "");
             s = s.Replace(",", ".");
             if (double.TryParse(s, NumberStyles.Any, CultureInfo.InvariantCulture, out double result))
                 return result;
@@ -54,6 +57,9 @@ namespace Prinevia.Common
                 return decimal.Zero;
 
             string s = value.ToString();
+            // Thousands separators are dropped when the decimal separator is there too: with Dutch
+            // settings "1.234,56" gives 1234.56.
+            if (s.Contains(NumberFormatInfo.CurrentInfo.NumberDecimalSeparator)) s = s.Replace(NumberFormatInfo.CurrentInfo.NumberGroupSeparator, "");
             s = s.Replace(",", ".");
             if (decimal.TryParse(s, NumberStyles.Any, CultureInfo.InvariantCulture, out decimal result))
                 return result;
