@@ -326,8 +326,9 @@ Public Class Kenteken
             ' Only the first dash splits the text, giving the top line and the rest. Format
             ' leaves the text without a dash when it is empty or its mask has a single group; the
             ' whole text then goes on the top line.
-            Dim regelboven As String = kentekenText.Substring(0, If(kentekenText.IndexOf("-") >= 0, kentekenText.IndexOf("-"), kentekenText.Length))
-            Dim regelonder As String = If(kentekenText.IndexOf("-") >= 0, kentekenText.Substring(kentekenText.IndexOf("-") + 1), "")
+            Dim streep As Integer = kentekenText.IndexOf("-")
+            Dim regelboven As String = If(streep >= 0, kentekenText.Substring(0, streep), kentekenText)
+            Dim regelonder As String = If(streep >= 0, kentekenText.Substring(streep + 1), "")
 
             DrawString(g, regelboven, kentekenFontGroot, bN, bL, bD, fontdx - (regelboven.Length * fontdy / 2), fontY1, fontdy, Nothing)
             ' The bottom line is always centred on the no-EU column, while the top line moves
@@ -359,8 +360,9 @@ Public Class Kenteken
                 fontdx = fontdxNoEU
             End If
 
-            Dim regelboven As String = kentekenText.Substring(0, If(kentekenText.IndexOf("-") >= 0, kentekenText.IndexOf("-"), kentekenText.Length))
-            Dim regelonder As String = If(kentekenText.IndexOf("-") >= 0, kentekenText.Substring(kentekenText.IndexOf("-") + 1), "")
+            Dim streep As Integer = kentekenText.IndexOf("-")
+            Dim regelboven As String = If(streep >= 0, kentekenText.Substring(0, streep), kentekenText)
+            Dim regelonder As String = If(streep >= 0, kentekenText.Substring(streep + 1), "")
 
             DrawString(g, regelboven, kentekenFontGroot, bN, bL, bD, fontdx - (regelboven.Length * fontdy / 2), fontY1, fontdy, Nothing)
             DrawString(g, regelonder, kentekenFontGroot, bN, bL, bD, fontdxNoEU - (regelonder.Length * fontdy / 2), fontY2, fontdy, Nothing)

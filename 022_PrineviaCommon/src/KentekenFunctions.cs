@@ -359,8 +359,9 @@ namespace Prinevia.Common
                         // The first dash splits the text into the two rows. Format leaves no
                         // dash for a single-run input such as "12345"; the whole text then goes
                         // on the top row.
-                        string kentekenEerste = kentekenGeformat.Substring(0, kentekenGeformat.IndexOf("-") >= 0 ? kentekenGeformat.IndexOf("-") : kentekenGeformat.Length);
-                        string kentekenTweede = kentekenGeformat.IndexOf("-") >= 0 ? kentekenGeformat.Substring(kentekenGeformat.IndexOf("-") + 1) : "";
+                        int streep = kentekenGeformat.IndexOf("-");
+                        string kentekenEerste = streep >= 0 ? kentekenGeformat.Substring(0, streep) : kentekenGeformat;
+                        string kentekenTweede = streep >= 0 ? kentekenGeformat.Substring(streep + 1) : "";
                         // Each row is centred on its own x. The top row is pushed right by the EU
                         // band, and the bottom row is not. Example: "AB" on a square plate with
                         // the band starts at 450 - 2*110/2 = 340.
@@ -397,8 +398,9 @@ namespace Prinevia.Common
                             startX = startX2;
                         }
 
-                        string kentekenEerste = kentekenGeformat.Substring(0, kentekenGeformat.IndexOf("-") >= 0 ? kentekenGeformat.IndexOf("-") : kentekenGeformat.Length);
-                        string kentekenTweede = kentekenGeformat.IndexOf("-") >= 0 ? kentekenGeformat.Substring(kentekenGeformat.IndexOf("-") + 1) : "";
+                        int streep = kentekenGeformat.IndexOf("-");
+                        string kentekenEerste = streep >= 0 ? kentekenGeformat.Substring(0, streep) : kentekenGeformat;
+                        string kentekenTweede = streep >= 0 ? kentekenGeformat.Substring(streep + 1) : "";
                         DrawString(g, kentekenEerste, F, bN, bD, bb, startX - kentekenEerste.Length * dx / 2, y, dx);
                         DrawString(g, kentekenTweede, F, bN, bD, bb, startX2 - kentekenTweede.Length * dx / 2, y2, dx);
                         if (ophoogCode > 0)
