@@ -1,4 +1,5 @@
--- 002 PrineviaEasyWorkCore (jobs J002-2 to J002-10): the tables, views and procedures these jobs use that no other file defines.
+-- 002 PrineviaEasyWorkCore: settings, sequence numbers, sales conditions, invoice lines, composite articles, vehicle
+-- history, supplier logins and tyre masks: the tables, views and procedures no other file defines.
 
 -- Financial settings (one row, fin_Key 1): sales price basis for internal orders and its mark-up.
 CREATE TABLE ATPFin (

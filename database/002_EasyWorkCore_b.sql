@@ -1,4 +1,5 @@
--- 002 PrineviaEasyWorkCore (jobs J002-11 to J002-21): the tables, views and procedures these jobs use that no other file defines.
+-- 002 PrineviaEasyWorkCore: general data, pictures, printers, web services, VAT, stock corrections, management lists
+-- and stored PDFs: the tables, views and procedures no other file defines.
 
 -- General data by name (EwDataManager, EwAlgemeen.GetEWDATAoptie).
 CREATE TABLE EWData (
