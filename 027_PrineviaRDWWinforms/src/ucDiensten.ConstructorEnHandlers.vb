@@ -399,7 +399,7 @@ Partial Public Class ucDiensten
                 '#Sluit Progressbar
                 m_ProgressBar.Hide()
                 '#End update_Gebrekenlijst
-                If (Not returnValue.Result.OK) AndAlso (returnValue.Result.Code And 256) <> 256 Then
+                If (Not returnValue.Result.OK) AndAlso (returnValue.Result.Code And Diensten.Result.ErrorCodes.GeenGegevens) <> Diensten.Result.ErrorCodes.GeenGegevens Then
                     EcMsgBox.Show(
                         "De controlepunten APK konden niet worden bijgewerkt._" &
                         "De huidige lijst blijft gehandhaafd.__" &
