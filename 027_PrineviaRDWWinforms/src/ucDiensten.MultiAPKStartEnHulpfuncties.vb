@@ -39,7 +39,7 @@ Partial Public Class ucDiensten
                     ' "Geen teller" sends unit -1 with a reading of 0. Other text values fall
                     ' through to miles unless they are exactly "Kilometers".
                     If APKMelding_Tellersoort.EditValue = "Geen teller" Then
-                        .TellerEenheid = CType(-1, RDW_TellerstandEenheid)
+                        .TellerEenheid = RDW_TellerstandEenheid.Geen_Teller
                         .Tellerstand = 0
                     Else
                         If APKMelding_Tellersoort.EditValue = "Kilometers" Then
@@ -72,7 +72,7 @@ Partial Public Class ucDiensten
                     .SoortErkenningKeuringsinstantie = CType(APKMelden_ErkenningKI.EditValue, RDW_SoortErkenningKeuringsinstantie)
                     .SoortMeldingKeuringsinstantie = CType(APKMelden_MeldingKI.EditValue, RDW_SoortMeldingKeuringsinstantie)
                     If APKMelding_Tellersoort.EditValue = "Geen teller" Then
-                        .TellerEenheid = CType(-1, RDW_TellerstandEenheid)
+                        .TellerEenheid = RDW_TellerstandEenheid.Geen_Teller
                         .Tellerstand = 0
                     Else
                         If APKMelding_Tellersoort.EditValue = "Kilometers" Then
@@ -126,7 +126,7 @@ Partial Public Class ucDiensten
                     APKMelden_Pasnummer.Text = .PasnummerKeurmeester
                     APKMelden_Pincode.Text = .PincodeKeurmeester
                     APKMelden_Tellerstand.Text = .Tellerstand
-                    If CInt(.TellerEenheid) = -1 Then APKMelding_Tellersoort.EditValue = "Geen teller" Else APKMelding_Tellersoort.ItemIndex = .TellerEenheid.ToInt(0)
+                    If .TellerEenheid = RDW_TellerstandEenheid.Geen_Teller Then APKMelding_Tellersoort.EditValue = "Geen teller" Else APKMelding_Tellersoort.ItemIndex = .TellerEenheid.ToInt(0)
                     APKMelding_IndicatieLichtZwaar.ItemIndex = .IndicatieLichtZwaar.ToInt(0)
                     ' Index 0 is the approval type; the rejection branch uses index 1.
                     APKMelding_Soortkeuring.ItemIndex = 0
@@ -169,7 +169,7 @@ Partial Public Class ucDiensten
                     APKMelden_Pasnummer.Text = .PasnummerKeurmeester
                     APKMelden_Pincode.Text = .PincodeKeurmeester
                     APKMelden_Tellerstand.Text = .Tellerstand
-                    If CInt(.TellerEenheid) = -1 Then APKMelding_Tellersoort.EditValue = "Geen teller" Else APKMelding_Tellersoort.ItemIndex = .TellerEenheid.ToInt(0)
+                    If .TellerEenheid = RDW_TellerstandEenheid.Geen_Teller Then APKMelding_Tellersoort.EditValue = "Geen teller" Else APKMelding_Tellersoort.ItemIndex = .TellerEenheid.ToInt(0)
                     APKMelding_IndicatieLichtZwaar.ItemIndex = .IndicatieLichtZwaar.ToInt(0)
                     APKMelding_Soortkeuring.ItemIndex = 1
 
