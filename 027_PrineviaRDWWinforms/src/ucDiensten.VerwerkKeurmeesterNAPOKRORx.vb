@@ -110,7 +110,7 @@ Partial Public Class ucDiensten
             ' rejected here, as is "Geen teller"; nothing is sent to the registry in either case.
             If (EcGlobalFunctions.ToInt(OKR_Tellerstand.Text, 0) = 0) OrElse (OKR_Tellersoort.EditValue = "Geen teller") Then
                 EcMsgBox.Show("Het is niet toegestaan om 'geen teller' of een '0' stand door te geven bij OKR.", MsgBoxStyle.Critical)
-                .TellerEenheid = -1
+                .TellerEenheid = RDW_TellerstandEenheid.Geen_Teller
                 .Tellerstand = 0
                 Exit Sub
             End If
@@ -169,7 +169,7 @@ Partial Public Class ucDiensten
             ' "Geen teller" sends unit -1 with reading 0. Any other value that is not "Kilometers"
             ' is sent as miles.
             If ORxDemontage_TellerSoort.EditValue = "Geen teller" Then
-                .TellerEenheid = -1
+                .TellerEenheid = RDW_TellerstandEenheid.Geen_Teller
                 .Tellerstand = 0
             Else
                 If ORxDemontage_TellerSoort.EditValue = "Kilometers" Then
@@ -273,7 +273,7 @@ Partial Public Class ucDiensten
                 End If
             End If
             If ORxExportKnt_Tellersoort.EditValue = "Geen teller" Then
-                .TellerEenheid = -1
+                .TellerEenheid = RDW_TellerstandEenheid.Geen_Teller
                 .Tellerstand = 0
             Else
                 If ORxExportKnt_Tellersoort.EditValue = "Kilometers" Then
