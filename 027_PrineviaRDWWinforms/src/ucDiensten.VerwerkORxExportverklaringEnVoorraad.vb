@@ -95,8 +95,8 @@ Partial Public Class ucDiensten
             End If
             'Teller gegevens van het formulier naar het dataobject overzetten.
             If ORxEVerklaring_TellerSoort.EditValue = "Geen teller" Then
-                ' "Geen teller" sends unit -1 with reading 0 instead of a unit enum member.
-                .TellerEenheid = -1
+                ' "Geen teller" sends unit Geen_Teller (-1) with reading 0.
+                .TellerEenheid = RDW_TellerstandEenheid.Geen_Teller
                 .Tellerstand = 0
             Else
                 ' Every selection other than "Geen teller" and "Kilometers" is sent as miles,
@@ -226,7 +226,7 @@ Partial Public Class ucDiensten
 
             'Teller gegevens van het formulier naar het dataobject overzetten.
             If ORxInBedrijfsVrrd_Tellersoort.EditValue = "Geen teller" Then
-                .TellerEenheid = -1
+                .TellerEenheid = RDW_TellerstandEenheid.Geen_Teller
                 .Tellerstand = 0
             Else
                 If ORxInBedrijfsVrrd_Tellersoort.EditValue = "Kilometers" Then
