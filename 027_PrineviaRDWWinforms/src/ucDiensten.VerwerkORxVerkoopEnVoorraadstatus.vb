@@ -16,7 +16,7 @@ Partial Public Class ucDiensten
             ' "Geen teller" sends unit -1 with reading 0. Any other choice that is not
             ' "Kilometers", including no choice at all, is sent as miles.
             If ORxInvoerenVerkoop_TellerSoort.EditValue = "Geen teller" Then
-                .TellerEenheid = -1
+                .TellerEenheid = RDW_TellerstandEenheid.Geen_Teller
                 .Tellerstand = 0
             Else
                 .TellerEenheid = If(ORxInvoerenVerkoop_TellerSoort.EditValue = "Kilometers", RDW_TellerstandEenheid.Kilometers, RDW_TellerstandEenheid.Miles)
