@@ -65,7 +65,6 @@ Partial Public Class ucDiensten
         If Result.OK Then
             With Gegevens.Antwoord
                 gcNAPOpvoer.DataSource = .AlleVelden
-                'EKV-300
                 UpdateNAPXMLTable(.Kenteken, .KilometerRegistraties)
                 ' The stored reading is the text that was sent in the request.
                 UpdateDBKilometerstand(.Kenteken, Gegevens.Aanvraag.Kilometerstand)
@@ -197,10 +196,8 @@ Partial Public Class ucDiensten
                 If Gegevens.Antwoord.VrijwaringsbewijsPdf IsNot Nothing Then
                     RaiseEvent_RDWTransactie_OpvragenVrijwaringsbewijs(Gegevens.Antwoord.Kenteken, Gegevens.Antwoord.AlleVelden, Gegevens.Antwoord.VrijwaringsbewijsPdf, Gegevens.Antwoord.ToelichtingVrijwaringsbewijs, Gegevens.Antwoord.Referentieidhen, True)
                 Else
-                    'EKV-260
                     If EcMsgBox.Show("Wilt u direct het vrijwaringsbewijs ophalen?", MsgBoxStyle.Information + MsgBoxStyle.YesNo) Then verwerkORxOpvragenVrijwaringsbewijs(.Kenteken, .Referentieidhen)
                 End If
-                'EKV-337 
                 If CUInt(rgProvider.EditValue) <> RDW_Provider.A2SP Then If (EcMsgBox.Show("Wilt u direct het bedrijfsvoorraadbewijs ophalen?", MsgBoxStyle.Information + MsgBoxStyle.YesNo)) Then verwerkORxOpvragenVoorraadbewijs(.Kenteken, .Referentieidhen)
             End With
         Else
@@ -216,7 +213,6 @@ Partial Public Class ucDiensten
     Private Sub verwerkORxAanvraagExportkenteken()
         Dim Gegevens As New dataORX_aanvragenExportKenteken
         With Gegevens.Aanvraag
-            'EKV-205
             With Gegevens.Aanvraag.Exporteur.AdresExporteur
                 .Huisnummer = ORxExportKnt_Huisnummer.Text
                 .HuisnummerToevoeging = ORxExportKnt_HuisnummerToevoeging.Text
