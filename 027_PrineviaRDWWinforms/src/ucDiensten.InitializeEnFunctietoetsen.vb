@@ -103,7 +103,7 @@ Partial Public Class ucDiensten
                     If frmzk.ShowDialog(control.Text, False, False, Enums.WindowSizeMode.Normal) = DialogResult.OK Then
                         ' The old value is kept so the other kenteken fields are reset only when a
                         ' different kenteken was chosen.
-                        Dim voldic As String = control.Text
+                        Dim oudKenteken As String = control.Text
                         ' In VB6 mode the text is set from the short-kenteken column and the
                         ' Validated handler is called directly. Otherwise EditValue is set from
                         ' the Kenteken column.
@@ -113,7 +113,7 @@ Partial Public Class ucDiensten
                         Else
                             DirectCast(control, EasyControls.TextEdit).EditValue = frmzk.GetResultaat(Of System.Data.DataRowView)("Kenteken").ToString
                         End If
-                        If voldic <> control.Text Then
+                        If oudKenteken <> control.Text Then
                             ' 2016-05-24: Controls resetten als een ander kenteken is geselecteerd als waarmee het formulier is geopend.
                             With Me.pcDiensten
                                 ResetKentekenVelden(.SelectedTabPage, True, False)
