@@ -239,7 +239,7 @@ Public Class MainControl
         Dim oudeKolommen As New List(Of Control)
         For Each column As SelectionControlColumn In bvccGroepen.Controls
             If TypeOf column Is SelectionControlColumn Then
-                RemoveHandler DirectCast(column, SelectionControlColumn).ItemSelected, AddressOf SelectionControlColumn_ItemSelected
+                RemoveHandler column.ItemSelected, AddressOf SelectionControlColumn_ItemSelected
             End If
             oudeKolommen.Add(column)
         Next
