@@ -199,10 +199,10 @@ Public Class mdlShopPortalViewer
     If levermethodes IsNot Nothing AndAlso levermethodes.Count > 0 Then
       Using frmRange As New EasyCore.WinForms.FrmKeuzeScherm("Levermethode", "Kies de gewenste levermethode en/of tijd.", True, True, True, False)
         ' Items are numbered 0, 1, 2 in list order.
-        Dim IControl = 0
+        Dim itemId = 0
         For Each levermethode In levermethodes
-          frmRange.AddItem(IControl, levermethode.DisplayText, levermethode)
-          IControl += 1
+          frmRange.AddItem(itemId, levermethode.DisplayText, levermethode)
+          itemId += 1
         Next
         If (frmRange.ShowDialog(Me, -1, False) = Windows.Forms.DialogResult.OK) Then
           ' Returns the Levermethode attached in AddItem. Any result other than OK leaves Nothing.
