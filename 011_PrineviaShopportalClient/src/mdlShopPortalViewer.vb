@@ -197,16 +197,16 @@ Public Class mdlShopPortalViewer
       {New EasyCore.Types.Levermethode() With {.Afhalen = True}, New EasyCore.Types.Levermethode() With {.LeverdatumTijd = Now.Date}, New EasyCore.Types.Levermethode() With {.LeverdatumTijd = Now.Date.AddDays(1)}}
 
     If levermethodes IsNot Nothing AndAlso levermethodes.Count > 0 Then
-      Using frmRange As New EasyCore.WinForms.FrmKeuzeScherm("Levermethode", "Kies de gewenste levermethode en/of tijd.", True, True, True, False)
+      Using keuzeScherm As New EasyCore.WinForms.FrmKeuzeScherm("Levermethode", "Kies de gewenste levermethode en/of tijd.", True, True, True, False)
         ' Items are numbered 0, 1, 2 in list order.
         Dim itemId = 0
         For Each levermethode In levermethodes
-          frmRange.AddItem(itemId, levermethode.DisplayText, levermethode)
+          keuzeScherm.AddItem(itemId, levermethode.DisplayText, levermethode)
           itemId += 1
         Next
-        If (frmRange.ShowDialog(Me, -1, False) = Windows.Forms.DialogResult.OK) Then
+        If (keuzeScherm.ShowDialog(Me, -1, False) = Windows.Forms.DialogResult.OK) Then
           ' Returns the Levermethode attached in AddItem. Any result other than OK leaves Nothing.
-          result = frmRange.GetResultaat.[Object]
+          result = keuzeScherm.GetResultaat.[Object]
         End If
       End Using
     End If
