@@ -12,9 +12,9 @@ Public Class CardFront
 
         ' Only the first two pieces reach the labels. Pieces past the second are dropped, and a
         ' missing piece leaves its label empty.
-        Dim a = Helper.StringSplitWrap(cardInfo.NaamHouder_C11, 35)
-        lblC11_1.Text = If(a.Count > 0, a(0), String.Empty)
-        lblC11_2.Text = If(a.Count > 1, a(1), String.Empty)
+        Dim naam = Helper.StringSplitWrap(cardInfo.NaamHouder_C11, 35)
+        lblC11_1.Text = If(naam.Count > 0, naam(0), String.Empty)
+        lblC11_2.Text = If(naam.Count > 1, naam(1), String.Empty)
         lblC12.Text = cardInfo.Voorletters_C12
         ' The address follows the same two-label rule.
         Dim b = Helper.ToAdres(cardInfo.AdresHouder_C13, 30)
