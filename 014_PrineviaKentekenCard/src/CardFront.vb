@@ -17,9 +17,9 @@ Public Class CardFront
         lblC11_2.Text = If(naam.Count > 1, naam(1), String.Empty)
         lblC12.Text = cardInfo.Voorletters_C12
         ' The address follows the same two-label rule.
-        Dim b = Helper.ToAdres(cardInfo.AdresHouder_C13, 30)
-        lblC13_1.Text = If(b.Count > 0, b(0), String.Empty)
-        lblC13_2.Text = If(b.Count > 1, b(1), String.Empty)
+        Dim adres = Helper.ToAdres(cardInfo.AdresHouder_C13, 30)
+        lblC13_1.Text = If(adres.Count > 0, adres(0), String.Empty)
+        lblC13_2.Text = If(adres.Count > 1, adres(1), String.Empty)
     End Sub
 
     Public Function GetAsControl() As CardFront
