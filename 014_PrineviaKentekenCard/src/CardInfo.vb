@@ -61,7 +61,7 @@ Public Class CardInfo
         If registrationC IsNot Nothing Then
             m_CVOVersie = registrationC.CVOVersion
             m_firstReg_B1 = registrationC.B1
-            m_firstRegEU_B2 = registrationC.B2
+            m_firstRegNL_B2 = registrationC.B2
             m_tenaamstelling_I = registrationC.I
         End If
     End Sub
@@ -144,7 +144,7 @@ Public Class CardInfo
 
     Private m_CVOVersie As String = ""
     Private m_firstReg_B1 As String = ""
-    Private m_firstRegEU_B2 As String = ""
+    Private m_firstRegNL_B2 As String = ""
     Private m_tenaamstelling_I As String = ""
 
     Public ReadOnly Property Kenteken_A() As String
@@ -334,7 +334,7 @@ Public Class CardInfo
 
     Public ReadOnly Property EersteToelatingNL_B2() As String
         Get
-            Return m_firstRegEU_B2
+            Return m_firstRegNL_B2
         End Get
     End Property
 
@@ -386,7 +386,7 @@ Public Class CardInfo
 
 
         m_firstReg_B1 = "20001009"
-        m_firstRegEU_B2 = "20001009"
+        m_firstRegNL_B2 = "20001009"
         m_tenaamstelling_I = "20140823"
 
     End Sub
