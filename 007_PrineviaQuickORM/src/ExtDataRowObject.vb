@@ -319,7 +319,7 @@ Public Class ExtDataRowObject
         If value Is Nothing Then
             Me.SetDBNull(columnName)
         Else
-            Me.SetDateTime(columnName, CDate(value.Value))
+            Me.SetDateTime(columnName, value.Value)
         End If
     End Sub
 
