@@ -19,7 +19,6 @@ Public Class IxnotiaXmlConvertor
     Public Shared Function ToXml(ByVal item As Object) As String
         Dim t As Type = item.GetType
         Dim s As XmlSerializer = New XmlSerializer(t)
-        Dim sResult As String
         Dim ms As MemoryStream = New MemoryStream
         Dim writersettings As New XmlWriterSettings
         writersettings.OmitXmlDeclaration = True
@@ -36,8 +35,7 @@ Public Class IxnotiaXmlConvertor
         ' empty string.
         ms.Position = 0
         Dim stRead As StreamReader = New StreamReader(ms)
-        sResult = stRead.ReadToEnd()
-        Return sResult
+        Return stRead.ReadToEnd()
     End Function
     Public Shared Function ToXmlFragment(ByVal item As Object) As String
 
