@@ -386,13 +386,9 @@ Public Class ExtDataSet
                         "NewRow is not accessible. There are multiple or no tables existing in the dataset.")
         End If
 
-        Dim row As DataRow
-
         ' The new row is detached. It is not in Rows, and Update ignores it, until the caller
         ' adds it with Rows.Add.
-        row = m_dataSet.Tables(0).NewRow
-
-        Return row
+        Return m_dataSet.Tables(0).NewRow
 
 
     End Function
