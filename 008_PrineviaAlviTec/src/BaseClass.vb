@@ -1440,7 +1440,7 @@ Public Class BaseClass
                     If FixDBNullInt(labour.timeUnits, 0) <> CDbl(FixDBNullDecimal(dr2("wod_Aantal"), 0) * 60) OrElse
                                FixDBNullDecimal(labour.price, 0) <> FixDBNullDecimal(dr2("wod_BedragTotaal"), 0) Then
                         ' Aantal en prijs kunnen gewijzigd zijn.
-                        dr2("wod_Aantal") = CDbl(FixDBNullInt(labour.timeUnits, 0) / 60)
+                        dr2("wod_Aantal") = FixDBNullInt(labour.timeUnits, 0) / 60
                         ' A price of 0 or less, or zero time, stores a zero rate instead of dividing.
                         If FixDBNullDecimal(labour.price, 0) > 0 AndAlso FixDBNullInt(labour.timeUnits, 0) <> 0 Then
                             dr2("wod_PrijsExclBtw") = FixDecimal(FixDBNullDecimal(labour.price, 0) / CDec(FixDBNullInt(labour.timeUnits, 0) / 60), 2)
@@ -1472,7 +1472,7 @@ Public Class BaseClass
                     If FixDBNullInt(labour.timeUnits, 0) <> CDbl(FixDBNullDecimal(dr2("od_Aantal"), 0) * 60) OrElse
                        FixDBNullDecimal(labour.price, 0) <> FixDBNullDecimal(dr2("od_RegelTotaal"), 0) Then
                         ' Aantal en prijs kunnen gewijzigd zijn.
-                        dr2("od_Aantal") = CDbl(FixDBNullInt(labour.timeUnits, 0) / 60)
+                        dr2("od_Aantal") = FixDBNullInt(labour.timeUnits, 0) / 60
                         If FixDBNullDecimal(labour.price, 0) > 0 AndAlso FixDBNullInt(labour.timeUnits, 0) <> 0 Then
                             dr2("od_Brutoprijs") = FixDecimal(FixDBNullDecimal(labour.price, 0) / CDec(FixDBNullInt(labour.timeUnits, 0) / 60), 2)
                         Else
