@@ -55,7 +55,7 @@ Public Class ALDETOR_DataDictionary
 		
         ' Writes only when the table is cached and the DataSet has pending changes. Otherwise
         ' nothing is sent and the result is still True.
-        If CBool(Ds.Tables.Contains(pTable)) And Ds.HasChanges Then
+        If Ds.Tables.Contains(pTable) And Ds.HasChanges Then
             Dim Bld As New SqlCommandBuilder(m_Sd)
             m_Sd.InsertCommand = Bld.GetInsertCommand
             m_Sd.DeleteCommand = Bld.GetDeleteCommand
