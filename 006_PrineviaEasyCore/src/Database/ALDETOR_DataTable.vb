@@ -112,8 +112,7 @@ Namespace Database
         ''' </summary>
         Public Property RowPointer As Integer
             Get
-                Dim intResult As Integer = iRowPointer
-                RowPointer = intResult
+                RowPointer = iRowPointer
             End Get
             Set(value As Integer)
                 If value <= Count() + 1 AndAlso value >= 0 Then 'Mag in aantal rijen +1 zetten (om aan te geven dat het eind is).
