@@ -78,7 +78,7 @@ Public Class EbDebiteurFactuur
       Return m_boekingsdatum
     End Get
     Set(value As Date)
-      If CDate(m_boekingsdatum) <> CDate(value) Then
+      If m_boekingsdatum <> value Then
         m_boekingsdatum = value
         NotifyPropertyChanged("Boekingsdatum")
       End If
@@ -177,7 +177,7 @@ Public Class EbDebiteurFactuur
       Return m_datumBetaalopdracht
     End Get
     Set(value As Date)
-      If CDate(m_datumBetaalopdracht) <> CDate(value) Then
+      If m_datumBetaalopdracht <> value Then
         m_datumBetaalopdracht = value
         NotifyPropertyChanged("DatumBetaalopdracht")
       End If
@@ -263,7 +263,7 @@ Public Class EbDebiteurFactuur
       Return m_factuurdatum
     End Get
     Set(value As Date)
-      If CDate(m_factuurdatum) <> CDate(value) Then
+      If m_factuurdatum <> value Then
         m_factuurdatum = value
         NotifyPropertyChanged("Factuurdatum")
       End If
