@@ -87,7 +87,7 @@ Namespace EasyBook
         ''' <param name="waarde">De nieuwe waarde voor de veld</param>
         Public Shared Function SetWaarde(context As EbContext, naam As String, waarde As String) As Integer
             ' -1 stands for all branches.
-            Return SetWaardeVoorFiliaal(context, -1, naam, waarde)
+            Return SetWaardeVoorFiliaal(context, EbShared.ALLE_FILIALEN, naam, waarde)
         End Function
 
         ''' <summary>
@@ -121,7 +121,7 @@ Namespace EasyBook
             Else
                 Throw New EbException(EbExceptionCode.ConfiguratieOptieBestaatNiet,
                     String.Format("De configuratie optie {0} kan niet gevonden worden{1}.", naam,
-                        IIf(context.Filiaalnr = -1, String.Empty, String.Format(" voor filiaal {0}", context.Filiaalnr))))
+                        IIf(context.Filiaalnr = EbShared.ALLE_FILIALEN, String.Empty, String.Format(" voor filiaal {0}", context.Filiaalnr))))
             End If
             Return co
         End Function
