@@ -329,7 +329,7 @@ Namespace EasyBook
       Private Sub SaveRegelIntern(cn As ExtSqlConnection, regel As EbJournaalpostRegel)
          Dim mutatie As New EbGrootboekMutatie
 
-         If (Context.Filiaalnr = -1)
+         If (Context.Filiaalnr = EbShared.ALLE_FILIALEN)
             Throw New EbException(EbExceptionCode.GrootboekmutatiesMoetenPerFiliaal, "Grootboekmutaties moeten op een filiaal geboekt worden en mogen niet zonder specifiek filiaal opgeslagen worden.")
          Else
             mutatie.Filiaalnr = Context.Filiaalnr
@@ -582,7 +582,7 @@ Namespace EasyBook
          'Als het boekdagboek niet eerder bekend was of verwijderd is, voeg dan het journaaldagboek als sluitregel toe
          ControleerDagboek()
 
-         If (Context.Filiaalnr=-1)
+         If (Context.Filiaalnr=EbShared.ALLE_FILIALEN)
             Throw New EbException(EbExceptionCode.GrootboekmutatiesMoetenPerFiliaal, "Journaalpostregels moeten op een filiaal geboekt worden en mogen niet zonder specifiek filiaal geboekt worden.")
          End If
 
