@@ -180,7 +180,7 @@ Public Class EbOpenstaandepostCrediteur
         cmd.AddSqlParameter("@alleenDefinitief", CInt(definitief))
 
         Dim param As New SqlClient.SqlParameter("@datumVan", SqlDbType.DateTime, 8)
-        If datumVan = New Date(1980, 1, 1) Then
+        If datumVan = EbShared.OPTIONAL_DATE Then
             param.Value = DBNull.Value
         Else
             param.Value = datumVan
@@ -222,7 +222,7 @@ Public Class EbOpenstaandepostCrediteur
 
 
     Public Shared Function GetOpenstaandePosten(ByVal context As EbContext, ByVal Crediteurnr As Integer, ByVal definitief As Boolean) As BindingList(Of EbOpenstaandepostCrediteur)
-        Return GetOpenstaandePostenIntern(context, Crediteurnr, CType(definitief, SByte), New Date(1980, 1, 1))
+        Return GetOpenstaandePostenIntern(context, Crediteurnr, CType(definitief, SByte), EbShared.OPTIONAL_DATE)
     End Function
 
     Public Shared Function GetOpenstaandePosten(ByVal context As EbContext, ByVal Crediteurnr As Integer, ByVal definitief As Boolean, ByVal datumVan As Date) As BindingList(Of EbOpenstaandepostCrediteur)
