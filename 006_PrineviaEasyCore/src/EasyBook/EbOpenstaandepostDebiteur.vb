@@ -179,7 +179,7 @@ Public Class EbOpenstaandepostDebiteur
         cmd.AddSqlParameter("@alleenDefinitief", CInt(definitief))
 
         Dim param As New SqlClient.SqlParameter("@datumVan", SqlDbType.DateTime, 8)
-        If datumVan = New Date(1980, 1, 1) Then
+        If datumVan = EbShared.OPTIONAL_DATE Then
             param.Value = DBNull.Value
         Else
             param.Value = datumVan
@@ -221,7 +221,7 @@ Public Class EbOpenstaandepostDebiteur
 
 
     Public Shared Function GetOpenstaandePosten(ByVal context As EbContext, ByVal debiteurnr As Integer, ByVal definitief As Boolean) As BindingList(Of EbOpenstaandepostDebiteur)
-        Return GetOpenstaandePostenIntern(context, debiteurnr, CType(definitief, SByte), New Date(1980, 1, 1))
+        Return GetOpenstaandePostenIntern(context, debiteurnr, CType(definitief, SByte), EbShared.OPTIONAL_DATE)
     End Function
 
     Public Shared Function GetOpenstaandePosten(ByVal context As EbContext, ByVal debiteurnr As Integer, ByVal definitief As Boolean, ByVal datumVan As Date) As BindingList(Of EbOpenstaandepostDebiteur)
