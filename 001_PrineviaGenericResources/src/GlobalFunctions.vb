@@ -122,12 +122,8 @@ Public Class GlobalFunctions
 
     Public Shared Function GetCarLogo_256x256(ByVal carBrand As CarLogoBrands) As Bitmap
 
-        Dim logo As Bitmap = Nothing
-
         ' There is no fallback here: a brand with no 256x256 logo returns Nothing.
-        logo = CType(My.Resources.CarLogos256.ResourceManager.GetObject(carBrand.ToString), Bitmap)
-
-        Return logo
+        Return CType(My.Resources.CarLogos256.ResourceManager.GetObject(carBrand.ToString), Bitmap)
 
     End Function
 
