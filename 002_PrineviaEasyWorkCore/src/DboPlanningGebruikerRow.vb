@@ -516,7 +516,7 @@ Public Class DboPlanningHerhalingRow : Inherits Prinevia.QuickORM.ExtDataRowMapp
 
             ' Value 0 (EveryNths.PerPeriod) means the same day number as the start date. Months
             ' without that day never match.
-            If herhaling.her_IedereZoveelste = 0 Then
+            If herhaling.her_IedereZoveelste = EveryNths.PerPeriod Then
               If controleDatum.Day = startDatum.Day Then
                 bVals = True
               End If
@@ -591,7 +591,7 @@ Public Class DboPlanningHerhalingRow : Inherits Prinevia.QuickORM.ExtDataRowMapp
 
           ' Value 0 needs the same day and month as the start. A start on 29 February only
           ' matches in leap years.
-          If herhaling.her_IedereZoveelste = 0 Then
+          If herhaling.her_IedereZoveelste = EveryNths.PerPeriod Then
             If controleDatum.Day = startDatum.Day Then
               If controleDatum.Month = startDatum.Month Then
                 bVals = True
