@@ -65,7 +65,7 @@ Public Class EwWerkorderFuncties
                 orderRow.od_Kode_Voorraad = dboRegel.ohd_Kode_Voorraad
                 orderRow.od_PartsnetOpgehaald = dboRegel.ohd_PartsnetOpgehaald
                 orderRow.od_PrijsAangepastDoorGebruiker = dboRegel.ohd_PrijsAangepastDoorGebruiker
-                orderRow.od_RegelStatus = 0
+                orderRow.od_RegelStatus = Enums.AtlOrderRegelStatus.Standaard
                 orderRow.od_AantalBesteld = dboRegel.ohd_AantalBesteld
                 orderRow.TmsCreate = dboRegel.TmsCreate
                 orderRow.od_LinkID = dboRegel.ohd_LinkID
