@@ -190,12 +190,8 @@ Public Class Kenteken
         Dim plaatImage As Bitmap = New Bitmap(props.Breedte, props.Hoogte)
         Dim g As Graphics = Graphics.FromImage(plaatImage)
         Dim bN As SolidBrush = New SolidBrush(props.TekstKleur)
-        ' These brushes reach DrawString and DrawKar in the order bN, bL, bD, but those helpers
-        ' declare them as bN, bD, bL. So inside the helpers bD holds the darkened colour and bL
-        ' the lightened one. Every call here passes the same order. Keep it that way, or the light
-        ' and dark offsets in DrawKar swap sides.
-        Dim bD As SolidBrush = New SolidBrush(ControlPaint.Light(props.Kleur, 0.6))
-        Dim bL As SolidBrush = New SolidBrush(ControlPaint.Dark(props.Kleur, 0.4))
+        Dim bL As SolidBrush = New SolidBrush(ControlPaint.Light(props.Kleur, 0.6))
+        Dim bD As SolidBrush = New SolidBrush(ControlPaint.Dark(props.Kleur, 0.4))
         ' Moped formats replace this formatted text with the bare one further down.
         Dim kentekenText As String = Format(kentekenString)
 
@@ -295,14 +291,14 @@ Public Class Kenteken
 
             ' Characters are centred at fontx, fontx + 110, and so on. A dash also uses a full 110
             ' px step.
-            DrawString(g, kentekenText, kentekenFontGroot, bN, bL, bD, fontx, fonty, fontdy, Nothing)
+            DrawString(g, kentekenText, kentekenFontGroot, bN, bD, bL, fontx, fonty, fontdy, Nothing)
 
             If (ophoogCode > 0) Then
                 ' The elevated code is centred at the position of the first dash, in the smaller
                 ' font. For example, "AB-12-34" has its dash at index 2, so x = 188 + 2 × 110 =
                 ' 408. With no dash, IndexOf returns -1 and the code lands one step left of the
                 ' first character.
-                DrawKar(g, ophoogCode.ToString, kentekenFontAlternatiefGroot, bN, bL, bD, fontx + (kentekenText.IndexOf("-") * fontdy), fonty)
+                DrawKar(g, ophoogCode.ToString, kentekenFontAlternatiefGroot, bN, bD, bL, fontx + (kentekenText.IndexOf("-") * fontdy), fonty)
             End If
             kentekenFontGroot.Dispose()
             kentekenFontAlternatiefGroot.Dispose()
@@ -330,16 +326,16 @@ Public Class Kenteken
             Dim regelboven As String = If(streep >= 0, kentekenText.Substring(0, streep), kentekenText)
             Dim regelonder As String = If(streep >= 0, kentekenText.Substring(streep + 1), "")
 
-            DrawString(g, regelboven, kentekenFontGroot, bN, bL, bD, fontdx - (regelboven.Length * fontdy / 2), fontY1, fontdy, Nothing)
+            DrawString(g, regelboven, kentekenFontGroot, bN, bD, bL, fontdx - (regelboven.Length * fontdy / 2), fontY1, fontdy, Nothing)
             ' The bottom line is always centred on the no-EU column, while the top line moves
             ' right when the EU block is present. For example, "12-34" starts at 400 − 5 × 110 / 2
             ' = 125.
-            DrawString(g, regelonder, kentekenFontGroot, bN, bL, bD, fontdxnoEU - (regelonder.Length * fontdy / 2), fontY2, fontdy, Nothing)
+            DrawString(g, regelonder, kentekenFontGroot, bN, bD, bL, fontdxnoEU - (regelonder.Length * fontdy / 2), fontY2, fontdy, Nothing)
 
             If (ophoogCode > 0) Then
                 ' The elevated code goes one step left of the first character of the top line. For
                 ' example, "AB" with the EU block starts at 340, so the code is at 230.
-                DrawKar(g, ophoogCode.ToString, kentekenFontAlternatiefGroot, bN, bL, bD, fontdx - (regelboven.Length * fontdy / 2) - fontdy, fontY1)
+                DrawKar(g, ophoogCode.ToString, kentekenFontAlternatiefGroot, bN, bD, bL, fontdx - (regelboven.Length * fontdy / 2) - fontdy, fontY1)
             End If
             kentekenFontGroot.Dispose()
             kentekenFontAlternatiefGroot.Dispose()
@@ -364,11 +360,11 @@ Public Class Kenteken
             Dim regelboven As String = If(streep >= 0, kentekenText.Substring(0, streep), kentekenText)
             Dim regelonder As String = If(streep >= 0, kentekenText.Substring(streep + 1), "")
 
-            DrawString(g, regelboven, kentekenFontGroot, bN, bL, bD, fontdx - (regelboven.Length * fontdy / 2), fontY1, fontdy, Nothing)
-            DrawString(g, regelonder, kentekenFontGroot, bN, bL, bD, fontdxNoEU - (regelonder.Length * fontdy / 2), fontY2, fontdy, Nothing)
+            DrawString(g, regelboven, kentekenFontGroot, bN, bD, bL, fontdx - (regelboven.Length * fontdy / 2), fontY1, fontdy, Nothing)
+            DrawString(g, regelonder, kentekenFontGroot, bN, bD, bL, fontdxNoEU - (regelonder.Length * fontdy / 2), fontY2, fontdy, Nothing)
 
             If (ophoogCode > 0) Then
-                DrawKar(g, ophoogCode.ToString, kentekenFontAlternatiefGroot, bN, bL, bD, fontdx - (regelboven.Length * fontdy / 2) - fontdy, fontY1)
+                DrawKar(g, ophoogCode.ToString, kentekenFontAlternatiefGroot, bN, bD, bL, fontdx - (regelboven.Length * fontdy / 2) - fontdy, fontY1)
             End If
             kentekenFontGroot.Dispose()
             kentekenFontAlternatiefGroot.Dispose()
@@ -385,10 +381,10 @@ Public Class Kenteken
             ' The dash is drawn 30 px higher than the other characters on this format.
             uitzonderingen.Add(Tuple.Create(Of Char, Integer)("-"c, -30))
 
-            DrawString(g, kentekenText, kentekenFontGroot, bN, bL, bD, fontx, fonty, fontdy, uitzonderingen)
+            DrawString(g, kentekenText, kentekenFontGroot, bN, bD, bL, fontx, fonty, fontdy, uitzonderingen)
 
             If (ophoogCode > 0) Then
-                DrawKar(g, ophoogCode.ToString, kentekenFontAlternatiefGroot, bN, bL, bD, fontx + (kentekenText.IndexOf("-") * fontdy), fonty + 20)
+                DrawKar(g, ophoogCode.ToString, kentekenFontAlternatiefGroot, bN, bD, bL, fontx + (kentekenText.IndexOf("-") * fontdy), fonty + 20)
             End If
             kentekenFontGroot.Dispose()
             kentekenFontAlternatiefGroot.Dispose()
@@ -411,11 +407,11 @@ Public Class Kenteken
             Dim regelBoven As String = kentekenText.Substring(0, 3).Trim
             Dim regelOnder As String = kentekenText.Substring(3, 3).Trim
 
-            DrawString(g, regelBoven, kentekenFontRegular, bN, bL, bD, fontdx - (regelBoven.Length * fontdy / 2), fontY1, fontdy, Nothing)
-            DrawString(g, regelOnder, kentekenFontRegular, bN, bL, bD, fontdxNoEu - (regelOnder.Length * fontdy / 2), fontY2, fontdy, Nothing)
+            DrawString(g, regelBoven, kentekenFontRegular, bN, bD, bL, fontdx - (regelBoven.Length * fontdy / 2), fontY1, fontdy, Nothing)
+            DrawString(g, regelOnder, kentekenFontRegular, bN, bD, bL, fontdxNoEu - (regelOnder.Length * fontdy / 2), fontY2, fontdy, Nothing)
 
             If (ophoogCode > 0) Then
-                DrawKar(g, ophoogCode.ToString, kentekenFontOphoogRegular, bN, bL, bD, 30, 15)
+                DrawKar(g, ophoogCode.ToString, kentekenFontOphoogRegular, bN, bD, bL, 30, 15)
             End If
 
             Dim brommerHologram As Bitmap = New Bitmap(My.Resources.brommerhologram)
@@ -437,11 +433,11 @@ Public Class Kenteken
             Dim regelBoven As String = kentekenText.Substring(0, 3).Trim
             Dim regelOnder As String = kentekenText.Substring(3, 3).Trim
 
-            DrawString(g, regelBoven, kentekenFontRegular, bN, bL, bD, fontdx - (regelBoven.Length * fontdy / 2), fontY1, fontdy, Nothing)
-            DrawString(g, regelOnder, kentekenFontRegular, bN, bL, bD, fontdxNoEu - (regelOnder.Length * fontdy / 2), fontY2, fontdy, Nothing)
+            DrawString(g, regelBoven, kentekenFontRegular, bN, bD, bL, fontdx - (regelBoven.Length * fontdy / 2), fontY1, fontdy, Nothing)
+            DrawString(g, regelOnder, kentekenFontRegular, bN, bD, bL, fontdxNoEu - (regelOnder.Length * fontdy / 2), fontY2, fontdy, Nothing)
 
             If (ophoogCode > 0) Then
-                DrawKar(g, ophoogCode.ToString, kentekenFontOphoogRegular, bN, bL, bD, 45, 167)
+                DrawKar(g, ophoogCode.ToString, kentekenFontOphoogRegular, bN, bD, bL, 45, 167)
             End If
 
             Dim brommerHologram As Bitmap = New Bitmap(My.Resources.brommerhologram)
