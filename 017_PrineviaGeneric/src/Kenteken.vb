@@ -453,9 +453,7 @@ Public Class Kenteken
         fontHandle.Free()
 
         ' Passing 0 as the second size argument leaves the height to ImageLib.
-        Dim result As Image = ImageLib.ResizeImage(plaatImage, breedte, 0, True, "", False)
-
-        Return result
+        Return ImageLib.ResizeImage(plaatImage, breedte, 0, True, "", False)
 
     End Function
 
