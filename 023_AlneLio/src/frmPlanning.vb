@@ -291,10 +291,10 @@ Public Class frmPlanning
                     flpDagen.Controls.Add(newStrip)
                     If (.Height - .Margin.Top - .Margin.Bottom - flpDagen.Padding.Bottom - flpDagen.Padding.Top) > Height Then Height = (.Height - .Margin.Top - .Margin.Bottom - flpDagen.Padding.Bottom - flpDagen.Padding.Top)
                 End With
-                For Each userId In querygebruikers
-                    newStrip = New ucDayStrip(g_DC, selectedDate, userId.gebr_UserId, Filter, True, ucDayStrip.StripViews.PerUser)
+                For Each gebruiker In querygebruikers
+                    newStrip = New ucDayStrip(g_DC, selectedDate, gebruiker.gebr_UserId, Filter, True, ucDayStrip.StripViews.PerUser)
                     With newStrip
-                        .Title = userId.gebr_Naam
+                        .Title = gebruiker.gebr_Naam
                         AddHandler .AppointmentAdd, AddressOf ucDayStrip_AppointmentAdd
                         AddHandler .AppointmentSelected, AddressOf ucDayStrip_AppointmentSelected
                         AddHandler .DaySelected, AddressOf ucDayStrip_DaySelected
