@@ -407,15 +407,12 @@ Public Class ALDETOR_Constanten
                 ' bracketed name stays intact.
                 FieldDs.OpenTable("Select top 0 * From [" + CStr(TableRow("Table_Name")).Replace("]", "]]") + "]", "A", False, False)
                 For Each DataCol In FieldDs(0).Columns
-                    Dim ColInfo As DataColumn = CType(DataCol, DataColumn)
-
                     ' Columns with TMS or UID anywhere in the name (any case), and auto-increment
                     ' columns, get no constants and stay out of the field list.
-                    If InStr(1, UCase(ColInfo.ColumnName), "TMS") = 0 And InStr(1, UCase(ColInfo.ColumnName), "UID") = 0 And ColInfo.AutoIncrement = False Then
+                    If InStr(1, UCase(DataCol.ColumnName), "TMS") = 0 And InStr(1, UCase(DataCol.ColumnName), "UID") = 0 And DataCol.AutoIncrement = False Then
                         CheckRecConstanten(_ProductName, CStr(TableRow("Table_Name")), DataCol)
                         LijstConstanten = LijstConstanten + "'" + DataCol.ColumnName.Replace("'", "''") + "',"
                     End If
-                    ColInfo = Nothing
                 Next
                 ' Drops the trailing comma: "'a','b'," becomes "('a','b')". If every column was
                 ' filtered out an empty name is used, so the list becomes "('')".
