@@ -135,8 +135,7 @@ Public Class frmOnderhoudActiviteiten
 		Me.FKeysControl.CustomButtons = A_FkeysControl.at_FKeysEnum.F3
 
 		'Set the constants for this form
-		Dim _Ctrl As Control = Me
-		InitializeControlConstants(_Ctrl)
+		InitializeControlConstants(Me)
 
 		EnableDetail(False, True)
 
