@@ -125,7 +125,7 @@ Public Class frmOnderhoudActiviteiten
 
 #Region "Private methodes"
 
-	Private Sub frmOnderhoud_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+	Private Sub frmOnderhoudActiviteiten_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
 		Me.StatusMode = A_Controls_Net.DORDAZA_BaseForm.StatusModes.Normal
 
