@@ -23,14 +23,14 @@ Public Class A_Checkbox
 
     Public Event CheckStateChanged(ByVal CheckState As CheckState, ByVal Checked As Boolean)
 
-    Private Sub A_ComboBox_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub A_Checkbox_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         ' Focus on the user control is passed to the inner checkbox so the focus colours and Enter
         ' handling apply.
         chkInput.Focus()
 
     End Sub
 
-    Private Sub A_ComboBox_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub A_Checkbox_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Label text and layout are applied here, after designer properties are set.
         lblDescription.Text = pr_LabelText
         SetupControl()
@@ -241,7 +241,7 @@ Public Class A_Checkbox
         End If
     End Sub
 
-    Private Sub A_ComboBox_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseEnter, chkInput.MouseEnter, pbIcon.MouseEnter, lblDescription.MouseEnter
+    Private Sub A_Checkbox_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseEnter, chkInput.MouseEnter, pbIcon.MouseEnter, lblDescription.MouseEnter
         If pr_ToolTip <> "" Then
             ' The tooltip is shown by hand on mouse enter over any child; an empty string shows
             ' nothing.
@@ -285,7 +285,7 @@ Public Class A_Checkbox
         End Set
     End Property
 
-    Private Sub A_ComboBox_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub A_Checkbox_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Going through the LabelWidth setter reruns the full layout so the checkbox keeps the
         ' remaining width.
         LabelWidth = pr_LabelSpacing
