@@ -489,7 +489,6 @@ Public Class ALDETOR_Constanten
 
         Dim LocalDataRow As DataRow
         Dim strWaarde As String
-        Dim enumValue As TypeCode
         ' Rows are only added, never updated. An existing entry keeps its values even if the
         ' column changed.
         If LocalConstantDS(0).Rows.Count < 1 Then
@@ -508,10 +507,10 @@ Public Class ALDETOR_Constanten
                 ' Substring(7, 5) is "Int32".
                 strWaarde = strWaarde.Substring(InStrRev(strWaarde, ".", -1, CompareMethod.Binary), strWaarde.Length - InStrRev(strWaarde, ".", -1, CompareMethod.Binary))
 
-                ' enumValue only supplies the TypeCode type. Int32 is stored as 9.
-                LocalDataRow("cs_DataType") = CInt(System.Enum.Parse(enumValue.GetType(), strWaarde))
+                ' Int32 is stored as 9.
+                LocalDataRow("cs_DataType") = CInt(System.Enum.Parse(GetType(TypeCode), strWaarde))
                 ' Converts the stored number back to its TypeCode name for the comparisons below.
-                strWaarde = System.Enum.GetName(enumValue.GetType(), LocalDataRow("cs_DataType"))
+                strWaarde = System.Enum.GetName(GetType(TypeCode), LocalDataRow("cs_DataType"))
 
                 'invullen veldgegevens in de constantentabel gebaseerd op datatype en lengte opgegeven in de database
                 If strWaarde = TypeCode.Double.ToString() Or strWaarde = TypeCode.Single.ToString() Or strWaarde = TypeCode.Decimal.ToString() Then
