@@ -591,7 +591,7 @@ Public Class MainLib
     Public Shared Function GetMondayOfWeek([date] As Date) As Date
         Dim dayIndex As Integer = CInt([date].DayOfWeek)
 
-        If dayIndex = 0 Then Return [date].AddDays(-6)
+        If dayIndex = DayOfWeek.Sunday Then Return [date].AddDays(-6)
 
         Return [date].AddDays(-(dayIndex - 1))
     End Function
