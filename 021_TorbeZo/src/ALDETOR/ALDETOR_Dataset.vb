@@ -483,12 +483,12 @@ Namespace ALDETOR
         End Property
 
         Public Sub AddToInsertCommand(Sql As String)
-            Dim sErrText As String = ""
+            Dim sCommandText As String = ""
 
-            sErrText = m_Sd.InsertCommand.CommandText
-            AddStr(sErrText, Sql)
+            sCommandText = m_Sd.InsertCommand.CommandText
+            AddStr(sCommandText, Sql)
 
-            m_Sd.InsertCommand.CommandText = sErrText
+            m_Sd.InsertCommand.CommandText = sCommandText
         End Sub
 
 
