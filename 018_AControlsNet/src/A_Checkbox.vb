@@ -376,19 +376,19 @@ Public Class A_Checkbox
 
     End Sub
 
-    Private Sub cbInput_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkInput.GotFocus
+    Private Sub chkInput_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkInput.GotFocus
         m_GotFocus = True
         SetBackgroundColor()
 
     End Sub
 
-    Private Sub cbInput_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkInput.LostFocus
+    Private Sub chkInput_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkInput.LostFocus
         m_GotFocus = False
         SetBackgroundColor()
 
     End Sub
 
-    Private Sub cbInput_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles chkInput.Validating
+    Private Sub chkInput_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles chkInput.Validating
 
     End Sub
 
