@@ -14,7 +14,7 @@ Partial Public Class Diensten
     ''' unchanged, without a message.
     ''' </summary>
     Public Function dienstEKIAPK_wijzigenAdresKeurmeester(ByRef data As dataEKIAPK_wijzigenAdresKeurmeester, ByVal provider As RDW_Provider, ByVal username As String, ByVal password As String) As Result
-        Dim Test As New Result(False)
+        Dim resultaat As New Result(False)
 
         Try
             Select Case provider
@@ -77,8 +77,8 @@ Partial Public Class Diensten
 
                     ' When header setup fails, its Result is returned as is and the service is not
                     ' called.
-                    Test = AddSecurityHeaders(proxy, username, password, provider, "RDW Diensten", Nothing)
-                    If Test.ToBoolean Then
+                    resultaat = AddSecurityHeaders(proxy, username, password, provider, "RDW Diensten", Nothing)
+                    If resultaat.ToBoolean Then
                         Try
                             Dim threadman As New Threader
                             Dim antwoord As Prinevia.RDW.RDC.EKIAPK.wijzigenAdresKeurmeesterAntw = threadman.ThreadedFunctionBlocking(AddressOf proxy.wijzigenAdresKeurmeester, query)
@@ -130,16 +130,16 @@ Partial Public Class Diensten
                                 End With
                                 ' Success here only means an answer arrived. A refusal from the
                                 ' authority has to be read from RDWMelding.
-                                Test.OK = True
+                                resultaat.OK = True
                             Else
-                                Test.OK = False
-                                Test.Message = "Geen antwoord ontvangen."
-                                Test.Code = Result.ErrorCodes.SOAP
+                                resultaat.OK = False
+                                resultaat.Message = "Geen antwoord ontvangen."
+                                resultaat.Code = Result.ErrorCodes.SOAP
                             End If
                         Catch ex As Exception
                             ' The request is handed over as XML so the failing call can be
                             ' reported with its input.
-                            Test = HandleException(ex, proxy, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.EKIAPK_wijzigenAdresKeurmeester, ToXML(query))
+                            resultaat = HandleException(ex, proxy, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.EKIAPK_wijzigenAdresKeurmeester, ToXML(query))
                         Finally
                             ' The proxy is disposed whether the call succeeded, returned nothing
                             ' or threw.
@@ -185,8 +185,8 @@ Partial Public Class Diensten
 
                     Dim proxy = New Prinevia.RDW.VWE.EKIAPK.wsAPK
 
-                    Test = AddSecurityHeaders(proxy, username, password, provider, "RDW Diensten", Nothing)
-                    If Test.ToBoolean Then
+                    resultaat = AddSecurityHeaders(proxy, username, password, provider, "RDW Diensten", Nothing)
+                    If resultaat.ToBoolean Then
                         Try
                             Dim threadman As New Threader
                             Dim antwoord As Prinevia.RDW.VWE.EKIAPK.cAPK_XMLOutWijzigenKmGegevensV2 = threadman.ThreadedFunctionBlocking(AddressOf proxy.wsAPK_wijzigenKmGegevens, query)
@@ -232,21 +232,21 @@ Partial Public Class Diensten
                                             .AlleVelden = CreatePropertyList(antwoord, provider, Nothing, True, "", True)
 
                                         End With
-                                        Test.OK = True
+                                        resultaat.OK = True
                                     Else
-                                        Test.OK = False
-                                        Test.Message = "Geen antwoord ontvangen."
-                                        Test.Code = Result.ErrorCodes.SOAP
+                                        resultaat.OK = False
+                                        resultaat.Message = "Geen antwoord ontvangen."
+                                        resultaat.Code = Result.ErrorCodes.SOAP
                                     End If
                                 End With
                             Else
-                                Test.OK = False
-                                Test.Message = "Geen antwoord ontvangen."
-                                Test.Code = Result.ErrorCodes.SOAP
+                                resultaat.OK = False
+                                resultaat.Message = "Geen antwoord ontvangen."
+                                resultaat.Code = Result.ErrorCodes.SOAP
                             End If
 
                         Catch ex As Exception
-                            Test = HandleException(ex, proxy, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.EKIAPK_wijzigenAdresKeurmeester, ToXML(query))
+                            resultaat = HandleException(ex, proxy, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.EKIAPK_wijzigenAdresKeurmeester, ToXML(query))
                         Finally
                             proxy.Dispose()
                             proxy = Nothing
@@ -261,8 +261,8 @@ Partial Public Class Diensten
 
                     Dim request As New Prinevia.RDW.A2SP.APK.Backend_ApkService
 
-                    Test = AddSecurityHeaders(request, username, password, provider, "RDW Diensten", Nothing)
-                    If Test.ToBoolean Then
+                    resultaat = AddSecurityHeaders(request, username, password, provider, "RDW Diensten", Nothing)
+                    If resultaat.ToBoolean Then
                         Try
                             Dim antwoord As Prinevia.RDW.A2SP.APK.Backend_Apk_Result_WijzigenKeurmeesterGegevens
                             ' A ByRef parameter cannot be used inside a lambda in Visual Basic, so
@@ -281,22 +281,22 @@ Partial Public Class Diensten
                                         ' message such as "F.123 - text". An empty or other
                                         ' meldingSoort is treated as success.
                                         If Not String.IsNullOrEmpty(antwoord.meldingSoort) AndAlso (antwoord.meldingSoort = "F" OrElse antwoord.meldingSoort = "S") Then
-                                            Test.OK = False
-                                            Test.Message = $"{antwoord.meldingSoort}.{antwoord.meldingNummer} - {antwoord.melding}"
-                                            Test.Code = Result.ErrorCodes.DienstOpvraag
+                                            resultaat.OK = False
+                                            resultaat.Message = $"{antwoord.meldingSoort}.{antwoord.meldingNummer} - {antwoord.melding}"
+                                            resultaat.Code = Result.ErrorCodes.DienstOpvraag
                                         Else
-                                            Test.OK = True
+                                            resultaat.OK = True
                                         End If
                                     End With
                                 Else
-                                    Test.OK = False
-                                    Test.Message = "Geen antwoord ontvangen."
-                                    Test.Code = Result.ErrorCodes.SOAP
+                                    resultaat.OK = False
+                                    resultaat.Message = "Geen antwoord ontvangen."
+                                    resultaat.Code = Result.ErrorCodes.SOAP
                                 End If
                             End Using
                         Catch ex As Exception
                             ' No request XML is passed on this path.
-                            Test = HandleException(ex, request, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.EKIAPK_wijzigenAdresKeurmeester, "")
+                            resultaat = HandleException(ex, request, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.EKIAPK_wijzigenAdresKeurmeester, "")
                         Finally
                             request.Dispose()
                             request = Nothing
@@ -307,9 +307,9 @@ Partial Public Class Diensten
         Catch ex As Exception
             ' Exceptions outside the inner Try, for example while reading data.Aanvraag to build
             ' the request, are reported with the Dienst code instead of DienstOpvraag.
-            Test = HandleException(ex, Nothing, Result.ErrorCodes.Dienst, RDW_Dienst.EKIAPK_wijzigenAdresKeurmeester, "")
+            resultaat = HandleException(ex, Nothing, Result.ErrorCodes.Dienst, RDW_Dienst.EKIAPK_wijzigenAdresKeurmeester, "")
         End Try
-        Return (Test)
+        Return (resultaat)
     End Function
 
     ''' <summary>
@@ -317,7 +317,7 @@ Partial Public Class Diensten
     ''' starts as failed, so a provider not listed below returns it unchanged.
     ''' </summary>
     Public Function dienstEKIAPK_wijzigenPincode(ByRef data As dataEKIAPK_wijzigenPincode, ByVal provider As RDW_Provider, ByVal username As String, ByVal password As String) As Result
-        Dim Test As New Result(False)
+        Dim resultaat As New Result(False)
 
         Try
             Select Case provider
@@ -340,8 +340,8 @@ Partial Public Class Diensten
 
                     proxy = New Prinevia.RDW.RDC.EKIAPK.EKI
 
-                    Test = AddSecurityHeaders(proxy, username, password, provider, "RDW Diensten", Nothing)
-                    If Test.ToBoolean Then
+                    resultaat = AddSecurityHeaders(proxy, username, password, provider, "RDW Diensten", Nothing)
+                    If resultaat.ToBoolean Then
                         Try
                             Dim threadman As New Threader
                             Dim antwoord As Prinevia.RDW.RDC.EKIAPK.wijzigenPincodeAntw = threadman.ThreadedFunctionBlocking(AddressOf proxy.wijzigenPincode, query)
@@ -360,14 +360,14 @@ Partial Public Class Diensten
                                 End With
                                 ' Success here only means an answer arrived. A refusal has to be
                                 ' read from RDWMelding.
-                                Test.OK = True
+                                resultaat.OK = True
                             Else
-                                Test.OK = False
-                                Test.Message = "Geen antwoord ontvangen."
-                                Test.Code = Result.ErrorCodes.SOAP
+                                resultaat.OK = False
+                                resultaat.Message = "Geen antwoord ontvangen."
+                                resultaat.Code = Result.ErrorCodes.SOAP
                             End If
                         Catch ex As Exception
-                            Test = HandleException(ex, proxy, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.EKIAPK_wijzigenPincode, ToXML(query))
+                            resultaat = HandleException(ex, proxy, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.EKIAPK_wijzigenPincode, ToXML(query))
                         Finally
                             proxy.Dispose()
                             proxy = Nothing
@@ -393,8 +393,8 @@ Partial Public Class Diensten
                     End With
 
                     Dim proxy = New Prinevia.RDW.VWE.EKIAPK.wsAPK
-                    Test = AddSecurityHeaders(proxy, username, password, provider, "RDW Diensten", Nothing)
-                    If Test.ToBoolean Then
+                    resultaat = AddSecurityHeaders(proxy, username, password, provider, "RDW Diensten", Nothing)
+                    If resultaat.ToBoolean Then
                         Try
                             Dim threadman As New Threader
                             Dim antwoord As Prinevia.RDW.VWE.EKIAPK.cAPK_XMLOutWijzigKmPincode = threadman.ThreadedFunctionBlocking(AddressOf proxy.wsAPK_wijzigKmPincode, query)
@@ -420,24 +420,24 @@ Partial Public Class Diensten
                                             .AlleVelden = CreatePropertyList(antwoord, provider, Nothing, True, "", True)
 
                                         End With
-                                        Test.OK = True
+                                        resultaat.OK = True
                                     Else
                                         ' A failed login check is reported with the same message
                                         ' and SOAP code as a missing answer.
-                                        Test.OK = False
-                                        Test.Message = "Geen antwoord ontvangen."
-                                        Test.Code = Result.ErrorCodes.SOAP
+                                        resultaat.OK = False
+                                        resultaat.Message = "Geen antwoord ontvangen."
+                                        resultaat.Code = Result.ErrorCodes.SOAP
                                     End If
                                 End With
                             Else
-                                Test.OK = False
-                                Test.Message = "Geen antwoord ontvangen."
-                                Test.Code = Result.ErrorCodes.SOAP
+                                resultaat.OK = False
+                                resultaat.Message = "Geen antwoord ontvangen."
+                                resultaat.Code = Result.ErrorCodes.SOAP
 
                             End If
 
                         Catch ex As Exception
-                            Test = HandleException(ex, proxy, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.EKIAPK_wijzigenPincode, ToXML(query))
+                            resultaat = HandleException(ex, proxy, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.EKIAPK_wijzigenPincode, ToXML(query))
                         Finally
                             proxy.Dispose()
                             proxy = Nothing
@@ -447,8 +447,8 @@ Partial Public Class Diensten
                 Case RDW_Provider.A2SP
                     Dim request As New Prinevia.RDW.A2SP.APK.Backend_ApkService
 
-                    Test = AddSecurityHeaders(request, username, password, provider, "RDW Diensten", Nothing)
-                    If Test.ToBoolean Then
+                    resultaat = AddSecurityHeaders(request, username, password, provider, "RDW Diensten", Nothing)
+                    If resultaat.ToBoolean Then
                         Try
                             Dim antwoord As Prinevia.RDW.A2SP.APK.Backend_Apk_Result_WijzigenKeurmeesterPincode
                             ' A ByRef parameter cannot be used inside a lambda in Visual Basic, so
@@ -468,16 +468,16 @@ Partial Public Class Diensten
                                         .AlleVelden = CreatePropertyList(antwoord, provider, Nothing, True, "", True)
                                         ' Any non-Nothing answer counts as success here. Unlike
                                         ' the address change, meldingSoort is not inspected.
-                                        Test.OK = True
+                                        resultaat.OK = True
                                     End With
                                 Else
-                                    Test.OK = False
-                                    Test.Message = "Geen antwoord ontvangen."
-                                    Test.Code = Result.ErrorCodes.SOAP
+                                    resultaat.OK = False
+                                    resultaat.Message = "Geen antwoord ontvangen."
+                                    resultaat.Code = Result.ErrorCodes.SOAP
                                 End If
                             End Using
                         Catch ex As Exception
-                            Test = HandleException(ex, request, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.EKIAPK_wijzigenPincode, "")
+                            resultaat = HandleException(ex, request, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.EKIAPK_wijzigenPincode, "")
                         Finally
                             request.Dispose()
                             request = Nothing
@@ -488,9 +488,9 @@ Partial Public Class Diensten
         Catch ex As Exception
             ' Exceptions outside the inner Try, for example while building the request, are
             ' reported with the Dienst code instead of DienstOpvraag.
-            Test = HandleException(ex, Nothing, Result.ErrorCodes.Dienst, RDW_Dienst.EKIAPK_wijzigenPincode, "")
+            resultaat = HandleException(ex, Nothing, Result.ErrorCodes.Dienst, RDW_Dienst.EKIAPK_wijzigenPincode, "")
         End Try
-        Return (Test)
+        Return (resultaat)
     End Function
 
 End Class
