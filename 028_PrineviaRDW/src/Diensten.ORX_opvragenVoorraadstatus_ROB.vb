@@ -84,12 +84,12 @@ Partial Public Class Diensten
                         RaadplegingVoorraadInput.kenteken = .Kenteken
                         RaadplegingVoorraadInput.client = VWEClientORB(username, password, .RDWBedrijfsnummer, "")
                     End With
-                    Dim web_wsOrvOnderwijl = New VWE.ORV.wsORV
-                    resultaat = AddSecurityHeaders(web_wsOrvOnderwijl, username, password, provider, "RDW Diensten", Nothing)
+                    Dim web_wsORV = New VWE.ORV.wsORV
+                    resultaat = AddSecurityHeaders(web_wsORV, username, password, provider, "RDW Diensten", Nothing)
                     If resultaat.ToBoolean Then
                         Try
                             Dim request_XML As String = ToXML(RaadplegingVoorraadInput)
-                            Dim raadplegenVoorraadStatusAntwoord As VWE.ORV.RaadplegingVoorraadOutput = New Threader().ThreadedFunctionBlocking(AddressOf web_wsOrvOnderwijl.RaadplegenInVoorraadOpTeNemenVoertuig, RaadplegingVoorraadInput)
+                            Dim raadplegenVoorraadStatusAntwoord As VWE.ORV.RaadplegingVoorraadOutput = New Threader().ThreadedFunctionBlocking(AddressOf web_wsORV.RaadplegenInVoorraadOpTeNemenVoertuig, RaadplegingVoorraadInput)
                             If raadplegenVoorraadStatusAntwoord IsNot Nothing Then
                                 With data.Antwoord
                                     ' The VWE output does not echo the plate or company
@@ -113,10 +113,10 @@ Partial Public Class Diensten
                                 resultaat.Code = Result.ErrorCodes.SOAP
                             End If
                         Catch ex As Exception
-                            resultaat = HandleException(ex, web_wsOrvOnderwijl, Result.ErrorCodes.Dienst, RDW_Dienst.ORV_IntrekkenVerkoop, ToXML(RaadplegingVoorraadInput))
+                            resultaat = HandleException(ex, web_wsORV, Result.ErrorCodes.Dienst, RDW_Dienst.ORV_IntrekkenVerkoop, ToXML(RaadplegingVoorraadInput))
                         Finally
-                            web_wsOrvOnderwijl.Dispose()
-                            web_wsOrvOnderwijl = Nothing
+                            web_wsORV.Dispose()
+                            web_wsORV = Nothing
                         End Try
                     End If
 
@@ -387,20 +387,20 @@ Partial Public Class Diensten
             request_cTransOpvraging.referentieidhen = transactionId
             request_OpvragenInput.transactieopvraging = request_cTransOpvraging
             request_OpvragenInput.client = VWEClientORB(username, password, usernumber, "")
-            Dim web_wsOrvOnderwijl As New VWE.ORV.wsORV
-            resultaat = AddSecurityHeaders(web_wsOrvOnderwijl, username, password, RDW_Provider.VWE, "RDW Diensten", Nothing)
+            Dim web_wsORV As New VWE.ORV.wsORV
+            resultaat = AddSecurityHeaders(web_wsORV, username, password, RDW_Provider.VWE, "RDW Diensten", Nothing)
             If resultaat.ToBoolean Then
                 Try
-                    Dim response_wsOrvOnderwijl As VWE.ORV.OpvragenDocumentDataOutput = New Threader().ThreadedFunctionBlocking(AddressOf web_wsOrvOnderwijl.OpvragenVrijwaringsbewijsV2, request_OpvragenInput)
+                    Dim response_wsORV As VWE.ORV.OpvragenDocumentDataOutput = New Threader().ThreadedFunctionBlocking(AddressOf web_wsORV.OpvragenVrijwaringsbewijsV2, request_OpvragenInput)
                     ' A Nothing response and a response rejected by CheckVWEAntwoordORB both
                     ' yield the same "Geen antwoord ontvangen." message.
-                    If response_wsOrvOnderwijl IsNot Nothing AndAlso CheckVWEAntwoordORB(response_wsOrvOnderwijl.loginresult, response_wsOrvOnderwijl.transactie) Then
+                    If response_wsORV IsNot Nothing AndAlso CheckVWEAntwoordORB(response_wsORV.loginresult, response_wsORV.transactie) Then
                         ' A response with succes False is thrown so that the Catch below
                         ' reports it through HandleException, with statusmelding as the text.
-                        If Not response_wsOrvOnderwijl.opvragendocumentdataresultaat.succes Then Throw New Exception(response_wsOrvOnderwijl.opvragendocumentdataresultaat.statusmelding)
+                        If Not response_wsORV.opvragendocumentdataresultaat.succes Then Throw New Exception(response_wsORV.opvragendocumentdataresultaat.statusmelding)
                         ' documentdata arrives as Base64 text and is decoded here to the raw
                         ' PDF bytes.
-                        vrijwaringsbewijsPDF = Base64Decode(response_wsOrvOnderwijl.opvragendocumentdataresultaat.documentdata)
+                        vrijwaringsbewijsPDF = Base64Decode(response_wsORV.opvragendocumentdataresultaat.documentdata)
                         resultaat.OK = True
                     Else
                         resultaat.OK = False
@@ -408,10 +408,10 @@ Partial Public Class Diensten
                         resultaat.Code = Result.ErrorCodes.SOAP
                     End If
                 Catch ex As Exception
-                    resultaat = HandleException(ex, web_wsOrvOnderwijl, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.ORX_opvragenVrijwaringsbewijs, ToXML(request_OpvragenInput))
+                    resultaat = HandleException(ex, web_wsORV, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.ORX_opvragenVrijwaringsbewijs, ToXML(request_OpvragenInput))
                 Finally
-                    web_wsOrvOnderwijl.Dispose()
-                    web_wsOrvOnderwijl = Nothing
+                    web_wsORV.Dispose()
+                    web_wsORV = Nothing
                 End Try
             End If
         Catch ex As Exception
