@@ -80,7 +80,6 @@ Partial Public Class Diensten
                 Case RDW_Provider.VWE
                     Dim RaadplegingVoorraadInput As New VWE.ORV.RaadplegingVoorraadInput
                     With data.Aanvraag
-                        Dim request_raadplegenVoorraadStatus As New VWE.ORV.RaadplegingVoorraadInput
                         RaadplegingVoorraadInput.kenteken = .Kenteken
                         RaadplegingVoorraadInput.client = VWEClientORB(username, password, .RDWBedrijfsnummer, "")
                     End With
@@ -88,7 +87,6 @@ Partial Public Class Diensten
                     resultaat = AddSecurityHeaders(web_wsORV, username, password, provider, "RDW Diensten", Nothing)
                     If resultaat.ToBoolean Then
                         Try
-                            Dim request_XML As String = ToXML(RaadplegingVoorraadInput)
                             Dim raadplegenVoorraadStatusAntwoord As VWE.ORV.RaadplegingVoorraadOutput = New Threader().ThreadedFunctionBlocking(AddressOf web_wsORV.RaadplegenInVoorraadOpTeNemenVoertuig, RaadplegingVoorraadInput)
                             If raadplegenVoorraadStatusAntwoord IsNot Nothing Then
                                 With data.Antwoord
