@@ -5,8 +5,6 @@ Partial Public Class Diensten
         ''' a response arrived and the defect list is not empty.
         ''' </summary>
         Function dienstEKIAPK_OpvragenTechnischeControlepunten(ByRef data As dataEKIAPK_OpvragenTechnischeControlepunten, provider As RDW_Provider, username As String, password As String) As Diensten.Result
-            Dim su_username As String = username
-            Dim su_password As String = password
 
             ' An unknown provider matches no Case, so res stays False and ends as NoData.
             Dim res As New Result(False)
@@ -30,7 +28,7 @@ Partial Public Class Diensten
 
                         Dim wsRDW As New RDC.EKIAPK.EKI
 
-                        res = AddSecurityHeaders(wsRDW, su_username, su_password, provider)
+                        res = AddSecurityHeaders(wsRDW, username, password, provider)
 
                         ' When the headers cannot be added, their Result is returned and no call
                         ' is made, though the final defect check may still replace it.
@@ -88,13 +86,13 @@ Partial Public Class Diensten
                             ' KINummer are not sent here, and RDCNummer goes only into the client
                             ' block.
                             d.datumopvraging = Now.Date
-                            VWEin.client = VWEClientEKIAPK(su_username, su_password, .RDCNummer, "")
+                            VWEin.client = VWEClientEKIAPK(username, password, .RDCNummer, "")
                             VWEin.gebrekengegevens = d
                         End With
 
                         Dim wsRDW As New VWE.EKIAPK.wsAPK
 
-                        res = AddSecurityHeaders(wsRDW, su_username, su_password, provider)
+                        res = AddSecurityHeaders(wsRDW, username, password, provider)
 
                         If res.ToBoolean() Then
                             Try
@@ -148,7 +146,7 @@ fail:
 
                     Case RDW_Provider.A2SP
                         Dim wsRDW As New Prinevia.RDW.A2SP.APK.Backend_ApkService
-                        res = AddSecurityHeaders(wsRDW, su_username, su_password, provider)
+                        res = AddSecurityHeaders(wsRDW, username, password, provider)
 
                         If res.ToBoolean() Then
                             Try
@@ -169,7 +167,7 @@ fail:
                                         ' password, not the KI or RDC number.
                                         RDWResult = t.ThreadedFunctionBlocking(
                                             Function() wsRDW.Backend_Apk_OpvragenGebrekenlijst(
-                                                        su_username, su_password
+                                                        username, password
                                                     ))
 
                                     End If
