@@ -118,7 +118,7 @@ Partial Public Class Diensten
                     msg = "Exception:" & vbCrLf &
                         dienstResult.Message & vbCrLf & vbCrLf &
                         "Endpoint: " & proxy.Url & vbCrLf &
-                        "XML Response:" & vbCrLf & DirectCast(DirectCast(proxy, WebServicesClientProtocol).ResponseSoapContext.Envelope, XmlDocument).InnerXml & vbCrLf & vbCrLf
+                        "XML Response:" & vbCrLf & DirectCast(proxy, WebServicesClientProtocol).ResponseSoapContext.Envelope.InnerXml & vbCrLf & vbCrLf
                 Else
                     msg = "Exception:" & vbCrLf &
                         dienstResult.Message & vbCrLf & vbCrLf &
