@@ -89,8 +89,7 @@ Partial Public Class Diensten
                         Dim iStart As Integer = strXML.IndexOf("<faultstring>") + "<faultstring>".Length
                         Dim iEinde As Integer = strXML.IndexOf("</faultstring>")
                         If iStart > 0 AndAlso iEinde > iStart Then
-                            Dim faultstring = strXML.Substring(iStart, iEinde - iStart)
-                            .Message = faultstring
+                            .Message = strXML.Substring(iStart, iEinde - iStart)
                         End If
                     End If
                 End If
