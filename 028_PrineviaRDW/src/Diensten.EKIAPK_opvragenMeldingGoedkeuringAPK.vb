@@ -128,8 +128,7 @@ Partial Public Class Diensten
                         Catch ex As Exception
                             ' The serialised request is attached to the error report for
                             ' diagnosis.
-                            Dim msgError = ToXML(dataIn)
-                            result = HandleException(ex, service, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.EKIAPK_opvragenMeldingGoedkeuring, msgError)
+                            result = HandleException(ex, service, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.EKIAPK_opvragenMeldingGoedkeuring, ToXML(dataIn))
 
                         Finally
                             ' The service is disposed on success and on failure alike.
@@ -246,8 +245,7 @@ Partial Public Class Diensten
                             End If
 
                         Catch ex As Exception
-                            Dim msgError = ToXML(vweIn)
-                            result = HandleException(ex, service, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.EKIAPK_opvragenMeldingGoedkeuring, msgError)
+                            result = HandleException(ex, service, Result.ErrorCodes.DienstOpvraag, RDW_Dienst.EKIAPK_opvragenMeldingGoedkeuring, ToXML(vweIn))
 
                         Finally
                             service.Dispose()
