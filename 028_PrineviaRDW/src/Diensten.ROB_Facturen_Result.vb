@@ -26,7 +26,7 @@ Partial Public Class Diensten
         End If
 
         'creer het request
-        Dim proxyResult = New ROB_ServiceCreateInvoiceRequest With {
+        Dim invoiceRequest = New ROB_ServiceCreateInvoiceRequest With {
             .invoiceNumber = data.Factuurnummer,
             .invoiceDate = data.Factuurdatum.ToString("yyyy-MM-dd"),
             .currencyType = "EUR",
@@ -53,14 +53,14 @@ Partial Public Class Diensten
 
         ' An empty BTWRegels still sends an empty vatLines array.
         For Each btwregel As ROB_ServiceCreateInvoiceData.cBTW In data.BTWRegels
-            proxyResult.vatLines.Add(New ROB_ServiceCreateInvoiceRequest.cVatline With {
+            invoiceRequest.vatLines.Add(New ROB_ServiceCreateInvoiceRequest.cVatline With {
                     .vatPercentage = CType(btwregel.Percentage, Single),
                     .priceWithoutVat = CType(btwregel.Grondslag, Double),
                     .priceWithVat = CType(btwregel.TotaalBedrag, Double)
             })
         Next
 
-        proxyResult.total = New ROB_ServiceCreateInvoiceRequest.cTotal With {
+        invoiceRequest.total = New ROB_ServiceCreateInvoiceRequest.cTotal With {
                         .vat = CType(data.TotaalBedragBTW, Double),
                         .excludingVat = CType(data.TotaalBedragFactuurExBTW, Double),
                         .includingVat = CType(data.TotaalBedragFactuurInBTW, Double)
@@ -69,9 +69,9 @@ Partial Public Class Diensten
         ' A total of exactly zero is sent as Debit; only a negative total including VAT makes
         ' a Credit.
         If data.TotaalBedragFactuurInBTW < 0 Then
-            proxyResult.invoiceType = "Credit"
+            invoiceRequest.invoiceType = "Credit"
         Else
-            proxyResult.invoiceType = "Debit"
+            invoiceRequest.invoiceType = "Debit"
         End If
 
         Dim client As New RestClient($"{BaseUrl}/v2/servicerequests/{data.RequestId}/invoices")
@@ -82,7 +82,7 @@ Partial Public Class Diensten
 
         ' Properties that are Nothing, such as a missing street number suffix, are left out of
         ' the JSON instead of sent as null.
-        Dim body = JsonConvert.SerializeObject(proxyResult, New JsonSerializerSettings With {.DateTimeZoneHandling = DateTimeZoneHandling.Utc, .NullValueHandling = NullValueHandling.Ignore})
+        Dim body = JsonConvert.SerializeObject(invoiceRequest, New JsonSerializerSettings With {.DateTimeZoneHandling = DateTimeZoneHandling.Utc, .NullValueHandling = NullValueHandling.Ignore})
         request.AddParameter("application/json", body, ParameterType.RequestBody)
 
         Try
