@@ -6,7 +6,7 @@ Partial Public Class Diensten
         ''' </summary>
         Function dienstEKIAPK_OpvragenTechnischeControlepunten(ByRef data As dataEKIAPK_OpvragenTechnischeControlepunten, provider As RDW_Provider, username As String, password As String) As Diensten.Result
 
-            ' An unknown provider matches no Case, so res stays False and ends as NoData.
+            ' An unknown provider matches no Case, so res stays False and ends as GeenGegevens.
             Dim res As New Result(False)
             Try
                 Select Case provider
