@@ -134,7 +134,7 @@ namespace Prinevia.Catalog.Ghs
                 }
                 // Prices arrive as double and are cast to decimal, so values like 0.1 may pick up
                 // binary rounding digits.
-                productModel.PriceInfo.Add(new PriceInfoModel { GrossPrice = (decimal)item.BrutoPrice, NettoPrice = (decimal)item.NettoPrice, SalesUnit = (decimal)item.UnitsPerSale });
+                productModel.PriceInfo.Add(new PriceInfoModel { GrossPrice = (decimal)item.BrutoPrice, NettoPrice = (decimal)item.NettoPrice, SalesUnit = item.UnitsPerSale });
                 productModel.AvailabilityInfo.DefaultWarehouseId = "DEFAULT";
                 // "DEFAULT" is the linked warehouse, and DefaultWarehouseId points at it. Service
                 // times are converted to local time for display.
