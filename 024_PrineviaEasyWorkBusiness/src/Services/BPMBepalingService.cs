@@ -58,7 +58,7 @@ namespace Prinevia.EasyWork.Business.Services
                 }
                 else
                 {
-                    bpmBedrag = brutoBPMBedrag - brutoBPMBedrag * ConvertFunctions.FixDBNullDecimal(tabelRow["bpmt_bpm_afschrijving"], (decimal)0) / 100;
+                    bpmBedrag = brutoBPMBedrag - brutoBPMBedrag * ConvertFunctions.FixDBNullDecimal(tabelRow["bpmt_bpm_afschrijving"], decimal.Zero) / 100;
                     if (ouderdomTotMaanden > 300) bpmBedrag = 0;
                 }
             }
