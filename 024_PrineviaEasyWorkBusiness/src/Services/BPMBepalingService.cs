@@ -36,7 +36,7 @@ namespace Prinevia.EasyWork.Business.Services
                 // A started month counts as a full month unless datumDeel1 is the last day of its
                 // month. Example: 15 Jan to 20 Mar gives 24 + 2 + 1 = 27 months.
                 if (!DateFunctions.IsLastDayOfMonth(datumDeel1))
-                    ouderdomTotMaanden += Convert.ToInt32(peilDatum.Day < datumDeel1.Day ? 0 : 1);
+                    ouderdomTotMaanden += peilDatum.Day < datumDeel1.Day ? 0 : 1;
                 // Picks the first table row whose upper age bound is at or above the computed age,
                 // so the table must cover the highest age that can occur.
                 ExtSqlCommand command = new ExtSqlCommand("SELECT TOP 1 * FROM BPMtabel " +
