@@ -326,7 +326,7 @@ namespace Prinevia.Common
 				{
 					// The source alpha is weighted by the source red byte at i - 1. For example,
 					// alpha 255 with red 128 gives 128, and red 0 always gives 0.
-					bmtargetValues[i] = Convert.ToByte((Convert.ToInt32(bmsourceValues[i]) * Convert.ToInt32(bmsourceValues[i - 1])) / 255);
+					bmtargetValues[i] = Convert.ToByte((bmsourceValues[i] * bmsourceValues[i - 1]) / 255);
 				}
 			}
 			else
@@ -378,9 +378,9 @@ namespace Prinevia.Common
 				// Red is read before it is overwritten, so the blue and green steps use the
 				// original value.
 				int r = bmsourceValues[i + 2];
-				bmsourceValues[i + 0] = Convert.ToByte(((255 - r) * Convert.ToInt32(colorDark.B) + r * Convert.ToInt32(colorLight.B)) / 255);
-				bmsourceValues[i + 1] = Convert.ToByte(((255 - r) * Convert.ToInt32(colorDark.G) + r * Convert.ToInt32(colorLight.G)) / 255);
-				bmsourceValues[i + 2] = Convert.ToByte(((255 - r) * Convert.ToInt32(colorDark.R) + r * Convert.ToInt32(colorLight.R)) / 255);
+				bmsourceValues[i + 0] = Convert.ToByte(((255 - r) * colorDark.B + r * colorLight.B) / 255);
+				bmsourceValues[i + 1] = Convert.ToByte(((255 - r) * colorDark.G + r * colorLight.G) / 255);
+				bmsourceValues[i + 2] = Convert.ToByte(((255 - r) * colorDark.R + r * colorLight.R) / 255);
 			}
 
 			Marshal.Copy(bmsourceValues, 0, bmsourcePtr, bmsourceBytes);
