@@ -637,7 +637,7 @@ Public Class BoPlanningAfspraak
                             ' Zero is RecoccurenceIndicator.ByNumber, meaning the appointment
                             ' repeats on the start's day number. A start on the 31st therefore
                             ' never shows in shorter months.
-                            If a.her_IedereZoveelste = 0 Then
+                            If a.her_IedereZoveelste = RecoccurenceIndicator.ByNumber Then
                                 If datum.Day = a.vpa_StartTijd.Day Then
                                     addZaak = True
                                 End If
