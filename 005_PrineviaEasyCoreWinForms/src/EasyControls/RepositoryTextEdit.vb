@@ -134,7 +134,7 @@ Namespace EasyControls
 
         ' Only a switch from another format to Geen asks for a clear; every other change rebuilds
         ' without clearing.
-        If Not CType(m_displayFormat, EcGlobals.EcDisplayFormat) = EcGlobals.EcDisplayFormat.Geen AndAlso EcGlobals.EcDisplayFormat.Geen = CType(value, EcGlobals.EcDisplayFormat) Then
+        If Not m_displayFormat = EcGlobals.EcDisplayFormat.Geen AndAlso EcGlobals.EcDisplayFormat.Geen = value Then
           m_displayFormat = value
           SetRegularExpression(True)
         Else
