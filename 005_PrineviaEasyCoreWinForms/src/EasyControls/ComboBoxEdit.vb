@@ -166,48 +166,48 @@ Namespace EasyControls
 
                     ' The original values are saved before anything changes, so switching label
                     ' mode off can put them back.
-                    borderstyle_backup = DirectCast(Properties, RepositoryItemTextEdit).BorderStyle
+                    borderstyle_backup = Properties.BorderStyle
                     tabstop_backup = TabStop
-                    buttonvisible_backup = DirectCast(Properties, RepositoryItemButtonEdit).Buttons(0).Visible
-                    nulltext_backup = DirectCast(Properties, RepositoryItemTextEdit).NullText
+                    buttonvisible_backup = Properties.Buttons(0).Visible
+                    nulltext_backup = Properties.NullText
 
-                    DirectCast(Properties, RepositoryItemTextEdit).BorderStyle = BorderStyles.Simple
+                    Properties.BorderStyle = BorderStyles.Simple
 
-                    DirectCast(Properties, RepositoryItemTextEdit).AppearanceReadOnly.BorderColor = Color.Transparent
-                    DirectCast(Properties, RepositoryItemTextEdit).AppearanceReadOnly.Options.UseBorderColor = True
+                    Properties.AppearanceReadOnly.BorderColor = Color.Transparent
+                    Properties.AppearanceReadOnly.Options.UseBorderColor = True
                     ' The bold font is built from the current read-only font, so its family and
                     ' size stay the same.
-                    m_labelFont = New Font(DirectCast(Properties, RepositoryItemTextEdit).AppearanceReadOnly.Font, FontStyle.Bold)
-                    DirectCast(Properties, RepositoryItemTextEdit).AppearanceReadOnly.Font = m_labelFont
+                    m_labelFont = New Font(Properties.AppearanceReadOnly.Font, FontStyle.Bold)
+                    Properties.AppearanceReadOnly.Font = m_labelFont
                     BackColor = Color.Transparent
 
-                    DirectCast(Properties, RepositoryItemTextEdit).ReadOnly = True
-                    DirectCast(Properties, RepositoryItemTextEdit).AppearanceFocused.Options.UseBackColor = False
+                    Properties.ReadOnly = True
+                    Properties.AppearanceFocused.Options.UseBackColor = False
                     TabStop = False
 
-                    DirectCast(Properties, RepositoryItemButtonEdit).Buttons(0).Visible = False
+                    Properties.Buttons(0).Visible = False
 
-                    DirectCast(Properties, RepositoryItemTextEdit).NullText = ""
+                    Properties.NullText = ""
 
                 Else
 
-                    DirectCast(Properties, RepositoryItemTextEdit).ReadOnly = False
+                    Properties.ReadOnly = False
                     ' This resets the whole read-only appearance, including the transparent border
                     ' and bold font, instead of restoring earlier values.
-                    DirectCast(Properties, RepositoryItemTextEdit).AppearanceReadOnly.Assign(New AppearanceObject(AppearanceDefault.Empty))
+                    Properties.AppearanceReadOnly.Assign(New AppearanceObject(AppearanceDefault.Empty))
                     If m_labelFont IsNot Nothing Then
                         m_labelFont.Dispose()
                         m_labelFont = Nothing
                     End If
-                    DirectCast(Properties, RepositoryItemTextEdit).BorderStyle = borderstyle_backup
+                    Properties.BorderStyle = borderstyle_backup
                     ' The focused back colour is used again only if one has actually been set.
-                    DirectCast(Properties, RepositoryItemTextEdit).AppearanceFocused.Options.UseBackColor = DirectCast(Properties, RepositoryItemTextEdit).AppearanceFocused.BackColor <> Nothing
+                    Properties.AppearanceFocused.Options.UseBackColor = Properties.AppearanceFocused.BackColor <> Nothing
                     TabStop = tabstop_backup
-                    DirectCast(Properties, RepositoryItemButtonEdit).Buttons(0).Visible = buttonvisible_backup
+                    Properties.Buttons(0).Visible = buttonvisible_backup
 
                     BackColor = Color.Empty
 
-                    DirectCast(Properties, RepositoryItemTextEdit).NullText = nulltext_backup
+                    Properties.NullText = nulltext_backup
 
                 End If
 
@@ -261,7 +261,7 @@ Namespace EasyControls
         <DefaultValue(GetType(ComboBoxStyle), C_DefaultDropDownStyle)>
         Public Shadows Property DropDownStyle As ComboBoxStyle
             Get
-                Select Case DirectCast(Properties, RepositoryItemButtonEdit).TextEditStyle
+                Select Case Properties.TextEditStyle
                     Case TextEditStyles.DisableTextEditor : Return ComboBoxStyle.Simple
                     Case TextEditStyles.HideTextEditor : Return ComboBoxStyle.DropDownList
                     Case TextEditStyles.Standard : Return ComboBoxStyle.DropDown
@@ -269,9 +269,9 @@ Namespace EasyControls
             End Get
             Set(value As ComboBoxStyle)
                 Select Case value
-                    Case ComboBoxStyle.Simple : DirectCast(Properties, RepositoryItemButtonEdit).TextEditStyle = TextEditStyles.DisableTextEditor
-                    Case ComboBoxStyle.DropDownList : DirectCast(Properties, RepositoryItemButtonEdit).TextEditStyle = TextEditStyles.HideTextEditor
-                    Case ComboBoxStyle.DropDown : DirectCast(Properties, RepositoryItemButtonEdit).TextEditStyle = TextEditStyles.Standard
+                    Case ComboBoxStyle.Simple : Properties.TextEditStyle = TextEditStyles.DisableTextEditor
+                    Case ComboBoxStyle.DropDownList : Properties.TextEditStyle = TextEditStyles.HideTextEditor
+                    Case ComboBoxStyle.DropDown : Properties.TextEditStyle = TextEditStyles.Standard
                 End Select
             End Set
         End Property
@@ -339,10 +339,10 @@ Namespace EasyControls
         <DefaultValue(GetType(Integer), C_MaxLength)>
         Public Property MaxLength As Integer
             Get
-                Return DirectCast(Properties, RepositoryItemTextEdit).MaxLength
+                Return Properties.MaxLength
             End Get
             Set(value As Integer)
-                DirectCast(Properties, RepositoryItemTextEdit).MaxLength = value
+                Properties.MaxLength = value
                 SetRegularExpression()
             End Set
         End Property
