@@ -79,7 +79,7 @@ Public Class CheckedComboBoxEdit
           _tabStop = Me.TabStop
           ' This assumes the editor has at least one button, and that index 0 is the drop-down
           ' button.
-          _visibleButtons = CType(Me.Properties, RepositoryItemButtonEdit).Buttons(0).Visible
+          _visibleButtons = Me.Properties.Buttons(0).Visible
           _nullText = Me.Properties.NullText
 
           ' disable the controls functionality
@@ -92,7 +92,7 @@ Public Class CheckedComboBoxEdit
           Me.Properties.ReadOnly = True
           Me.Properties.AppearanceFocused.Options.UseBackColor = False
           Me.TabStop = False
-          CType(Me.Properties, RepositoryItemButtonEdit).Buttons(0).Visible = False
+          Me.Properties.Buttons(0).Visible = False
           ' An empty value shows nothing in label mode instead of the prompt text.
           Me.Properties.NullText = ""
         Else
@@ -105,7 +105,7 @@ Public Class CheckedComboBoxEdit
           ' The focused back colour is used again only if one was explicitly set.
           Me.Properties.AppearanceFocused.Options.UseBackColor = Me.Properties.AppearanceFocused.BackColor <> Color.Empty
           Me.TabStop = _tabStop
-          CType(Me.Properties, RepositoryItemButtonEdit).Buttons(0).Visible = _visibleButtons
+          Me.Properties.Buttons(0).Visible = _visibleButtons
           Me.BackColor = Color.Empty
           Me.Properties.NullText = _nullText
         End If
@@ -195,7 +195,7 @@ Public Class CheckedComboBoxEdit
     Get
       ' Any other TextEditStyle falls through and returns the enum's zero value,
       ' ComboBoxStyle.Simple.
-      Select Case CType(Properties, RepositoryItemPopupContainerEdit).TextEditStyle
+      Select Case Properties.TextEditStyle
         Case TextEditStyles.DisableTextEditor : Return ComboBoxStyle.Simple
         Case TextEditStyles.HideTextEditor : Return ComboBoxStyle.DropDownList
         Case TextEditStyles.Standard : Return ComboBoxStyle.DropDown
@@ -203,9 +203,9 @@ Public Class CheckedComboBoxEdit
     End Get
     Set(value As Windows.Forms.ComboBoxStyle)
       Select Case value
-        Case ComboBoxStyle.Simple : CType(Properties, RepositoryItemPopupContainerEdit).TextEditStyle = TextEditStyles.DisableTextEditor
-        Case ComboBoxStyle.DropDownList : CType(Properties, RepositoryItemPopupContainerEdit).TextEditStyle = TextEditStyles.HideTextEditor
-        Case ComboBoxStyle.DropDown : CType(Properties, RepositoryItemPopupContainerEdit).TextEditStyle = TextEditStyles.Standard
+        Case ComboBoxStyle.Simple : Properties.TextEditStyle = TextEditStyles.DisableTextEditor
+        Case ComboBoxStyle.DropDownList : Properties.TextEditStyle = TextEditStyles.HideTextEditor
+        Case ComboBoxStyle.DropDown : Properties.TextEditStyle = TextEditStyles.Standard
         ' Unknown values are ignored and leave the current style unchanged.
         Case Else
       End Select
