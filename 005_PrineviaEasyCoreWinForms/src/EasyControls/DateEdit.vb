@@ -120,7 +120,7 @@ Namespace EasyControls
           m_lmTabStop = TabStop
           ' Index 0 is the dropdown button added in InitializeComponent. A RepositoryItemDateEdit
           ' is a RepositoryItemButtonEdit, so the cast holds.
-          m_lmButtonVisible = CType(Properties, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit).Buttons(0).Visible
+          m_lmButtonVisible = Properties.Buttons(0).Visible
           m_lmNullText = Properties.NullText
 
           ' Zet de AppearanceReadOnly max op true
@@ -133,7 +133,7 @@ Namespace EasyControls
           Properties.ReadOnly = True
           Properties.AppearanceFocused.Options.UseBackColor = False
           TabStop = False
-          CType(Properties, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit).Buttons(0).Visible = False
+          Properties.Buttons(0).Visible = False
           ' An empty NullText makes an empty date show as blank text in the label look.
           Properties.NullText = ""
         Else
@@ -147,7 +147,7 @@ Namespace EasyControls
           ' The focused back colour is only re-enabled when one was actually set.
           Properties.AppearanceFocused.Options.UseBackColor = Properties.AppearanceFocused.BackColor <> System.Drawing.Color.Empty
           TabStop = m_lmTabStop
-          CType(Properties, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit).Buttons(0).Visible = m_lmButtonVisible
+          Properties.Buttons(0).Visible = m_lmButtonVisible
           BackColor = System.Drawing.Color.Empty
           Properties.NullText = m_lmNullText
         End If
