@@ -166,9 +166,9 @@ Partial Public Class TimeEdit
         Margin = New Padding(C_DefaultMargin.Split(","c)(0), C_DefaultMargin.Split(","c)(1), C_DefaultMargin.Split(","c)(2), C_DefaultMargin.Split(","c)(3))
 
         'fPropertiesTimeEdit
-        DirectCast(Properties, DevExpress.XtraEditors.Repository.RepositoryItemTextEdit).MaskSettings.Set("useAdvancingCaret", True)
+        Properties.MaskSettings.Set("useAdvancingCaret", True)
         ' Buffered mode raises EditValueChanged after a short delay instead of on every keystroke.
-        DirectCast(Properties, DevExpress.XtraEditors.Repository.RepositoryItemBaseSpinEdit).EditValueChangedFiringMode = DevExpress.XtraEditors.Controls.EditValueChangedFiringMode.Buffered
+        Properties.EditValueChangedFiringMode = DevExpress.XtraEditors.Controls.EditValueChangedFiringMode.Buffered
 
         ' The string "True" converts implicitly to Boolean.
         EnterMoveNextControl = C_EnterMoveNextControl
