@@ -484,10 +484,10 @@ Public Class KeyValueSearchEdit
         Get
             ' The Properties of a ButtonEdit derive from RepositoryItemTextEdit, so this cast
             ' holds.
-            Return DirectCast(Me.Properties, RepositoryItemTextEdit).MaxLength
+            Return Me.Properties.MaxLength
         End Get
         Set(value As Integer)
-            DirectCast(Me.Properties, RepositoryItemTextEdit).MaxLength = value
+            Me.Properties.MaxLength = value
         End Set
     End Property
 
