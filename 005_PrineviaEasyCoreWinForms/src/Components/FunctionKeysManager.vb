@@ -86,13 +86,9 @@ Namespace Components
             ' Get the base control of the active input control
             activeInputControl = GlobalFunctions.GetBaseControl(activeInputControl)
 
-            ' Check if activeInputControl can receive focus
-            Dim activeInputControlCanFocus As Boolean = If(activeInputControl Is Nothing, False, activeInputControl.CanFocus())
-
             ' Log the active control change event if logging is enabled
             If activeControl IsNot Nothing Then
                 If FunctionKeysGlobals.LogActivity And FunctionKeysGlobals.LogLevel >= 2 Then
-                    Dim oldActiveControlName = oldActiveControl
                 End If
             End If
 
@@ -209,8 +205,6 @@ Namespace Components
                 If functietoetsen IsNot Nothing Then
 
                     Dim parentForm As Form = GetFormByFunctionKeys(functietoetsen)
-                    Dim formName As String = GetFormName(parentForm)
-
 
                     ' There is at most one entry per form, because entries are only added when
                     ' none exists for that form. SingleOrDefault throws if that ever breaks.
@@ -358,7 +352,6 @@ Namespace Components
 
                         If FunctionKeysGlobals.LogActivity And FunctionKeysGlobals.LogLevel >= 1 Then
                             If activeFunctionKeysItem.ActiveInputControl IsNot Nothing Then
-                                Dim test = activeFunctionKeysItem.ActiveInputControl.Name
                             End If
 
 
@@ -474,8 +467,6 @@ Namespace Components
                 invisible = search.ParentForm Is Nothing OrElse Not search.ParentForm.Visible OrElse search.ParentForm.IsDisposed
 
                 If invisible Then
-                    Dim formName = GetFormName(search.ParentForm)
-
                     If FunctionKeysGlobals.LogActivity And FunctionKeysGlobals.LogLevel >= 1 Then
                         ' Log delete of activeFunctionKeysItem
                     End If
