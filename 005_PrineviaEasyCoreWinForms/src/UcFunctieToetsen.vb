@@ -353,8 +353,6 @@ Public Class UcFunctieToetsen
   ''' </summary>
   Public Sub Parent_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
 
-    Dim printDiagnostics As Boolean = (FunctionKeysGlobals.LogActivity And FunctionKeysGlobals.LogLevel >= 2)
-
     Select Case e.KeyCode
       Case Keys.F1 To Keys.F12
         If Not e.Handled Then
@@ -375,8 +373,6 @@ Public Class UcFunctieToetsen
   End Sub
 
   Public Sub Parent_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
-
-    Dim printDiagnostics As Boolean = (FunctionKeysGlobals.LogActivity And FunctionKeysGlobals.LogLevel >= 2)
 
   End Sub
 
