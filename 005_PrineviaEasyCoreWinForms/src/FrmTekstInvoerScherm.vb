@@ -15,7 +15,7 @@ Public Class FrmTekstInvoerScherm
 
     <System.ComponentModel.Editor(GetType(System.ComponentModel.Design.MultilineStringEditor), GetType(System.Drawing.Design.UITypeEditor))>
     <System.ComponentModel.ParenthesizePropertyName(True)>
-    <System.ComponentModel.DefaultValue(GetType(String), "Scherm uitleg" & ChrW(13) & ChrW(10) & "en informatie.")>
+    <System.ComponentModel.DefaultValue(GetType(String), "Scherm uitleg" & vbCrLf & "en informatie.")>
     Public Property Omschrijving() As String
         Get
             Return Me.LblOmschrijving.Text
