@@ -213,15 +213,11 @@ Namespace EasyControls
             Dim hi As RibbonHitInfo = GalleryInfo.CalcGalleryHitInfo(mp)
             ' Dropping an item onto itself changes nothing.
             If hi.GalleryItem Is Nothing OrElse hi.GalleryItem Is gi Then Exit Sub
-            Dim ii As GalleryItemViewInfo = GalleryInfo.GetGalleryItemInfo(hi.GalleryItem)
-            Dim index As Integer = hi.GalleryItem.GalleryGroup.Items.IndexOf(gi)
             ' Read before the removal. In A B C D, dropping A on C gives index 2, so A lands after
             ' C: B C A D. Dropping D on B gives index 1, so D lands before B: A D B C.
             Dim targetIndex As Integer = hi.GalleryItem.GalleryGroup.Items.IndexOf(hi.GalleryItem)
             ' Removing the item from its own group lets it move into the target's group as well.
             gi.GalleryGroup.Items.Remove(gi)
-            Dim rightPos = ii.Bounds.X + ii.Bounds.Width
-            Dim leftPos = mp.X
 
             hi.GalleryItem.GalleryGroup.Items.Insert(targetIndex, gi)
             m_Dragged = True
@@ -235,9 +231,6 @@ Namespace EasyControls
 
         Private Function GetDragCursor(ByVal dragbmp As Bitmap, ByVal mouseLocation As Point) As Cursor
             Dim dragImage As Image = SetImageOpacity(dragbmp, 0.95F)
-
-            Dim halfWidth As Integer = CInt(dragbmp.Width / 2)
-            Dim halfHeight As Integer = CInt(dragbmp.Height / 2)
 
             Dim bmp As New Bitmap(dragbmp.Width * 2, dragbmp.Height * 2)
             Dim mouseToDragBmpX As Integer = mouseLocation.X
