@@ -92,7 +92,6 @@ Public Class FrmBaseDevX
                 End If
 
             ElseIf TypeOf ctrl Is TableLayoutPanel Then
-                Dim sizeMode = CType(ctrl, TableLayoutPanel).AutoSizeMode
 
             End If
 
