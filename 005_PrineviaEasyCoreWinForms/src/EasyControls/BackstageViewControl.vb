@@ -172,7 +172,6 @@ Public Class BackstageViewControl
         If AutoLinkModule Then
             If TypeOf e.Control Is UcBaseFunctionkeysDevX Then
                 Dim register As UcBaseFunctionkeysDevX = CType(e.Control, UcBaseFunctionkeysDevX)
-                Dim container As BackstageViewClientControl = CType(sender, BackstageViewClientControl)
                 ' Y soms staat dit??!
                 register.Anchor = System.Windows.Forms.AnchorStyles.None
                 AddHandler register._CloseUserControl, AddressOf UcBaseFunctionkeysDevX__CloseUserControl
@@ -198,7 +197,6 @@ Public Class BackstageViewControl
         If AutoLinkModule Then
             If TypeOf e.Control Is UcBaseFunctionkeysDevX Then
                 Dim register As UcBaseFunctionkeysDevX = CType(e.Control, UcBaseFunctionkeysDevX)
-                Dim container As BackstageViewClientControl = CType(sender, BackstageViewClientControl)
                 RemoveHandler register._CloseUserControl, AddressOf UcBaseFunctionkeysDevX__CloseUserControl
                 For Each itm As BackstageViewItemBase In Me.Items
                     If TypeOf itm Is BackstageViewTabItem AndAlso CType(itm, BackstageViewTabItem).ContentControl Is sender Then
