@@ -272,8 +272,6 @@ Public Class UcBaseDevX
           gridControl = CType(control, EasyControls.GridControl)
           If gridControl.DefaultView IsNot Nothing Then
             If TypeOf (gridControl.DefaultView) Is DevExpress.XtraGrid.Views.Grid.GridView Then
-              Dim grid As DevExpress.XtraGrid.Views.Grid.GridView
-              grid = CType(gridControl.DefaultView, DevExpress.XtraGrid.Views.Grid.GridView)
 
             End If
           End If
