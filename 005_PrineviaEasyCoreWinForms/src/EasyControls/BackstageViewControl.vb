@@ -215,9 +215,9 @@ Public Class BackstageViewControl
     ''' </summary>
     Private Sub BackstageViewClientControl_Validating(ByVal sender As Object, ByVal e As CancelEventArgs)
         If AutoLinkModule Then
-            Dim PageControl As BackstageViewClientControl = CType(sender, BackstageViewClientControl)
-            If PageControl.HasChildren AndAlso TypeOf PageControl.Controls.Item(0) Is UcBaseFunctionkeysDevX Then
-                Dim ucBase As UcBaseFunctionkeysDevX = CType(PageControl.Controls.Item(0), UcBaseFunctionkeysDevX)
+            Dim clientControl As BackstageViewClientControl = CType(sender, BackstageViewClientControl)
+            If clientControl.HasChildren AndAlso TypeOf clientControl.Controls.Item(0) Is UcBaseFunctionkeysDevX Then
+                Dim ucBase As UcBaseFunctionkeysDevX = CType(clientControl.Controls.Item(0), UcBaseFunctionkeysDevX)
                 e.Cancel = Not ucBase.AllowClose
             End If
         End If
