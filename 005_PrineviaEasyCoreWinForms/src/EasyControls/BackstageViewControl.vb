@@ -178,11 +178,11 @@ Public Class BackstageViewControl
                 For Each itm As BackstageViewItemBase In Me.Items
                     If TypeOf itm Is BackstageViewTabItem AndAlso CType(itm, BackstageViewTabItem).ContentControl Is sender Then
                         Dim tabItem As BackstageViewTabItem = CType(itm, BackstageViewTabItem)
-                        CType(tabItem, DevExpress.XtraBars.Ribbon.BackstageViewItem).Glyph = register.CaptionImage
+                        tabItem.Glyph = register.CaptionImage
                         ' The glyph is already applied. An empty module caption leaves the tab's
                         ' own caption in place.
                         If register.Caption = "" Then Exit For
-                        CType(tabItem, DevExpress.XtraBars.Ribbon.BackstageViewItem).Caption = register.Caption
+                        tabItem.Caption = register.Caption
                         Exit Sub
                     End If
                 Next
@@ -201,8 +201,8 @@ Public Class BackstageViewControl
                 For Each itm As BackstageViewItemBase In Me.Items
                     If TypeOf itm Is BackstageViewTabItem AndAlso CType(itm, BackstageViewTabItem).ContentControl Is sender Then
                         Dim tabItem As BackstageViewTabItem = CType(itm, BackstageViewTabItem)
-                        CType(tabItem, DevExpress.XtraBars.Ribbon.BackstageViewItem).Glyph = Nothing
-                        CType(tabItem, DevExpress.XtraBars.Ribbon.BackstageViewItem).Caption = itm.Name
+                        tabItem.Glyph = Nothing
+                        tabItem.Caption = itm.Name
                         Exit Sub
                     End If
                 Next
