@@ -13,7 +13,7 @@ Public Class EcMsgBox
         Dim ic As MessageBoxIcon = (Type And 112)
         Dim db As MessageBoxDefaultButton = (Type And 768)
 
-        If ic = 0 Then
+        If ic = MessageBoxIcon.None Then
             ic = MessageBoxIcon.Information
         End If
 
