@@ -366,9 +366,9 @@ Namespace EasyControls
                 Return m_displayFormat
             End Get
             Set(value As EcGlobals.EcDisplayFormat)
-                ' Only a change from a non-zero format to Geen asks SetRegularExpression to clear
+                ' Only a change from another format to Geen asks SetRegularExpression to clear
                 ' the mask. Every other change rebuilds it.
-                If m_displayFormat <> 0 AndAlso value = EcGlobals.EcDisplayFormat.Geen Then
+                If m_displayFormat <> EcGlobals.EcDisplayFormat.Geen AndAlso value = EcGlobals.EcDisplayFormat.Geen Then
                     m_displayFormat = value
                     SetRegularExpression(True)
                 Else
