@@ -695,22 +695,22 @@ Public Class GlobalFunctions
     End Function
 
     Public Shared Function GetFirstChildUCBFModule(ByVal control As Control) As UcBaseFunctionkeysDevX
-        Dim toevoegenChild As UcBaseFunctionkeysDevX
+        Dim childModule As UcBaseFunctionkeysDevX
         ' All direct children are checked before any subtree is searched. A module directly inside
         ' control therefore wins over a deeper one that comes earlier in the Controls order.
         For Each toev As Object In control.Controls
             If TypeOf toev Is UcBaseFunctionkeysDevX Then
-                toevoegenChild = CType(toev, UcBaseFunctionkeysDevX)
-                Return toevoegenChild
+                childModule = CType(toev, UcBaseFunctionkeysDevX)
+                Return childModule
             End If
         Next
 
-        toevoegenChild = Nothing
+        childModule = Nothing
         For Each toev As Control In control.Controls
             If toev.HasChildren Then
-                toevoegenChild = GetFirstChildUCBFModule(toev)
-                If toevoegenChild IsNot Nothing Then
-                    Return toevoegenChild
+                childModule = GetFirstChildUCBFModule(toev)
+                If childModule IsNot Nothing Then
+                    Return childModule
                 End If
             End If
         Next
