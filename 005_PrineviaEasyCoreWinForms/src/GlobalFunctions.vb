@@ -698,17 +698,17 @@ Public Class GlobalFunctions
         Dim childModule As UcBaseFunctionkeysDevX
         ' All direct children are checked before any subtree is searched. A module directly inside
         ' control therefore wins over a deeper one that comes earlier in the Controls order.
-        For Each toev As Object In control.Controls
-            If TypeOf toev Is UcBaseFunctionkeysDevX Then
-                childModule = CType(toev, UcBaseFunctionkeysDevX)
+        For Each child As Object In control.Controls
+            If TypeOf child Is UcBaseFunctionkeysDevX Then
+                childModule = CType(child, UcBaseFunctionkeysDevX)
                 Return childModule
             End If
         Next
 
         childModule = Nothing
-        For Each toev As Control In control.Controls
-            If toev.HasChildren Then
-                childModule = GetFirstChildUCBFModule(toev)
+        For Each child As Control In control.Controls
+            If child.HasChildren Then
+                childModule = GetFirstChildUCBFModule(child)
                 If childModule IsNot Nothing Then
                     Return childModule
                 End If
