@@ -128,9 +128,7 @@ Public Class FrmUsernamePasswordScherm
     End Sub
 
     Private Sub FrmTekstInvoerScherm__FunctietoetsIngedrukt(functietoets As FunctionKeys, control As Windows.Forms.Control) Handles Me._FunctietoetsIngedrukt
-        Dim mogelijkeFunctieToetsen As FunctionKeys = functietoets
-
-        Select Case mogelijkeFunctieToetsen
+        Select Case functietoets
 
             Case FunctionKeys.F4_Terug
                 ' On a form shown modally, setting DialogResult closes it with that result.
