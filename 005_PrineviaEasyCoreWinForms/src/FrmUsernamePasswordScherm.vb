@@ -122,12 +122,12 @@ Public Class FrmUsernamePasswordScherm
     ''' <summary>
     ''' F4 is registered as Cancel and F12 as OK. Both keys are handled in the handler below.
     ''' </summary>
-    Private Sub FrmTekstInvoerScherm__SetFunctietoetsenVoorControl(control As Windows.Forms.Control) Handles Me._SetFunctietoetsenVoorControl
+    Private Sub FrmUsernamePasswordScherm__SetFunctietoetsenVoorControl(control As Windows.Forms.Control) Handles Me._SetFunctietoetsenVoorControl
         Me._SetFunctietoets.Invoke(FunctionKeys.F4_Terug, "Annuleren", True, False, Nothing)
         Me._SetFunctietoets.Invoke(FunctionKeys.F12_Verwerk, "Ok", True, False, Nothing)
     End Sub
 
-    Private Sub FrmTekstInvoerScherm__FunctietoetsIngedrukt(functietoets As FunctionKeys, control As Windows.Forms.Control) Handles Me._FunctietoetsIngedrukt
+    Private Sub FrmUsernamePasswordScherm__FunctietoetsIngedrukt(functietoets As FunctionKeys, control As Windows.Forms.Control) Handles Me._FunctietoetsIngedrukt
         Select Case functietoets
 
             Case FunctionKeys.F4_Terug
