@@ -133,7 +133,7 @@ Public Class FrmEditPopup
 
     End Sub
 
-    Private Sub FrmTekstInvoerScherm__FunctietoetsIngedrukt(ByVal functietoets As UcFunctieToetsen.FunctionButton.FunctionKeys, ByVal control As System.Windows.Forms.Control) Handles Me._FunctietoetsIngedrukt
+    Private Sub FrmEditPopup__FunctietoetsIngedrukt(ByVal functietoets As UcFunctieToetsen.FunctionButton.FunctionKeys, ByVal control As System.Windows.Forms.Control) Handles Me._FunctietoetsIngedrukt
         Select Case functietoets
             Case UcFunctieToetsen.FunctionButton.FunctionKeys.F4_Terug
                 Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
