@@ -86,7 +86,7 @@ Public Class FrmDatumInvoerScherm
 #End Region
 
 #Region "Afhandeling Functietoetsen en Validatie"
-    Private Sub FrmTekstInvoerScherm__SetFunctietoetsenVoorControl(control As Control) Handles Me._SetFunctietoetsenVoorControl
+    Private Sub FrmDatumInvoerScherm__SetFunctietoetsenVoorControl(control As Control) Handles Me._SetFunctietoetsenVoorControl
         ' MinDatum equals Nothing (Date.MinValue) when no minimum is set; F1 is offered only when
         ' one is.
         If MinDatum <> Nothing Then
@@ -99,7 +99,7 @@ Public Class FrmDatumInvoerScherm
         _SetFunctietoets.Invoke(UcFunctieToetsen.FunctionButton.FunctionKeys.F4_Terug, "Annuleren", True, False, Nothing)
         _SetFunctietoets.Invoke(UcFunctieToetsen.FunctionButton.FunctionKeys.F12_Verwerk, "Ok", True, False, Nothing)
     End Sub
-    Private Sub FrmTekstInvoerScherm__FunctietoetsIngedrukt(functietoets As UcFunctieToetsen.FunctionButton.FunctionKeys, control As Control) Handles Me._FunctietoetsIngedrukt
+    Private Sub FrmDatumInvoerScherm__FunctietoetsIngedrukt(functietoets As UcFunctieToetsen.FunctionButton.FunctionKeys, control As Control) Handles Me._FunctietoetsIngedrukt
         Select Case functietoets
             Case UcFunctieToetsen.FunctionButton.FunctionKeys.F1
                 Veldwaarde = MinDatum
@@ -115,7 +115,7 @@ Public Class FrmDatumInvoerScherm
 
         End Select
     End Sub
-    Private Sub FrmTekstInvoerScherm__ValidatieOK(control As Control, e As EventArgs) Handles Me._ValidatieOK
+    Private Sub FrmDatumInvoerScherm__ValidatieOK(control As Control, e As EventArgs) Handles Me._ValidatieOK
         If deWaarde.EditValue IsNot Nothing Then
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Else
