@@ -83,7 +83,7 @@ Public Class FrmAfbeeldingSelectie
     ''' F7 and F8 do nothing unless ToonToevoegen is True. Any handler on Toevoegen is then left to
     ''' add or maintain the image.
     ''' </summary>
-    Private Sub FrmTekstInvoerScherm__FunctietoetsIngedrukt(ByVal functietoets As UcFunctieToetsen.FunctionButton.FunctionKeys, ByVal control As System.Windows.Forms.Control) Handles MyBase._FunctietoetsIngedrukt
+    Private Sub FrmAfbeeldingSelectie__FunctietoetsIngedrukt(ByVal functietoets As UcFunctieToetsen.FunctionButton.FunctionKeys, ByVal control As System.Windows.Forms.Control) Handles MyBase._FunctietoetsIngedrukt
 
         Select Case functietoets
             Case UcFunctieToetsen.FunctionButton.FunctionKeys.F1
