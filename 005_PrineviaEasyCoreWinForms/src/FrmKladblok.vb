@@ -53,7 +53,7 @@ Public Class FrmKladblok
     ''' prompts when the text differs, Cancel reports Cancelled, and any other result compares the
     ''' text with the original.
     ''' </summary>
-    Private Sub frmDlgKladblok_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub FrmKladblok_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         If Not m_MagWijzigen Then
             m_Result.Status = KLADBLOKSTATUS.Unchanged
         Else
@@ -83,7 +83,7 @@ Public Class FrmKladblok
         RaiseEvent Finished(m_Result.Text, m_Result.Status)
     End Sub
 
-    Private Sub frmDlgKladblok_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub FrmKladblok_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         Select Case e.KeyCode
             Case Keys.Escape
                 Me.DialogResult = Windows.Forms.DialogResult.Cancel
@@ -91,7 +91,7 @@ Public Class FrmKladblok
         End Select
     End Sub
 
-    Private Sub frmDlgKladblok_LostFocus(sender As Object, e As EventArgs) Handles MyBase.LostFocus
+    Private Sub FrmKladblok_LostFocus(sender As Object, e As EventArgs) Handles MyBase.LostFocus
         If m_AutoClose Then
             Return
         End If
@@ -124,7 +124,7 @@ Public Class FrmKladblok
                 Me.Close()
         End Select
     End Sub
-    Private Sub frmDlgKladblok_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+    Private Sub FrmKladblok_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         reText.Focus()
     End Sub
 
