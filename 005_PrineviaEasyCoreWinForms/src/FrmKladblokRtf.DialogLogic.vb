@@ -71,7 +71,7 @@ Partial Public Class FrmKladblokRtf
 
     End Function
 
-    Private Sub frmDlgKladblok_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FrmKladblokRtf_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Plain Enter closes with Abort. Only on that path is the user asked whether to save, and
         ' only when the editor's RTF differs from the RTF as first loaded.
         If MyBase.DialogResult = DialogResult.Abort AndAlso reText.RtfText <> m_RtfBaseline Then
@@ -96,7 +96,7 @@ Partial Public Class FrmKladblokRtf
         RaiseEvent Finished(m_Result.Text, m_Result.Status)
     End Sub
 
-	Private Sub frmDlgKladblok_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+	Private Sub FrmKladblokRtf_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
 		Select Case e.KeyCode
 			Case Keys.Escape
 				' Cancel makes FormClosing report Cancelled without asking to save.
@@ -105,14 +105,14 @@ Partial Public Class FrmKladblokRtf
 
 		End Select
 	End Sub
-	Private Sub frmDlgKladblok_LostFocus(sender As Object, e As EventArgs) Handles Me.LostFocus
+	Private Sub FrmKladblokRtf_LostFocus(sender As Object, e As EventArgs) Handles Me.LostFocus
 		'Methode niet goed: als je nl. uit het venster klikt, haalt deze direct ook focus, en wordt ook uit de geïnitieerde parent gekliked
 		'Daarmee verdwijnt de parent!
 		If m_AutoClose Then
 		End If
 	End Sub
 
-	Private Sub FrmKladblok__SetFunctietoetsenVoorControl(control As System.Windows.Forms.Control) Handles Me._SetFunctietoetsenVoorControl
+	Private Sub FrmKladblokRtf__SetFunctietoetsenVoorControl(control As System.Windows.Forms.Control) Handles Me._SetFunctietoetsenVoorControl
 		' F4 is always available. Delete and save are registered only when editing is allowed.
 		_SetFunctietoets(UcFunctieToetsen.FunctionButton.FunctionKeys.F4_Terug, "Annuleren", True, True, control)
 		If m_MagWijzigen Then
@@ -121,7 +121,7 @@ Partial Public Class FrmKladblokRtf
 		End If
 	End Sub
 
-	Private Sub FrmKladblok__FunctietoetsIngedrukt(functietoets As UcFunctieToetsen.FunctionButton.FunctionKeys, control As Control) Handles Me._FunctietoetsIngedrukt
+	Private Sub FrmKladblokRtf__FunctietoetsIngedrukt(functietoets As UcFunctieToetsen.FunctionButton.FunctionKeys, control As Control) Handles Me._FunctietoetsIngedrukt
 		Select Case functietoets
 			Case UcFunctieToetsen.FunctionButton.FunctionKeys.F4_Terug
 				Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
@@ -140,7 +140,7 @@ Partial Public Class FrmKladblokRtf
 		End Select
 	End Sub
 
-	Private Sub frmDlgKladblok_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+	Private Sub FrmKladblokRtf_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 		reText.Focus()
 	End Sub
 
