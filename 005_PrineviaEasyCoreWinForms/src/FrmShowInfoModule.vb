@@ -75,13 +75,13 @@ Public Class FrmShowInfoModule
         Me.m_WantsToClose = True
     End Sub
 
-    Private Sub frmDlgOnderhoudsModule_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FrmShowInfoModule_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Every close, including the one on deactivation, is cancelled while the panel's
         ' AllowClose is false.
         e.Cancel = Not m_control.AllowClose
     End Sub
 
-    Private Sub FrmShowUcFunctionKeys_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub FrmShowInfoModule_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If m_control IsNot Nothing Then m_control.Shown()
     End Sub
 
