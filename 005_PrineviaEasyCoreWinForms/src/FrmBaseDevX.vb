@@ -107,7 +107,7 @@ Public Class FrmBaseDevX
         Next
     End Sub
 
-    Private Sub UcBaseDevX_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmBaseDevX_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Batches the layout work from the font changes below into one pass.
         Me.SuspendLayout()
