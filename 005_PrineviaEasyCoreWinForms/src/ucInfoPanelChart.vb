@@ -125,7 +125,7 @@ Public Class ucInfoPanelChart
     End Class
 
     '' Getekende methode zodat we alleen het icoon tekenen en er geen fouten zijn in de formulieren
-    Private Sub ucInfoPanel_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+    Private Sub ucInfoPanelChart_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         If Me.IconType <> ucInfoPanelChart.IconTypes.NoIcon Then
             Dim KeuzeIcon As System.Drawing.Image = Me.getIconImage(Me.IconType)
             ' The icon lands in the 19-pixel left and bottom padding. The content panels paint the
