@@ -173,7 +173,7 @@ Public Class ucInfoPanelSmall
         Return oIcon
     End Function
 
-    Private Sub ucInfoPanel_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
+    Private Sub ucInfoPanelSmall_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         If Me.IconType <> IconTypes.NoIcon Then
             Dim icon = getIconImage(Me.IconType)
             If icon IsNot Nothing Then
