@@ -113,11 +113,11 @@ Public Class ucCollapsibleGroupPanel
         setVisibility(Not ceCollapse.Checked)
     End Sub
 
-    Private Sub ucCollapsibleSummaryGroup_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
+    Private Sub ucCollapsibleGroupPanel_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
 
     End Sub
 
-    Private Sub ucCollapsibleSummaryGroup_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub ucCollapsibleGroupPanel_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Applies the start state once the control is loaded.
         setVisibility(Not ceCollapse.Checked)
     End Sub
