@@ -59,7 +59,7 @@ Public Class UcDocumentViewer
     ''' Closing is never refused here; unsaved changes are dealt with in ClearDocument during
     ''' teardown.
     ''' </summary>
-    Private Sub mdlDocumentViewer__AllowClose(ByRef allow As Boolean) Handles Me._AllowClose
+    Private Sub UcDocumentViewer__AllowClose(ByRef allow As Boolean) Handles Me._AllowClose
         allow = True
     End Sub
     ''' <summary>
@@ -67,7 +67,7 @@ Public Class UcDocumentViewer
     ''' export, fit-to-page and fit-to-width. Rich edit offers print and export only when its
     ''' control can print. Other editors get zoom keys only.
     ''' </summary>
-    Private Sub mdlDocumentViewer__SetFunctietoetsenVoorControl(ByVal control As System.Windows.Forms.Control) Handles Me._SetFunctietoetsenVoorControl
+    Private Sub UcDocumentViewer__SetFunctietoetsenVoorControl(ByVal control As System.Windows.Forms.Control) Handles Me._SetFunctietoetsenVoorControl
         _SetFunctietoets(FunctionButton.FunctionKeys.F4_Terug, My.Resources.Resources.cancel_text, True, False, control)
         If m_ActiveEditor <> EcDocumentTypes.EditorTypes.Unknwon AndAlso m_ActiveEditor <> EcDocumentTypes.EditorTypes.Picturebox Then
             If m_ActiveEditor = EcDocumentTypes.EditorTypes.PDF Then
@@ -96,7 +96,7 @@ Public Class UcDocumentViewer
     ''' Zoom steps are 0.1, so F10 twice from 100% gives 1.2 and F12 returns to 1.0. F10 has no PDF
     ''' case, and for PDF F12 means fit to width rather than a fixed factor.
     ''' </summary>
-    Private Sub mdlDocumentViewer__FunctietoetsIngedrukt(ByVal functietoets As FunctionButton.FunctionKeys, ByRef control As System.Windows.Forms.Control) Handles Me._FunctietoetsIngedrukt
+    Private Sub UcDocumentViewer__FunctietoetsIngedrukt(ByVal functietoets As FunctionButton.FunctionKeys, ByRef control As System.Windows.Forms.Control) Handles Me._FunctietoetsIngedrukt
         Select Case functietoets
             Case FunctionButton.FunctionKeys.F4_Terug
                 Close(False)
@@ -683,7 +683,7 @@ Public Class UcDocumentViewer
     ''' <summary>
     ''' Focus goes to the document so keyboard input reaches it as soon as the panel is shown.
     ''' </summary>
-    Private Sub mdlDocumentViewer__Shown() Handles Me._Shown
+    Private Sub UcDocumentViewer__Shown() Handles Me._Shown
         _SetFunctietoets(FunctionButton.FunctionKeys.F4_Terug, "Sluiten", True, False, Nothing)
         If m_ControlActive IsNot Nothing Then
             m_ControlActive.Focus()
@@ -731,7 +731,7 @@ Public Class UcDocumentViewer
     ''' Closing goes through ClearDocument, so the user is still asked about unsaved rich-edit
     ''' changes.
     ''' </summary>
-    Private Sub mdlDocumentViewer__CloseWithResult(ByRef control As UcBaseFunctionkeysDevX, ByVal closeResult As DialogResult) Handles Me._CloseWithResult
+    Private Sub UcDocumentViewer__CloseWithResult(ByRef control As UcBaseFunctionkeysDevX, ByVal closeResult As DialogResult) Handles Me._CloseWithResult
         ClearDocument()
         m_ControlActive = Nothing
         m_ControlPDF = Nothing
