@@ -253,10 +253,10 @@ Public Class CheckedComboBoxEdit
 
 #Region "Errhandeling comboboxedit of datanavigator"
 
-  Private Sub ComboBoxEdit_Enter(sender As Object, e As EventArgs) Handles Me.Enter
+  Private Sub CheckedComboBoxEdit_Enter(sender As Object, e As EventArgs) Handles Me.Enter
     EeException.ClearException()
   End Sub
-  Private Sub ComboBoxEdit_InvalidValue(sender As Object, e As InvalidValueExceptionEventArgs) Handles Me.InvalidValue
+  Private Sub CheckedComboBoxEdit_InvalidValue(sender As Object, e As InvalidValueExceptionEventArgs) Handles Me.InvalidValue
     EcGlobals.SetErrorText(e, Me.DialogOnError)
   End Sub
 
