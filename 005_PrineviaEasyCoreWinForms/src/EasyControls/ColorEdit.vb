@@ -136,13 +136,13 @@ Namespace EasyControls
 
         End Sub
 
-        Private Sub ButtonEdit_Enter(sender As Object, e As EventArgs) Handles Me.Enter
+        Private Sub ColorEdit_Enter(sender As Object, e As EventArgs) Handles Me.Enter
 
             EeException.ClearException()
 
         End Sub
 
-        Private Sub ButtonEdit_InvalidValue(sender As Object, e As InvalidValueExceptionEventArgs) Handles MyBase.InvalidValue
+        Private Sub ColorEdit_InvalidValue(sender As Object, e As InvalidValueExceptionEventArgs) Handles MyBase.InvalidValue
 
             ' Unlike ComboBoxEdit, this does not reload the bound value first. Only the error is
             ' reported.
