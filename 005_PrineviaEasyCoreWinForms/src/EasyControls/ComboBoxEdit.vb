@@ -456,7 +456,7 @@ Namespace EasyControls
 
         End Sub
 
-        Private Sub TextEdit_EditValueChanging(sender As Object, e As ChangingEventArgs) Handles MyBase.EditValueChanging
+        Private Sub ComboBoxEdit_EditValueChanging(sender As Object, e As ChangingEventArgs) Handles MyBase.EditValueChanging
 
             Select Case DisplayFormat
                 ' The range check applies only to these four formats. Other formats ignore
@@ -522,7 +522,7 @@ Namespace EasyControls
 
         End Sub
 
-        Private Sub TextEdit_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles MyBase.Validating
+        Private Sub ComboBoxEdit_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles MyBase.Validating
 
             ' Controls that cannot be selected, such as hidden or disabled ones, skip the check. A
             ' value counts as empty when it is Nothing, DBNull, or has empty text. Cancelling
