@@ -177,7 +177,7 @@ Namespace EasyControls
       EcGlobals.SetRegularExpression(m_displayFormat, MaxLength, MaxDecimals, Mask, EditFormat, m_filterstring, clearRegularExpression)
     End Sub
 
-    Private Sub TextEdit_EditValueChanging(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ChangingEventArgs) Handles MyBase.EditValueChanging
+    Private Sub RepositoryTextEdit_EditValueChanging(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ChangingEventArgs) Handles MyBase.EditValueChanging
       Select Case DisplayFormat
         Case EcGlobals.EcDisplayFormat.Aantal, EcGlobals.EcDisplayFormat.Bedrag, EcGlobals.EcDisplayFormat.Ratio, EcGlobals.EcDisplayFormat.Percentage
 
