@@ -240,7 +240,7 @@ Namespace EasyControls
     ''' <summary>
     ''' Shift+Enter is left to the base editor.
     ''' </summary>
-    Private Sub MemoEdit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub MemoExEdit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
       If m_EnterMovesNextControl Then
         ' Catch 'Enter' key, but not if shift-enter is down
         If (e.KeyCode = Keys.Enter) AndAlso (Not e.Shift) Then
