@@ -362,14 +362,6 @@ Namespace Components
 
         End Sub
 
-        Private Function GetFormName(form As Form) As String
-            If form Is Nothing Then
-                Return "(none)"
-            Else
-                Return form.Name
-            End If
-        End Function
-
         ''' <summary>
         ''' Returns Nothing when the control is not placed on any form, including when its Parent is
         ''' Nothing.
