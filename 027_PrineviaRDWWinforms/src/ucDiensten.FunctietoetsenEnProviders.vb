@@ -97,7 +97,7 @@ Partial Class ucDiensten
             Me._SetFunctietoets(Prinevia.EasyCore.WinForms.UcFunctieToetsen.FunctionButton.FunctionKeys.F8, "Afdrukken", True, True, Me.gcORxInBedrijfsVrrd)
         ElseIf Me.pcDiensten.SelectedTabPage Is Me.tpORxVrijBewijs Then
             Me._SetFunctietoets(Prinevia.EasyCore.WinForms.UcFunctieToetsen.FunctionButton.FunctionKeys.F1, "Opvragen", True, True, Me.pcDiensten.SelectedTabPage)
-            Me._SetFunctietoets(Prinevia.EasyCore.WinForms.UcFunctieToetsen.FunctionButton.FunctionKeys.F8, "Afdrukken", True, True, Me.gcORxVrrdBewijs)
+            Me._SetFunctietoets(Prinevia.EasyCore.WinForms.UcFunctieToetsen.FunctionButton.FunctionKeys.F8, "Afdrukken", True, True, Me.gcORxVrijwaring)
         ElseIf Me.pcDiensten.SelectedTabPage Is Me.tpORxWok Then
             Me._SetFunctietoets(Prinevia.EasyCore.WinForms.UcFunctieToetsen.FunctionButton.FunctionKeys.F1, "Opvragen", True, True, Me.pcDiensten.SelectedTabPage)
             Me._SetFunctietoets(Prinevia.EasyCore.WinForms.UcFunctieToetsen.FunctionButton.FunctionKeys.F8, "Afdrukken", True, True, Me.gcORxWok)

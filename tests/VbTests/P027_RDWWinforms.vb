@@ -264,6 +264,14 @@ Public Class P027_RDWWinforms
         uc.FunctionKeyPressed(Keys.F1)
         Assert.Contains(m_events, Function(t) t.Dienst = ED_RDWTransactie.RDW_Diensten.ORX_OpnemenInBedrijfsvoorraad)
         Assert.Equal(1003, CInt(m_fixture.Scalar("SELECT ken_Eigenaar FROM Kenteken WHERE ken_Kenteken = '61ZXN8'")))
+        ' F8 on the indemnity tab prints the indemnity answer shown there.
+        Rdw027Fixture.Dienst(uc, "nbiORXVrijwaringsbewijs")
+        Rdw027Fixture.Vul(uc, ("ORxVrijwaring_Kenteken", "61ZXN8"))
+        uc.FunctionKeyPressed(Keys.F1)
+        Dim alle As Func(Of Control, IEnumerable(Of Control)) = Function(c) c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(alle(x)))
+        Dim f8 = alle(uc.UcFunctieToetsen).OfType(Of Prinevia.EasyCore.WinForms.UcFunctieToetsen.FunctionButton)().Single(Function(b) b.FunctionKey = Prinevia.EasyCore.WinForms.UcFunctieToetsen.FunctionButton.FunctionKeys.F8)
+        Assert.Same(uc.Controls.Find("gcORxVrijwaring", True)(0), f8.Control)
+        Assert.NotEmpty(Rdw027Fixture.Rijen(uc, "gcORxVrijwaring"))
     End Sub
 
     <Theory>
