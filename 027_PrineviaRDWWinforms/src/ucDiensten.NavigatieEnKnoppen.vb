@@ -251,9 +251,8 @@ Partial Public Class ucDiensten
                 ' longer exists.
                 APKFormulier_PdfViewer.Visible = False
                 For Each dr In Rows
-                    ' The delete is keyed on the licence plate, not on a row id, so every saved
-                    ' form for that plate is removed, including ones that were not ticked. If the
-                    ' same plate is ticked twice, the second delete simply finds nothing.
+                    ' The delete is keyed on the licence plate: apkform holds one row per plate
+                    ' (StoreAPK updates that row), so only the ticked form is removed.
                     Dim sql As New ExtSqlCommand("DELETE FROM apkform WHERE (apkf_kenteken = @kenteken)", False, m_ConnectionString)
                     sql.AddSqlParameter("kenteken", dr("apkf_kenteken").ToString())
                     sql.ExecuteNonQuery()
