@@ -223,8 +223,7 @@ Public Class EwBanden_old
     End Sub
 
     Public Sub New(connString As String)
-        m_connString = connString
-        m_useWebservice = False
+        SetConnection(connString)
     End Sub
 
     Public Sub New(connString As String, xml As String)

@@ -358,6 +358,18 @@ Public Class P002_EasyWorkCore
     End Sub
 
     <Fact>
+    Public Sub OudeBandenUitEigenTabel()
+        Exec("ALTER TABLE ArtikelVrrdLeverancier ADD avl_Leveranciernr int NULL")
+        Exec("ALTER TABLE ArtikelVrrdLeverancier ADD avl_BeschikbaarNumeriek decimal(18,4) NULL")
+        Exec("INSERT INTO WebserviceLeveranciers (wsl_Filiaalnr, wsl_Type, wsl_Leverancier, wsl_URL, wsl_Gebruikersnaam, wsl_Wachtwoord) VALUES (0, 1, 310, 'http://127.0.0.1/intersprint', 'inter', 'sprint')")
+        Dim inter = Artikel("BO2154517V"), eigen = Artikel("BO2256017H")
+        Exec("UPDATE ArtikelStam SET art_HoofdLevnr = 310 WHERE art_InternArtikelnr = @p0", inter)
+        Exec("INSERT INTO Banden (bndn_InternArtikelnr, bndn_Breedte, bndn_Verhouding, bndn_Diameter, bndn_Snelheidsaanduiding, bndn_Fabrikant, bndn_Afbeelding) VALUES (@p0, 215, 45, 17, 'V', 'MICHELIN', 'band.jpg'), (@p1, 225, 60, 17, 'H', 'MICHELIN', 'band.jpg')", inter, eigen)
+        Dim dt = New EwBanden_old(m_cs) With {.Breedte = 215}.GetBanden()
+        Assert.Equal(Prinevia.Generic.MainLib.UrlEncrypt("INTERSPRINT^band.jpg^inter^sprint"), dt.Rows.Cast(Of DataRow).Single()("Afbeelding"))
+    End Sub
+
+    <Fact>
     Public Sub HerhalingPerMaandOverJaargrensEnOpNdeWeekdag()
         Dim her = DboPlanningHerhalingRow.GetEmptyRow(m_cs)
         her.her_PerPeriode = CByte(DboPlanningHerhalingRow.PerPeriods.Maand)
