@@ -188,7 +188,7 @@ Public Class DboKlokkenRow
   ''' </summary>
   Public Shared Function GetGemaakteArbeidskostenWerkorder(connectionString As String, werkordernr As Integer) As Decimal
     Dim db As New ExtDbContext(connectionString)
-    Dim cmd As ExtSqlCommand = ExtSqlCommand.CreateWithParams("SELECT SUM(klkn_Tarief) AS totaal FROM Klokken WHERE klkn_Werkordernr = @p0", werkordernr)
+    Dim cmd As ExtSqlCommand = ExtSqlCommand.CreateWithParams("SELECT SUM(klkn_Kostprijs) AS totaal FROM Klokken WHERE klkn_Werkordernr = @p0", werkordernr)
     Dim dr As DataRow = db.GetFirstDataRow(cmd)
     If (dr IsNot Nothing) Then
       Return FixDBNullDecimal(dr("totaal"), 0)
@@ -208,7 +208,7 @@ Public Class DboKlokkenRow
 
   Public Shared Function GetTotaalTariefWerkorder(connectionString As String, werkordernr As Integer) As Decimal
     Dim db As New ExtDbContext(connectionString)
-    Dim cmd As ExtSqlCommand = ExtSqlCommand.CreateWithParams("SELECT SUM(klkn_Kostprijs) AS totaal FROM Klokken WHERE klkn_Werkordernr = @p0", werkordernr)
+    Dim cmd As ExtSqlCommand = ExtSqlCommand.CreateWithParams("SELECT SUM(klkn_Tarief) AS totaal FROM Klokken WHERE klkn_Werkordernr = @p0", werkordernr)
     Dim dr As DataRow = db.GetFirstDataRow(cmd)
     If (dr IsNot Nothing) Then
       Return FixDBNullDecimal(dr("totaal"), 0)

@@ -233,6 +233,14 @@ Public Class P002b_EasyWorkCore
     End Sub
 
     <Fact>
+    Public Sub ClockedLabourCostsAndRateOfAWorkOrder()
+        Sql(cs, "CREATE TABLE Klokken (klkn_ID uniqueidentifier NOT NULL, klkn_Werkordernr int NOT NULL, klkn_Gebruikernr int NOT NULL, klkn_DuurInMinuten int NOT NULL, klkn_Tarief decimal(18,4) NOT NULL, klkn_Kostprijs decimal(18,4) NOT NULL)")
+        Sql(cs, "INSERT INTO Klokken VALUES (@p0, 1801, 1, 60, 75, 40), (@p1, 1801, 2, 30, 37.5, 20)", Guid.NewGuid(), Guid.NewGuid())
+        Assert.Equal((60D, 112.5D), (DboKlokkenRow.GetGemaakteArbeidskostenWerkorder(cs, 1801), DboKlokkenRow.GetTotaalTariefWerkorder(cs, 1801)))
+        Assert.Equal((40D, 75D), (DboKlokkenRow.GetGemaakteArbeidskostenWerkorderVoorGebruiker(cs, 1801, 1), DboKlokkenRow.GetTotaalTariefWerkorderVoorGebruiker(cs, 1801, 1)))
+    End Sub
+
+    <Fact>
     Public Sub J002_19_TurnoverPerMonthAndItsIndex()
         Dim jaar = Now.Year
         For Each f In {(19101, jaar, 1, 1500D), (19102, jaar - 1, 1, 1200D), (19103, jaar, 2, 300D), (19104, jaar - 1, 2, 100D)}
