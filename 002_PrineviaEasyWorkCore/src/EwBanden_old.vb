@@ -228,6 +228,22 @@ Public Class EwBanden_old
 
     Public Sub New(connString As String, xml As String)
         SetConnection(connString)
+        Dim src As EwBanden_old = CreateFromXML(xml)
+        m_klantnr = src.m_klantnr
+        m_filialen = src.m_filialen
+        m_breedte = src.m_breedte
+        m_verhouding = src.m_verhouding
+        m_diameter = src.m_diameter
+        m_snelheidsAanduiding = src.m_snelheidsAanduiding
+        m_fabrikant = src.m_fabrikant
+        m_categorie = src.m_categorie
+        m_nettoPrijzenOptie = src.m_nettoPrijzenOptie
+        m_maxNettoPrijzenAantal = src.m_maxNettoPrijzenAantal
+        m_maxBandenAantal = src.m_maxBandenAantal
+        m_bandenAantalVoorStaffelprijzenBerekening = src.m_bandenAantalVoorStaffelprijzenBerekening
+        m_voorraadLeveranciers = src.m_voorraadLeveranciers
+        m_alleenBandenMetVoorraad = src.m_alleenBandenMetVoorraad
+        m_SorteerVolgorde = src.m_SorteerVolgorde
     End Sub
 
     Public Sub New(appID As Integer, appSecret As String, userName As String, userPassword As String, webServiceURL As String)

@@ -367,6 +367,10 @@ Public Class P002_EasyWorkCore
         Exec("INSERT INTO Banden (bndn_InternArtikelnr, bndn_Breedte, bndn_Verhouding, bndn_Diameter, bndn_Snelheidsaanduiding, bndn_Fabrikant, bndn_Afbeelding) VALUES (@p0, 215, 45, 17, 'V', 'MICHELIN', 'band.jpg'), (@p1, 225, 60, 17, 'H', 'MICHELIN', 'band.jpg')", inter, eigen)
         Dim dt = New EwBanden_old(m_cs) With {.Breedte = 215}.GetBanden()
         Assert.Equal(Prinevia.Generic.MainLib.UrlEncrypt("INTERSPRINT^band.jpg^inter^sprint"), dt.Rows.Cast(Of DataRow).Single()("Afbeelding"))
+        Dim xml As New IO.StringWriter()
+        Call New Xml.Serialization.XmlSerializer(GetType(EwBanden_old)).Serialize(xml, New EwBanden_old(m_cs) With {.Breedte = 225})
+        dt = New EwBanden_old(m_cs, xml.ToString()).GetBanden()
+        Assert.Equal(S("BO2256017H", Prinevia.Generic.MainLib.UrlEncrypt("band.jpg")), S(dt.Rows.Cast(Of DataRow).Single()("Artikelnr"), dt.Rows(0)("Afbeelding")))
     End Sub
 
     <Fact>
