@@ -143,8 +143,8 @@ Public Class ucCollapsibleSummaryGroup
 	End Property
 
 	Private Sub ceCollapse_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ceCollapse.CheckedChanged
-        ' Collapsing to the summary goes ahead only when the child controls validate; expanding
-        ' always goes ahead.
+        ' Collapsing to the summary goes ahead only when the child controls validate, else the
+        ' check box is put back; expanding always goes ahead.
         If Not ceCollapse.Checked OrElse ValidateChildren() Then
             setVisibility(Not ceCollapse.Checked)
             ' With nested search and no wrap, focus goes to the first tab stop inside the panel
@@ -156,6 +156,8 @@ Public Class ucCollapsibleSummaryGroup
                     TopLevelControl.SelectNextControl(pcExpanded, True, True, True, False)
                 End If
             End If
+        Else
+            ceCollapse.Checked = False
         End If
     End Sub
 
