@@ -112,6 +112,9 @@ Public Class P005_EasyCoreWinForms
         Using k As New FrmKladblokRtf, u As New User(Sub(f) User.Key(f, Keys.F4))
             Assert.Equal(FrmKladblokRtf.KLADBLOKSTATUS.Cancelled, k.ShowKladblok("Notitie", "{\rtf1\ansi Remmen\par}").Status)
         End Using
+        Using k As New FrmKladblokRtf, u As New User(Sub(f) User.Key(f, Keys.Enter))
+            Assert.Equal(FrmKladblokRtf.KLADBLOKSTATUS.Unchanged, k.ShowKladblok("Notitie", "Banden").Status)
+        End Using
     End Sub
 
     <Fact>
