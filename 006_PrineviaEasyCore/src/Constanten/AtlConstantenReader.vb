@@ -65,6 +65,11 @@ Public Class AtlConstantenReader
         End If
 
         Dim rowsTabel As AtlConstantenRow() = GetConstantenVoorTabel(fTabelnaam)
+        ' These are the shared row objects, so the copied settings are written into
+        ' AlleConstantenRows as well. The table is cached before its aliases are resolved, so an
+        ' alias that leads back to it finds these rows instead of reading the table again.
+        Rows.AddRange(rowsTabel)
+        ConstantenPerTabel.Add(fTabelnaam, Rows)
 
         For i As Integer = 0 To rowsTabel.Length - 1
             Dim r As AtlConstantenRow = rowsTabel(i)
@@ -78,7 +83,7 @@ Public Class AtlConstantenReader
                     Dim lnkVeldnaam As String = delen(1)
 
                     ' The referenced table goes through the same cache and alias resolution before
-                    ' its rows are searched.
+                    ' its rows are searched. A table still being resolved gives its rows as they stand.
                     Dim lnkRdr As New AtlConstantenReader(fDb, lnkTabelnaam)
                     Dim lnkRow As AtlConstantenRow = Nothing
                     For Each x As AtlConstantenRow In lnkRdr.Rows
@@ -115,13 +120,7 @@ Public Class AtlConstantenReader
 
                 End If
             End If
-
-            ' These are the shared row objects, so the copied settings are written into
-            ' AlleConstantenRows as well.
-            Rows.Add(r)
         Next
-
-        ConstantenPerTabel.Add(fTabelnaam, Rows)
     End Sub
 
     ''' <summary>
