@@ -403,8 +403,8 @@ Public Class EasyPdfDocument
         Dim newResult As String = ""
         Dim newPos As Integer = 0
         Dim passCount As Integer = 0
-        ' This is the right edge in whole points. A line is accepted only while CurrentX plus
-        ' its width stays strictly below this edge.
+        ' This is the right edge in whole points. A further word is added to a line only while
+        ' CurrentX plus the line's width stays strictly below this edge.
         Dim x As Integer = CInt(Me.CurrentX + maxWidth)
         Dim newX As Integer = 0
         Dim lastNewX As Integer = -1
@@ -413,6 +413,7 @@ Public Class EasyPdfDocument
         ' #LOOP-OVERFLOW# marker line is drawn.
         While posList < list.Count And passCount < 50
             result = ""
+            newResult = ""
             ' p is 1-based, so list(p - 1) is the current word. Setting newPos = p makes the
             ' next line start after that word or [RETURN] token.
             For p = posList + 1 To list.Count
@@ -426,8 +427,9 @@ Public Class EasyPdfDocument
                 If (result.Length > 0) Then result &= " "
                 result &= list(p - 1)
                 newX = CInt(Me.CurrentX + TextWidth(result))
-                ' A width equal to the last accepted one also ends the line.
-                If newX < x And newX <> lastNewX Then
+                ' A width equal to the last accepted one also ends the line. The first word of a
+                ' line is always taken, even when it reaches the edge, so every pass moves on.
+                If newResult.Length = 0 OrElse (newX < x And newX <> lastNewX) Then
                     newResult = result
                     newPos = p
                     lastNewX = newX

@@ -106,4 +106,15 @@ Public Class P009_EasyPDF
         Assert.Equal(3, text.Split(ChrW(10)).Count(Function(l) l.Trim() = "woord woord"))
     End Sub
 
+    <Fact>
+    Public Sub WrappedLineMayStartWithAWordThatFillsTheWidth()
+        Dim doc = NewDoc()
+        doc.DrawStringWrapped("ab iiiiiiWWWWWW cd", CInt(doc.TextWidth("WWW")), True)
+        Dim lines = PageTexts(doc.GetBytes())(0).Split(ChrW(10)).Select(Function(l) l.Trim()).ToArray()
+        Assert.DoesNotContain("#LOOP-OVERFLOW#", lines)
+        Assert.Equal(1, lines.Count(Function(l) l.StartsWith("ab")))
+        Assert.Equal(1, lines.Count(Function(l) l.Contains("WWWWWW")))
+        Assert.Contains("cd", lines)
+    End Sub
+
 End Class
