@@ -258,6 +258,25 @@ Public Class P007_QuickORM
         Assert.Empty(Ids(2000, 2099))
     End Sub
 
+    ''' <summary>Run in a domain whose config names the connection "T007".</summary>
+    Private Shared Sub OpenNamedConnection()
+        Using con = New ConnectionFactory("T007").CreateConnection()
+            AppDomain.CurrentDomain.SetData("result", con.ConnectionString)
+            con.Open()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ConnectionFactoryTakesAConfiguredNameOrAConnectionString()
+        Dim cfg = Path.GetTempFileName()
+        IO.File.WriteAllText(cfg, $"<configuration><connectionStrings><add name=""T007"" connectionString=""{Security.SecurityElement.Escape(m_cs)}"" /></connectionStrings></configuration>")
+        Dim domain = AppDomain.CreateDomain("T007", Nothing, New AppDomainSetup With {.ApplicationBase = AppDomain.CurrentDomain.BaseDirectory, .ConfigurationFile = cfg})
+        domain.DoCallBack(AddressOf OpenNamedConnection)
+        Assert.Equal(m_cs, domain.GetData("result"))
+        AppDomain.Unload(domain)
+        Assert.Equal(m_cs, New ConnectionFactory(m_cs).CreateConnection().ConnectionString)
+    End Sub
+
 End Class
 
 <IxnotiaTableMapping("QuickOrmItems")>

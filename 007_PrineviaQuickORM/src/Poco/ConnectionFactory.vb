@@ -1,3 +1,4 @@
+Imports System.Configuration
 Imports System.Data
 Imports System.Data.SqlClient
 
@@ -13,9 +14,11 @@ Public Class ConnectionFactory
         Me._connectionStringOrName = connectionStringOrName
     End Sub
     Public Function CreateConnection() As IDbConnection Implements IConnectionFactory.CreateConnection
-        ' The value is handed to SqlConnection unchanged. Each call returns a new, unopened
-        ' connection that the caller must dispose.
-        Return New SqlConnection(_connectionStringOrName)
+        ' A configured connection name is replaced by its connection string, any other value is
+        ' handed to SqlConnection unchanged. Each call returns a new, unopened connection that the
+        ' caller must dispose.
+        Dim connSettings As ConnectionStringSettings = ConfigurationManager.ConnectionStrings(_connectionStringOrName)
+        Return New SqlConnection(If(connSettings IsNot Nothing, connSettings.ConnectionString, _connectionStringOrName))
     End Function
 End Class
 End Namespace
