@@ -110,7 +110,7 @@ Partial Public Class Diensten
                                         .Voertuig.TransactiecodeExport = myresult.voertuig.transactiecode
                                     End If
                                     .VervaldatumExportKenteken = myresult.vervaldatumExportKenteken
-                                    .ExportKentekenBewijsPdf = .ExportKentekenBewijsPdf
+                                    .ExportKentekenBewijsPdf = myresult.exportkentekenbewijs
                                     .Kenteken = myresult.kenteken
                                     .ToelichtingVrijwaringsbewijs = myresult.toelichtingVrijwaringsbewijs
                                     .RDWMelding = myresult.rdwMelding

@@ -198,6 +198,7 @@ Public Class P028_RDW
         Dim ev As New dataORX_aanvragenExportVerklaring
         ev.Aanvraag.Kenteken = $"KLM{3 + 3 * i:000}" : ev.Aanvraag.Meldcode = $"{5003 + 3 * i}" : ev.Aanvraag.Exporteur = exporteur
         Assert.True(m_rdw.dienstORX_aanvragenExportVerklaring(ev, P(provider), "garage", "geheim").OK)
+        Assert.Equal("%PDF", Text.Encoding.ASCII.GetString(ev.Antwoord.ExportKentekenBewijsPdf, 0, 4))
     End Sub
 
     <Theory, InlineData("RDC", 0), InlineData("VWE", 1), InlineData("A2SP", 2)>
