@@ -159,6 +159,7 @@ Partial Public Class Diensten
 									tvm.stand = .Tellerstand
 									tvm.eenheid = TellerstandEenheidToString(.TellerEenheid)
 								End If
+								vraag.teller = tvm
 								' A new 32-character reference is generated for each call. The
 								' answer's referentie is stored in Antwoord.Referentie, and the
 								' A2SP withdrawal sends the Referentie from its own request.

@@ -242,8 +242,9 @@ Public Class P028_RDW
         Dim kenteken = $"KLM{16 + i:000}", meldcode = $"{5016 + i}"
         Voorraad(P(provider), kenteken, meldcode)
         Dim verkoop As New dataORX_invoerenVerkoop
-        verkoop.Aanvraag.Kenteken = kenteken : verkoop.Aanvraag.Meldcode = meldcode : verkoop.Aanvraag.BedrijfsnummerVerkoper = 12345 : verkoop.Aanvraag.BedrijfsnummerAankoper = 67890
+        verkoop.Aanvraag.Kenteken = kenteken : verkoop.Aanvraag.Meldcode = meldcode : verkoop.Aanvraag.BedrijfsnummerVerkoper = 12345 : verkoop.Aanvraag.BedrijfsnummerAankoper = 67890 : verkoop.Aanvraag.Tellerstand = 250100
         Assert.True(m_rdw.dienstORX_invoerenVerkoop(verkoop, P(provider), "garage", "geheim").OK)
+        If provider <> "VWE" Then Assert.Contains("250100", Text.Encoding.ASCII.GetString(verkoop.Antwoord.TellerrapportPdf))
         Assert.False(m_rdw.dienstORX_invoerenVerkoop(verkoop, P(provider), "garage", "geheim").OK)
         Dim intrekken As New dataORX_intrekkenVerkoop
         intrekken.Aanvraag.Kenteken = kenteken : intrekken.Aanvraag.Meldcode = meldcode : intrekken.Aanvraag.BedrijfsnummerVerkoper = 12345
