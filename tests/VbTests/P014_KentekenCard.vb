@@ -83,6 +83,20 @@ Public Class P014_KentekenCard
         r.StopReader()
     End Sub
 
+    ''' <summary>When handling a read fails, the reader is rebuilt with the same CSCA certificates, so the card is read again and found valid.</summary>
+    <Fact>
+    Public Sub ReaderRebuiltAfterAFailedReadKeepsItsCertificates()
+        Dim r = NewReader()
+        Dim fail = True
+        AddHandler r.CardInserted, Sub(ci)
+                                       If fail Then fail = False : Throw New InvalidOperationException("scherm")
+                                   End Sub
+        Assert.IsType(Of CardInfo)(Insert(CardLines()))
+        Assert.Equal("Kaart leesfout!", NextEvent())
+        Assert.Equal("7-KZL-59", Assert.IsType(Of CardInfo)(NextEvent()).Kenteken_A)
+        r.StopReader()
+    End Sub
+
     ''' <summary>The front shows dates as day-month-year, the report code from the VIN, and wraps name (35) and address (30) over two lines.</summary>
     <Fact>
     Public Sub FrontConvertsDatesAndWrapsNameAndAddress()
