@@ -94,6 +94,20 @@ Public Class P015_JalvoVio
     End Sub
 
     <Fact>
+    Public Sub AppointmentGoesToTheBranchGivenAtCreation()
+        Dim b As New SqlConnectionStringBuilder(m_db.ConnectionString)
+        Try
+            Dim id = Planning015.Add(New PlanningDC(b.DataSource, b.InitialCatalog, b.UserID, b.Password, 2), 1, Dag.AddHours(17), 30)
+            Dim filiaal = CInt(Scalar(m_db.ConnectionString, "SELECT pa_Filiaal FROM PlanningAfspraak WHERE pa_AfspraakID = " & id))
+            dc.DelPlanningGebruiker(id)
+            Assert.True(dc.DelPlanningAfspraak(id))
+            Assert.Equal(2, filiaal)
+        Finally
+            dc.FiliaalNummer = 0
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub J015_2_DayListHoldsTheWeeklyAppointmentOfLastWeek()
         Dim id = Planning015.Add(dc, 2, Dag.AddDays(-7).AddHours(14), 30, 0, 0, Weekly())
         Assert.Equal({id, 1, 3, 2}, BoPlanningAfspraak.GetOpDag(dc.ConnectionString, Dag, 0, -1).Select(Function(a) a.vpa_AfspraakID))
