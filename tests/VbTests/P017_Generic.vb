@@ -43,6 +43,10 @@ Public Class P017_Generic
         Assert.Equal("klant=42;order=1001 é", MainLib.UrlDecrypt(enc))
         Dim text = New String("A"c, 1000)
         Assert.Equal(text, ZipLib.DecompressString(ZipLib.CompressString(text)))
+        Dim ds As New DataSet("Banden")
+        ds.Tables.Add("Merk").Columns.Add("Naam")
+        ds.Tables(0).Rows.Add("Citroën Ë-Jumpy")
+        Assert.Equal("Citroën Ë-Jumpy", ZipLib.DecompressDataset(ZipLib.CompressDataset(ds)).Tables(0).Rows(0)("Naam"))
         Dim cv = MainLib.GetCommandAndParamFromString("open:Order 12")
         Assert.Equal({"OPEN", "Order 12"}, {cv.Command, cv.Parameter})
     End Sub
