@@ -17,7 +17,8 @@ Public Class ZipLib
     Public Shared Function CompressDataset(ByVal ds As DataSet) As Byte()
         Dim uncompBytes() As Byte
 
-        Dim uncompressed As String = (New System.Xml.XmlDataDocument(ds)).InnerXml
+        ' A DataSet takes one XmlDataDocument only; the copy leaves it free for a later call.
+        Dim uncompressed As String = (New System.Xml.XmlDataDocument(ds.Copy())).InnerXml
         ' UTF-8 here matches the decoding in DecompressDataset.
         uncompBytes = System.Text.Encoding.UTF8.GetBytes(uncompressed)
         Try

@@ -47,6 +47,7 @@ Public Class P017_Generic
         ds.Tables.Add("Merk").Columns.Add("Naam")
         ds.Tables(0).Rows.Add("Citroën Ë-Jumpy")
         Assert.Equal("Citroën Ë-Jumpy", ZipLib.DecompressDataset(ZipLib.CompressDataset(ds)).Tables(0).Rows(0)("Naam"))
+        Assert.Equal(ZipLib.CompressDataset(ds), ZipLib.CompressDataset(ds))
         Dim cv = MainLib.GetCommandAndParamFromString("open:Order 12")
         Assert.Equal({"OPEN", "Order 12"}, {cv.Command, cv.Parameter})
     End Sub
