@@ -337,7 +337,7 @@ Partial Public Class Diensten
                                     With data.Antwoord
                                         .RDCNummer = data.Aanvraag.RDCNummer
                                         .RDWBedrijfsnummer = antwoord.bedrijfsnummer
-                                        If String.IsNullOrEmpty(antwoord.teller?.statuscode) OrElse antwoord.teller.statuscode.ToUpper <> "X" Then
+                                        If antwoord.teller IsNot Nothing AndAlso (String.IsNullOrEmpty(antwoord.teller.statuscode) OrElse antwoord.teller.statuscode.ToUpper <> "X") Then
                                             .Tellerstand = antwoord.teller.stand.Value
                                             .TellerEenheid = ConversieFuncties.StringToTellerstandEenheid(antwoord.teller?.eenheid)
                                         Else
