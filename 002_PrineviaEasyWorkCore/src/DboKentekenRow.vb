@@ -521,10 +521,8 @@ Public Class DboKentekenRow
       'vervallen bij vervangen of reparatie. Dit moet na toetsing aan de euro6maatregeldatum
       teBetalenBPM = BPMBS.BerekenBPMBedrag(peildatum, ken_DatumEersteToelating.Value, ken_BrutoBPMBedrag, False)
     Catch ex As Exception
-
+      Throw
     End Try
-    ' An exception inside the Try leaves teBetalenBPM at 0, so a failed calculation and a zero
-    ' amount look the same to the caller.
     Return teBetalenBPM
 
   End Function
