@@ -367,9 +367,9 @@ Partial Public Class MultiBrowser
                Not String.IsNullOrWhiteSpace(data.AdditionalHeaders) Then
                 If _webview2.CoreWebView2 IsNot Nothing Then
                     _webview2NavigationData = Nothing
-                    ' The method is always POST here, even when only headers were given. An empty
+                    ' Only headers and no post data give a GET, as in DotNet mode. An empty
                     ' PostData array still yields a zero-length stream.
-                    Dim request As CoreWebView2WebResourceRequest = _webview2.CoreWebView2.Environment.CreateWebResourceRequest(data.Url, "POST", If(data.PostData Is Nothing, Nothing, New MemoryStream(data.PostData)), data.AdditionalHeaders)
+                    Dim request As CoreWebView2WebResourceRequest = _webview2.CoreWebView2.Environment.CreateWebResourceRequest(data.Url, If(data.PostData Is Nothing OrElse data.PostData.Length = 0, "GET", "POST"), If(data.PostData Is Nothing, Nothing, New MemoryStream(data.PostData)), data.AdditionalHeaders)
                     _webview2.CoreWebView2.NavigateWithWebResourceRequest(request)
                 Else
                     _webview2NavigationData = data
