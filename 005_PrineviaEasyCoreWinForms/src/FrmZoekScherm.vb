@@ -519,8 +519,8 @@ Public Class FrmZoekScherm
 
     Private Sub GvZoekresultaten_CustomRowFilter(sender As Object, e As DevExpress.XtraGrid.Views.Base.RowFilterEventArgs) Handles GvZoekresultaten.CustomRowFilter
         ' Only rows the grid would hide are reconsidered here. Such a row is shown anyway when the
-        ' source is not a DataTable, has no actief column, or its actief value is true. Handled
-        ' keeps this decision.
+        ' source is a DataTable without an actief column or with a true actief value, or is not a
+        ' DataTable while only-actief is off. Handled keeps this decision.
         If Not e.Visible Then
             If TypeOf Me.GcZoekresultaten.DataSource Is DataTable Then
                 Dim dt = DirectCast(Me.GcZoekresultaten.DataSource, DataTable)
@@ -530,7 +530,7 @@ Public Class FrmZoekScherm
                     e.Visible = dt.Rows(e.ListSourceRow).Field(Of Boolean)("actief")
                 End If
             Else
-                e.Visible = True
+                e.Visible = Not Me.ceAlleenActief.Checked
             End If
             e.Handled = True
         End If
