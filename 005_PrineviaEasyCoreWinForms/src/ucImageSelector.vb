@@ -21,7 +21,7 @@ Public Class ucImageSelector
 
     Private m_ReadOnly As Boolean = False
     Private WithEvents m_GalleryGroup As New GalleryItemGroup
-    Private _ShowImageOnClick As Boolean
+    Private _ShowImageOnClick As Boolean = True
     Private m_HasChanges As Boolean = False
 
     Private m_controlGroupController As ucControlGroupController = Nothing
