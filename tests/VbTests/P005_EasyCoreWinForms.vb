@@ -169,6 +169,20 @@ Public Class P005_EasyCoreWinForms
     End Sub
 
     <Fact>
+    Public Sub J005_11_APictureClickedInAPlacedPickerOpensInTheViewer()
+        Dim geopend As String = Nothing
+        Using frm As New Form, kiezer As New ucImageSelector With {.Dock = DockStyle.Fill}
+            frm.Controls.Add(kiezer)
+            kiezer.SetImages({New ucImageSelectorImage With {.ID = 1, .GUID = Guid.NewGuid, .Caption = "voor", .Thumbnail = New Bitmap(48, 32), .Image = New Bitmap(320, 200)}}.ToList)
+            Dim muis = Sub(f As Form, naam As String) GetType(Control).GetMethod(naam, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(User.Find(Of DevExpress.XtraBars.Ribbon.GalleryControl)(f), {New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0)})
+            Using New User(Sub(f) muis(f, "OnMouseDown"), Sub(f) muis(f, "OnMouseUp"), Sub(f) geopend = f.GetType.Name, Sub(f) f.Close(), Sub(f) f.Close())
+                frm.ShowDialog()
+            End Using
+        End Using
+        Assert.Equal("FrmShowUcFunctionKeys", geopend)
+    End Sub
+
+    <Fact>
     Public Sub J005_12_FieldTypeMaintenanceSavesTheChangedType()
         Using db As New ExtDbContext(m_cs)
             db.ExecuteNonQuery("DELETE FROM EcFieldType WHERE Naam = @p0", "T005")
