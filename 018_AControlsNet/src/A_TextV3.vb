@@ -875,7 +875,8 @@ Public Class A_TextV3
                 m_ActiveEditBox.Text = m_Text
             Else
                 ' This branch is reached when parsing fails. Numeric with min/max falls back to
-                ' MinValue, a failed time is cleared and flagged, and every other style is
+                ' MinValue, a failed time is cleared and flagged, a typed date that cannot be
+                ' parsed follows InvalidDateAction, and every other style (and Set_To_Zero) is
                 ' accepted with m_Value set to Nothing.
                 If (pr_ControlStyle = Enums.ControlStyles.Numeric AndAlso Me.UseMinMax = True) Then
                     Me.Value = pr_MinValue
@@ -885,6 +886,14 @@ Public Class A_TextV3
                     Me.FieldContainsError = True
                     Me.Value = Nothing
                     RaiseEvent ValidationError("Ongeldige tijd")
+                    e.Cancel = True
+                ElseIf pr_ControlStyle = Enums.ControlStyles.DateField AndAlso pr_InvalidDateAction = Enums.InvalidDateActions.Set_Current_Date AndAlso mtbInput.MaskedTextProvider.AssignedEditPositionCount > 0 Then
+                    Me.FieldContainsError = False
+                    Me.Value = Today
+                ElseIf pr_ControlStyle = Enums.ControlStyles.DateField AndAlso pr_InvalidDateAction = Enums.InvalidDateActions.Raise_Event AndAlso mtbInput.MaskedTextProvider.AssignedEditPositionCount > 0 Then
+                    Me.FieldContainsError = True
+                    Me.Value = Nothing
+                    RaiseEvent ValidationError("Ongeldige datum")
                     e.Cancel = True
                 Else
                     Me.FieldContainsError = False
