@@ -74,6 +74,31 @@ Public Class P018_AControlsNet
     End Sub
 
     <Fact>
+    Public Sub J018_2_ImpossibleDateFollowsInvalidDateAction()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("nl-NL")
+        Using f As New Form
+            Dim vandaag As New A_TextV3 With {.ControlStyle = Enums.ControlStyles.DateField, .InvalidDateAction = Enums.InvalidDateActions.Set_Current_Date}
+            Dim melden As New A_TextV3 With {.ControlStyle = Enums.ControlStyles.DateField, .InvalidDateAction = Enums.InvalidDateActions.Raise_Event, .Top = 30}
+            Dim leeg As New A_TextV3 With {.ControlStyle = Enums.ControlStyles.DateField, .InvalidDateAction = Enums.InvalidDateActions.Raise_Event, .Top = 60}
+            Dim errors As New List(Of String)
+            AddHandler melden.ValidationError, Sub(m) errors.Add(m)
+            AddHandler leeg.ValidationError, Sub(m) errors.Add(m)
+            f.Controls.AddRange({vandaag, melden, leeg})
+            f.Show()
+            vandaag.Controls.Find("mtbInput", True)(0).Text = "31-02-2026"
+            melden.Controls.Find("mtbInput", True)(0).Text = "31-02-2026"
+            f.ValidateChildren()
+            Assert.Equal(Date.Today, vandaag.Value)
+            Assert.False(vandaag.FieldContainsError)
+            Assert.True(melden.FieldContainsError)
+            Assert.False(leeg.FieldContainsError)
+            Assert.Equal({"Ongeldige datum"}, errors)
+        End Using
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+    End Sub
+
+    <Fact>
     Public Sub J018_3_RecurrenceSettingsRoundTrip()
         Using f As New Form, h As New A_DatumHerhaalSelector
             f.Controls.Add(h)
