@@ -51,7 +51,7 @@ Public Class JalvoVio
 
     ''' <summary>
     ''' Selects which ends of the new appointment are tested against existing ones; Check_Block
-    ''' tests both.
+    ''' tests the whole span, so an existing appointment inside it clashes too.
     ''' </summary>
     Public Enum TimeCheckMode As Integer
         Check_Block = 0
@@ -399,8 +399,7 @@ Public Class JalvoVio
 
             Case Else
                 gegevens = From pp In g_DataContext.View_PlanningAfspraak _
-                           Where ((((StartTime >= pp.vpa_StartTijd) And (StartTime <= pp.vpa_EindTijd.Value)) _
-                           Or ((EndTime >= pp.vpa_StartTijd) And (EndTime <= pp.vpa_EindTijd.Value))) _
+                           Where (((StartTime <= pp.vpa_EindTijd.Value) And (EndTime >= pp.vpa_StartTijd)) _
                            And (pp.vpa_Filiaalnr = g_Filiaalnr) And (pp.vpa_MonteurID = UserID) _
                            And (pp.vpa_AfspraakID <> AfspraakID)) _
                            Order By (pp.vpa_StartTijd)

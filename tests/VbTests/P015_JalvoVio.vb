@@ -132,6 +132,8 @@ Public Class P015_JalvoVio
         Assert.Equal(Dag.AddHours(11), suggested)
         Assert.True(dc.CheckAvailabilityViewPlanningAfspraak(-1, 2, Dag.AddHours(12), Dag.AddHours(13), PlanningDC.TimeCheckMode.Check_Block, True, suggested))
         Assert.True(dc.CheckAvailabilityViewPlanningAfspraak(2, 1, Dag.AddHours(10), Dag.AddHours(11), PlanningDC.TimeCheckMode.Check_Block, False, suggested))
+        ' Jan's 10:00-11:30 lies inside 09:30-12:00.
+        Assert.False(dc.CheckAvailabilityViewPlanningAfspraak(-1, 1, Dag.AddHours(9.5), Dag.AddHours(12), PlanningDC.TimeCheckMode.Check_Block, False, suggested))
     End Sub
 
     <Fact>
