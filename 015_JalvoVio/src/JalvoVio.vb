@@ -176,7 +176,7 @@ Public Class JalvoVio
 #Region "Planning algemene afspraak"
     ''' <summary>
     ''' The lock is a time stamp in pa_Lock. Returns False when the appointment is not in this
-    ''' branch or is held by a stamp younger than 15 minutes.
+    ''' branch, is held by a stamp younger than 15 minutes, or Submit fails.
     ''' </summary>
     Public Function LockPlanningAfsrpaak(ByVal AfspraakID As Integer, ByVal Action As JalvoVio.LockStatus) As Boolean
         '1) Ophalen of de agendastempel bestaat...
@@ -207,8 +207,7 @@ Public Class JalvoVio
                             ' SuppressUpdateEvent is True so lock stamps raise no TableChanged.
                             ' Submit still writes every change pending on the shared context, not
                             ' only this stamp.
-                            Submit(, True)
-                            Return True
+                            Return Submit(, True)
 
                         Else
                             '2b) De executie is nog volop aan de gang...Verlaat de functie...
@@ -219,16 +218,14 @@ Public Class JalvoVio
                     Else
                         '2c) De excecutie is gestart...
                         .pa_Lock = Now
-                        Submit(, True)
-                        Return True
+                        Return Submit(, True)
 
                     End If
 
                 ' Every action other than Lock clears the stamp, whoever set it.
                 Case Else
                     .pa_Lock = Nothing
-                    Submit(, True)
-                    Return True
+                    Return Submit(, True)
 
             End Select
 

@@ -94,6 +94,26 @@ Public Class P015_JalvoVio
     End Sub
 
     <Fact>
+    Public Sub LockIsRefusedWhenSubmitFails()
+        Dim id = Planning015.Add(dc, 1, Dag.AddDays(2).AddHours(8), 30)
+        Dim a As New PlanningActiviteit With {.pact_Naam = "Poetsen"}
+        dc.AddPlanningActiviteit(a)
+        Try
+            ' Another workstation renames the activity, so the edit pending here conflicts on Submit.
+            Sql(m_db.ConnectionString, "UPDATE PlanningActiviteit SET pact_Naam = 'Wassen' WHERE pact_ActiviteitID = @p0", a.pact_ActiviteitID)
+            a.pact_Omschrijving = "Binnen"
+            Assert.False(dc.LockPlanningAfsrpaak(id, PlanningDC.LockStatus.Lock))
+            Assert.IsType(Of DBNull)(Scalar(m_db.ConnectionString, "SELECT pa_Lock FROM PlanningAfspraak WHERE pa_AfspraakID = " & id))
+        Finally
+            dc.DataConnection.Refresh(Data.Linq.RefreshMode.OverwriteCurrentValues, a)
+            dc.LockPlanningAfsrpaak(id, PlanningDC.LockStatus.Unlock)
+            dc.DelPlanningActiviteit(a)
+            dc.DelPlanningGebruiker(id)
+            dc.DelPlanningAfspraak(id)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AppointmentGoesToTheBranchGivenAtCreation()
         Dim b As New SqlConnectionStringBuilder(m_db.ConnectionString)
         Try
