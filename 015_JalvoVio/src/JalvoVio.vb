@@ -603,7 +603,7 @@ Public Class JalvoVio
                                         End If
 
                                     Case RecoccurenceIndicator.Last
-                                        If (Date.DaysInMonth(ControleDatum.Year, ControleDatum.Month) - ControleDatum.Day) <= 7 Then
+                                        If (Date.DaysInMonth(ControleDatum.Year, ControleDatum.Month) - ControleDatum.Day) < 7 Then
                                             bRet = True
 
                                         End If
@@ -692,7 +692,7 @@ Public Class JalvoVio
                                     End If
 
                                 Case RecoccurenceIndicator.Last
-                                    If (Date.DaysInMonth(ControleDatum.Year, ControleDatum.Month) - ControleDatum.Day) <= 7 Then
+                                    If (Date.DaysInMonth(ControleDatum.Year, ControleDatum.Month) - ControleDatum.Day) < 7 Then
                                         bRet = True
 
                                     End If

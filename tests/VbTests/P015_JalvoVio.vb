@@ -203,6 +203,8 @@ Public Class P015_JalvoVio
     <InlineData(3, 1, 2, "2026-03-10", True)>
     <InlineData(3, 5, 0, "2027-01-10", True)>
     <InlineData(4, 1, 0, "2027-03-10", True)>
+    <InlineData(3, 1, 5, "2026-03-24", False)>
+    <InlineData(4, 1, 5, "2026-03-24", False)>
     <InlineData(2, 1, 0, "2026-03-03", False)>
     Public Sub RecurrenceByDayWeekMonthYear(perPeriode As Integer, periode As Integer, zoveelste As Integer, datum As String, expected As Boolean)
         Dim her = dc.AddPlanningHerhaling(New PlanningHerhaling With {.her_PerPeriode = perPeriode, .her_Periode = periode, .her_IedereZoveelste = zoveelste, .her_OpDinsdag = True, .her_EindDatum = New Date(2030, 1, 1)})
