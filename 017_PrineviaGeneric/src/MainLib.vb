@@ -486,6 +486,7 @@ Public Class MainLib
         Try
             bf.Serialize(ms, o)
         Catch ex As Exception
+            Return Nothing
         End Try
         Return ms.ToArray()
     End Function
@@ -497,6 +498,7 @@ Public Class MainLib
         Try
             bf.Serialize(ms, o)
         Catch ex As Exception
+            Return Nothing
         End Try
         Return ms.ToArray()
     End Function

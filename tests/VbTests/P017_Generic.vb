@@ -48,6 +48,9 @@ Public Class P017_Generic
         ds.Tables(0).Rows.Add("Citroën Ë-Jumpy")
         Assert.Equal("Citroën Ë-Jumpy", ZipLib.DecompressDataset(ZipLib.CompressDataset(ds)).Tables(0).Rows(0)("Naam"))
         Assert.Equal(ZipLib.CompressDataset(ds), ZipLib.CompressDataset(ds))
+        ' An XmlDocument member cannot be serialised: no bytes rather than a broken part.
+        Assert.Null(MainLib.SerializeByteArray(New List(Of Object) From {"12-ABC-3", New Xml.XmlDocument()}))
+        Assert.Null(MainLib.SerializeByteArray(New Object() {"12-ABC-3", New Xml.XmlDocument()}))
         Dim cv = MainLib.GetCommandAndParamFromString("open:Order 12")
         Assert.Equal({"OPEN", "Order 12"}, {cv.Command, cv.Parameter})
     End Sub
