@@ -16,6 +16,7 @@ Namespace Database
         Private m_ServerName As String
 
         Public Sub Dispose() Implements IDisposable.Dispose
+            CloseConnection()
         End Sub
 
         ''' <summary>
