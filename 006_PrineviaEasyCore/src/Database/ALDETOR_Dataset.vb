@@ -366,7 +366,7 @@ Public Class ALDETOR_DataSet
                 If Ds.Tables.Count = 0 Then
                     State = AtlDsState.NoTables
                 ElseIf Ds.Tables.Count = 1 Then
-                    State = AtlDsState.MultiTable
+                    State = AtlDsState.ReadonlySingleTable
                 End If
             Else
                 Throw New Exception("Table " + pTablename + " can't be removed")
