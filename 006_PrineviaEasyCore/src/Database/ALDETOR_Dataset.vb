@@ -483,7 +483,7 @@ Public Class ALDETOR_DataSet
                 If m_State = AtlDsState.SingleTable Or
                     m_State = AtlDsState.SingleTableNoRecords Or
                     m_State = AtlDsState.ReadonlySingleTable Then
-                    iRowPointer = m_Ds.Tables(0).Rows.Count
+                    iRowPointer = 1
                 End If
 
                 RaiseEvent StateChange(m_State)
