@@ -470,6 +470,8 @@ Public Class ALDETOR_DataSet
         dTable.TableName = pTableName
         Ds.Tables.Clear()
         Ds.Tables.Add(dTable)
+        State = AtlDsState.ReadonlySingleTable
+        iRowPointer = 1
     End Sub
 
     Public Property State() As AtlDsState
