@@ -160,4 +160,46 @@ Public Class P006_EasyCore_Sql
         conn.CloseConnection()
     End Sub
 
+    <Fact>
+    Public Sub LegacyConnectionDisposeClosesAndDropsTheOpenTransaction()
+        Dim conn As New Database.ALDETOR_DBConnection
+        Using conn
+            Assert.True(conn.OpenConnection(m_cs))
+            conn.BeginTransaction()
+            conn.Execute("INSERT INTO EcFieldType (Naam) VALUES ('T006Weg')")
+        End Using
+        Assert.Equal(ConnectionState.Closed, conn.SqlConnection.State)
+        Assert.Null(Run("SELECT Naam FROM EcFieldType WHERE Naam = 'T006Weg'"))
+    End Sub
+
+    <Fact>
+    Public Sub LegacyDataSetWalksFromTheFirstRowAfterOpenCloseTableOrReader()
+        For Each veld In {"Eerste", "Tweede", "Derde"}
+            Run("INSERT INTO EcFieldType (Naam, Omschrijving) VALUES (@p0, 'T006Ds')", veld)
+        Next
+        Dim sql = "SELECT Naam FROM EcFieldType WHERE Omschrijving = 'T006Ds' ORDER BY Naam"
+        Dim conn As New Database.ALDETOR_DBConnection
+        Assert.True(conn.OpenConnection(m_cs))
+        Dim ds As New Database.ALDETOR_DataSet(conn)
+        Dim walk = Function()
+                       Dim velden As New List(Of String)
+                       Do Until ds.EOF()
+                           velden.Add(CStr(ds.Row()(0))) : ds.MoveNext()
+                       Loop
+                       Return velden
+                   End Function
+        ds.OpenTable(sql)
+        Assert.Equal({"Derde", "Eerste", "Tweede"}, walk())
+        ds.OpenTable(sql, "B")
+        ds.CloseTable("B")
+        Assert.Equal({"Derde", "Eerste", "Tweede"}, walk())
+        Using reader = New SqlClient.SqlCommand(sql, conn.SqlConnection).ExecuteReader()
+            Dim fresh As New Database.ALDETOR_DataSet(conn)
+            fresh.AddDataSqlDataReader(reader, "R")
+            ds = fresh
+        End Using
+        Assert.Equal({"Derde", "Eerste", "Tweede"}, walk())
+        conn.CloseConnection()
+    End Sub
+
 End Class
