@@ -344,9 +344,8 @@ Public Class JalvoVio
         Dim bRet As Boolean = False
         With Input
             If .vpa_HerhalingID > 0 Then
-                ' A recurring row with no end time throws here when its start is not on CheckDate.
                 If (.vpa_StartTijd.Date = CheckDate.Date) OrElse _
-                    (.vpa_EindTijd.Value.Date = CheckDate.Date) Then
+                    (.vpa_EindTijd.HasValue AndAlso .vpa_EindTijd.Value.Date = CheckDate.Date) Then
 
                     bRet = True
                 Else
