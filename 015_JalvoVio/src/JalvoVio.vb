@@ -790,13 +790,12 @@ Public Class JalvoVio
         End If
 
         If Not gegevens Is Nothing Then
-            ' Deletes only when exactly one row matches. With UserID -1 and several users on the
-            ' appointment, nothing is deleted and False is returned.
-            If gegevens.Count = 1 Then
+            ' One user must match exactly one row; UserID -1 deletes every user of the appointment.
+            If gegevens.Count = 1 OrElse (UserID = -1 AndAlso gegevens.Count > 1) Then
                 Dim sTableName As String = _
                 g_GF.StripTableName(gegevens.First().ToString()).ToLower()
 
-                g_DataContext.PlanningGebruiker.DeleteOnSubmit(gegevens.First())
+                g_DataContext.PlanningGebruiker.DeleteAllOnSubmit(gegevens)
 
                 If Submit() Then
                     Return True

@@ -79,7 +79,9 @@ Public Class P015_JalvoVio
         Assert.True(dc.LockPlanningAfsrpaak(id, PlanningDC.LockStatus.Unlock))
         Assert.Equal("J. de Boer", dc.CheckWerkorder(5001).woh_Klantnaam)
         Assert.Null(dc.CheckWerkorder(9999))
+        Assert.True(dc.AddPlanningGebruiker(New PlanningGebruiker With {.pg_AfspraakID = id, .pg_UserID = 1, .pg_Opmerking = ""}))
         Assert.True(dc.DelPlanningGebruiker(id))
+        Assert.Equal(0, CInt(Scalar(m_db.ConnectionString, "SELECT COUNT(*) FROM PlanningGebruiker WHERE pg_AfspraakID = " & id)))
         Assert.True(dc.DelPlanningAfspraak(id))
         Assert.Equal(0, CInt(Scalar(m_db.ConnectionString, "SELECT COUNT(*) FROM PlanningAfspraak WHERE pa_AfspraakID = " & id)))
     End Sub
