@@ -1087,6 +1087,14 @@ Public Class JalvoVio
             Return (If(g_DataContext.ChangeConflicts.Count > 0, False, True))
 
         Catch ex As Exception
+            ' The failed changes are taken back, so that they don't make every later Submit fail too.
+            For Each change As Object In cs.Inserts
+                g_DataContext.GetTable(change.GetType()).DeleteOnSubmit(change)
+            Next
+            For Each change As Object In cs.Deletes
+                g_DataContext.GetTable(change.GetType()).InsertOnSubmit(change)
+            Next
+            g_DataContext.Refresh(RefreshMode.OverwriteCurrentValues, cs.Updates)
             Return False
 
         End Try

@@ -106,6 +106,9 @@ Public Class P015_JalvoVio
             a.pact_Omschrijving = "Binnen"
             Assert.False(dc.LockPlanningAfsrpaak(id, PlanningDC.LockStatus.Lock))
             Assert.IsType(Of DBNull)(Scalar(m_db.ConnectionString, "SELECT pa_Lock FROM PlanningAfspraak WHERE pa_AfspraakID = " & id))
+            ' The failed edit is taken back, so it doesn't stop the next Submit.
+            Assert.Equal("", a.pact_Omschrijving)
+            Assert.True(dc.LockPlanningAfsrpaak(id, PlanningDC.LockStatus.Lock))
         Finally
             dc.DataConnection.Refresh(Data.Linq.RefreshMode.OverwriteCurrentValues, a)
             dc.LockPlanningAfsrpaak(id, PlanningDC.LockStatus.Unlock)
@@ -113,6 +116,16 @@ Public Class P015_JalvoVio
             dc.DelPlanningGebruiker(id)
             dc.DelPlanningAfspraak(id)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub FailedInsertIsTakenBackSoTheNextSubmitWorks()
+        Dim id = Planning015.Add(dc, 1, Dag.AddDays(3).AddHours(8), 30)
+        ' Jan is on this appointment already, so a second row for him breaks the primary key.
+        Assert.False(dc.AddPlanningGebruiker(New PlanningGebruiker With {.pg_AfspraakID = id, .pg_UserID = 1, .pg_Opmerking = ""}))
+        Assert.True(dc.AddPlanningGebruiker(New PlanningGebruiker With {.pg_AfspraakID = id, .pg_UserID = 2, .pg_Opmerking = ""}))
+        dc.DelPlanningGebruiker(id)
+        dc.DelPlanningAfspraak(id)
     End Sub
 
     <Fact>
